@@ -1,0 +1,50 @@
+Partial Class ArchivioDocumenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtNumDoc As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents PanAnagrafica As System.Windows.Forms.Panel
+    Friend WithEvents btnClienti As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents panPeriodo As System.Windows.Forms.Panel
+    Friend WithEvents opzDataFattFornitore As System.Windows.Forms.RadioButton
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents panDateRicerca As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents dteDataFine As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dteDataInizio As System.Windows.Forms.DateTimePicker
+    Friend WithEvents opzDate As System.Windows.Forms.RadioButton
+    Friend WithEvents opzAnno As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbAnno1 As System.Windows.Forms.ComboBox
+    Friend WithEvents opzAdOggi As System.Windows.Forms.RadioButton
+    Friend WithEvents opzMeseCorrente As System.Windows.Forms.RadioButton
+    Friend WithEvents opzGiornoCorr As System.Windows.Forms.RadioButton
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents cmbTipoDoc As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbOrdinaPer As System.Windows.Forms.ComboBox
+    Friend WithEvents LinkAnnullaFiltro As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmbOperatore As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCercaPerUtente As System.Windows.Forms.Label
+    Friend WithEvents opzVisDocGenerati As System.Windows.Forms.CheckBox
+    Friend WithEvents btnApriElCasse As System.Windows.Forms.Button
+    Friend WithEvents lblNomeCassaCorrente As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtPostazioneVendita As System.Windows.Forms.TextBox
+    Friend WithEvents opzFiltraOrdiniNonEvasi As System.Windows.Forms.CheckBox
+    Friend WithEvents opzSaldateENonSaldate As System.Windows.Forms.RadioButton
+    Friend WithEvents opzDaSaldare As System.Windows.Forms.RadioButton
+    Friend WithEvents opzSaldate As System.Windows.Forms.RadioButton
+    Friend WithEvents PanCentroDiCosto As System.Windows.Forms.Panel
+    Friend WithEvents lnkcancellaCentriCosto As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnCentriDiCosto As System.Windows.Forms.Button
+    Friend WithEvents cmbCentriDiCosto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents cmbMarca As System.Windows.Forms.ComboBox
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents txtModelloAuto As System.Windows.Forms.TextBox
+    Friend WithEvents txtTarga As System.Windows.Forms.TextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class ArchivioDocumenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridViewTextBoxColumn37 As DataGridViewTextBoxColumn
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents lnkReimpostaStatoXML As LinkLabel
+    Friend WithEvents lnkSelezionaTutto As LinkLabel
+    Friend WithEvents ContextMenuTipoFattura As ContextMenuStrip
+    Friend WithEvents MnuFattImmediata As ToolStripMenuItem
+    Friend WithEvents MnuFattAccompagnatoria As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents MnuFattImmediataRaggr As ToolStripMenuItem
+    Friend WithEvents MnuFattAccompagnatoriaRaggr As ToolStripMenuItem
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents DataGridViewTextBoxColumn38 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn39 As DataGridViewTextBoxColumn
+    Friend WithEvents VenditaABancoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VenditaABancoTouchScreen As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents btnGeneraSkedaIntervento As Button
+    Friend WithEvents panDatiVeicolo As Panel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents delLibero3 As LinkLabel
+    Friend WithEvents delLibero2 As LinkLabel
+    Friend WithEvents delLibero1 As LinkLabel
+    Friend WithEvents txtLibero3 As TextBox
+    Friend WithEvents btnLibero3 As Button
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtLibero2 As TextBox
+    Friend WithEvents btnLibero2 As Button
+    Friend WithEvents Label14 As Label
+    Friend WithEvents txtLibero1 As TextBox
+    Friend WithEvents btnLibero1 As Button
+    Friend WithEvents Label11 As Label
+    Friend WithEvents FlowPanelFiltri As FlowLayoutPanel
+    Friend WithEvents panVociLibere As Panel
+    Friend WithEvents mnu_VociLibere As LinkLabel
+    Friend WithEvents mnu_CentrodiCosto As LinkLabel
+    Friend WithEvents panCausaleTrasporto As Panel
+    Friend WithEvents mnu_CausaleTrasporto As LinkLabel
+    Friend WithEvents panStatoPagamento As Panel
+    Friend WithEvents mnu_StatoPagamento As LinkLabel
+    Friend WithEvents panUtentePostazione As Panel
+    Friend WithEvents mnu_UtentePostazione As LinkLabel
+    Friend WithEvents panStatoFileXML As Panel
+    Friend WithEvents mnu_StatoFileXML As LinkLabel
+    Friend WithEvents panDataProduzLotto As Panel
+    Friend WithEvents chkDataProdLottoUgualeDataDoc As CheckBox
+    Friend WithEvents mnu_ImpostaDataProdLotto As LinkLabel
+End Class

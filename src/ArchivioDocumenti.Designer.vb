@@ -1,0 +1,54 @@
+Partial Class ArchivioDocumenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panelPulsanti As System.Windows.Forms.Panel
+    Friend WithEvents btnStampaElenco As System.Windows.Forms.Button
+    Friend WithEvents dgElenco As System.Windows.Forms.DataGridView
+    Friend WithEvents CognomeAgenteDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents NomeAgenteDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents DescrizioneDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuNuovo As ContextMenuStrip
+    Friend WithEvents PercRitAccontoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents IDFatturaDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents SocietàCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents btnGeneraDDT As Button
+    Friend WithEvents btnGeneraFatt As Button
+    Friend WithEvents PivaCL As DataGridViewTextBoxColumn
+    Friend WithEvents CodiceFiscaleCL As DataGridViewTextBoxColumn
+    Friend WithEvents IndirizzoCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents CittàCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ProvinciaCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents CapCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents btnGeneraFattAcq As Button
+    Friend WithEvents ContextMenuAnteprimaDDT As ContextMenuStrip
+    Friend WithEvents MnuDDTClassicoSenzaPrezzi As ToolStripMenuItem
+    Friend WithEvents MnuDDTConPrezzi As ToolStripMenuItem
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents BntReimpostaPerSincronizzazione As Button
+    Friend WithEvents btnDuplica As Button
+    Friend WithEvents btnFattPA As Button
+    Friend WithEvents btnModifica As Button
+    Friend WithEvents btnChiudi As Button
+    Friend WithEvents btnNuovo As Button
+    Friend WithEvents btnElimina As Button
+    Friend WithEvents btnReportPdf As Button
+    Friend WithEvents btnAnteprimaStampa As Button
+    Friend WithEvents btnTabNumerazione As Button
+    Friend WithEvents btnInviaMail As Button
+    Friend WithEvents PanelTotali As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblTotImponibile As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblTotIVA As System.Windows.Forms.Label
+    Friend WithEvents lblTotIvato As System.Windows.Forms.Label
+    Friend WithEvents lblTotaleFatt As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuTipoFattacquisto As ContextMenuStrip
+    Friend WithEvents ToolStripMenuFattCaricoMagazzino As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuFattDDtAcquisto As ToolStripMenuItem
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents lblRifDoc As Label
+    Friend WithEvents txtNumDocRicevuto As TextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class Carico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDataProdLotto As MaskedTextBox
+    Friend WithEvents Label91 As Label
+    Friend WithEvents txtNote As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents panSelezionaArticolo As Panel
+    Friend WithEvents btnRicercaArt As Button
+    Friend WithEvents btnRegistro As Button
+    Friend WithEvents btnMagazzino As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents btnApriElencoSerialiLotti As Button
+    Friend WithEvents btnDescIVA As Button
+    Friend WithEvents Panelpulsanti As Panel
+    Friend WithEvents btnCarica As Button
+    Friend WithEvents Cancel_Button As Button
+    Friend WithEvents txtPrzListinoCostrutt4Dec As TextBox
+    Friend WithEvents txtPrzListinoCostruttoreIvato As TextBox
+    Friend WithEvents txtPrzListinoCostr As TextBox
+    Friend WithEvents txtPrzSc4Dec As TextBox
+    Friend WithEvents txtScForn3 As TextBox
+    Friend WithEvents txtScForn2 As TextBox
+    Friend WithEvents txtScForn1 As TextBox
+    Friend WithEvents Label93 As Label
+    Friend WithEvents txtPrzAcqScIvato As TextBox
+    Friend WithEvents Label94 As Label
+    Friend WithEvents txtPrzAcqSc As TextBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents Label31 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents btnCalcPrzScontato As Button
+    Friend WithEvents btnCalcPercSconto As Button
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtCodBarre As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents btnNuovo As Button
+    Friend WithEvents Label25 As Label
+    Friend WithEvents btnApriDlgAnagrafica As Button
+    Friend WithEvents txtFornitore As TextBox
+    Friend WithEvents btnFornitore As Button
+    Friend WithEvents btnApriDlgArticolo As Button
+    Friend WithEvents txtDescrArticolo As TextBox
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Label26 As Label
+End Class

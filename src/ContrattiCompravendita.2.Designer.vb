@@ -1,0 +1,54 @@
+Partial Class ContrattiCompravendita
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanVenditore As Panel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents PanAcquirente As Panel
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label5 As Label
+    Friend WithEvents BtnArchivioContratti As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents txtNominativoVenditore As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents txtNominativoAcquirente As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents btnSelVenditore As Button
+    Friend WithEvents btnSelAcquirente As Button
+    Friend WithEvents txtLuogoDiNascitaVenditore As TextBox
+    Friend WithEvents btnLuogoDiNascitaVenditore As Button
+    Friend WithEvents Label49 As Label
+    Friend WithEvents Label47 As Label
+    Friend WithEvents dteDataDiNascitaVenditore As DateTimePicker
+    Friend WithEvents txtDataNascitaVenditore As MaskedTextBox
+    Friend WithEvents txtCodFiscaleVenditore As TextBox
+    Friend WithEvents lblCodFIscaleVenditore As Label
+    Friend WithEvents LinkRicavaCFVenditore As LinkLabel
+    Friend WithEvents txtDocIdentitàNumVenditore As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtIndirizzoVenditore As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtCittàVenditore As TextBox
+    Friend WithEvents btnElencoComuniVenditore As Button
+    Friend WithEvents txtCapVenditore As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtPrVenditore As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents txtTelefonoVenditore As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtEmailVenditore As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtCellulareVenditore As TextBox
+    Friend WithEvents Cellulare As Label
+    Friend WithEvents txtCellulareAcquirente As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtEmailAcquirente As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtTelefonoAcquirente As TextBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class ContrattiCompravendita
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtCittàAcquirente As TextBox
+    Friend WithEvents btnElencoComuniAcquirente As Button
+    Friend WithEvents txtCapAcquirente As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents txtPrAcquirente As TextBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents txtIndirizzoAcquirente As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents txtDocIdentitàNumAcquirente As TextBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents txtCodFiscaleAcquirente As TextBox
+    Friend WithEvents lblCodFIscaleAcquirente As Label
+    Friend WithEvents LinkRicavaCFAcquirente As LinkLabel
+    Friend WithEvents txtLuogoDiNascitaAcquirente As TextBox
+    Friend WithEvents btnLuogoDiNascitaAcquirente As Button
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents dteDataDiNascitaAcquirente As DateTimePicker
+    Friend WithEvents txtDataNascitaAcquirente As MaskedTextBox
+    Friend WithEvents btnMarca As Button
+    Friend WithEvents cmbMarca As ComboBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents cmbTipoVeicolo As ComboBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents txtModelloAuto As TextBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents txtTelaio As TextBox
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtTarga As TextBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents txtNumLibrettoCircolazione As TextBox
+    Friend WithEvents Label34 As Label
+    Friend WithEvents txtNumCertificatoDiProprietà As TextBox
+    Friend WithEvents cmbAlimentazione As ComboBox
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents txtColore As TextBox
+    Friend WithEvents Label37 As Label
+    Friend WithEvents txtDataImmatricolazione As TextBox
+    Friend WithEvents Label38 As Label
+    Friend WithEvents txtCilindrata As TextBox
+    Friend WithEvents txtKMPercorsi As TextBox
+    Friend WithEvents Label39 As Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class ContrattiCompravendita
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label40 As Label
+    Friend WithEvents cmbProvenienzaEstera As ComboBox
+    Friend WithEvents Label41 As Label
+    Friend WithEvents txtDataUltimarevisione As TextBox
+    Friend WithEvents Label42 As Label
+    Friend WithEvents txtNumProprietariPrecedenti As TextBox
+    Friend WithEvents Label43 As Label
+    Friend WithEvents txtDataProssimaRevisione As TextBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents txtDataUltimoTagliando As TextBox
+    Friend WithEvents Label45 As Label
+    Friend WithEvents Label48 As Label
+    Friend WithEvents txtImportoCauzione As TextBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents txtImporto As TextBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents dteDataConsegna As DateTimePicker
+    Friend WithEvents txtDataConsegna As MaskedTextBox
+    Friend WithEvents Label51 As Label
+    Friend WithEvents txtOraConsegna As TextBox
+    Friend WithEvents Label53 As Label
+    Friend WithEvents txtModalitàPagamento As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents txtStatoAutomezzo As TextBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents txtLuogoConsegna As TextBox
+    Friend WithEvents txtForoCompetente As TextBox
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label55 As Label
+    Friend WithEvents txtNoteGeneriche As TextBox
+    Friend WithEvents PanDatiContratto As Panel
+    Friend WithEvents txtNumeroContratto As TextBox
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents DataContratto As DateTimePicker
+    Friend WithEvents txtLuogoStipulaContratto As TextBox
+    Friend WithEvents Label59 As Label
+    Friend WithEvents txtIDContratto As TextBox
+    Friend WithEvents txtNumerazAnno As TextBox
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents lblErrNNominativoVenditore As Label
+    Friend WithEvents lblErrNNominativoAcquirente As Label
+    Friend WithEvents lnkMiaAziendaVenditore As LinkLabel
+    Friend WithEvents lnkMiaAziendaAcquirente As LinkLabel
+    Friend WithEvents txtIDAziendaVenditore As TextBox
+    Friend WithEvents txtIDAziendaAcquirente As TextBox
+    Friend WithEvents lblErrTarga As Label
+    Friend WithEvents btnSelezVeicolo As Button
+    Friend WithEvents chkVenduto As CheckBox
+    Friend WithEvents txtIDVeicolo As TextBox
+    Friend WithEvents chkImpegnato As CheckBox
+End Class

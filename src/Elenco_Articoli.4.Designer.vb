@@ -1,0 +1,52 @@
+Partial Class Elenco_Articoli
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnkAggUltimoFornitore As LinkLabel
+    Friend WithEvents lnkRicalcolaCostoArtAssemblato As LinkLabel
+    Friend WithEvents opzPosizionatiRiga As RadioButton
+    Friend WithEvents opzVisAssemblati As CheckBox
+    Friend WithEvents cmbTipologiaArticolo As ComboBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents LinkAnnulla As LinkLabel
+    Friend WithEvents panOpzFiltraCodArt As Panel
+    Friend WithEvents opzUgualeACodArt As RadioButton
+    Friend WithEvents opzCheContieneCodArt As RadioButton
+    Friend WithEvents opzCheIniziaPerCodArt As RadioButton
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents opzCheContieneBarcode As RadioButton
+    Friend WithEvents opzCheIniziaPerBarcode As RadioButton
+    Friend WithEvents chkMostraPrezziListino As CheckBox
+    Friend WithEvents cmbListino As ComboBox
+    Friend WithEvents Label106 As Label
+    Friend WithEvents cmbMarcaVeicolo As ComboBox
+    Friend WithEvents PanAnagrafica As Panel
+    Friend WithEvents btnClienti As Button
+    Friend WithEvents btnApriDlgAnagrafica As Button
+    Friend WithEvents txtCercaXNominativo As TextBox
+    Friend WithEvents txtIDFornitore As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents PanRicerche As Panel
+    Friend WithEvents Label101 As Label
+    Friend WithEvents txtCodMultiplo As TextBox
+    Friend WithEvents DataGridViewTextBoxColumn28 As DataGridViewTextBoxColumn
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents cmbMarcaArticolo As ComboBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents DataGridViewTextBoxColumn29 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn30 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn31 As DataGridViewTextBoxColumn
+    Friend WithEvents MnuUltimoFocus As ContextMenuStrip
+    Friend WithEvents ImpostaComeUltimoFocusToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CopiaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents IncollaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents chkFiltraInTempoReale As CheckBox
+    Friend WithEvents chkAttivaPaginazione As CheckBox
+    Friend WithEvents panScrollRecord As Panel
+    Friend WithEvents lblPageStart As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents lblTotRows As Label
+    Friend WithEvents btnPrecedente As Button
+    Friend WithEvents btnPrimo As Button
+    Friend WithEvents btnUltimo As Button
+End Class

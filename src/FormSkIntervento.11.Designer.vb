@@ -1,0 +1,52 @@
+Partial Class FormSkIntervento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents txtProvinciaVettore As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents lblAvvisoTipoReport As System.Windows.Forms.Label
+    Friend WithEvents lnkCaricaDatiLuogoCaRICO As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents txtTelefono_D As System.Windows.Forms.TextBox
+    Friend WithEvents txtPrezzoIvato As System.Windows.Forms.TextBox
+    Friend WithEvents dteOra As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnCalcolaPeso As System.Windows.Forms.LinkLabel
+    Friend WithEvents TabcalcPesoBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents opzDataProduzLotto As System.Windows.Forms.CheckBox
+    Friend WithEvents opzIvaSospesa As System.Windows.Forms.CheckBox
+    Friend WithEvents opzIvaPerCassa As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCentriDiCosto As System.Windows.Forms.Button
+    Friend WithEvents lblCentriDiCosto As System.Windows.Forms.Label
+    Friend WithEvents cmbCentriDiCosto As System.Windows.Forms.ComboBox
+    Friend WithEvents lnkcancellaCentriCosto As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkAggiornaDatiIntestatario As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnCalcolaNColli As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtFax_D As System.Windows.Forms.TextBox
+    Friend WithEvents lblSplitPayment As System.Windows.Forms.Label
+    Friend WithEvents lblRifOrdineCliente As System.Windows.Forms.Label
+    Friend WithEvents txtRifOrdineCliente As System.Windows.Forms.TextBox
+    Friend WithEvents txtIDVeicoloCliente As System.Windows.Forms.TextBox
+    Friend WithEvents txtKMPercorsi As System.Windows.Forms.TextBox
+    Friend WithEvents txtTelaio As System.Windows.Forms.TextBox
+    Friend WithEvents txtTarga As System.Windows.Forms.TextBox
+    Friend WithEvents txtModelloAuto As System.Windows.Forms.TextBox
+    Friend WithEvents cmbMarca As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents dteDataConsegna As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDataConsegna As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents btnStatoLavori As System.Windows.Forms.Button
+    Friend WithEvents cmbStatoLavoro As System.Windows.Forms.ComboBox
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents cmbResponsabile As System.Windows.Forms.ComboBox
+    Friend WithEvents btnRespTecnico As System.Windows.Forms.Button
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents txtInterventoEseguito As System.Windows.Forms.TextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class FormSkIntervento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDifettoRiscontrato As TextBox
+    Friend WithEvents Label22 As Label
+    Friend WithEvents TabPageAllegati As TabPage
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents lnk_ApriCartellaPredef As LinkLabel
+    Friend WithEvents lnk_visPathPredefinito As LinkLabel
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents dgFileAllegati As DataGridView
+    Friend WithEvents col_IDallegato As DataGridViewTextBoxColumn
+    Friend WithEvents col_Percorso As DataGridViewTextBoxColumn
+    Friend WithEvents col_NomeFile As DataGridViewTextBoxColumn
+    Friend WithEvents col_NomeTabella As DataGridViewTextBoxColumn
+    Friend WithEvents col_IDTabella As DataGridViewTextBoxColumn
+    Friend WithEvents col_ExpInFattPA As DataGridViewCheckBoxColumn
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents WebBrowser1 As WebBrowser
+    Friend WithEvents txtFocusSu As TextBox
+    Friend WithEvents DTRigheDocumentoBindingSource As BindingSource
+    Friend WithEvents DataSet1 As DataSet1
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents pan_AggiornaDatiAnagrafici As Panel
+    Friend WithEvents Label18 As Label
+    Friend WithEvents lnk_AggiornaDatiAnagrafica As LinkLabel
+    Friend WithEvents txtBancaAzienda As TextBox
+    Friend WithEvents txtIDBancaNs As TextBox
+    Friend WithEvents btnBanca As Button
+    Friend WithEvents lblBancaRifAzienda As Label
+    Friend WithEvents opzMovimentaMagazzinoSK As CheckBox
+    Friend WithEvents dteDataIngresso As DateTimePicker
+    Friend WithEvents txtDataIngresso As MaskedTextBox
+    Friend WithEvents Label99 As Label
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents txtOraConsegna As TextBox
+    Friend WithEvents Label100 As Label
+    Friend WithEvents btnApriDlgAnagrafica As Button
+    Friend WithEvents txtNomInModifica As TextBox
+    Friend WithEvents txtDescrArticolo As TextBox
+    Friend WithEvents btnApriDlgArticolo As Button
+    Friend WithEvents MenuDettagli As ContextMenuStrip
+    Friend WithEvents MnuInfo2 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents MnuImpostaColonne As ToolStripMenuItem
+    Friend WithEvents MnuElimina As ToolStripMenuItem
+    Friend WithEvents MnuGiascenzaPerMagazzino As ToolStripMenuItem
+    Friend WithEvents MnuApriArticolo As ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaSu As ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaGiù As ToolStripMenuItem
+    Friend WithEvents DataGridViewImageColumn1 As DataGridViewImageColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class FormSkIntervento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel8 As Panel
+    Friend WithEvents Label74 As Label
+    Friend WithEvents lblListino As Label
+    Friend WithEvents txtIDAnagrafica As TextBox
+    Friend WithEvents DataDoc As DateTimePicker
+    Friend WithEvents btnNumerazione As Button
+    Friend WithEvents txtNumDoc As TextBox
+    Friend WithEvents btnClienti As Button
+    Friend WithEvents cmbListino As ComboBox
+    Friend WithEvents Label77 As Label
+    Friend WithEvents Label78 As Label
+    Friend WithEvents Label79 As Label
+    Friend WithEvents txtIDDoc As TextBox
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents txtTotIvato As TextBox
+    Friend WithEvents txtTotIVA As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtTotImponibile As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents txtNettoAPagare As TextBox
+    Friend WithEvents lblNettoAPagare As Label
+    Friend WithEvents txtRitAccontoSuImp As TextBox
+    Friend WithEvents lblRitAccontoSuImpon As Label
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabDettagliDocumento As TabPage
+    Friend WithEvents TabIntestazione As TabPage
+    Friend WithEvents TabPageSpedizioni As TabPage
+    Friend WithEvents TabPageScadenzePag As TabPage
+    Friend WithEvents TabPageDocInclusi As TabPage
+    Friend WithEvents TabControl2 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents pannelloInsRapido As Panel
+    Friend WithEvents txtIDArticolo As TextBox
+    Friend WithEvents lblPrezzo As Label
+    Friend WithEvents txtPrezzo As TextBox
+    Friend WithEvents Label69 As Label
+    Friend WithEvents txtQta As TextBox
+    Friend WithEvents Label68 As Label
+    Friend WithEvents txtBarcode As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtCodArticolo As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents cmbMagazzino As ComboBox
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents dgDocInclusi As DataGridView
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents cmbPagamento As ComboBox
+    Friend WithEvents panelScadenze As GroupBox
+    Friend WithEvents dgRatePagamenti As DataGridView
+End Class

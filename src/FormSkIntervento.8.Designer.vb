@@ -1,0 +1,54 @@
+Partial Class FormSkIntervento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents txtIndirizzo_D As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents txtRagSoc_D As System.Windows.Forms.TextBox
+    Friend WithEvents LinkUgualeAlDestinatario As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents LinkAltriIndirizzi As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents txtProvincia_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCap_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents txtIndirizzo_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtRagSociale_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnComuneD1 As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnComuneD2 As System.Windows.Forms.Button
+    Friend WithEvents txtCittà_D As System.Windows.Forms.TextBox
+    Friend WithEvents txtCittà_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents opzInsPrzIvato As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPagamento As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripIncludiDoc As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents MnuIncludiDDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiPrev As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiOrdine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents TabPageNote As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnNotePièDiPagina As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents btnNoteDoc As System.Windows.Forms.Button
+    Friend WithEvents txtNoteGeneriche As System.Windows.Forms.TextBox
+    Friend WithEvents btnNazioneD As System.Windows.Forms.Button
+    Friend WithEvents cmbNazione_D As System.Windows.Forms.TextBox
+    Friend WithEvents btnNazioneD2 As System.Windows.Forms.Button
+    Friend WithEvents cmbNazione_D2 As System.Windows.Forms.TextBox
+    Friend WithEvents TabellaCodiciIvaBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TabMagazziniBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents TabTipoContoBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents lblMsgBarcode As System.Windows.Forms.Label
+    Friend WithEvents txtIDTipoDoc As System.Windows.Forms.TextBox
+    Friend WithEvents MnuIncludiOrdineAlFornitore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuNoPreviewDDT As ContextMenuStrip
+    Friend WithEvents MnuDDTSenzaPrezziNoPreview As ToolStripMenuItem
+    Friend WithEvents MnuDDTConPrezziNoPreview As ToolStripMenuItem
+    Friend WithEvents ContextMenuAnteprimaDDT As ContextMenuStrip
+    Friend WithEvents MnuDDTClassicoSenzaPrezzi As ToolStripMenuItem
+End Class

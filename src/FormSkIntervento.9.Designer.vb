@@ -1,0 +1,50 @@
+Partial Class FormSkIntervento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MnuDDTConPrezzi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuAnteprimaPrev As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuPrevSenzaPrezzi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPrevConPrezzi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuNoPreviewPrev As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuPrevSenzaPrezziNoPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuPrevConPrezziNoPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblTipologiaNominativo As System.Windows.Forms.Label
+    Friend WithEvents txtIDTipologiaSoggetto As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtTipoContatto As System.Windows.Forms.TextBox
+    Friend WithEvents btnOraAttuale As System.Windows.Forms.Button
+    Friend WithEvents MnuIncludiFattura As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiFatturaProforma As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtPrz4Dec As System.Windows.Forms.TextBox
+    Friend WithEvents txtNumerazAnno As System.Windows.Forms.TextBox
+    Friend WithEvents txtValoreCella As System.Windows.Forms.TextBox
+    Friend WithEvents lblRegNuovo As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmbNotePieDiPagina As System.Windows.Forms.TextBox
+    Friend WithEvents del_piePagFattv As System.Windows.Forms.LinkLabel
+    Friend WithEvents del_noteFattV As System.Windows.Forms.LinkLabel
+    Friend WithEvents gruppoSkTrasporto As System.Windows.Forms.GroupBox
+    Friend WithEvents panSkTrasporto As System.Windows.Forms.Panel
+    Friend WithEvents txtIndirizzoLuogoScarico As System.Windows.Forms.TextBox
+    Friend WithEvents lnkPulisciCampiProprietarioMerce As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkPuliscicampicaricatoreMerce As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkPuliscicampicommittente As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents txtTelProprietario As System.Windows.Forms.TextBox
+    Friend WithEvents txtPivaProprietario As System.Windows.Forms.TextBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtTelCaricatore As System.Windows.Forms.TextBox
+    Friend WithEvents txtPivaCaricatore As System.Windows.Forms.TextBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents txtTelCommittente As System.Windows.Forms.TextBox
+    Friend WithEvents txtPivaCommittente As System.Windows.Forms.TextBox
+    Friend WithEvents lnkcaricaDatiDestinatarioInProprietario As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkcaricaDatiIntestatarioInCaricatore As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkcaricaDatiIntestatarioInCommittente As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtIndirizzoLuogoCarico As System.Windows.Forms.TextBox
+    Friend WithEvents txtComuneLuogoCarico As System.Windows.Forms.TextBox
+    Friend WithEvents txtCapLuogoCarico As System.Windows.Forms.TextBox
+    Friend WithEvents txtProvLuogoCarico As System.Windows.Forms.TextBox
+End Class

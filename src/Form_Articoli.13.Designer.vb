@@ -1,0 +1,55 @@
+Partial Class Form_Articoli
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtPrzAcqSc As Windows.Forms.TextBox
+    Friend WithEvents dgElencoSconti As Windows.Forms.DataGridView
+    Friend WithEvents lnkCalcolaSconto As Windows.Forms.LinkLabel
+    Friend WithEvents panelPulsanti As Windows.Forms.Panel
+    Friend WithEvents btnCopiaInArchivi As Windows.Forms.Button
+    Friend WithEvents btnElimina As Windows.Forms.Button
+    Friend WithEvents MnuInseriscieDuplica As Windows.Forms.Button
+    Friend WithEvents btnNuovoArt As Windows.Forms.Button
+    Friend WithEvents btnNuovo As Windows.Forms.Button
+    Friend WithEvents Button9 As Windows.Forms.Button
+    Friend WithEvents btnRegArt As Windows.Forms.Button
+    Friend WithEvents btnChiudi As Windows.Forms.Button
+    Friend WithEvents btnCreaBarcode As Windows.Forms.Button
+    Friend WithEvents txtNomeFileImmagine_Cover As Windows.Forms.TextBox
+    Friend WithEvents txtPathFIleImmagine_Cover As Windows.Forms.TextBox
+    Friend WithEvents txtIDUbicazioneArt As Windows.Forms.TextBox
+    Friend WithEvents lblTotResoDalCliente As Windows.Forms.TextBox
+    Friend WithEvents lblTotResoAlFornitore As Windows.Forms.TextBox
+    Friend WithEvents Label97 As Windows.Forms.Label
+    Friend WithEvents txtEcoContributo As Windows.Forms.TextBox
+    Friend WithEvents Label62 As Windows.Forms.Label
+    Friend WithEvents lblQtaScaricataVenduta_Art As Windows.Forms.TextBox
+    Friend WithEvents Label23 As Windows.Forms.Label
+    Friend WithEvents lblDataPrimoCarico As Windows.Forms.TextBox
+    Friend WithEvents Label24 As Windows.Forms.Label
+    Friend WithEvents lblDataUltimoCarico As Windows.Forms.TextBox
+    Friend WithEvents lblQtaCaricataAcquistata_Art As Windows.Forms.TextBox
+    Friend WithEvents lblDataUltimoScarico As Windows.Forms.TextBox
+    Friend WithEvents Label18 As Windows.Forms.Label
+    Friend WithEvents lblCostoMedio As Windows.Forms.TextBox
+    Friend WithEvents btnHelp As Windows.Forms.Button
+    Friend WithEvents BckWorker_AutoGeneraBarcode As ComponentModel.BackgroundWorker
+    Friend WithEvents grp_ScontiCliente As Windows.Forms.GroupBox
+    Friend WithEvents txtSc3 As Windows.Forms.TextBox
+    Friend WithEvents txtSc1 As Windows.Forms.TextBox
+    Friend WithEvents txtSc2 As Windows.Forms.TextBox
+    Friend WithEvents Label65 As Windows.Forms.Label
+    Friend WithEvents Label64 As Windows.Forms.Label
+    Friend WithEvents Label63 As Windows.Forms.Label
+    Friend WithEvents chkMostraIvatiSkVenditeEAcq As Windows.Forms.CheckBox
+    Friend WithEvents opzEDMeseCorrente As Windows.Forms.RadioButton
+    Friend WithEvents panED_DataRicerca As Windows.Forms.Panel
+    Friend WithEvents Label66 As Windows.Forms.Label
+    Friend WithEvents Label67 As Windows.Forms.Label
+    Friend WithEvents ED_DataFine As Windows.Forms.DateTimePicker
+    Friend WithEvents ED_DataInizio As Windows.Forms.DateTimePicker
+    Friend WithEvents opzEDCercaPerDate As Windows.Forms.RadioButton
+    Friend WithEvents opzEDFinoAdOggi As Windows.Forms.RadioButton
+    Friend WithEvents opzEDGiornoCorr As Windows.Forms.RadioButton
+    Friend WithEvents opzInsPrzIvato As Windows.Forms.CheckBox
+    Friend WithEvents Panel4 As Windows.Forms.Panel
+End Class

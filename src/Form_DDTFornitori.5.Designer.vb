@@ -1,0 +1,53 @@
+Partial Class Form_DDTFornitori
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents lblNomeINtestatario As System.Windows.Forms.Label
+    Friend WithEvents txtIDFornitore As System.Windows.Forms.TextBox
+    Friend WithEvents dteDataRegDoc As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtNumDoc As System.Windows.Forms.TextBox
+    Friend WithEvents btnVisFornitori As System.Windows.Forms.Button
+    Friend WithEvents btnNuovo As System.Windows.Forms.Button
+    Friend WithEvents txtIDBolla As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotIvato As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotIVA As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtTotImponibile As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents panelPulsanti As System.Windows.Forms.Panel
+    Friend WithEvents opzInsPrzIvato As System.Windows.Forms.CheckBox
+    Friend WithEvents opzMovimentaMagazzino As System.Windows.Forms.CheckBox
+    Friend WithEvents opzAggPrzForn As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblNumDDT As System.Windows.Forms.Label
+    Friend WithEvents txtNumDDT As System.Windows.Forms.TextBox
+    Friend WithEvents lblDataDDT As System.Windows.Forms.Label
+    Friend WithEvents dteDataDDT As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TabPageDocInclusi As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TabPageScadenzePag As System.Windows.Forms.TabPage
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtTotImportoPagamento As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaldato As System.Windows.Forms.TextBox
+    Friend WithEvents txtDaSaldare As System.Windows.Forms.TextBox
+    Friend WithEvents btnPagamento As System.Windows.Forms.Button
+    Friend WithEvents cmbPagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPageSpedizioni As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbNotePieDiPagina As System.Windows.Forms.ComboBox
+    Friend WithEvents btnNotePièDiPagina As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents btnNoteDoc As System.Windows.Forms.Button
+    Friend WithEvents txtNoteGeneriche As System.Windows.Forms.TextBox
+    Friend WithEvents TabDettagliDocumento As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form_DDTFornitori
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents pan_AggiornaDatiAnagrafici As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lnk_AggiornaDatiAnagrafica As System.Windows.Forms.LinkLabel
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ContextMenuStampaEtichette As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuStampA4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuStampPerEtichette As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblTotQta As System.Windows.Forms.Label
+    Friend WithEvents btnAnteprimaStampa As System.Windows.Forms.Button
+    Friend WithEvents btnApriDlgAnagrafica As System.Windows.Forms.Button
+    Friend WithEvents txtNomInModifica As System.Windows.Forms.TextBox
+    Friend WithEvents txtDescrArticolo As System.Windows.Forms.TextBox
+    Friend WithEvents btnApriDlgArticolo As System.Windows.Forms.Button
+    Friend WithEvents MenuDettagli As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuInfo2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuImpostaColonne As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuElimina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGiascenzaPerMagazzino As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuApriArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaSu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaGiù As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn18 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn19 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn28 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form_DDTFornitori
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtPeso As TextBox
+    Friend WithEvents btnVettore As Button
+    Friend WithEvents Label31 As Label
+    Friend WithEvents txtNumColli As TextBox
+    Friend WithEvents TabMagazziniBindingSource As BindingSource
+    Friend WithEvents TabTipoContoBindingSource As BindingSource
+    Friend WithEvents lblMsgBarcode As Label
+    Friend WithEvents TabIndirizzi As TabPage
+    Friend WithEvents dgDocInclusi As DataGridView
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtIDTipoDoc As TextBox
+    Friend WithEvents txtPrz4Dec As TextBox
+    Friend WithEvents lblRegNuovo As LinkLabel
+    Friend WithEvents txtValoreCella As TextBox
+    Friend WithEvents txtDataScadenza As MaskedTextBox
+    Friend WithEvents txtDgModifica As TextBox
+    Friend WithEvents txtPrezzoIvato As TextBox
+    Friend WithEvents dteOra As DateTimePicker
+    Friend WithEvents lnkAggiornaDatiIntestatario As LinkLabel
+    Friend WithEvents lblTipologiaNominativo As Label
+    Friend WithEvents txtIDTipologiaSoggetto As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents txtTipoContatto As TextBox
+    Friend WithEvents btnNazioneD As Button
+    Friend WithEvents cmbNazione_D As TextBox
+    Friend WithEvents txtCittà_D As TextBox
+    Friend WithEvents btnComuneD1 As Button
+    Friend WithEvents Label55 As Label
+    Friend WithEvents LinkRicavaCF As LinkLabel
+    Friend WithEvents Label58 As Label
+    Friend WithEvents txtCF_D As TextBox
+    Friend WithEvents Label57 As Label
+    Friend WithEvents txtPIVA_D As TextBox
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents txtProvincia_D As TextBox
+    Friend WithEvents txtCap_D As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents txtIndirizzo_D As TextBox
+    Friend WithEvents Label51 As Label
+    Friend WithEvents txtRagSoc_D As TextBox
+    Friend WithEvents lnkcancellaCentriCosto As LinkLabel
+    Friend WithEvents btnCentriDiCosto As Button
+    Friend WithEvents lblCentriDiCosto As Label
+    Friend WithEvents cmbCentriDiCosto As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtAcconto As TextBox
+    Friend WithEvents btnRegistra As Button
+    Friend WithEvents Cancel_Button As Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents txtFocusSu As TextBox
+    Friend WithEvents lblNumRighe As Label
+End Class

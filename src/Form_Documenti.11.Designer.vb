@@ -1,0 +1,53 @@
+Partial Class Form_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtVettore As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCalcolaNColli As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnCalcolaPeso As System.Windows.Forms.LinkLabel
+    Friend WithEvents opzStampaSchedaTrasporto As System.Windows.Forms.CheckBox
+    Friend WithEvents btnOraAttuale As System.Windows.Forms.Button
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents txtOraTrasporto As System.Windows.Forms.TextBox
+    Friend WithEvents btnAMezzo As System.Windows.Forms.Button
+    Friend WithEvents btnCausale As System.Windows.Forms.Button
+    Friend WithEvents cmbAMezzo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents btnAspetto As System.Windows.Forms.Button
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents cmbCausale As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents dteInizioTrasporto As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmbAspetto As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPorto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents btnPorto As System.Windows.Forms.Button
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtPeso As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtNumColli As System.Windows.Forms.TextBox
+    Friend WithEvents TabPageNote As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents del_noteFattV As System.Windows.Forms.LinkLabel
+    Friend WithEvents del_piePagFattv As System.Windows.Forms.LinkLabel
+    Friend WithEvents cmbNotePieDiPagina As System.Windows.Forms.TextBox
+    Friend WithEvents btnNotePièDiPagina As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents btnNoteDoc As System.Windows.Forms.Button
+    Friend WithEvents txtNoteGeneriche As System.Windows.Forms.TextBox
+    Friend WithEvents TabPageDocInclusi As System.Windows.Forms.TabPage
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripIncludiDoc As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents MnuIncludiFattura As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiFatturaProforma As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiDDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiPrev As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuIncludiOrdine As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents del_Libero2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtLibero2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnLibero2 As System.Windows.Forms.Button
+    Friend WithEvents Label135 As System.Windows.Forms.Label
+    Friend WithEvents del_Libero1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents txtLibero1 As System.Windows.Forms.TextBox
+    Friend WithEvents btnLibero1 As System.Windows.Forms.Button
+    Friend WithEvents Label134 As System.Windows.Forms.Label
+    Friend WithEvents btnTipoDocFattPa As Button
+    Friend WithEvents Label137 As Label
+    Friend WithEvents txtCodificaTipoDoc_FattPA As TextBox
+    Friend WithEvents txtDescrizioneDoc_FattPA As TextBox
+    Friend WithEvents DataGridViewTextBoxColumn91 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn92 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn93 As DataGridViewTextBoxColumn
+    Friend WithEvents TimerSottoscorta As Timer
+    Friend WithEvents btnGeneraOrdineSottoscorta As Button
+    Friend WithEvents lblUtente As Label
+    Friend WithEvents lblNumRighe As Label
+    Friend WithEvents lblTotQta As Label
+    Friend WithEvents LblPartiteAperteCliente As Label
+    Friend WithEvents btnIncassi As Button
+    Friend WithEvents DataGridViewTextBoxColumn94 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn95 As DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents GroupBox16 As GroupBox
+    Friend WithEvents dteDataScadDocRIf As DateTimePicker
+    Friend WithEvents Label96 As Label
+    Friend WithEvents txtPosizInDettDoc_DocRiferimento As TextBox
+    Friend WithEvents lblInsDichiarazione As Label
+    Friend WithEvents btnInsDocRifFattPA As Button
+    Friend WithEvents Label103 As Label
+    Friend WithEvents txtCommessa_DocRiferimento As TextBox
+    Friend WithEvents Label111 As Label
+    Friend WithEvents Label110 As Label
+    Friend WithEvents txtCIG_DocRiferimento As TextBox
+    Friend WithEvents Label126 As Label
+    Friend WithEvents txtCUP_DocRiferimento As TextBox
+    Friend WithEvents dgDocInclusiFattPA As DataGridView
+    Friend WithEvents btnCampiFattElttr As Button
+    Friend WithEvents MnuAltriCampiInFattPA As ContextMenuStrip
+    Friend WithEvents NodoCodArt As ToolStripMenuItem
+    Friend WithEvents NodoAltriDatiGestionali As ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn96 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn97 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn98 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn99 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn100 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn101 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn102 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn103 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn104 As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents lblListino As System.Windows.Forms.Label
+    Friend WithEvents txtIDAnagrafica As System.Windows.Forms.TextBox
+    Friend WithEvents DataDoc As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnNumerazione As System.Windows.Forms.Button
+    Friend WithEvents txtNumDoc As System.Windows.Forms.TextBox
+    Friend WithEvents btnClienti As System.Windows.Forms.Button
+    Friend WithEvents cmbListino As System.Windows.Forms.ComboBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents btnNuovo As System.Windows.Forms.Button
+    Friend WithEvents txtIDDoc As System.Windows.Forms.TextBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtTotIvato As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotIVA As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtTotImponibile As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtNettoAPagare As System.Windows.Forms.TextBox
+    Friend WithEvents lblNettoAPagare As System.Windows.Forms.Label
+    Friend WithEvents txtRitAccontoSuImp As System.Windows.Forms.TextBox
+    Friend WithEvents lblRitAccontoSuImpon As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents panelPulsanti As System.Windows.Forms.Panel
+    Friend WithEvents opzInsPrzIvato As System.Windows.Forms.CheckBox
+    Friend WithEvents opzMovimentaMagazzino As System.Windows.Forms.CheckBox
+    Friend WithEvents TabellaCodiciIvaBindingSource As BindingSource
+    Friend WithEvents TabMagazziniBindingSource As BindingSource
+    Friend WithEvents TabTipoContoBindingSource As BindingSource
+    Friend WithEvents txtIDTipoDoc As System.Windows.Forms.TextBox
+    Friend WithEvents ContextMenuNoPreviewDDT As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuDDTSenzaPrezziNoPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDDTConPrezziNoPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuAnteprimaDDT As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuDDTClassicoSenzaPrezzi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDDTConPrezzi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNumerazAnno As TextBox
+    Friend WithEvents txtValoreCella As TextBox
+    Friend WithEvents txtNomInModifica As TextBox
+    Friend WithEvents lblRegNuovo As LinkLabel
+    Friend WithEvents dteOra As DateTimePicker
+    Friend WithEvents TabcalcPesoBindingSource As BindingSource
+    Friend WithEvents opzDataProduzLotto As CheckBox
+    Friend WithEvents opzIvaPerCassa As CheckBox
+    Friend WithEvents lblSplitPayment As Label
+    Friend WithEvents lblRifOrdineCliente As Label
+    Friend WithEvents txtRifOrdineCliente As TextBox
+    Friend WithEvents btnRegistra As Button
+    Friend WithEvents btnInviaMail As Button
+    Friend WithEvents btnReportPdf As Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class Form_Documenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnAnteprimaStampa As Button
+    Friend WithEvents btnStampa As Button
+    Friend WithEvents Cancel_Button As Button
+    Friend WithEvents btnCReaFatturaPA As Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents TabPageAllegati As TabPage
+    Friend WithEvents lnk_ApriCartellaPredef As LinkLabel
+    Friend WithEvents lnk_visPathPredefinito As LinkLabel
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents dgFileAllegati As DataGridView
+    Friend WithEvents col_IDallegato As DataGridViewTextBoxColumn
+    Friend WithEvents col_Percorso As DataGridViewTextBoxColumn
+    Friend WithEvents col_NomeFile As DataGridViewTextBoxColumn
+    Friend WithEvents col_NomeTabella As DataGridViewTextBoxColumn
+    Friend WithEvents col_IDTabella As DataGridViewTextBoxColumn
+    Friend WithEvents col_ExpInFattPA As DataGridViewCheckBoxColumn
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents WebBrowser1 As WebBrowser
+    Friend WithEvents TabPageSpedizioni As TabPage
+    Friend WithEvents gruppoSkTrasporto As GroupBox
+    Friend WithEvents lblAvvisoTipoReport As Label
+    Friend WithEvents Label91 As Label
+    Friend WithEvents txtIndirizzoVettore As TextBox
+    Friend WithEvents Label92 As Label
+    Friend WithEvents Label87 As Label
+    Friend WithEvents txtTelVettore As TextBox
+    Friend WithEvents txtPivaVettore As TextBox
+    Friend WithEvents txtComuneVettore As TextBox
+    Friend WithEvents txtCapVettore As TextBox
+    Friend WithEvents Label86 As Label
+    Friend WithEvents txtProvinciaVettore As TextBox
+    Friend WithEvents Label89 As Label
+    Friend WithEvents Label73 As Label
+    Friend WithEvents Label72 As Label
+    Friend WithEvents btnVettore As Button
+    Friend WithEvents lnkPulisciCampivettore As LinkLabel
+    Friend WithEvents panSkTrasporto As Panel
+    Friend WithEvents lnkCaricaDatiLuogoCaRICO As LinkLabel
+    Friend WithEvents lnkCaricaDatiDestinazioneInLuogoScarico As LinkLabel
+    Friend WithEvents lnkPuliscacampidatiCompilatore As LinkLabel
+    Friend WithEvents txtComuneLuogoScarico As TextBox
+    Friend WithEvents txtCapLuogoScarico As TextBox
+    Friend WithEvents txtProvLuogoScarico As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents txtIndirizzoLuogoScarico As TextBox
+    Friend WithEvents lnkPulisciCampiProprietarioMerce As LinkLabel
+    Friend WithEvents lnkPuliscicampicaricatoreMerce As LinkLabel
+    Friend WithEvents lnkPuliscicampicommittente As LinkLabel
+    Friend WithEvents Label83 As Label
+    Friend WithEvents Label85 As Label
+    Friend WithEvents txtTelProprietario As TextBox
+End Class

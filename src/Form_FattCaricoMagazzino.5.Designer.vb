@@ -1,0 +1,49 @@
+Partial Class Form_FattCaricoMagazzino
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgDettagli As DataGridView
+    Friend WithEvents TabControl2 As TabControl
+    Friend WithEvents TabPageInserimento As TabPage
+    Friend WithEvents txtIDArticolo As TextBox
+    Friend WithEvents lblPrezzo As Label
+    Friend WithEvents txtPrezzo As TextBox
+    Friend WithEvents Label69 As Label
+    Friend WithEvents txtQta As TextBox
+    Friend WithEvents Label68 As Label
+    Friend WithEvents txtBarcode As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents txtCodArticolo As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents cmbMagazzino As ComboBox
+    Friend WithEvents btnNumerazione As Button
+    Friend WithEvents cmbNr2 As ComboBox
+    Friend WithEvents Label78 As Label
+    Friend WithEvents TabPageSpeseSconti As TabPage
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabMagazziniBindingSource As BindingSource
+    Friend WithEvents TabTipoContoBindingSource As BindingSource
+    Friend WithEvents lblMsgBarcode As Label
+    Friend WithEvents TabIndirizzi As TabPage
+    Friend WithEvents txtPrz4Dec As TextBox
+    Friend WithEvents dgDocInclusi As DataGridView
+    Friend WithEvents ToolStrip2 As ToolStrip
+    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents MnuOrdineAlFornitore As ToolStripMenuItem
+    Friend WithEvents MnuRegDDTDaFornitore As ToolStripMenuItem
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtIDTipoDoc As TextBox
+    Friend WithEvents lblRegNuovo As LinkLabel
+    Friend WithEvents txtValoreCella As TextBox
+    Friend WithEvents txtPrezzoIvato As TextBox
+    Friend WithEvents txtDgModifica As TextBox
+    Friend WithEvents txtDataScadenza As MaskedTextBox
+    Friend WithEvents dteOra As DateTimePicker
+    Friend WithEvents panInfoPagDoc As Panel
+    Friend WithEvents opzDocSaldato As CheckBox
+    Friend WithEvents Label62 As Label
+    Friend WithEvents linkModDataSaldoDoc As LinkLabel
+    Friend WithEvents Label43 As Label
+    Friend WithEvents txtDataSaldoDoc As MaskedTextBox
+    Friend WithEvents lnkCancellaDataSaldo As LinkLabel
+End Class

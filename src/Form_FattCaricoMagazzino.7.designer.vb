@@ -1,0 +1,57 @@
+Partial Class Form_FattCaricoMagazzino
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtBancaAzienda As System.Windows.Forms.TextBox
+    Friend WithEvents txtIDBancaNs As System.Windows.Forms.TextBox
+    Friend WithEvents btnBanca As System.Windows.Forms.Button
+    Friend WithEvents lblBancaRifAzienda As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents txtTotImportoRate As System.Windows.Forms.TextBox
+    Friend WithEvents lblNotaRate As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStampaEtichette As ContextMenuStrip
+    Friend WithEvents MnuStampA4 As ToolStripMenuItem
+    Friend WithEvents MnuStampPerEtichette As ToolStripMenuItem
+    Friend WithEvents btnAnteprimaStampa As Button
+    Friend WithEvents btnApriDlgAnagrafica As Button
+    Friend WithEvents txtNomInModifica As TextBox
+    Friend WithEvents txtDescrArticolo As TextBox
+    Friend WithEvents btnApriDlgArticolo As Button
+    Friend WithEvents MenuDettagli As ContextMenuStrip
+    Friend WithEvents MnuInfo2 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents MnuImpostaColonne As ToolStripMenuItem
+    Friend WithEvents MnuElimina As ToolStripMenuItem
+    Friend WithEvents MnuGiascenzaPerMagazzino As ToolStripMenuItem
+    Friend WithEvents MnuApriArticolo As ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaSu As ToolStripMenuItem
+    Friend WithEvents MnuSpostaRigaGiù As ToolStripMenuItem
+    Friend WithEvents DataGridViewImageColumn1 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn15 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn16 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn17 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn18 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn19 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn20 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn25 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn26 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn27 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn28 As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class Form_Impostazioni
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtNumFattPA As TextBox
+    Friend WithEvents btnNUmFattPA As Button
+    Friend WithEvents lnk_ImpPredefIntestazione As LinkLabel
+    Friend WithEvents lblNUmFattPA As Label
+    Friend WithEvents txtIntestazioneDocStampa As TextBox
+    Friend WithEvents Label179 As Label
+    Friend WithEvents btnNumerazDoc As Button
+    Friend WithEvents cmbNr2 As ComboBox
+    Friend WithEvents lblNumPredef As Label
+    Friend WithEvents opzNascondiDataProdLotto As CheckBox
+    Friend WithEvents opzNascondiDataScadLotto As CheckBox
+    Friend WithEvents lnkCancPagPredVB As LinkLabel
+    Friend WithEvents btnPagPredefVB As Button
+    Friend WithEvents lblPagPredefVB As Label
+    Friend WithEvents cmbPagPredefVB As ComboBox
+    Friend WithEvents opzPreventiviVenditaMod4 As CheckBox
+    Friend WithEvents opzOrdiniVenditaMod4 As CheckBox
+    Friend WithEvents opzStampaCodiceAgente As CheckBox
+    Friend WithEvents opzDDTMod4 As CheckBox
+    Friend WithEvents lblInfoLogopiePagina As Label
+    Friend WithEvents txtPathLogoPiePagina As TextBox
+    Friend WithEvents btnLogoPiePagina As Button
+    Friend WithEvents imgLogoPieModRep4 As PictureBox
+    Friend WithEvents frecciaMod4 As Label
+    Friend WithEvents opzModReport4 As RadioButton
+    Friend WithEvents opzStampaRatePagInFatt As CheckBox
+    Friend WithEvents frecciaMod2 As Label
+    Friend WithEvents frecciaMod1 As Label
+    Friend WithEvents lblAvvisoTipoReport As Label
+    Friend WithEvents opzReportPredefColCategoria As RadioButton
+    Friend WithEvents opzReportPredef As RadioButton
+    Friend WithEvents Label100 As Label
+    Friend WithEvents opzMOstraSkInteroVB As CheckBox
+    Friend WithEvents txtAliqIvaPredef As TextBox
+    Friend WithEvents txtIDCodIva As TextBox
+    Friend WithEvents col_IDTipoDocumento As DataGridViewTextBoxColumn
+    Friend WithEvents col_Descrizione As DataGridViewTextBoxColumn
+    Friend WithEvents chk_AggPrzAcq As CheckBox
+    Friend WithEvents pan_RegCassa As Panel
+    Friend WithEvents Label183 As Label
+    Friend WithEvents txtIDCassa As TextBox
+    Friend WithEvents cmbModRegCassa As ComboBox
+    Friend WithEvents Label182 As Label
+    Friend WithEvents Label181 As Label
+    Friend WithEvents cmbPortaCom As ComboBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents txtCodAttivazioneECR As TextBox
+    Friend WithEvents txtPercorsoECR As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents btnPathFileScontrino As Button
+    Friend WithEvents btnGestReparti As Button
+End Class

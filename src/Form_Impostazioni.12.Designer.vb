@@ -1,0 +1,52 @@
+Partial Class Form_Impostazioni
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblListinoPredef As Label
+    Friend WithEvents txtRowsEnter As TextBox
+    Friend WithEvents opzVisColNumColli As CheckBox
+    Friend WithEvents chkSalvaModifDocSenzaConferma As CheckBox
+    Friend WithEvents chkStampaDestinazione As CheckBox
+    Friend WithEvents chkStampaTelFaxCliente As CheckBox
+    Friend WithEvents opzVistIntestAziendaInDoc As CheckBox
+    Friend WithEvents opzVisPrezziInskinterventi As CheckBox
+    Friend WithEvents chkRicFiascaleDoppiaCopia As CheckBox
+    Friend WithEvents panServizioWeb As Panel
+    Friend WithEvents lnlSbloccaSincr As LinkLabel
+    Friend WithEvents chkSincEsecuzDopoRegistraz As CheckBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents chkSincEsecuzAvvio As CheckBox
+    Friend WithEvents btnSelCassa As Button
+    Friend WithEvents chkEsenz_art15 As CheckBox
+    Friend WithEvents Cmb_Esenz_art15 As ComboBox
+    Friend WithEvents chkStampaRicFiscaleSuFoglPrestamp As CheckBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtCapitaleSociale As TextBox
+    Friend WithEvents Label118 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtPEC As TextBox
+    Friend WithEvents Label143 As Label
+    Friend WithEvents Label21 As Label
+    Friend WithEvents TxtTelefono2 As TextBox
+    Friend WithEvents txtCodNazione As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents btnNazioneD2 As Button
+    Friend WithEvents txtSitoWeb As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtNazione As TextBox
+    Friend WithEvents txtEmail As TextBox
+    Friend WithEvents Label144 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtFax As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents txtTelefono1 As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txtPr As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents txtCittà As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtCAP As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtIndirizzo As TextBox
+    Friend WithEvents Label1 As Label
+End Class

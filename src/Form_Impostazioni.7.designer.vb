@@ -1,0 +1,56 @@
+Partial Class Form_Impostazioni
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents TabImpostazioneListini As TabPage
+    Friend WithEvents Label88 As Label
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents dgListiniPrezzi As DataGridView
+    Friend WithEvents TabImpostazioni As TabPage
+    Friend WithEvents txtPercorsoFilePDF As TextBox
+    Friend WithEvents txtRitAcconto As TextBox
+    Friend WithEvents Label34 As Label
+    Friend WithEvents cmbNumDecTotDoc As ComboBox
+    Friend WithEvents Label79 As Label
+    Friend WithEvents cmbNumDecimaliQta As ComboBox
+    Friend WithEvents Label77 As Label
+    Friend WithEvents cmbNumDecPrezzi As ComboBox
+    Friend WithEvents Label78 As Label
+    Friend WithEvents opzAvvisaQtaInferiore As CheckBox
+    Friend WithEvents btnSalvaPathPDF As Button
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label39 As Label
+    Friend WithEvents TabAnagrafica As TabPage
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents Label37 As Label
+    Friend WithEvents txtAmministratore As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtAttività As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtPIVA As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtNumCCIAA As TextBox
+    Friend WithEvents lblCF As Label
+    Friend WithEvents txtCF As TextBox
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtFax_Sede2 As TextBox
+    Friend WithEvents txtTelefono_Sede2 As TextBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents txtProvincia_Sede2 As TextBox
+    Friend WithEvents Label47 As Label
+    Friend WithEvents txtCittà_Sede2 As TextBox
+    Friend WithEvents Label48 As Label
+    Friend WithEvents txtCap_Sede2 As TextBox
+    Friend WithEvents Label49 As Label
+    Friend WithEvents txtIndirizzo_Sede2 As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtFax_Sede1 As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtTelefono_Sede1 As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtProvincia_Sede1 As TextBox
+End Class

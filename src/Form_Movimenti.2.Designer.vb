@@ -1,0 +1,51 @@
+Partial Class Form_Movimenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents opzGiornoCorr As RadioButton
+    Friend WithEvents opzMeseCorrente As RadioButton
+    Friend WithEvents opzAdOggi As RadioButton
+    Friend WithEvents opzDate As RadioButton
+    Friend WithEvents panDateRicerca As Panel
+    Friend WithEvents EticDataFine As Label
+    Friend WithEvents eticDataInizio As Label
+    Friend WithEvents dteDataFine As DateTimePicker
+    Friend WithEvents dteDataInizio As DateTimePicker
+    Friend WithEvents opzAnno As RadioButton
+    Friend WithEvents cmbAnno1 As ComboBox
+    Friend WithEvents lblDescrizione As Label
+    Friend WithEvents txtDescrizione As TextBox
+    Friend WithEvents lblCodArt As Label
+    Friend WithEvents txtCodArticolo As TextBox
+    Friend WithEvents opzInsPrzIvato As CheckBox
+    Friend WithEvents IDFornitoreDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents SocietàFDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents SocietàCLDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtBarcode As TextBox
+    Friend WithEvents PrezzoAcquisto As DataGridViewTextBoxColumn
+    Friend WithEvents ProgressBar1 As ProgressBar
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents opzCheiniziaPer_SerialeLotto As RadioButton
+    Friend WithEvents opzUgualeA_SerialeLotto As RadioButton
+    Friend WithEvents opzMostraComponProdottoFinito As CheckBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtLottoSeriale As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cmbCategoria As ComboBox
+    Friend WithEvents opzVisualizzaNotaInStampa As CheckBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtNOteMovimento As TextBox
+    Friend WithEvents opzCaricoEScarico As RadioButton
+    Friend WithEvents opzSoloScarico As RadioButton
+    Friend WithEvents opzSoloCarico As RadioButton
+    Friend WithEvents panOpzFiltraDescrizione As Panel
+    Friend WithEvents opzUgualeDescr As RadioButton
+    Friend WithEvents opzCheContieneDescr As RadioButton
+    Friend WithEvents opzCheiniziaPerDescr As RadioButton
+    Friend WithEvents panOpzFiltraCodArt As Panel
+    Friend WithEvents opzUgualeACodArt As RadioButton
+    Friend WithEvents opzCheContieneCodArt As RadioButton
+    Friend WithEvents opzCheIniziaPerCodArt As RadioButton
+    Friend WithEvents lnkDimCarattere As LinkLabel
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form_RegFatture
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblCliente As Label
+    Friend WithEvents txtNumFatt As TextBox
+    Friend WithEvents lblNumFatt As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label41 As Label
+    Friend WithEvents txtIDFattura As TextBox
+    Friend WithEvents btnFornitori As Button
+    Friend WithEvents txtIDFornitore As TextBox
+    Friend WithEvents txtNumDoc As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents dteDataFattura As DateTimePicker
+    Friend WithEvents Label79 As Label
+    Friend WithEvents dteDataRegDoc As DateTimePicker
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabDettagliDocumento As TabPage
+    Friend WithEvents TabScadenze As TabPage
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents btnPagamento As Button
+    Friend WithEvents cmbPagamento As ComboBox
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents lblImporto As Label
+    Friend WithEvents txtImporto As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtDescrizione As TextBox
+    Friend WithEvents btnDescIVA As Button
+    Friend WithEvents cmbIVA As ComboBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents dgDettagli As DataGridView
+    Friend WithEvents opzInsPrzIvato As CheckBox
+    Friend WithEvents txtNotaDescrizione As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtTotIvato As TextBox
+    Friend WithEvents txtTotIVA As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents txtTotImponibile As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents opzPagato As CheckBox
+    Friend WithEvents txtNettoAPagare As TextBox
+    Friend WithEvents lblNettoAPagare As Label
+    Friend WithEvents txtRitAccontoSuImp As TextBox
+    Friend WithEvents lblRitAccontoSuImpon As Label
+    Friend WithEvents TabRitAcconto As TabPage
+    Friend WithEvents GroupBox12 As GroupBox
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label13 As Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class Form_SchedaVeicoloCliente
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAssi As TextBox
+    Friend WithEvents Label61 As Label
+    Friend WithEvents txtOmologazioneGas As TextBox
+    Friend WithEvents Label62 As Label
+    Friend WithEvents txtOmologazioneGancioTraino As TextBox
+    Friend WithEvents Label63 As Label
+    Friend WithEvents txtMassaComplessiva As TextBox
+    Friend WithEvents Label59 As Label
+    Friend WithEvents txtTara As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents txtMassaRimorchiabile As TextBox
+    Friend WithEvents Label58 As Label
+    Friend WithEvents DataGridViewTextBoxColumn57 As DataGridViewTextBoxColumn
+    Friend WithEvents btnModello As Button
+    Friend WithEvents Label71 As Label
+    Friend WithEvents txtValvole As TextBox
+    Friend WithEvents Label66 As Label
+    Friend WithEvents txtCavalli As TextBox
+    Friend WithEvents Label65 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel11 As Panel
+    Friend WithEvents txtPneumatici As TextBox
+    Friend WithEvents Label64 As Label
+    Friend WithEvents txtCodTrasmissione As TextBox
+    Friend WithEvents Label69 As Label
+    Friend WithEvents btnCodTariffa As Button
+    Friend WithEvents Label68 As Label
+    Friend WithEvents cmbCodTariffa As ComboBox
+    Friend WithEvents txtColoreTetto As TextBox
+    Friend WithEvents Label72 As Label
+    Friend WithEvents Label73 As Label
+    Friend WithEvents txtCodModello As TextBox
+    Friend WithEvents Label67 As Label
+    Friend WithEvents txtAnno As TextBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents txtIDAnagraficaXFiltroScheda As TextBox
+    Friend WithEvents txtAnagraficaXFiltroScheda As TextBox
+    Friend WithEvents btnApriDlgAnagraficaXFiltroScheda As Button
+    Friend WithEvents BtnAnagraficaXFiltroScheda As Button
+    Friend WithEvents Label75 As Label
+    Friend WithEvents lblMostraTutto As Button
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents btnSalva As Button
+    Friend WithEvents PanPulsanti As Panel
+    Friend WithEvents btnNuovo As Button
+    Friend WithEvents btnDel As Button
+    Friend WithEvents btnEsci As Button
+    Friend WithEvents btnAllegati As Button
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form_SchedaVeicoloCliente
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabSchedaVeicolo As System.Windows.Forms.TabPage
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnMarca As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtImmatricolazione As System.Windows.Forms.TextBox
+    Friend WithEvents cmbMarca As System.Windows.Forms.ComboBox
+    Friend WithEvents txtIDVeicolo As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents pbFotoAuto As System.Windows.Forms.PictureBox
+    Friend WithEvents cmbTipoVeicolo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtPrezzoAcquisto As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtDataAcquisto As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtCilindrata As System.Windows.Forms.TextBox
+    Friend WithEvents txtColore As System.Windows.Forms.TextBox
+    Friend WithEvents txtKmLitro As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtProprietario As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtKMPercorsi As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtModelloAuto As System.Windows.Forms.TextBox
+    Friend WithEvents TabInterventi As System.Windows.Forms.TabPage
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtCercaXTarga As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtCercaXTelaio As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dgInterventi As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents TabScadenzeAuto As System.Windows.Forms.TabPage
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtFiltraxModello As System.Windows.Forms.TextBox
+    Friend WithEvents TabElencoDoc As System.Windows.Forms.TabPage
+    Friend WithEvents DataInterventoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents MaterialeSostituitoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents ImportoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents NumDocAssociatoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+    Friend WithEvents dgElencoDoc_PerAuto As DataGridView
+    Friend WithEvents DescrizioneDataGridViewTextBoxColumn As DataGridViewLinkColumn
+    Friend WithEvents ModelloAutoDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
+End Class

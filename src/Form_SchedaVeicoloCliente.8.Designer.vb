@@ -1,0 +1,50 @@
+Partial Class Form_SchedaVeicoloCliente
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAvanti_5 As TextBox
+    Friend WithEvents Label41 As Label
+    Friend WithEvents txtAvanti_4 As TextBox
+    Friend WithEvents Label42 As Label
+    Friend WithEvents txtAvanti_3 As TextBox
+    Friend WithEvents Label43 As Label
+    Friend WithEvents txtAvanti_2 As TextBox
+    Friend WithEvents Label45 As Label
+    Friend WithEvents txtAvanti_1 As TextBox
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Label46 As Label
+    Friend WithEvents txtIndietro_5 As TextBox
+    Friend WithEvents Label47 As Label
+    Friend WithEvents txtIndietro_4 As TextBox
+    Friend WithEvents Label48 As Label
+    Friend WithEvents txtIndietro_3 As TextBox
+    Friend WithEvents Label49 As Label
+    Friend WithEvents txtIndietro_2 As TextBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents txtIndietro_1 As TextBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents btn5_Avanti_Sx As Button
+    Friend WithEvents btn4_Avanti As Button
+    Friend WithEvents btn3_Avanti As Button
+    Friend WithEvents btn2_Avanti As Button
+    Friend WithEvents btn1_Avanti As Button
+    Friend WithEvents btn4_Indietro As Button
+    Friend WithEvents btn3_Indietro As Button
+    Friend WithEvents btn2_Indietro As Button
+    Friend WithEvents btn_LatoGuida_1 As Button
+    Friend WithEvents btn1_Indietro As Button
+    Friend WithEvents btn5_Avanti_Dx As Button
+    Friend WithEvents btn5_Indietro_sx As Button
+    Friend WithEvents btn5_Indietro_dx As Button
+    Friend WithEvents btn_LatoGuida_6 As Button
+    Friend WithEvents btn_LatoGuida_5 As Button
+    Friend WithEvents btn_LatoGuida_4 As Button
+    Friend WithEvents btn_LatoGuida_3 As Button
+    Friend WithEvents btn_LatoGuida_2 As Button
+    Friend WithEvents btn_LatoPasseggero_2 As Button
+    Friend WithEvents btn_LatoPasseggero_1 As Button
+    Friend WithEvents btn_LatoPasseggero_3 As Button
+    Friend WithEvents btn_LatoPasseggero_5 As Button
+    Friend WithEvents btn_LatoPasseggero_4 As Button
+    Friend WithEvents btn_LatoPasseggero_6 As Button
+End Class

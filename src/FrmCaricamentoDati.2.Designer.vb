@@ -1,0 +1,51 @@
+Partial Class FrmCaricamentoDati
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Thread_SincRicezDatiArticoli As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblInfoCaricamento As System.Windows.Forms.Label
+    Friend WithEvents lblRicezArtCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_RicezioneArticoli As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblRicezArticoli As System.Windows.Forms.Label
+    Friend WithEvents lblINvioArtCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_INvioArticoli As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblINvioArticoli As System.Windows.Forms.Label
+    Friend WithEvents Thread_SincINvioDatiArticoli As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblInvioListiniCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_INvioListini As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblINvioListini As System.Windows.Forms.Label
+    Friend WithEvents lblRicezListiniCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_RicezioneListini As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblRicezListini As System.Windows.Forms.Label
+    Friend WithEvents Thread_SincRicezDatiListini As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Thread_SincINvioDatiListini As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblTotRecordArtRic As System.Windows.Forms.Label
+    Friend WithEvents lblTotRecordArtInv As System.Windows.Forms.Label
+    Friend WithEvents lblTotRecordListiniRic As System.Windows.Forms.Label
+    Friend WithEvents lblTotRecordListiniInv As System.Windows.Forms.Label
+    Friend WithEvents Thread_SincRicezDatiDocumenti As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Thread_SincInvioDatiDocumenti As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblTotRecordInvDocumenti As System.Windows.Forms.Label
+    Friend WithEvents lblTotRecordRicDocumenti As System.Windows.Forms.Label
+    Friend WithEvents lblInvioDocumentiCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_InvioDocumenti As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblInvioDoc As System.Windows.Forms.Label
+    Friend WithEvents lblRicezDocumentiCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_RicDocumenti As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblRicezDoc As System.Windows.Forms.Label
+    Friend WithEvents Thread_SincRicezMovNonFiscali As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Thread_SincInvioMovNonFiscali As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblTotRecordInvioMovimNonFiscali As System.Windows.Forms.Label
+    Friend WithEvents lblTotRecordRicMovimNonFiscali As System.Windows.Forms.Label
+    Friend WithEvents lblInvioMovimNonFiscaliCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_InvioMovimNonFIscali As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblInvioMovimNonFiscali As System.Windows.Forms.Label
+    Friend WithEvents lblRicezMovimNonFiscaliCompletata As System.Windows.Forms.Label
+    Friend WithEvents PrgBar_RicMovimNonFIscali As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblRicezMovimNonFiscali As System.Windows.Forms.Label
+    Friend WithEvents Thread_AggIDArticoloLocale As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblTotRecordTabSistema As Windows.Forms.Label
+    Friend WithEvents lblCompletatoTabelleSistema As Windows.Forms.Label
+    Friend WithEvents PrgBar_TabelleSistema As Windows.Forms.ProgressBar
+    Friend WithEvents Thread_SincRicezTAbelleSistema As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblTabelleSistema As Windows.Forms.Label
+End Class

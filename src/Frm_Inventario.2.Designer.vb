@@ -1,0 +1,57 @@
+Partial Class Frm_Inventario
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents panDateRicerca As Panel
+    Friend WithEvents dteDataFine As DateTimePicker
+    Friend WithEvents cmbAnno1 As ComboBox
+    Friend WithEvents cmbFornitore As ComboBox
+    Friend WithEvents lblDescrizione As Label
+    Friend WithEvents txtDescrizione As TextBox
+    Friend WithEvents lblFornitore As Label
+    Friend WithEvents lblCliente As Label
+    Friend WithEvents cmbCategoria As ComboBox
+    Friend WithEvents lblCodArt As Label
+    Friend WithEvents txtCodArticolo As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents lblTotFiltrati As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents DataGridViewTextBoxColumn21 As DataGridViewTextBoxColumn
+    Friend WithEvents txtBarcode As TextBox
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents txtIndicePrzBase As TextBox
+    Friend WithEvents txtIDFornitore As TextBox
+    Friend WithEvents txtIDCategoria As TextBox
+    Friend WithEvents lblTotArticoli As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents opzInsPrzIvato As CheckBox
+    Friend WithEvents lblDate As Label
+    Friend WithEvents txtFiltraPeriodo As TextBox
+    Friend WithEvents panOpzFiltraDescrizione As Panel
+    Friend WithEvents opzUgualeDescr As RadioButton
+    Friend WithEvents opzCheContieneDescr As RadioButton
+    Friend WithEvents opzCheiniziaPerDescr As RadioButton
+    Friend WithEvents panOpzFiltraCodArt As Panel
+    Friend WithEvents opzUgualeACodArt As RadioButton
+    Friend WithEvents opzCheContieneCodArt As RadioButton
+    Friend WithEvents opzCheIniziaPerCodArt As RadioButton
+    Friend WithEvents LinkAnnulla As LinkLabel
+    Friend WithEvents Label28 As Label
+    Friend WithEvents cmbTipologiaArticolo As ComboBox
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents lblLabelTotale As Label
+    Friend WithEvents cmbMagazzino As ComboBox
+    Friend WithEvents pan_ValCOstoEffettivo As Panel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents lblTotCostoEffettivo As Label
+    Friend WithEvents lblTotale As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents cmbFiltraGiacenza As ComboBox
+    Friend WithEvents cmbValorizzazione As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents panelPulsanti As Panel
+End Class

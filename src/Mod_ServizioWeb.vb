@@ -1,0 +1,14 @@
+Module Mod_ServizioWeb
+    ''' <summary>
+    ''' Builds a new proxy on each call, pointed at a fixed address, with a 30-second timeout and no
+    ''' proxy server, so requests go direct.
+    ''' </summary>
+    Public Function GetServiceWeb() As it.evralix.www.Service1
+        Dim svc As New it.evralix.www.Service1()
+        ' Configurazione esplicita
+        svc.Url = "http://www.servizi-gestionale.example/WebActiManager/Service1.asmx"
+        svc.Timeout = 30000 ' 30 secondi
+        svc.Proxy = Nothing
+        Return svc
+    End Function
+End Module

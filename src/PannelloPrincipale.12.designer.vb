@@ -1,0 +1,67 @@
+Partial Class PannelloPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbPerAnno As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChekEntrateUscite As System.Windows.Forms.RadioButton
+    Friend WithEvents ChekUscite As System.Windows.Forms.RadioButton
+    Friend WithEvents ChekEntrate As System.Windows.Forms.RadioButton
+    Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents TabPage_FlussiArticoli As System.Windows.Forms.TabPage
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents PanelLegenda As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxUguale As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxUp As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDown As System.Windows.Forms.PictureBox
+    Friend WithEvents PBAndamentoArt As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents ProgressBarTrend As System.Windows.Forms.ProgressBar
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents dgAndamentoRicavo As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents opzRaggruppaPerArticolo As System.Windows.Forms.RadioButton
+    Friend WithEvents opzRaggruppaPerCategoria As System.Windows.Forms.RadioButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents PanelFiltri As System.Windows.Forms.Panel
+    Friend WithEvents btnEsportaAnalisi As System.Windows.Forms.Button
+    Friend WithEvents PanelFiltriArt As System.Windows.Forms.Panel
+    Friend WithEvents txtDescrizione As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescr As System.Windows.Forms.Label
+    Friend WithEvents opzUgualeACodArt As System.Windows.Forms.RadioButton
+    Friend WithEvents txtCodArticolo As System.Windows.Forms.TextBox
+    Friend WithEvents opzCheInizianoPer As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents opzCheContengono As System.Windows.Forms.RadioButton
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents opzOrdinaPerVenduto As System.Windows.Forms.RadioButton
+    Friend WithEvents opzOrdinaPerDescizione As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnAnalizza As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents dgArticoliAndamentoVendita As System.Windows.Forms.DataGridView
+    Friend WithEvents lblOrdiniClienti As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblOrdiniFornitori As System.Windows.Forms.Label
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents lblSchedeLavoro As System.Windows.Forms.Label
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents BtnBloccaPulsanti As System.Windows.Forms.Button
+    Friend WithEvents CheckBoxBloccaPulsanti As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class PannelloPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSincronizzaTraSedi As Windows.Forms.Button
+    Friend WithEvents AggiornaCategorieToolStripMenuItem As System.Windows.Forms.Button
+    Friend WithEvents AggiornaAliquoteToolStripMenuItem As System.Windows.Forms.Button
+    Friend WithEvents btnGestioneUtenti As System.Windows.Forms.Button
+    Friend WithEvents btnPlanning As System.Windows.Forms.Button
+    Friend WithEvents MnuPromemoria As Windows.Forms.Button
+    Friend WithEvents PanelTestata As Windows.Forms.Panel
+    Friend WithEvents MetroLabel56 As Windows.Forms.Label
+    Friend WithEvents btnRichiestaPerRinnovo As Windows.Forms.Button
+    Friend WithEvents Panel4 As Windows.Forms.Panel
+    Friend WithEvents lblMsgServizioScaduto As Windows.Forms.Label
+    Friend WithEvents lblDataScadRinnovo As Windows.Forms.Label
+    Friend WithEvents lblUtentecorrente As Windows.Forms.Label
+    Friend WithEvents lblAziendaCorrente As Windows.Forms.Label
+    Friend WithEvents lblNomeArchivio As Windows.Forms.Label
+    Friend WithEvents PictureBox1 As Windows.Forms.PictureBox
+    Friend WithEvents Panel5 As Windows.Forms.Panel
+    Friend WithEvents panScadAggiornamenti As Windows.Forms.Panel
+    Friend WithEvents ImageListTabControl As Windows.Forms.ImageList
+    Friend WithEvents TabPage_Tabelle As Windows.Forms.TabPage
+    Friend WithEvents TipoDEstinazione As Windows.Forms.Button
+    Friend WithEvents TrasportoToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents StatiToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents CausaleTrasportoToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents CategorieClienteFornitoriToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents ListiniToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents MagazziniToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents MnuTaglie As Windows.Forms.Button
+    Friend WithEvents CategorieToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents ClientiToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents CodiciIVAToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents SpedizioneToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents UnitàDiMisuraToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents MnuColori As Windows.Forms.Button
+    Friend WithEvents PortoToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents PagamentoToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents MnuEsportaPerDATEV As Windows.Forms.Button
+    Friend WithEvents OrigineDatabaseToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents MnuInvioEmail As Windows.Forms.Button
+    Friend WithEvents GuidaToolStripMenuItem As Windows.Forms.Button
+    Friend WithEvents mnuCalcolaCF As Windows.Forms.Button
+    Friend WithEvents MnuCercaAggiornamento As Windows.Forms.Button
+    Friend WithEvents MnuCredenzialiSQL As Windows.Forms.Button
+    Friend WithEvents MnuGeneraFattDaDDT As Windows.Forms.Button
+    Friend WithEvents btnFattNotaDiAddebito As Windows.Forms.Button
+    Friend WithEvents MnuGeneraFattDaPrev As Windows.Forms.Button
+    Friend WithEvents MnuDocResoDalCliente As Windows.Forms.Button
+End Class

@@ -1,0 +1,50 @@
+Partial Class PannelloPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MnuGeneraFattDaSkIntervento As System.Windows.Forms.Button
+    Friend WithEvents MnuImportaFIleXMLFatture As System.Windows.Forms.Button
+    Friend WithEvents MnuDocResoAFornitore As System.Windows.Forms.Button
+    Friend WithEvents MnuRegFattPagAlFornitore As System.Windows.Forms.Button
+    Friend WithEvents MnuNotaAccreditoDaFornitore As System.Windows.Forms.Button
+    Friend WithEvents btnDDTAcqDaFornitore As System.Windows.Forms.Button
+    Friend WithEvents btnRegFattCaricoMag As System.Windows.Forms.Button
+    Friend WithEvents btnInventario As System.Windows.Forms.Button
+    Friend WithEvents MnuDocSpostamentoMerce As System.Windows.Forms.Button
+    Friend WithEvents MnuArtInEsaurimento As System.Windows.Forms.Button
+    Friend WithEvents MnuTraceLottiSeriali As System.Windows.Forms.Button
+    Friend WithEvents MnuStampaListiniPrezzi As System.Windows.Forms.Button
+    Friend WithEvents Mnu_Statistiche As System.Windows.Forms.Button
+    Friend WithEvents MnuSituazioneLottiScadenze As System.Windows.Forms.Button
+    Friend WithEvents btnCaricoArticoloNonFIscale As System.Windows.Forms.Button
+    Friend WithEvents ImportaDatiInEscelToolStripMenuItem As System.Windows.Forms.Button
+    Friend WithEvents btnScaricoArticoloNonFIscale As System.Windows.Forms.Button
+    Friend WithEvents DocDiScaricoNonFiscaleToolStripMenuItem As System.Windows.Forms.Button
+    Friend WithEvents btnMovCaricoNonFiscale As System.Windows.Forms.Button
+    Friend WithEvents SampaEtichetteToolStripMenuItem As System.Windows.Forms.Button
+    Friend WithEvents btnElencoMovimenti As System.Windows.Forms.Button
+    Friend WithEvents btnArticoli As System.Windows.Forms.Button
+    Friend WithEvents MnuElencoProvvigioni As System.Windows.Forms.Button
+    Friend WithEvents MnuGestPartite As System.Windows.Forms.Button
+    Friend WithEvents TimerDissolvenza As System.Windows.Forms.Timer
+    Friend WithEvents TimerAggiornamenti As System.Windows.Forms.Timer
+    Friend WithEvents TimerVerificaLicenza As System.Windows.Forms.Timer
+    Friend WithEvents TimerUltimaSincr As System.Windows.Forms.Timer
+    Friend WithEvents TimerScadAssist As System.Windows.Forms.Timer
+    Friend WithEvents TimerOrdiniWeb As System.Windows.Forms.Timer
+    Friend WithEvents lblDemo As System.Windows.Forms.Label
+    Friend WithEvents PanVersioneSincr As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblWebDatabase As System.Windows.Forms.Label
+    Friend WithEvents lblLastSincr As System.Windows.Forms.Label
+    Friend WithEvents MnuElencoArticoli As System.Windows.Forms.Button
+    Friend WithEvents btnOrdiniAcqAlFornitore As System.Windows.Forms.Button
+    Friend WithEvents lblNomeVersioneSelezionata As System.Windows.Forms.Label
+    Friend WithEvents btnCambiaVersione As System.Windows.Forms.Button
+    Friend WithEvents btnVisAllButtonRicambi As System.Windows.Forms.Button
+    Friend WithEvents panelTastiRicambi As System.Windows.Forms.Panel
+    Friend WithEvents panelTastiDocClienti As System.Windows.Forms.Panel
+    Friend WithEvents btnVisAllButtonDocClienti As System.Windows.Forms.Button
+    Friend WithEvents panelTastiDocFornitori As System.Windows.Forms.Panel
+    Friend WithEvents btnVisAllButtonDocFornitori As System.Windows.Forms.Button
+    Friend WithEvents panelTastiDocContabilità As System.Windows.Forms.Panel
+    Friend WithEvents btnVisAllButtonContabilità As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,52 @@
+Partial Class PannelloPrincipale
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panelTastiTabelle As Panel
+    Friend WithEvents btnVisAllButtonTabelle As Button
+    Friend WithEvents panelTastiUtilità As Panel
+    Friend WithEvents btnVisAllButtonUtilità As Button
+    Friend WithEvents ImportaDatiInExcelToolStripMenuItem As Button
+    Friend WithEvents MnuAnagraficaAgenti As Button
+    Friend WithEvents MnuELencoClienti As Button
+    Friend WithEvents btnFornitori As Button
+    Friend WithEvents btnClienti As Button
+    Friend WithEvents panelTastiPagamenti As Panel
+    Friend WithEvents btnVisAllButtonPagamenti As Button
+    Friend WithEvents btnElencoPagamentoAssegni As Button
+    Friend WithEvents btnEmissioneRIBA As Button
+    Friend WithEvents btnGestioneDocIncassiUscite As Button
+    Friend WithEvents btnScadPagamenti As Button
+    Friend WithEvents TabPage_Andamento As TabPage
+    Friend WithEvents TabPage_Preferiti As TabPage
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label4 As Label
+    Friend WithEvents LBL_Preferiti As Label
+    Friend WithEvents LBL_Andamento As Label
+    Friend WithEvents LBL_PanPrincipale As Label
+    Friend WithEvents PB_Preferiti2 As PictureBox
+    Friend WithEvents PB_Andamento2 As PictureBox
+    Friend WithEvents PB_PanPrincipale2 As PictureBox
+    Friend WithEvents PanelDash As Panel
+    Friend WithEvents PanelAndamento As Panel
+    Friend WithEvents PanelPreferiti As Panel
+    Friend WithEvents PanelBTnPanel As Panel
+    Friend WithEvents PanelPulsantiSottoTestata As Panel
+    Friend WithEvents PanelTabelle As Panel
+    Friend WithEvents LBL_Tabelle As Label
+    Friend WithEvents PB_Tabelle2 As PictureBox
+    Friend WithEvents lblButtonSelect As Label
+    Friend WithEvents panPreferiti As Panel
+    Friend WithEvents btnMemo As Button
+    Friend WithEvents btnFatturaElettronica As Button
+    Friend WithEvents ContextMenuStripDelCartella As ContextMenuStrip
+    Friend WithEvents EliminaCartellaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuStripAddBtn As ContextMenuStrip
+    Friend WithEvents AggiungiPulsanteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AggiungiCartellaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModificaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AggiungiNotaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lblMsgPreferiti As Label
+    Friend WithEvents btnWhatsapp As Button
+    Friend WithEvents btnFacebook As Button
+    Friend WithEvents btnInstagram As Button
+End Class

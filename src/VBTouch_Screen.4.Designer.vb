@@ -1,0 +1,50 @@
+Partial Class VBTouch_Screen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panelNominativo As Panel
+    Friend WithEvents dlgNumerazione As Button
+    Friend WithEvents btnApriDlgAnagrafica As Button
+    Friend WithEvents Label74 As Label
+    Friend WithEvents Label76 As Label
+    Friend WithEvents txtIDCliente As TextBox
+    Friend WithEvents DataDoc As DateTimePicker
+    Friend WithEvents btnNumerazione As Button
+    Friend WithEvents btnClienti As Button
+    Friend WithEvents cmbListino As ComboBox
+    Friend WithEvents txtIDFattura As TextBox
+    Friend WithEvents Label77 As Label
+    Friend WithEvents Label78 As Label
+    Friend WithEvents Label79 As Label
+    Friend WithEvents dteOra As DateTimePicker
+    Friend WithEvents PanelTastierino As Panel
+    Friend WithEvents btnCalc_Sottrai1Qta As Button
+    Friend WithEvents dgDettagli As DataGridView
+    Friend WithEvents btnCalc_Aggiungi1Qta As Button
+    Friend WithEvents btnCalc_Nove As Button
+    Friend WithEvents btnCalc_Cancella As Button
+    Friend WithEvents btnCalc_Uno As Button
+    Friend WithEvents btnCalc_Zero As Button
+    Friend WithEvents btnCalc_Due As Button
+    Friend WithEvents btnCalc_Virgola As Button
+    Friend WithEvents btnCalc_Tre As Button
+    Friend WithEvents btnCalc_Quattro As Button
+    Friend WithEvents btnCalc_Cinque As Button
+    Friend WithEvents btnCalc_Sei As Button
+    Friend WithEvents btnCalc_Sette As Button
+    Friend WithEvents btnCalc_Otto As Button
+    Friend WithEvents btnCalc_CancellaRiga As Button
+    Friend WithEvents btnCalc_ScontoTot As Button
+    Friend WithEvents btnCalc_PercSconto As Button
+    Friend WithEvents btnCalc_Prezzo As Button
+    Friend WithEvents btnCalc_Qta As Button
+    Friend WithEvents PanTotali As Panel
+    Friend WithEvents lblCassa As Label
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,65 @@
+Partial Class frmConfigPrint
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtWidthEticTotImponibile As TextBox
+    Friend WithEvents Label139 As Label
+    Friend WithEvents Label140 As Label
+    Friend WithEvents txtHeightEticTotImponibile As TextBox
+    Friend WithEvents Label141 As Label
+    Friend WithEvents Label142 As Label
+    Friend WithEvents txtYEticTotImponibile As TextBox
+    Friend WithEvents Label143 As Label
+    Friend WithEvents Label144 As Label
+    Friend WithEvents txtXEticTotImponibile As TextBox
+    Friend WithEvents Label145 As Label
+    Friend WithEvents Label146 As Label
+    Friend WithEvents Label147 As Label
+    Friend WithEvents Panel15 As Panel
+    Friend WithEvents chkVisBordoTotImposta As CheckBox
+    Friend WithEvents chkEticTotImpostaVisibile As CheckBox
+    Friend WithEvents txtWidthEticTotImposta As TextBox
+    Friend WithEvents Label130 As Label
+    Friend WithEvents Label131 As Label
+    Friend WithEvents txtHeightEticTotImposta As TextBox
+    Friend WithEvents Label132 As Label
+    Friend WithEvents Label133 As Label
+    Friend WithEvents txtYEticTotImposta As TextBox
+    Friend WithEvents Label134 As Label
+    Friend WithEvents Label135 As Label
+    Friend WithEvents txtXEticTotImposta As TextBox
+    Friend WithEvents Label136 As Label
+    Friend WithEvents Label137 As Label
+    Friend WithEvents Label138 As Label
+    Friend WithEvents Panel19 As Panel
+    Friend WithEvents chkVisBordoNettoMerce As CheckBox
+    Friend WithEvents chkEticNettoMerceVisibile As CheckBox
+    Friend WithEvents txtWidthEticNettoMerce As TextBox
+    Friend WithEvents Label166 As Label
+    Friend WithEvents Label167 As Label
+    Friend WithEvents txtHeightEticNettoMerce As TextBox
+    Friend WithEvents Label168 As Label
+    Friend WithEvents Label169 As Label
+    Friend WithEvents txtYEticNettoMerce As TextBox
+    Friend WithEvents Label170 As Label
+    Friend WithEvents Label171 As Label
+    Friend WithEvents txtXEticNettoMerce As TextBox
+    Friend WithEvents Label172 As Label
+    Friend WithEvents Label173 As Label
+    Friend WithEvents Label174 As Label
+    Friend WithEvents Panel18 As Panel
+    Friend WithEvents chkVisBordoTotSconto As CheckBox
+    Friend WithEvents chkEticTotScontoVisibile As CheckBox
+    Friend WithEvents txtWidthEticTotSconto As TextBox
+    Friend WithEvents Label157 As Label
+    Friend WithEvents Label158 As Label
+    Friend WithEvents txtHeightEticTotSconto As TextBox
+    Friend WithEvents Label159 As Label
+    Friend WithEvents Label160 As Label
+    Friend WithEvents txtYEticTotSconto As TextBox
+    Friend WithEvents Label161 As Label
+    Friend WithEvents Label162 As Label
+    Friend WithEvents txtXEticTotSconto As TextBox
+    Friend WithEvents Label163 As Label
+    Friend WithEvents Label164 As Label
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class selezionaArt
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridViewTextBoxColumn20 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn25 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txtDescrizione As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodArticolo As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescr As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cmbCategoria As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtIDCategoria As System.Windows.Forms.TextBox
+    Friend WithEvents opzCombinaFiltri As System.Windows.Forms.CheckBox
+    Friend WithEvents lblInsArticoloInOrdine As System.Windows.Forms.LinkLabel
+    Friend WithEvents cbsottoscorta As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCodArticoloSost As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbTipologiaArticolo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents LinkAnnulla As System.Windows.Forms.LinkLabel
+    Friend WithEvents chkChiudiDopoInserimento As System.Windows.Forms.CheckBox
+    Friend WithEvents opzCheInizianoPer As System.Windows.Forms.RadioButton
+    Friend WithEvents opzCheContengono As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents chkInsManualeValori As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn26 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn28 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents opzUgualeACodArt As System.Windows.Forms.RadioButton
+    Friend WithEvents txtUltimoFornitore As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbkPulisciCaselleDopoInserimento As System.Windows.Forms.CheckBox
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+End Class
