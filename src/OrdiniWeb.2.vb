@@ -10,11 +10,6 @@ Partial Public Class OrdiniWeb
 
     Private myServiceWeb As New Global.ObveVik.it.evralix.www.Service1
 
-    Private Property W1 As WebClient = New WebClient
-    Private Property W2 As WebClient = New WebClient
-    Private Property W3 As WebClient = New WebClient
-    Private Property W4 As WebClient = New WebClient
-    Private Property W5 As WebClient = New WebClient
     ''' <summary>
     ''' Field initializers run in declaration order, so strCodHD is filled by GetHddID before
     ''' _nomeCol is built from it; moving this line below 25 would leave _nomeCol as just "select_".

@@ -38,11 +38,11 @@ Partial Class OrdiniWeb
     ''' and completion events come back on the synchronization context that was current when each
     ''' transfer started.
     ''' </summary>
-    Private WithEvents W1 As System.Net.WebClient
-    Private WithEvents W2 As System.Net.WebClient
-    Private WithEvents W3 As System.Net.WebClient
-    Private WithEvents W4 As System.Net.WebClient
-    Private WithEvents W5 As System.Net.WebClient
+    Private WithEvents W1 As New System.Net.WebClient
+    Private WithEvents W2 As New System.Net.WebClient
+    Private WithEvents W3 As New System.Net.WebClient
+    Private WithEvents W4 As New System.Net.WebClient
+    Private WithEvents W5 As New System.Net.WebClient
     Private _bitMostraPrezziListini As Boolean
     Private bitAttivaFiltro As Boolean
     ''' <summary>

@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, starts the stand-ins and Xvfb, runs the xunit tests under Mono.
+# Prints "N passed, N failed" and exits non-zero on any failure.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
+bash stubs/start-services.sh
+if [ -z "${DISPLAY:-}" ]; then
+  export DISPLAY=:97
+  pgrep -f "Xvfb :97" >/dev/null || (Xvfb :97 -screen 0 1366x900x24 >/dev/null 2>&1 &)
+  sleep 1
+fi
+OUT=tests/ObveVik.Tests/bin/Debug/net48
+RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+set +e
+mono "$RUNNER" "$OUT/ObveVik.Tests.dll" -noshadow -xml "$OUT/results.xml"
+rc=$?
+set -e
+python3 - "$OUT/results.xml" "$rc" <<'PY'
+import sys, xml.etree.ElementTree as ET
+try:
+    a = ET.parse(sys.argv[1]).getroot().find('assembly')
+    p, f, e = int(a.get('passed')), int(a.get('failed')), int(a.get('errors', 0))
+except Exception:
+    p, f, e = 0, 1, 0
+print(f"{p} passed, {f + e} failed")
+sys.exit(1 if (f + e) or p == 0 or sys.argv[2] != '0' else 0)
+PY
