@@ -244,11 +244,11 @@ Partial Public Class FrmImpostaCol
         i += 1
         dgElenco.Rows.Add()
         dgElenco.Item("col_NomeColonna", i).Value = "% Sconto 2"
-        dgElenco.Item("col_Abilita", i).Value = Mod_CreaFileCfgSkIntervento._MostraColInSKInterv("vis_Sconto1")
+        dgElenco.Item("col_Abilita", i).Value = Mod_CreaFileCfgSkIntervento._MostraColInSKInterv("vis_Sconto2")
         i += 1
         dgElenco.Rows.Add()
         dgElenco.Item("col_NomeColonna", i).Value = "% Sconto 3"
-        dgElenco.Item("col_Abilita", i).Value = Mod_CreaFileCfgSkIntervento._MostraColInSKInterv("vis_Sconto1")
+        dgElenco.Item("col_Abilita", i).Value = Mod_CreaFileCfgSkIntervento._MostraColInSKInterv("vis_Sconto3")
         i += 1
         dgElenco.Rows.Add()
         ' "Storico Prezzi" is row 7, the last row before the optional cost-centre row, which
