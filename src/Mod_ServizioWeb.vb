@@ -6,7 +6,7 @@ Module Mod_ServizioWeb
     Public Function GetServiceWeb() As it.evralix.www.Service1
         Dim svc As New it.evralix.www.Service1()
         ' Configurazione esplicita
-        svc.Url = "http://www.servizi-gestionale.example/WebActiManager/Service1.asmx"
+        svc.Url = My.Settings.ObveVik_it_evralix_www_Service1
         svc.Timeout = 30000 ' 30 secondi
         svc.Proxy = Nothing
         Return svc

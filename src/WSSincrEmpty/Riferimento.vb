@@ -11,10 +11,6 @@ Imports System.Xml.Serialization
 
 Namespace WSSincrEmpty
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="Service1Soap", [Namespace]:="http://tempuri.org/")>  _
     Partial Public Class Service1
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
