@@ -1,6 +1,6 @@
 Module Mod_ServizioWeb
     ''' <summary>
-    ''' Builds a new proxy on each call, pointed at a fixed address, with a 30-second timeout and no
+    ''' Builds a new proxy on each call, pointed at the address of its setting, with a 30-second timeout and no
     ''' proxy server, so requests go direct.
     ''' </summary>
     Public Function GetServiceWeb() As it.evralix.www.Service1
