@@ -1095,14 +1095,15 @@ Public Class ImportaArticoli
 
             Dim PathFile As String = Trim(txtPercorsoFile.Text)
 
-            Dim connectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0; Data Source=" &
-                    PathFile & ";Extended Properties=Excel 12.0;"
+            ' The sheet names are read with ClosedXML (the ACE OLE DB driver exists only on Windows),
+            ' in the same TABLE_NAME form the driver gave, e.g. "Foglio1$".
+            Using cn As New ClosedXML.Excel.XLWorkbook(New IO.MemoryStream(IO.File.ReadAllBytes(PathFile)))
 
-            Using cn As New OleDb.OleDbConnection(connectionString)
-
-                cn.Open()
-                Dim sheets As DataTable = cn.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
-                cn.Close()
+                Dim sheets As New DataTable
+                sheets.Columns.Add("TABLE_NAME")
+                For Each foglio As ClosedXML.Excel.IXLWorksheet In cn.Worksheets
+                    sheets.Rows.Add(foglio.Name & "$")
+                Next
 
                 '''' Carico nomi dei fogli di lavoro
                 cmbElencoFogli.Items.Clear()
@@ -1221,27 +1222,67 @@ Public Class ImportaArticoli
 
     Private strNomeFoglioExcel As String
 
+    ''' <summary>
+    ''' Reads a sheet with ClosedXML as the ACE driver read it with "select * from [Foglio$]": the
+    ''' first used row names the columns (F1, F2... when blank) and the rows under it are the data,
+    ''' in a table named "Excel Data". A column whose filled cells are all numbers, all dates or all
+    ''' true/false gets that type (numbers as Double), any other holds text; an empty cell is DBNull.
+    ''' </summary>
+    Private Function FoglioExcelInTabella(percorso As String, nomeFoglio As String) As DataTable
+        Dim tabella As New DataTable("Excel Data")
+        Using wb As New ClosedXML.Excel.XLWorkbook(New IO.MemoryStream(IO.File.ReadAllBytes(percorso)))
+            Dim area As ClosedXML.Excel.IXLRange = wb.Worksheet(nomeFoglio).RangeUsed()
+            If area Is Nothing Then Return tabella
+            Dim righe As Integer = area.RowCount()
+            For c As Integer = 1 To area.ColumnCount()
+                Dim valori As New List(Of Object)
+                For r As Integer = 2 To righe
+                    valori.Add(ValoreCellaExcel(area.Cell(r, c).Value))
+                Next
+                Dim pieni As List(Of Object) = valori.Where(Function(v) Not IsDBNull(v)).ToList()
+                Dim tipo As Type = GetType(String)
+                If pieni.Count > 0 Then
+                    Dim primo As Type = pieni(0).GetType()
+                    If primo IsNot GetType(String) AndAlso pieni.All(Function(v) v.GetType() Is primo) Then tipo = primo
+                End If
+                Dim nome As String = Trim(area.Cell(1, c).GetFormattedString())
+                If nome = "" Then nome = "F" & c
+                While tabella.Columns.Contains(nome)
+                    nome = nome & c
+                End While
+                tabella.Columns.Add(nome, tipo)
+                For r As Integer = 0 To valori.Count - 1
+                    If c = 1 Then tabella.Rows.Add()
+                    tabella.Rows(r)(c - 1) = If(tipo Is GetType(String) AndAlso Not IsDBNull(valori(r)), CObj(Convert.ToString(valori(r))), valori(r))
+                Next
+            Next
+        End Using
+        Return tabella
+    End Function
+
+    Private Shared Function ValoreCellaExcel(v As ClosedXML.Excel.XLCellValue) As Object
+        Select Case v.Type
+            Case ClosedXML.Excel.XLDataType.Number : Return v.GetNumber()
+            Case ClosedXML.Excel.XLDataType.DateTime : Return v.GetDateTime()
+            Case ClosedXML.Excel.XLDataType.Boolean : Return v.GetBoolean()
+            Case ClosedXML.Excel.XLDataType.TimeSpan : Return v.GetTimeSpan().ToString()
+            Case ClosedXML.Excel.XLDataType.Text : If v.GetText() <> "" Then Return v.GetText()
+        End Select
+        Return DBNull.Value
+    End Function
+
     Public Sub FileExcelInDatagrid()
 
         Dim strPercFile As String = Trim(txtPercorsoFile.Text)
         strNomeFoglioExcel = Trim(cmbElencoFogli.Text)
 
-        Dim MyConnection As OleDb.OleDbConnection
         Dim DataSet As DataSet
-        Dim MyCommand As OleDb.OleDbDataAdapter
-
-        MyConnection = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0; Data Source=" &
-                    strPercFile & ";Extended Properties=Excel 12.0;")
 
         Try
 
-            MyCommand = New OleDb.OleDbDataAdapter("select * from [" & strNomeFoglioExcel & "$]", MyConnection)
-
-            MyCommand.TableMappings.Add("Table", "Excel Data")
             DataSet = New DataSet
-            MyCommand.Fill(DataSet)
+            DataSet.Tables.Add(FoglioExcelInTabella(strPercFile, strNomeFoglioExcel))
             DataGridView1.DataSource = DataSet.Tables(0)
-            MyConnection.Close()
 
             txtNumRighe.Text = DataGridView1.RowCount
 
