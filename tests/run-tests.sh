@@ -5,6 +5,9 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
+# CI starts from an empty data folder, so the schema is loaded fresh.
+export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-test-data}"
+[ "${CI:-}" = "true" ] && rm -rf "$OBVEVIK_DATA"
 bash stubs/start-services.sh
 if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:97
