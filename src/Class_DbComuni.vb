@@ -140,9 +140,9 @@ Public Class Class_DbComuni
         ' Only the Data Source of the main connection string is kept, so the server matches while
         ' the database and login below are fixed here.
         Dim strServerName = (New SqlConnectionStringBuilder(DB_connessione.strConnServer))("Data Source").ToString
-        ' Windows authentication against dbComuni, so the account running the program needs rights
-        ' on that database.
-        Dim strConn = "Data Source=" & Trim(strServerName) & ";Database=dbComuni;integrated security=SSPI;"
+        ' The login of the main connection string is used against dbComuni (no Windows
+        ' authentication under Mono), so that login needs rights on that database.
+        Dim strConn = DB_connessione.ChangeDatabaseInConnectionString(DB_connessione.strConnServer, "dbComuni")
         Dim ConnObj = New SqlConnection(strConn)
         ConnObj.Open()
 
@@ -197,7 +197,7 @@ Public Class Class_DbComuni
         ' Same server derivation and fixed database as _DSdbComuniParam, so both helpers always
         ' reach the same data.
         Dim strServerName = (New System.Data.SqlClient.SqlConnectionStringBuilder(DB_connessione.strConnServer))("Data Source").ToString
-        Dim strConn = "Data Source=" & Trim(strServerName) & ";Database=dbComuni;integrated security=SSPI;"
+        Dim strConn = DB_connessione.ChangeDatabaseInConnectionString(DB_connessione.strConnServer, "dbComuni")
 
         Dim ConnObj = New SqlConnection(strConn)
         ConnObj.Open()

@@ -94,14 +94,14 @@ Partial Public Class FormAggiornamenti
 
             Dim _strDatabase As String = Mod_CreaFileConfig._connectStringAMDatabase()
 
-            ' Only the Data Source part of the configured connection string is kept. Database,
-            ' user and password are replaced below by master and Windows integrated security.
+            ' The configured connection string is kept, with its database replaced below by master
+            ' (no Windows integrated security under Mono).
             Dim builder As New SqlConnectionStringBuilder(_strDatabase)
             Dim serverName As String = builder("Data Source").ToString()
             ' For example, "Data Source=SRV01\SQL;Initial Catalog=X;User ID=u" becomes "Data
             ' Source=SRV01\SQL;Database=Master;integrated security=SSPI;". The script therefore
             ' runs as the Windows user of this process and must name its own target database.
-            Dim StrConnessione As String = "Data Source=" & Trim(serverName) & ";Database=Master;integrated security=SSPI;"
+            Dim StrConnessione As String = DB_connessione.ChangeDatabaseInConnectionString(_strDatabase, "Master") & ";"
 
 
             Dim myCon As SqlConnection
