@@ -354,11 +354,15 @@ Module ModuloAttivaLicenza
 
         If Not ProcAttivazioneSuPenDrive Then
 
+            If WmiAssente() Then
+                NumSerie = SerialeVolume(Application.StartupPath, True)
+            Else
             ' The drive letter is the first character of the startup path, e.g. "C", which gives
             ' the WMI path Win32_LogicalDisk.DeviceID="C:".
             Dim letteraDisco As String = (Application.StartupPath & "\ObveVik").Substring(0, 1)
             Dim cc As New ManagementObject("Win32_LogicalDisk.DeviceID=""" & letteraDisco & ":""")
             NumSerie = cc.Properties("VolumeSerialNumber").Value.ToString
+            End If
         Else
 
             Try
@@ -385,12 +389,16 @@ Module ModuloAttivaLicenza
                 ' strDirGen is still Nothing when no drive matched.
                 If Len2(strDirGen) <> 0 Then
 
+                    If WmiAssente() Then
+                        AttivaSoftwareSuPenDrive.numSerieVol_PenDrive = SerialeVolume(strDirGen, False)
+                    Else
                     Dim letteraDisco As String = strDirGen.Substring(0, 1)
                     Dim myStrPen As String = "Win32_LogicalDisk.DeviceID=" & """" & letteraDisco & ":" & """"
                     Dim cc As New ManagementObject(myStrPen)
                     ' The serial is also kept in AttivaSoftwareSuPenDrive.numSerieVol_PenDrive,
                     ' where other code can read it.
                     AttivaSoftwareSuPenDrive.numSerieVol_PenDrive = cc.Properties("VolumeSerialNumber").Value.ToString
+                    End If
                     NumSerie = AttivaSoftwareSuPenDrive.numSerieVol_PenDrive
                 Else
                     MessageBox.Show("Inserire il supporto USB con licenza e riprovare" & vbNewLine & "in  caso di errori contattare il supporto tecnico")

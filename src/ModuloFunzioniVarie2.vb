@@ -216,6 +216,7 @@ Module ModuloFunzioniVarie2
         Dim DeviceID As String = String.Empty
         Dim HDDRetrieve As String
 
+        If WmiAssente() Then Return IdMacchina()
         Dim moSearcher As ManagementObjectSearcher = New ManagementObjectSearcher("SELECT * FROM Win32_LogicalDisk")
         Dim moCollection As ManagementObjectCollection = moSearcher.Get
 
