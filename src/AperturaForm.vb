@@ -1219,7 +1219,7 @@ Module AperturaForm
     ''' Opens an existing sales document. Registra is set False, the type and code are selected, and
     ''' the fields are cleared before VIsualizzaDocumento loads intIDDoc.
     ''' </summary>
-    Public Sub ApriDocumentoDiVendita(ByVal frm As Form, ByVal intIDDoc As Integer, ByVal intIDTipoDoc As Integer, ByVal strCodiceDoc As String)
+    Public Sub ApriDocumentoDiVendita(ByVal frm As Form, ByVal intIDDoc As Integer, ByVal intIDTipoDoc As Integer, Optional ByVal strCodiceDoc As String = Nothing)
 
         If VerificaPrivilegiAperturaDocVendita(intIDTipoDoc) = True Then
             Dim frmDoc As New Form_Documenti

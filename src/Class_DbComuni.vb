@@ -259,8 +259,8 @@ Public Class Class_DbComuni
     ''' </summary>
     Public Function DSFiltraDatiComune( _
                         strComune As String,
-                        intIDComune As Integer,
-                        strNomeTab As String _
+                        Optional intIDComune As Integer = 0,
+                        Optional strNomeTab As String = "" _
                         ) As DataSet
 
         '

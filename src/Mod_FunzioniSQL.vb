@@ -2959,7 +2959,7 @@ Module Mod_FunzioniSQL
         End If
     End Function
 
-    Public Function DSFiltraDatiComune(strComune As String, intIDComune As Int32) As DataSet
+    Public Function DSFiltraDatiComune(strComune As String, Optional intIDComune As Int32 = 0) As DataSet
         Dim sb_condWhere As String
         If Len2(strComune) <> 0 And intIDComune = 0 Then
             sb_condWhere = " AND Nome = '" & Trim(Apici(strComune)) & "'"

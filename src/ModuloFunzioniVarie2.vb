@@ -313,7 +313,7 @@ Module ModuloFunzioniVarie2
     ''' -#,0.00". With 0 or fewer decimals the loop does not run, and each section keeps the bare
     ''' "0.".
     ''' </summary>
-    Public Function RicavaFormattazioneNumeri(IntNumDecimali As Integer, strTipoValuta As String) As String
+    Public Function RicavaFormattazioneNumeri(IntNumDecimali As Integer, Optional strTipoValuta As String = "") As String
 
         Dim StrStringaDecimali As String
         Dim contatorezeriDecimali As Integer
