@@ -4,6 +4,8 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
+# The program is Italian: numbers and dates are read and written in the it-IT culture.
+export LANG=it_IT.UTF-8
 dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
 # CI starts from an empty data folder, so the schema is loaded fresh.
 export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-test-data}"
