@@ -510,7 +510,7 @@ Partial Public Class FormSkIntervento
 
     Sub PopolaCmbAMezzo()
         Dim DS1 As DataSet
-        DS1 = SQL_DSTabAMezzo()
+        DS1 = SQL_DSTabAMezzo(Nothing)
         ' The table name must match the one given by SQL_DSTabAMezzo. Tables with an unknown name
         ' returns Nothing, and the combo would then be bound to no data.
         cmbAMezzo.DataSource = DS1.Tables("TabeAmezzo")
@@ -519,7 +519,7 @@ Partial Public Class FormSkIntervento
     End Sub
     Sub PopolaCmbCausale()
         Dim DS1 As DataSet
-        DS1 = SQL_DSTabCausaleTrasporto()
+        DS1 = SQL_DSTabCausaleTrasporto(Nothing)
         ' Transport reasons are shown by CausaleTrasporto and valued by IDCausale, and depend on
         ' the same table-name match with SQL_DSTabCausaleTrasporto.
         cmbCausale.DataSource = DS1.Tables("TabCausaleTrasporto")
@@ -528,7 +528,7 @@ Partial Public Class FormSkIntervento
     End Sub
     Sub PopolaCmbPorto()
         Dim DS1 As DataSet
-        DS1 = SQL_DSTAbePorto()
+        DS1 = SQL_DSTAbePorto(Nothing)
         ' Carriage terms come from SQL_DSTAbePorto under the table name TAbePorto, with IDporto as
         ' the value behind each description.
         cmbPorto.DataSource = DS1.Tables("TAbePorto")

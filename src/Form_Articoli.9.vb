@@ -177,7 +177,7 @@ Partial Public Class Form_Articoli
         Dim intIDColore As Integer
         Dim DsColore As DataSet
 
-        DsColore = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt)
+        DsColore = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt, Nothing)
         For index As Integer = 0 To DsColore.Tables(0).Rows.Count - 1
             ' Here a row is still added for a null colour, with empty description and ID 0.
             ' PopolaCol_Colori skips such rows instead.
@@ -207,7 +207,7 @@ Partial Public Class Form_Articoli
         Dim intIDColore As Integer
         Dim DsColore As DataSet
 
-        DsColore = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt)
+        DsColore = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt, Nothing)
         For index As Integer = 0 To DsColore.Tables(0).Rows.Count - 1
             ' Colours with a null ID get no row, so no stock can be placed against them later.
             If DsColore.Tables(0).Rows(index).Item("IDColore") Is DBNull.Value Then
@@ -238,7 +238,7 @@ Partial Public Class Form_Articoli
         ' unload and stock sums to the three labels.
         Dim DsTaglie As DataSet
         '(STRINGA STR_SQL_DSTabTaglie) NON PERMETTE INSERIMENTI di Parametri.
-        DsTaglie = MosSQL_tabelle.SQL_DSTabTaglie("WHERE IDTaglia ='" & intIDTaglia & "'")
+        DsTaglie = MosSQL_tabelle.SQL_DSTabTaglie("WHERE IDTaglia ='" & intIDTaglia & "'", Nothing)
         ' Stores the size type ID on the form as a side effect of filling the grid.
         txtIDTaglia.Text = intIDTaglia
         Dim StrNomeColonnaTaglia, StrColor, StrTaglia As String
@@ -267,7 +267,7 @@ Partial Public Class Form_Articoli
             Call aggiungiColonna("Giacenza", 90, " Tot. Giacenza", Color.DarkRed, Color.LightYellow, Nothing, True)
 
             Dim DsTaglieTE As DataSet
-            DsTaglieTE = Mod_GestBarcodeEVarianti.SQL_DSMovTaglie(intIDArt)
+            DsTaglieTE = Mod_GestBarcodeEVarianti.SQL_DSMovTaglie(intIDArt, Nothing)
 
             Dim numcol, numRow As Integer
 
@@ -313,7 +313,7 @@ Partial Public Class Form_Articoli
             lblTotQtaInMag_TC.Text = FormatNumber(TotQtaInMag, 0)
 
             Dim DsColori As DataSet
-            DsColori = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt)
+            DsColori = Mod_GestBarcodeEVarianti.SQL_DSMovColori(intIDArt, Nothing)
 
             ' Colours are read again to fill the last column with each colour's overall stock.
             For index As Integer = 0 To DsColori.Tables(0).Rows.Count - 1

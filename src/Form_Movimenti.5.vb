@@ -418,14 +418,14 @@ Partial Public Class Form_Movimenti
             Case Keys.Enter
 
                 Dim IDconto As Integer
-                IDconto = cl._sqlScalar_int("SELECT IDTipoConto FROM Tab_TipoConto WHERE CodConto ='" & Replace(Trim(txtConto.Text), "'", "''") & "'", Nothing)
+                IDconto = cl._sqlScalar_int("SELECT IDTipoConto FROM Tab_TipoConto WHERE CodConto ='" & Strings.Replace(Trim(txtConto.Text), "'", "''") & "'", Nothing)
                 If IDconto = 0 Then
                     lblErr.Visible = True
                     Exit Sub
                 End If
                 txtIDConto.Text = IDconto
                 Dim StrDesc As String
-                StrDesc = cl.sqlScalar_str("SELECT Descrizione FROM Tab_TipoConto WHERE CodConto ='" & Replace(Trim(txtConto.Text), "'", "''") & "'")
+                StrDesc = cl.sqlScalar_str("SELECT Descrizione FROM Tab_TipoConto WHERE CodConto ='" & Strings.Replace(Trim(txtConto.Text), "'", "''") & "'")
                 txtDescrizioneConto.Text = Trim(StrDesc)
                 FiltraRecord()
 

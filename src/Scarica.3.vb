@@ -637,7 +637,7 @@ Partial Public Class Scarica
                 End If
             Else
                 txtIDNominativo.Text = intElementoSel
-                stringaDaLasciare = cnSQL.sqlScalar_str("SELECT DescrizioneNominativo FROM ANAGRAFICA WHERE IDAnagrafica ='" & intElementoSel & "'")
+                stringaDaLasciare = cl.sqlScalar_str("SELECT DescrizioneNominativo FROM ANAGRAFICA WHERE IDAnagrafica ='" & intElementoSel & "'")
                 txtNominativo.Text = Trim(stringaDaLasciare)
             End If
         Catch ex As Exception
