@@ -1,7 +1,8 @@
 #!/bin/bash
 # Starts the local stand-ins ObveVik talks to (see stubs/*): MariaDB, the storage behind the
 # SQL Server stand-in, and the SQL Server stand-in itself on 127.0.0.1:14330; then loads the
-# T-SQL schema scripts into AMDatabase and dbComuni when those databases do not exist yet.
+# T-SQL schema scripts into AMDatabase and dbComuni when those databases do not exist yet; then the
+# web-service stand-ins (127.0.0.1:8085) and the SMTP stand-in (127.0.0.1:2525, mail in $DATA/mail).
 # Idempotent: whatever already answers is left as it is. State lives in $OBVEVIK_DATA.
 set -e
 STUBS="$(cd "$(dirname "$0")" && pwd)"
@@ -68,7 +69,16 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/8085) 2>/dev/null; then
     aspetta "web-service stand-ins" bash -c "exec 3<>/dev/tcp/127.0.0.1/8085"
 fi
 
-# --- SMTP stand-in (127.0.0.1:2525) ---
-# (lines added by its developer go here)
+# --- SMTP stand-in (127.0.0.1:2525): each message received lands as an .eml file in $DATA/mail ---
+SMTPBIN="$DATA/smtp-bin"
+if [ ! -f "$SMTPBIN/Smtp.dll" ] || [ -n "$(find "$STUBS/Smtp" -name '*.vb*' -newer "$SMTPBIN/Smtp.dll" 2>/dev/null)" ]; then
+    dotnet build "$STUBS/Smtp/Smtp.vbproj" -c Release -o "$SMTPBIN" -nologo -v q >"$DATA/smtp-build.log" 2>&1 \
+        || { cat "$DATA/smtp-build.log" >&2; exit 1; }
+fi
+if ! (exec 3<>/dev/tcp/127.0.0.1/2525) 2>/dev/null; then
+    nohup dotnet "$SMTPBIN/Smtp.dll" --port 2525 --cartella "$DATA/mail" >"$DATA/smtp.log" 2>&1 &
+    echo $! >"$DATA/smtp.pid"
+    aspetta "SMTP stand-in" bash -c "exec 3<>/dev/tcp/127.0.0.1/2525"
+fi
 
 exit 0

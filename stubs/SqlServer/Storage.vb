@@ -1,7 +1,9 @@
 ' SQL Server stand-in, storage side: one Sessione per client connection, holding one MariaDB
 ' connection. It runs the statements that Traduttore splits and rewrites, keeps the T-SQL session
 ' state (current database, open transaction, NOCOUNT, FMTONLY, browse mode, variables) and turns
-' MariaDB's result sets into columns with SQL Server's types.
+' MariaDB's result sets into columns with SQL Server's types. BACKUP DATABASE writes the database as
+' a mariadb-dump file at the path the program names; RESTORE DATABASE replaces it from such a file.
+Imports System.IO
 Imports MySqlConnector
 
 Public Class Sessione
@@ -93,7 +95,23 @@ Public Class Sessione
                 Usa(a.Nome, out)
             Case "CREATEDB"
                 If Esiste(a.Nome) Then Throw New ErroreTsql(1801, "Database '" & a.Nome & "' already exists. Choose a different database name.")
-                NonQuery("CREATE DATABASE " & Traduttore.Id(a.Nome) & " CHARACTER SET utf8mb4 COLLATE " & Collazione & " COMMENT " & Traduttore.Quota(a.Nome))
+                CreaDatabase(a.Nome)
+                out.Fatto(0, 0, False)
+            Case "BACKUP"
+                If Not Esiste(a.Nome) Then Throw New ErroreTsql(911, "Database '" & a.Nome & "' does not exist. Make sure that the name is entered correctly.")
+                If Not Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(a.Valore))) Then Throw New ErroreTsql(3201, "Cannot open backup device '" & a.Valore & "'. Operating system error 3(The system cannot find the path specified.).")
+                Client("mariadb-dump", {"--single-transaction", "--routines", "--result-file=" & a.Valore, a.Nome.ToLowerInvariant()}, Nothing)
+                out.Fatto(0, 0, False)
+            Case "RESTORE"
+                If Not File.Exists(a.Valore) Then Throw New ErroreTsql(3201, "Cannot open backup device '" & a.Valore & "'. Operating system error 2(The system cannot find the file specified.).")
+                Using f = File.OpenText(a.Valore)
+                    Dim inizio(1023) As Char
+                    If Not New String(inizio, 0, f.Read(inizio, 0, 1024)).Contains("MariaDB dump") Then Throw New ErroreTsql(3241, "The media family on device '" & a.Valore & "' is incorrectly formed. SQL Server cannot process this media family.")
+                End Using
+                If String.Equals(a.Nome, dbCorrente, StringComparison.OrdinalIgnoreCase) Then Usa("master", out)
+                NonQuery("DROP DATABASE IF EXISTS " & Traduttore.Id(a.Nome))
+                CreaDatabase(a.Nome)
+                Client("mariadb", {"--database=" & a.Nome.ToLowerInvariant()}, a.Valore)
                 out.Fatto(0, 0, False)
             Case "DROPDB"
                 If Not Esiste(a.Nome) Then
@@ -252,6 +270,31 @@ Public Class Sessione
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    Private Sub CreaDatabase(db As String)
+        NonQuery("CREATE DATABASE " & Traduttore.Id(db) & " CHARACTER SET utf8mb4 COLLATE " & Collazione & " COMMENT " & Traduttore.Quota(db))
+    End Sub
+
+    ''' <summary>BACKUP / RESTORE: runs MariaDB's client tool against the same server and login (entrata: file fed to its input).</summary>
+    Private Shared Sub Client(programma As String, argomenti As String(), entrata As String)
+        Dim b As New MySqlConnectionStringBuilder(StringaMariaDb)
+        Dim psi As New ProcessStartInfo(programma) With {.RedirectStandardError = True, .RedirectStandardInput = entrata IsNot Nothing, .UseShellExecute = False}
+        For Each x In {"--host=" & b.Server, "--port=" & b.Port, "--user=" & b.UserID}.Concat(argomenti)
+            psi.ArgumentList.Add(x)
+        Next
+        psi.Environment("MYSQL_PWD") = b.Password
+        Using p = Process.Start(psi)
+            Dim errori = p.StandardError.ReadToEndAsync()
+            If entrata IsNot Nothing Then
+                Using f = File.OpenRead(entrata)
+                    f.CopyTo(p.StandardInput.BaseStream)
+                End Using
+                p.StandardInput.Close()
+            End If
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New ErroreTsql(3013, If(entrata Is Nothing, "BACKUP", "RESTORE") & " DATABASE is terminating abnormally. " & errori.Result.Trim())
+        End Using
+    End Sub
 
     Private Function Esiste(db As String) As Boolean
         Return Scalare("SELECT COUNT(*) FROM information_schema.SCHEMATA WHERE SCHEMA_NAME = @p0", db.ToLowerInvariant()) > 0

@@ -367,6 +367,11 @@ Public Class Traduttore
                 If nome IsNot Nothing Then a.Nome = nome.Testo
             Case "SAVE"
                 a.Genere = "SAVE" : a.Nome = l(l.Count - 1).Testo
+            Case "BACKUP", "RESTORE"
+                ' BACKUP DATABASE [x] TO DISK = N'file' …, RESTORE DATABASE [x] FROM DISK = N'file' …: Sessione writes and reads the file
+                Dim file = l.FirstOrDefault(Function(x) x.Tipo = TT.Stringa)
+                If Not p1.E("DATABASE") OrElse l.Count < 3 OrElse file Is Nothing Then Throw New ErroreTsql(102, "Incorrect syntax near '" & l(0).Testo & "'.")
+                a.Genere = w : a.Nome = l(2).Testo : a.Valore = file.Testo
             Case "PRINT", "DBCC", "GRANT", "GO", "CHECKPOINT"
                 a.Genere = "NULLA"
             Case "RETURN"
@@ -420,6 +425,22 @@ Public Class Traduttore
             Case "MERGE" : Throw New ErroreTsql(102, "MERGE is not supported by this server.")
             Case Else : Throw New ErroreTsql(2812, "Incorrect syntax near '" & l(0).Testo & "'.")
         End Select
+        ' SELECT … INTO t FROM …: a new table from the query; SELECT TOP 0 * INTO t FROM u (structure only) keeps u's columns as they are
+        Dim iInto = If(w = "SELECT", l.FindIndex(Function(x) x.E("INTO", "FROM")), -1)
+        If iInto > 0 AndAlso l(iInto).E("INTO") Then
+            Dim k = iInto + 1
+            Dim nuova = Id(NomeOggetto(l, k))
+            l.RemoveRange(iInto, k - iInto)
+            a.Ddl = True : a.Comando = ConnessioneTds.CMD_INSERT
+            If iInto = 4 AndAlso l(1).E("TOP") AndAlso Scrivi({l(2)}).Trim("(", ")") = "0" AndAlso l(3).S("*") AndAlso l(4).E("FROM") AndAlso Not l.Skip(5).Any(Function(x) x.Tipo = TT.Parola AndAlso Riservate.Contains(x.Testo)) Then
+                Dim origine = l.Skip(5).ToList()
+                Espressioni(origine)
+                a.Sql.Add("CREATE TABLE " & nuova & " LIKE " & Scrivi(origine))
+                Return
+            End If
+            l.Insert(0, Nodo.Raw("CREATE TABLE " & nuova & " AS", False))
+            l(1).Spazio = True
+        End If
         Espressioni(l)
         If w = "SELECT" Then
             ' SELECT @x = expr, … assigns instead of returning rows
@@ -913,6 +934,8 @@ Public Class Traduttore
 
     ''' <summary>Rewrites the expressions of one level (and, first, of the groups inside it).</summary>
     Public Sub Espressioni(l As List(Of Nodo))
+        Applica(l)
+        Pivot(l)
         For Each n In l
             If n.Tipo = TT.Gruppo Then Espressioni(n.Figli)
         Next
@@ -977,6 +1000,86 @@ Public Class Traduttore
             i += 1
         End While
         Concatenazioni(l)
+    End Sub
+
+    ''' <summary>Output name and expression of each item of a subquery's select list; testa gets SELECT [DISTINCT] [TOP n], coda FROM ….</summary>
+    Private Shared Function ElementiSelect(q As List(Of Nodo), ByRef testa As List(Of Nodo), ByRef coda As List(Of Nodo)) As List(Of KeyValuePair(Of String, List(Of Nodo)))
+        Dim i = 1
+        If i < q.Count AndAlso q(i).E("DISTINCT", "ALL") Then i += 1
+        If i < q.Count AndAlso q(i).E("TOP") Then i += If(i + 2 < q.Count AndAlso q(i + 2).E("PERCENT"), 3, 2)
+        Dim fine = q.FindIndex(i, Function(x) x.E("FROM"))
+        If fine < 0 Then fine = q.Count
+        testa = q.GetRange(0, i) : coda = q.GetRange(fine, q.Count - fine)
+        Dim r As New List(Of KeyValuePair(Of String, List(Of Nodo)))
+        For Each el In Virgole(q.GetRange(i, fine - i)).Where(Function(x) x.Count > 0)
+            Dim n = el.Count
+            Dim conAlias = n > 1 AndAlso el(n - 1).Ident AndAlso el(n - 2).Tipo <> TT.Simbolo
+            r.Add(New KeyValuePair(Of String, List(Of Nodo))(el(n - 1).Testo, If(conAlias, el.GetRange(0, n - If(el(n - 2).E("AS"), 2, 1)), el)))
+        Next
+        Return r
+    End Function
+
+    ''' <summary>OUTER APPLY (SELECT [TOP n] expr AS c, … FROM … [ORDER BY …]) alias: MariaDB has no lateral join, so the apply
+    ''' goes and each alias.c of the query becomes the correlated scalar subquery (SELECT [TOP n] expr FROM … [ORDER BY …]).</summary>
+    Private Shared Sub Applica(l As List(Of Nodo))
+        Dim i = l.FindIndex(Function(x) x.E("OUTER"))
+        While i >= 0 AndAlso i + 3 < l.Count
+            If l(i + 1).E("APPLY") AndAlso l(i + 2).Tipo = TT.Gruppo Then
+                Dim j = i + If(l(i + 3).E("AS"), 4, 3)
+                Dim nome = l(j).Testo
+                Dim testa As List(Of Nodo) = Nothing, coda As List(Of Nodo) = Nothing
+                Dim colonne = ElementiSelect(l(i + 2).Figli, testa, coda)
+                l.RemoveRange(i, j - i + 1)
+                Riferimenti(l, nome, Function(c)
+                                         Dim el = colonne.FirstOrDefault(Function(x) String.Equals(x.Key, c, StringComparison.OrdinalIgnoreCase)).Value
+                                         If el Is Nothing Then Throw New ErroreTsql(207, "Invalid column name '" & c & "'.")
+                                         Dim f = Copia(testa).Concat(Copia(el)).Concat(Copia(coda)).ToList()
+                                         f(testa.Count).Spazio = True
+                                         If coda.Count > 0 Then f(testa.Count + el.Count).Spazio = True
+                                         Return New Nodo With {.Tipo = TT.Gruppo, .Figli = f}
+                                     End Function)
+                i = -1 ' the list has changed before and after: search again from the start
+            End If
+            i = l.FindIndex(i + 1, Function(x) x.E("OUTER"))
+        End While
+    End Sub
+
+    ''' <summary>Replaces each nome.colonna of the list and of its groups with what sostituto gives for colonna.</summary>
+    Private Shared Sub Riferimenti(l As List(Of Nodo), nome As String, sostituto As Func(Of String, Nodo))
+        Dim i = 0
+        While i < l.Count
+            If l(i).Tipo = TT.Gruppo Then Riferimenti(l(i).Figli, nome, sostituto)
+            If i + 2 < l.Count AndAlso l(i).Ident AndAlso l(i + 1).S(".") AndAlso String.Equals(l(i).Testo, nome, StringComparison.OrdinalIgnoreCase) AndAlso (i = 0 OrElse Not l(i - 1).S(".")) Then
+                Dim g = sostituto(l(i + 2).Testo)
+                g.Spazio = l(i).Spazio
+                l.RemoveRange(i, 3) : l.Insert(i, g)
+            End If
+            i += 1
+        End While
+    End Sub
+
+    ''' <summary>FROM (subquery) [AS] t PIVOT (AGG(x) FOR col IN ([a], [b])) [AS] p → FROM (SELECT other columns of the subquery,
+    ''' AGG(CASE WHEN col = 'a' THEN x END) AS [a], … FROM (subquery) t GROUP BY other columns) AS p.</summary>
+    Private Shared Sub Pivot(l As List(Of Nodo))
+        Dim p = l.FindIndex(Function(x) x.E("PIVOT"))
+        If p < 0 OrElse p + 2 >= l.Count OrElse l(p + 1).Tipo <> TT.Gruppo Then Return
+        Dim iFrom = l.FindLastIndex(p, Function(x) x.E("FROM"))
+        Dim g = l(p + 1).Figli
+        Dim iFor = g.FindIndex(Function(x) x.E("FOR"))
+        If iFrom < 0 OrElse l(iFrom + 1).Tipo <> TT.Gruppo OrElse iFor <> 2 OrElse g.Count < 6 OrElse Not g(4).E("IN") Then Throw New ErroreTsql(102, "PIVOT in this form is not supported by this server.")
+        Dim valore = Scrivi(g(1).Figli).Trim(), colonna = g(3).Testo
+        Dim testa As List(Of Nodo) = Nothing, coda As List(Of Nodo) = Nothing
+        Dim altre = ElementiSelect(l(iFrom + 1).Figli, testa, coda).Select(Function(x) "[" & x.Key.Replace("]", "]]") & "]").
+            Where(Function(x) Not x.Equals("[" & g(1).Figli.Last().Testo & "]", StringComparison.OrdinalIgnoreCase) AndAlso Not x.Equals("[" & colonna & "]", StringComparison.OrdinalIgnoreCase)).ToList()
+        Dim casi = Virgole(g(5).Figli).Where(Function(x) x.Count > 0).Select(Function(x) g(0).Testo & "(CASE WHEN [" & colonna.Replace("]", "]]") & "] = " & Quota(x(0).Testo) &
+                                                                                  " THEN " & valore & " END) AS [" & x(0).Testo.Replace("]", "]]") & "]")
+        Dim j = p + If(l(p + 2).E("AS"), 3, 2)
+        Dim f = Tokenizza("SELECT " & String.Join(", ", altre.Concat(casi)) & " FROM")
+        f.AddRange(l.GetRange(iFrom + 1, p - iFrom - 1))
+        If altre.Count > 0 Then f.AddRange(Tokenizza(" GROUP BY " & String.Join(", ", altre)))
+        Dim nome = l(j)
+        l.RemoveRange(iFrom + 1, j - iFrom)
+        l.InsertRange(iFrom + 1, {New Nodo With {.Tipo = TT.Gruppo, .Figli = f, .Spazio = True}, Nodo.Raw("AS"), nome})
     End Sub
 
     ''' <summary>A parameter value as a MariaDB literal.</summary>

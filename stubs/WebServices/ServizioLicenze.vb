@@ -19,6 +19,8 @@ Public Class ServizioLicenze
                 Return ds
             Case "SoftwareAttivato_ComandoSQL"
                 Return Nothing
+            Case "InviaRichiestaRinnovoServizi"
+                Return False ' richiesta di rinnovo non registrata
             Case "_dteDataSistema"
                 Return Date.Now
             Case Else
