@@ -17,6 +17,7 @@ Partial Public Class ArchivioDocumenti
     Private intMeseCorr As Integer = DataNow.Month
     Private intAnnoCorr As Integer = DataNow.Year
     Private CollectionDocSelect As New Collection
+    Private CollectionDocDaEsportare As New Collection
 
     Public Sub New()
         InitializeComponent()

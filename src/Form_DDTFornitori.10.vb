@@ -474,7 +474,7 @@ Partial Public Class Form_DDTFornitori
     ''' 100 give 81, not 80. A discount of 100 brings the price to 0, and a negative one raises it
     ''' (-10 on 100 gives 110). Callers here always pass 0 for the last two.
     ''' </summary>
-    Public Function CalcImportXQtaESconti(przUnitario As Decimal, qta As Decimal, valSc1 As Decimal, valsc2 As Decimal, valsc3 As Decimal, valsc4 As Decimal, valsc5 As Decimal) As Decimal
+    Public Function CalcImportXQtaESconti(przUnitario As Decimal, qta As Decimal, valSc1 As Decimal, valsc2 As Decimal, valsc3 As Decimal, Optional valsc4 As Decimal = 0, Optional valsc5 As Decimal = 0) As Decimal
         '-> Definita qui ma copiata pari pari da quella in Form_Utility, perch con il menu non ci vado sempre dentro
         Dim PrzSc1 As Decimal
         Dim PrzSc2 As Decimal

@@ -84,6 +84,7 @@ Partial Public Class Form_DDTFornitori
         End If
 
     End Sub
+    Private dm As Boolean
     ''' <summary>
     ''' Each tick sets the interval to 500 ms. The first tick therefore uses the interval set in
     ''' the designer, and every later colour change comes half a second apart, giving a full

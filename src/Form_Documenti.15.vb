@@ -562,6 +562,8 @@ Partial Public Class Form_Documenti
     Public Function VerificaInserimentoTarghe() As Boolean
     End Function
 
+    Public InserisciOk As Integer
+
     ''' <summary>
     ''' This check shares the form field InserisciOk with the list dialogs. The field is reset to 0
     ''' before each dialog, and a 0 found afterwards means the user cancelled; only a change to the

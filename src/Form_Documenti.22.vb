@@ -5,6 +5,8 @@ Partial Public Class Form_Documenti
 
     ' Variabili Inserimento Manuale da tastiera
     Dim Col_InsQtà As String
+    Dim Col_seleziona As String
+    Dim strCodHD As String
     ''' <summary>
     ''' These names, together with Col_InsQtà, are spliced as column names into the ARTICOLI SELECT.
     ''' They must therefore hold real column names before InserisciArticoloInRiga runs, otherwise
@@ -32,6 +34,10 @@ Partial Public Class Form_Documenti
     ''' </summary>
     Public valSc2Forn As Single
     Public valSc3Forn As Single
+    ' Sconti di vendita impostati da Form_Articoli quando modifica una riga
+    Public valSc1Vend As Single
+    Public valSc2Vend As Single
+    Public valSc3Vend As Single
 
     ' Dichiarazione delle variabili Private
 

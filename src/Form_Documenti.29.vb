@@ -9,7 +9,6 @@ Imports System.Net.NetworkInformation
 Imports System.Net.Mime.MediaTypeNames
 Imports Microsoft.Reporting.WinForms
 Imports System.Data.SqlClient
-Imports System.Text.Encoding
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
 Imports System.Security.Cryptography

@@ -4,13 +4,6 @@ Imports ObveVik.NM_FattPA
 Partial Public Class Form_Documenti
     Inherits System.Windows.Forms.Form
 
-    Private Enum ModalitaRigenerazioneRate
-        RigeneraTutte
-        ConservaRateSaldate
-        NonConsentita
-        Errore
-
-    End Enum
 
     Public Delegate Sub _VerSottoScorta()
 

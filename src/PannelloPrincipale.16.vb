@@ -58,7 +58,7 @@ Partial Public Class PannelloPrincipale
             Select Case cod
                 Case VersioneFullSenzaModuli, VersioneFullConModuloVB, VersioneFullConModuloSV, VersioneFullConModuloPL,
                      VersioneFullConModuloVB_SV, VersioneFullConModuloVB_PL, VersioneFullConModuloSV_PL,
-                     Me.VersioneEnterpriseConVB_SV_PL, Me.VersioneEnterpriseConVB_SV_PL_CA
+                     VersioneEnterpriseConVB_SV_PL, VersioneEnterpriseConVB_SV_PL_CA
 
                     ' Each branch only disables the module buttons that are not in the code, and
                     ' the rest keep whatever state they already had; for example,

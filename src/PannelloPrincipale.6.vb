@@ -95,15 +95,15 @@ Partial Public Class PannelloPrincipale
         Dim sectionName As String = "sectionGroup"
 
 
-        Dim xmlConfigDoc As New Xml.XmlDocument
+        Dim xmlConfigDoc As New System.Xml.XmlDocument
         xmlConfigDoc.Load(fileConfigPath)
 
         Dim strNumeroSezione As String = ""
 
         'for each node
-        Dim myNode As Xml.XmlNode = xmlConfigDoc.DocumentElement
+        Dim myNode As System.Xml.XmlNode = xmlConfigDoc.DocumentElement
 
-        For Each _nodo As Xml.XmlNode In myNode.ChildNodes
+        For Each _nodo As System.Xml.XmlNode In myNode.ChildNodes
 
             'for each item in the node
             For Each _item As Object In _nodo.ChildNodes
