@@ -464,7 +464,7 @@ Partial Public Class ClScrittureContabili
 
                 ' The table is filled before the two clean-up updates, so the clean-up also covers
                 ' the rows added here.
-                InsertIn_Tab_TipoConto()
+                Inseriscivalori_Default_TabTipoCOnto()
 
                 ' With NULL, a row would fail both = 'CORR' and <> 'CORR'. With '', it simply does
                 ' not equal 'CORR', so the DELETE at 525 removes only rows explicitly marked

@@ -33,6 +33,12 @@ Partial Public Class DataSet1
     
     Private tableDTableInventario As Global.System.Data.DataTable
     
+    Private tableTabMagazzini As Global.System.Data.DataTable
+    
+    Private tableTab_TipoConto As Global.System.Data.DataTable
+    
+    Private tableTabcalcPeso As Global.System.Data.DataTable
+    
     Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -139,6 +145,30 @@ Partial Public Class DataSet1
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public ReadOnly Property TabMagazzini() As Global.System.Data.DataTable
+        Get
+            Return Me.tableTabMagazzini
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public ReadOnly Property Tab_TipoConto() As Global.System.Data.DataTable
+        Get
+            Return Me.tableTab_TipoConto
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public ReadOnly Property TabcalcPeso() As Global.System.Data.DataTable
+        Get
+            Return Me.tableTabcalcPeso
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
     Public Overrides Property SchemaSerializationMode() As Global.System.Data.SchemaSerializationMode
         Get
             Return Me._schemaSerializationMode
@@ -199,6 +229,9 @@ Partial Public Class DataSet1
         Me.tableDTGestPartite = MyBase.Tables("DTGestPartite")
         Me.tableDTListaPrelievo = MyBase.Tables("DTListaPrelievo")
         Me.tableDTableInventario = MyBase.Tables("DTableInventario")
+        Me.tableTabMagazzini = MyBase.Tables("TabMagazzini")
+        Me.tableTab_TipoConto = MyBase.Tables("Tab_TipoConto")
+        Me.tableTabcalcPeso = MyBase.Tables("TabcalcPeso")
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -229,6 +262,12 @@ Partial Public Class DataSet1
         MyBase.Tables.Add(Me.tableDTListaPrelievo)
         Me.tableDTableInventario = New Global.System.Data.DataTable("DTableInventario")
         MyBase.Tables.Add(Me.tableDTableInventario)
+        Me.tableTabMagazzini = New Global.System.Data.DataTable("TabMagazzini")
+        MyBase.Tables.Add(Me.tableTabMagazzini)
+        Me.tableTab_TipoConto = New Global.System.Data.DataTable("Tab_TipoConto")
+        MyBase.Tables.Add(Me.tableTab_TipoConto)
+        Me.tableTabcalcPeso = New Global.System.Data.DataTable("TabcalcPeso")
+        MyBase.Tables.Add(Me.tableTabcalcPeso)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

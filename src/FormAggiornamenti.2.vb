@@ -2351,7 +2351,7 @@ Partial Public Class FormAggiornamenti
         End If
 
         ' Runs on every call.
-        EseguiQueryTabTipoConto()
+        AggiornaValoreTipologiaInTab_TipoConto()
 
         If NUmVersTabella <= 2981 Then
             ' Up to 2981, new TD codes are added and MP23 is inserted; no COUNT check precedes
