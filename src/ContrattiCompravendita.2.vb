@@ -8,7 +8,7 @@ Partial Public Class ContrattiCompravendita
     ''' the form through Nuovo; otherwise it leaves the fields as they are. It then sets the caption
     ''' and applies the licence check, and that check runs on every path.
     ''' </summary>
-    Private Sub ContrattiCompravendita_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ContrattiCompravendita_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Icon = Iconaprogramma()
 

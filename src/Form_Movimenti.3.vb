@@ -15,7 +15,7 @@ Partial Public Class Form_Movimenti
     ''' first FiltraRecord, and the first filtering happens before bitAvviaFiltro turns on totals
     ''' recalculation.
     ''' </summary>
-    Private Sub Form_Movimenti_Load(sender As Object, e As EventArgs)
+    Private Sub Form_Movimenti_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = VariabiliGlobali.IconaProgramma
 
         filtroTimer = New Timer

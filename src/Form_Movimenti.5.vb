@@ -210,7 +210,7 @@ Partial Public Class Form_Movimenti
         End If
     End Sub
 
-    Private Sub Form_Movimenti_Shown(sender As Object, e As EventArgs)
+    Private Sub Form_Movimenti_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         Dim BitStatoCk As Boolean
         BitStatoCk = _VisStatoCheckBox("chkMaxMovimentiArticoli", "")

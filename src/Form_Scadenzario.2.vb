@@ -46,7 +46,7 @@ Partial Public Class Form_Scadenzario
     ''' resolves the incoming-grid column indexes and reads the day thresholds that the expiry query
     ''' depends on.
     ''' </summary>
-    Private Sub Form_Scadenzario_Load(sender As Object, e As EventArgs)
+    Private Sub Form_Scadenzario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Icon = VariabiliGlobali.IconaProgramma
         inizializzaDataGrid()
         ' Each filter check box is restored from its saved state, looked up by the control's name.
