@@ -135,6 +135,7 @@ Module AttivaSoftwareSuPenDrive
     Public numSerieVol_PenDrive As String
     Public strCodLicenza_PenDrive As String     'CODICE DI LICENZA GENERATO A PARTE PER LA CHIAVETTA USB
     Public strCodAttivazione_PenDrive As String 'CODICE DI ATTIVAZIONE, CHE SERVIRA PER IL CONFRONTO PER ASSERIRE CHE IL SW SIA ATTIVATO
+    Public ProcAttivazioneSuPenDrive As Boolean 'TRUE QUANDO LA LICENZA È LEGATA ALLA CHIAVETTA USB (_FVolumeHD LO IMPOSTA DALL'ETICHETTA SALVATA)
 
     Public Sub RicavaCodiceXNumSerieVolumeDisco_PenDrive()
         Try
