@@ -8,7 +8,7 @@ export MONO_IOMAP=all
 export LANG=it_IT.UTF-8
 dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
 # CI starts from an empty data folder, so the schema is loaded fresh.
-export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-test-data}"
+export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-data}"
 [ "${CI:-}" = "true" ] && rm -rf "$OBVEVIK_DATA"
 bash stubs/start-services.sh
 if [ -z "${DISPLAY:-}" ]; then
@@ -17,9 +17,11 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 OUT=tests/ObveVik.Tests/bin/Debug/net48
-RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)/xunit.console.exe
+# The runner sits beside the program, so Application.StartupPath is the program's folder
+# (its Configurazione folder, licence file and config) as when the program runs.
+cp -n ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* "$OUT/"
 set +e
-mono "$RUNNER" "$OUT/ObveVik.Tests.dll" -noshadow -xml "$OUT/results.xml"
+(cd "$OUT" && mono xunit.console.exe ObveVik.Tests.dll -noshadow -parallel none -xml results.xml)
 rc=$?
 set -e
 python3 - "$OUT/results.xml" "$rc" <<'PY'
