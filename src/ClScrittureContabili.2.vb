@@ -707,7 +707,9 @@ Partial Public Class ClScrittureContabili
         ' Example: if the old 'CORR' account had ID 12, every ledger row holding 12 receives the
         ' default account's ID and the marker 'CORR'. The ledger row then keeps the marker after
         ' the account row is gone.
-        cl._sql_comando("UPDATE [TabPrimaNotaContabile] SET [IDTipoConto] = '" & IDCorrispettivi & "', [CodContropartita] = 'CORR' WHERE [IDTipoConto] ='" & IDTipoContoCorrispettivi & "'")
+        ' The migration above has already moved the ledger rows from the old account to its copy in
+        ' the new chart (IDTipoContoOld), so the rows are found through that copy.
+        cl._sql_comando("UPDATE [TabPrimaNotaContabile] SET [IDTipoConto] = '" & IDCorrispettivi & "', [CodContropartita] = 'CORR' WHERE [IDTipoConto] IN (SELECT IDTipoConto FROM Tab_TipoConto WHERE IDTipoContoOld = '" & IDTipoContoCorrispettivi & "' AND IDTipoContoOld <> 0)")
         ' Runs after 524, so the 'CORR' marker has already moved onto ledger rows. Because 367
         ' replaced NULL with '', only accounts explicitly carrying 'CORR' are removed.
         cl._sql_comando("DELETE FROM Tab_TipoConto WHERE CodContropartita = 'CORR'")
