@@ -512,6 +512,7 @@ Partial Public Class PannelloPrincipale
         Processi = Process.GetProcesses()
 
         For Each iProc In Processi
+            Try
             'Se l'ID del processo corrente non è uguale a quello dell'iProc, allora...
             If (CurProc.Id <> iProc.Id) Then
                 'Se il nome del processo è uguale...
@@ -523,6 +524,9 @@ Partial Public Class PannelloPrincipale
                     End If
                 End If
             End If
+            Catch ex As InvalidOperationException
+                ' Mono reads name and session only now: a process ended after the list was taken is no other instance.
+            End Try
 
         Next iProc
         Return True

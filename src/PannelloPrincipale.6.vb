@@ -91,7 +91,7 @@ Partial Public Class PannelloPrincipale
 
     Public Sub UpdFIleConfig()
         'modifica sezioni nel file di config
-        Dim fileConfigPath As String = My.Application.Info.DirectoryPath & "\ObveVik.exe.Config"
+        Dim fileConfigPath As String = My.Application.Info.DirectoryPath & "\ObveVik.exe.config"
         Dim sectionName As String = "sectionGroup"
 
 

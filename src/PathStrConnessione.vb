@@ -50,7 +50,7 @@ Public Class PathStrConnessione
         End Try
         builder.DataSource = Trim(txtServer.Text)
         builder.InitialCatalog = Trim(txtDatabase.Text)
-        builder.IntegratedSecurity = opzAutWindows.Checked
+        If opzAutWindows.Checked Then builder.IntegratedSecurity = True Else builder.Remove("Integrated Security")
         If opzAutSQL.Checked Then
             builder.UserID = Trim(txtUtente.Text)
             builder.Password = txtPassword.Text
