@@ -15,7 +15,8 @@ Partial Public Class FrmCaricamentoDati
                                intIDUtenteCorrente As Integer, strNumFattFornitore As String, dteDataFattFornitore As Nullable(Of Date)) As Boolean
 
         Dim DS_Dettagli As New DataSet
-        Dim strSqlDettagli As String = "SELECT * FROM TabDocumenti_Dettaglio WHERE EffettuatoDa <> '" & Apici(strEffettuatoDaIDCassaLocale) & "' AND IDDocumento = '" & intIDDocWeb & "'"
+        ' TabDocumenti_Dettaglio has no EffettuatoDa: the header query already kept only other sites' documents.
+        Dim strSqlDettagli As String = "SELECT * FROM TabDocumenti_Dettaglio WHERE IDDocumento = '" & intIDDocWeb & "'"
         DS_Dettagli = myServiceEvraLix._DataSet(strSqlDettagli, "TabDocumenti_Dettaglio")
 
         For Each row As DataRow In DS_Dettagli.Tables(0).Rows

@@ -18,6 +18,10 @@ Public Class ServizioSincronizzazione
         Try
             _db.CreaDatabase()
             _db.CopiaStruttura(_modello)
+            ' Le sedi aggiornano (UPDATE senza WHERE) e leggono l'unica riga di stato della sincronizzazione.
+            If _db.EsisteTabella("TabStatoSincr") AndAlso CInt(If(_db.Scalare("SELECT COUNT(*) FROM " & _db.Quota("TabStatoSincr")), 0)) = 0 Then
+                _db.Comando("INSERT INTO " & _db.Quota("TabStatoSincr") & " (" & _db.Quota("SincrInCorso") & ") VALUES (0)")
+            End If
             _pronto = True
         Catch ex As Exception
             Console.WriteLine("Sincronizzazione: archivio non pronto (" & ex.Message & ")")
