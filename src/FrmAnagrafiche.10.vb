@@ -286,7 +286,7 @@ Partial Public Class FrmAnagrafiche
         txtProtocollo.Text = Nothing
         txtProgressivoProtocollo.Text = Nothing
         txtAnnoCompetenza.Text = Nothing
-        txtDataRicevuta.Text = Nothing
+        txtDataRicevuta.Text = ""
         txtPlafond.Text = Nothing
         FiltraDichiarazioni()
     End Sub

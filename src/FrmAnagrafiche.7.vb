@@ -244,7 +244,7 @@ Partial Public Class FrmAnagrafiche
                 txtRicerca, txtPosRec, txtNumFatt, txtSaldato, txtDaSaldare, txtTotImpVend, txtTotvenduto}
             txt.Text = Nothing
         Next
-        txtDataNascita.Text = Nothing
+        txtDataNascita.Text = ""
 
         For Each chk As CheckBox In New CheckBox() {cbdisabilita, chkClientePA, ckboxAttivaFido, opzIvaSospesa, opzSelezionaIVA,
                 opzDataProduzLotto, EscludiDaPartitario, chkPrivatoNoPiva, chlSoggettoEstero, opzCliente, opzFornitore}

@@ -575,11 +575,11 @@ Module ModuloFunzioniVarie2
     End Function
 
     ''' <summary>
-    ''' The where clause is passed as text that starts with "Where". Any count above 0 means the
-    ''' anagrafica has movements.
+    ''' The condition is passed as text that starts with " AND", which SQL_ContaRecord_MovimentazioneArticoli
+    ''' appends to its own WHERE. Any count above 0 means the anagrafica has movements.
     ''' </summary>
     Public Function verEsistenzaMovimentiPerNominativo(intIDAnagrafica As Integer) As Boolean
-        Dim strWhere As String = "Where IDAnagrafica = '" & intIDAnagrafica & "'"
+        Dim strWhere As String = " AND IDAnagrafica = '" & intIDAnagrafica & "'"
         Dim intNumMov As Integer = ModSQL_MOvimentazione.SQL_ContaRecord_MovimentazioneArticoli(strWhere)
 
         If intNumMov > 0 Then
