@@ -189,12 +189,12 @@ Public Class ArchivioContratti
         End If
 
         If Not strTarga = Nothing Then
-            sb.Append(" AND Targa LIKE @Targa + '%'")
+            sb.Append(" AND NumTarga LIKE @Targa + '%'")
             parametri.Add(New SqlParameter("@Targa", Trim(strTarga)))
         End If
 
         If Not strTelaio = Nothing Then
-            sb.Append(" AND Telaio LIKE @Telaio + '%'")
+            sb.Append(" AND NumTelaio LIKE @Telaio + '%'")
             parametri.Add(New SqlParameter("@Telaio", Trim(strTelaio)))
         End If
 

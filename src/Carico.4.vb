@@ -357,8 +357,8 @@ Partial Public Class Carico
         txtDescrArticolo.Text = Nothing
         txtIDArticolo.Text = Nothing
         txtLottoSeriale.Text = Nothing
-        txtDataScadenza.Text = Nothing
-        txtDataProdLotto.Text = Nothing
+        txtDataScadenza.Clear()
+        txtDataProdLotto.Clear()
     End Sub
 
     Private Sub btnNuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNuovo.Click

@@ -30,6 +30,8 @@ Partial Public Class ContrattiCompravendita
         ' Trim removes surrounding spaces so that padding in the stored code cannot by itself fail
         ' the exact comparison below.
         Dim codSoloLetureAttiv As String = Trim(_LeggiCodAttivazLicenza())
+        ' The edition codes stay Nothing until _GenCod fills them, and an empty code equals Nothing.
+        _GenCod()
 
         ' Any value other than this exact constant, including an empty code, takes the restricted
         ' branch.
@@ -156,7 +158,7 @@ Partial Public Class ContrattiCompravendita
         chkInGaranzia.Checked = False
         chkProlungaGaranzia.Checked = False
         ' Setting the masked box to Nothing empties its text; the mask itself stays in place.
-        txtDataScadGaranzia.Text = Nothing
+        txtDataScadGaranzia.Text = ""
         txtStatoAutomezzo.Clear()
         txtModalitàPagamento.Clear()
         txtImporto.Clear()

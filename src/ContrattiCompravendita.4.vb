@@ -535,7 +535,7 @@ Partial Public Class ContrattiCompravendita
     ''' </summary>
     Public Sub PulisciDatiVENDITORE_VEICOLO()
         txtNominativoVenditore.Text = Nothing
-        txtDataNascitaVenditore.Text = Nothing
+        txtDataNascitaVenditore.Text = ""
         txtLuogoDiNascitaVenditore.Text = Nothing
         txtCodFiscaleVenditore.Text = Nothing
         txtPivaVenditore.Text = Nothing

@@ -35,7 +35,7 @@ Partial Public Class ContrattiCompravendita
     ''' </summary>
     Public Sub PulisciDatiAcquirente_VEICOLO()
         txtNominativoAcquirente.Text = Nothing
-        txtDataNascitaAcquirente.Text = Nothing
+        txtDataNascitaAcquirente.Text = ""
         txtLuogoDiNascitaAcquirente.Text = Nothing
         txtCodFiscaleAcquirente.Text = Nothing
         txtPivaAcquirente.Text = Nothing
@@ -554,7 +554,7 @@ Partial Public Class ContrattiCompravendita
             ' A null warranty expiry date clears the box. Otherwise the stored value is shown as
             ' text.
             If ds.Tables(0).Rows(intRiga)("DataScadenzaGaranzia") Is System.DBNull.Value = True Then
-                txtDataScadGaranzia.Text = Nothing
+                txtDataScadGaranzia.Text = ""
             Else
                 txtDataScadGaranzia.Text = ds.Tables(0).Rows(intRiga)("DataScadenzaGaranzia")
             End If

@@ -92,8 +92,8 @@ Partial Public Class Scarica
 
         txtIDArticolo.Text = Nothing
         txtLottoSeriale.Text = Nothing
-        txtDataScadenza.Text = Nothing
-        txtDataProdLotto.Text = Nothing
+        txtDataScadenza.Clear()
+        txtDataProdLotto.Clear()
     End Sub
 
     ''' <summary>

@@ -180,9 +180,11 @@ Partial Public Class ElencoDocDaIncludere
     Sub PopolacmbTipoDocumenti()
         Dim DSTipoDoc As New DataSet
         DSTipoDoc = cl._DataSet("SELECT * FROM TipoDocumento WHERE Abilitato = 'True'", "TipoDocumento")
-        cmbTipoDoc.DataSource = DSTipoDoc.Tables("TipoDocumento")
+        ' The members are set before the source: binding raises SelectedIndexChanged, whose
+        ' handler reads SelectedValue as a type ID.
         cmbTipoDoc.DisplayMember = "Descrizione"
         cmbTipoDoc.ValueMember = "IDTipoDocumento"
+        cmbTipoDoc.DataSource = DSTipoDoc.Tables("TipoDocumento")
     End Sub
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
         Me.Close()

@@ -104,7 +104,7 @@ Partial Public Class Elenco_Articoli
         End If
 
 
-        strCondizWhereFiltrati = Trim(strConSeleziona.ToString.Substring(0))
+        strCondizWhereFiltrati = Trim(strConSeleziona.ToString & strCodicI.ToString & codiciCodArtsostituiti)
 
 
         'FILTRO  Sensa paginazione

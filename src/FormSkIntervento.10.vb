@@ -274,11 +274,11 @@ Partial Public Class FormSkIntervento
 
                 dataDelGiorno = Now()
 
-                ' The parts are not zero-padded, e.g. 9 h 5 min 3 s gives "9:5:3"; this string is
+                ' The parts are zero-padded (Mono parses the picker text exactly), e.g. "09:05:03"; it is
                 ' stored as the document time.
-                Dim strOra As String = dataDelGiorno.Hour.ToString
-                Dim strMin As String = dataDelGiorno.Minute.ToString
-                Dim strSec As String = dataDelGiorno.Second.ToString
+                Dim strOra As String = dataDelGiorno.Hour.ToString("00")
+                Dim strMin As String = dataDelGiorno.Minute.ToString("00")
+                Dim strSec As String = dataDelGiorno.Second.ToString("00")
 
                 dteOra.Text = strOra & ":" & strMin & ":" & strSec
 

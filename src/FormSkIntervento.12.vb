@@ -263,12 +263,12 @@ Partial Public Class FormSkIntervento
                     OGGI = Now()
 
                     Dim oraS, minS, secS As String
-                    ' The parts are not zero-padded, so 9 h 5 min 7 s gives "9:5:7". The text goes
+                    ' The parts are zero-padded (Mono parses the picker text exactly): "09:05:07". It goes
                     ' through dteOra, and the Text read back from it is the time stored with the
                     ' document.
-                    oraS = OGGI.Hour.ToString
-                    minS = OGGI.Minute.ToString
-                    secS = OGGI.Second.ToString
+                    oraS = OGGI.Hour.ToString("00")
+                    minS = OGGI.Minute.ToString("00")
+                    secS = OGGI.Second.ToString("00")
 
                     dteOra.Text = oraS & ":" & minS & ":" & secS
                     ora = dteOra.Text

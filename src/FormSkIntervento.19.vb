@@ -616,7 +616,7 @@ End Sub
 
     Private Sub lnkCancellaDataSaldo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCancellaDataSaldo.LinkClicked
         ' Only empties the date box on the form; nothing here writes to the database.
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
     End Sub
 
     ''' <summary>

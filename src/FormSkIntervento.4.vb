@@ -404,7 +404,7 @@ Partial Public Class FormSkIntervento
         txtSaldato.Text = FormatNumber(0, SQL_intNumDecTotDoc)
         txtDaSaldare.Text = FormatNumber(0, SQL_intNumDecTotDoc)
         txtTotImportoPagamento.Text = FormatNumber(0, SQL_intNumDecTotDoc)
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
         opzDocSaldato.Checked = False
         ' The salmon background goes with the unpaid state set just above, and the link for
         ' changing the settlement date is hidden until a date exists.
@@ -429,8 +429,8 @@ Partial Public Class FormSkIntervento
         txtPreventivoSpesa.Text = Nothing
         txtDifettoRiscontrato.Text = Nothing
         txtInterventoEseguito.Text = Nothing
-        txtDataConsegna.Text = Nothing
-        txtDataIngresso.Text = Nothing
+        txtDataConsegna.Text = ""
+        txtDataIngresso.Text = ""
         txtOraConsegna.Text = Nothing
 
         lblTotQta.Text = "Tot. Qtà: " & FormatNumber(0, SQL_intNumDecQta)

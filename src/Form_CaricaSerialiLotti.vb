@@ -467,7 +467,7 @@ Public Class Form_CaricaSerialiLotti
                 ' Form_FattCaricoMagazzino's check call, unlike the Form_Documenti ones, receives
                 ' no supplier values.
                 If DirectCast(Owner, Form_FattCaricoMagazzino).dgDettagli.RowCount = 0 Then
-                    DirectCast(Owner, Form_FattCaricoMagazzino).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, numLottoSeriale, strDataScad, 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, strDataProdLotto)
+                    DirectCast(Owner, Form_FattCaricoMagazzino).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, numLottoSeriale, ToNullableDate(strDataScad), 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, ToNullableDate(strDataProdLotto))
                 Else
 
                     DirectCast(Owner, Form_FattCaricoMagazzino).VerificaArticoloSerialeLottoInDatagrid(intID_Art, Qta, intID_Mag, numLottoSeriale, strDataScad, intID_TipologiaArt, intID_TipoDoc, strDataProdLotto)
@@ -477,7 +477,7 @@ Public Class Form_CaricaSerialiLotti
 
             Case 10
                 If DirectCast(Owner, Form_FattCaricoMagazzino).dgDettagli.RowCount = 0 Then
-                    DirectCast(Owner, Form_FattCaricoMagazzino).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, numLottoSeriale, strDataScad, 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, strDataProdLotto)
+                    DirectCast(Owner, Form_FattCaricoMagazzino).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, numLottoSeriale, ToNullableDate(strDataScad), 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, ToNullableDate(strDataProdLotto))
                 Else
 
                     DirectCast(Owner, Form_FattCaricoMagazzino).VerificaArticoloSerialeLottoInDatagrid(intID_Art, Qta, intID_Mag, numLottoSeriale, strDataScad, intID_TipologiaArt, intID_TipoDoc, strDataProdLotto)
@@ -545,7 +545,7 @@ Public Class Form_CaricaSerialiLotti
                     If DirectCast(Owner, VBTouch_Screen).dgDettagli.RowCount = 0 Then
                         ' VBTouch_Screen's InserisciArticoloInRiga takes two extra leading
                         ' arguments, False and 0, before the lot values.
-                        DirectCast(Owner, VBTouch_Screen).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, False, 0, numLottoSeriale, strDataScad, 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, strDataProdLotto)
+                        DirectCast(Owner, VBTouch_Screen).InserisciArticoloInRiga(Qta, intID_Mag, intID_Art, False, 0, numLottoSeriale, ToNullableDate(strDataScad), 0, 0, Nothing, Nothing, intIDfoRif, strFornitoreRif, ToNullableDate(strDataProdLotto))
                     Else
                         DirectCast(Owner, VBTouch_Screen).VerificaArticoloSerialeLottoInDatagrid(intID_Art, Qta, intID_Mag, numLottoSeriale, strDataScad, intID_TipologiaArt, intID_TipoDoc, intIDfoRif, strFornitoreRif, strDataProdLotto)
                     End If

@@ -632,12 +632,12 @@ Partial Public Class Form_DDTFornitori
         If intColonnaCorrente = ncol_DataScadLotto Then
             Dim tb As TextBox = DirectCast(e.Control, TextBox)
             AddHandler tb.KeyPress, AddressOf MaskedtxtBox_KeyPress
-            txtDataScadenza.Text = Nothing
+            txtDataScadenza.Text = ""
         End If
         If intColonnaCorrente = nCol_DataProdLotto Then
             Dim tb As TextBox = DirectCast(e.Control, TextBox)
             AddHandler tb.KeyPress, AddressOf MaskedtxtBox_KeyPress
-            txtDataScadenza.Text = Nothing
+            txtDataScadenza.Text = ""
         End If
 
     End Sub

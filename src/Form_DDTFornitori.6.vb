@@ -68,7 +68,8 @@ Partial Public Class Form_DDTFornitori
         ' culture's date format.
         Dim DataRegistrazDoc As Date = dteDataRegDoc.Text
 
-        Dim DataDDT As String = dteDataDDT.Text
+        ' Read from Value: the picker is hidden for type 17, and Mono's hidden picker has no Text.
+        Dim DataDDT As String = dteDataDDT.Value.ToShortDateString()
         Dim NumDDT As String = Trim(txtNumDDT.Text)
         'ricerca IDFornitore dalla textbox
 
@@ -451,13 +452,13 @@ Partial Public Class Form_DDTFornitori
                 strWhere.Append(" AND IDDocumento <> '" & intIDDocumento & "'")
             End If
 
-            ' The DDT date is sent as the picker's text, so the server converts that string when
-            ' comparing it with DataDDT.
+            ' The DDT date is sent as the picker's date, so the comparison with DataDDT does not
+            ' depend on how the server reads date text.
             strSQL = " SELECT COUNT(*) FROM TabDocumenti WHERE NumDDT = @NumDDT AND DataDDT = @DataDDT AND IDAnagrafica = '" & IDfornitore & "' AND TipoDocumento = '" & intTipoDocumento & "' " & strWhere.ToString.Substring(0)
             Using conn As New Data.SqlClient.SqlConnection(strConnServer())
                 Dim cmd As New Data.SqlClient.SqlCommand(strSQL, conn)
                 cmd.Parameters.AddWithValue("@NumDDT", NumDDT)
-                cmd.Parameters.AddWithValue("@DataDDT", DataDDT)
+                cmd.Parameters.AddWithValue("@DataDDT", dteDataDDT.Value.Date)
 
                 Try
                     conn.Open()

@@ -211,12 +211,12 @@ Partial Public Class Form_DDTFornitori
         Dim decSaldatoreinserito As Decimal = DbDecimal(txtSaldato.Text)
         Dim decAspesebanca As Decimal = 0
         Dim decSpeseChiusura As Decimal = 0
-        ' The parts are not zero-padded, so 9:05:03 becomes "9:5:3". That text is shown in dteOra
-        ' and stored as the registration time.
+        ' The parts are zero-padded ("09:05:03"): Mono's DateTimePicker parses the text exactly. That
+        ' text is shown in dteOra and stored as the registration time.
         Dim dteOraRegistrazione As Date = Now
-        Dim strOra As String = dteOraRegistrazione.Hour.ToString
-        Dim strMinuti As String = dteOraRegistrazione.Minute.ToString
-        Dim strSecondi As String = dteOraRegistrazione.Second.ToString
+        Dim strOra As String = dteOraRegistrazione.Hour.ToString("00")
+        Dim strMinuti As String = dteOraRegistrazione.Minute.ToString("00")
+        Dim strSecondi As String = dteOraRegistrazione.Second.ToString("00")
         dteOra.Text = strOra & ":" & strMinuti & ":" & strSecondi
         Dim strOraRegistrazione As String = dteOra.Text
 
@@ -595,12 +595,12 @@ Partial Public Class Form_DDTFornitori
             decRitAcconto = 0
             decAspesebanca = 0
             decSpeseChiusura = 0
-            ' The registration time is rebuilt at every edit in the same unpadded H:M:S form, so
-            ' the stored time reflects the last change.
+            ' The registration time is rebuilt at every edit in the same HH:MM:SS form, so the
+            ' stored time reflects the last change.
             dteOraRegistrazione = Now
-            strOra = dteOraRegistrazione.Hour.ToString
-            strMinuti = dteOraRegistrazione.Minute.ToString
-            strSecondi = dteOraRegistrazione.Second.ToString
+            strOra = dteOraRegistrazione.Hour.ToString("00")
+            strMinuti = dteOraRegistrazione.Minute.ToString("00")
+            strSecondi = dteOraRegistrazione.Second.ToString("00")
             dteOra.Text = strOra & ":" & strMinuti & ":" & strSecondi
             strOraRegistrazione = dteOra.Text
 

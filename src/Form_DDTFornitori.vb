@@ -224,5 +224,5 @@ Partial Public Class Form_DDTFornitori
     Dim valPrzManualeIvato As Decimal
 
     'Dichiaro una variabile che conterrà il listino
-    Private DTListini As DataTable
+    Private DTListini As New DataTable
 End Class

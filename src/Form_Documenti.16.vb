@@ -381,12 +381,12 @@ Partial Public Class Form_Documenti
             Dim NuovoOra As Date = Now
 
             Dim strHH, strMM, strSS As String
-            strHH = NuovoOra.Hour.ToString
-            strMM = NuovoOra.Minute.ToString
-            strSS = NuovoOra.Second.ToString
+            strHH = NuovoOra.Hour.ToString("00")
+            strMM = NuovoOra.Minute.ToString("00")
+            strSS = NuovoOra.Second.ToString("00")
 
-            ' Parts are not zero-padded, e.g. 9:05:03 becomes "9:5:3". DatInserimento then
-            ' receives the picker's own formatted Text.
+            ' Parts are zero-padded ("09:05:03"): Mono's DateTimePicker parses the text exactly.
+            ' DatInserimento then receives the picker's own formatted Text.
             dteOra.Text = strHH & ":" & strMM & ":" & strSS
             Dim DatInserimento As String = dteOra.Text
             ' Throws if the number box is not a whole number; the Catch handles it.

@@ -257,10 +257,10 @@ Partial Public Class Form_Documenti
             ' Attendere window appear.
             If Not verificaInsDataScadenzaLotto() Then Exit Sub
             Dim clock As System.DateTime = Now
-            Dim Ore As String = clock.Hour.ToString()
-            Dim Minuti As String = clock.Minute.ToString()
-            ' ToString adds no leading zeros, so at 09:05:07 the stored time text becomes "9:5:7".
-            Dim Secondi As String = clock.Second.ToString()
+            Dim Ore As String = clock.Hour.ToString("00")
+            Dim Minuti As String = clock.Minute.ToString("00")
+            ' Zero-padded ("09:05:07"): Mono's DateTimePicker parses the text exactly.
+            Dim Secondi As String = clock.Second.ToString("00")
 
             dteOra.Text = Ore & ":" & Minuti & ":" & Secondi
 

@@ -209,7 +209,8 @@ Partial Public Class Form_Documenti
     ''' Clears the balance date on screen.
     ''' </summary>
     Private Sub lnkCancellaDataSaldo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCancellaDataSaldo.LinkClicked
-        Me.txtDataSaldoDoc.Text = Nothing
+        ' Clear, not Text = Nothing: Mono's MaskedTextBox throws on a Nothing text.
+        Me.txtDataSaldoDoc.Clear()
     End Sub
     Private Sub btnReportPdf_Click(sender As Object, e As EventArgs) Handles btnReportPdf.Click
         ' Builds the PDF without sending it by e-mail.

@@ -156,7 +156,8 @@ Partial Public Class Form_Documenti
         txtSaldato.Text = FormatNumber(0, SQL_intNumDecTotDoc)
         txtDaSaldare.Text = FormatNumber(0, SQL_intNumDecTotDoc)
         txtTotImportoPagamento.Text = FormatNumber(0, SQL_intNumDecTotDoc)
-        txtDataSaldoDoc.Text = Nothing
+        ' Clear, not Text = Nothing: Mono's MaskedTextBox throws on a Nothing text.
+        txtDataSaldoDoc.Clear()
         opzDocSaldato.Checked = False
         ' Salmon marks the payment panel as not settled, matching opzDocSaldato being unchecked
         ' just above.

@@ -294,7 +294,7 @@ Partial Public Class Form_FattCaricoMagazzino
     Private Sub lnkCancellaDataSaldo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCancellaDataSaldo.LinkClicked
         ' Clearing the masked box brings it back to its empty mask, which the edit link below
         ' reads as no payment date.
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
     End Sub
 
     ''' <summary>

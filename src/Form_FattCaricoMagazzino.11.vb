@@ -497,7 +497,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Opens the file of the grid's current row with its associated program. It uses the same
     ''' folder-plus-name join as the preview.
     ''' </summary>
-    Private Sub btnApriAllegato_Click(sender As Object, e As EventArgs)
+    Private Sub btnApriAllegato_Click(sender As Object, e As EventArgs) Handles btnApriAllegato.Click
         If dgFileAllegati.Rows.Count = 0 Then Exit Sub
 
         Dim intIRiga As Integer = dgFileAllegati.CurrentRow.Index
@@ -530,7 +530,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
     End Sub
 
-    Private Sub btnInsAllegato_Click(sender As Object, e As EventArgs)
+    Private Sub btnInsAllegato_Click(sender As Object, e As EventArgs) Handles btnInsAllegato.Click
         SelezionaEInserisciAllegato()
     End Sub
 
@@ -666,7 +666,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' <summary>
     ''' After deleting, the preview is reset, so a removed file does not stay on screen.
     ''' </summary>
-    Private Sub btnDelAllegato_Click(sender As Object, e As EventArgs)
+    Private Sub btnDelAllegato_Click(sender As Object, e As EventArgs) Handles btnDelAllegato.Click
         ELiminaAllegatoInTab()
 
         PictureBox1.Visible = False
@@ -784,7 +784,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Process.Start on a folder path opens it in Windows Explorer. An empty or missing path ends
     ''' in the message box.
     ''' </summary>
-    Private Sub btnVIsPercorso_Click(sender As Object, e As EventArgs)
+    Private Sub btnVIsPercorso_Click(sender As Object, e As EventArgs) Handles btnVIsPercorso.Click
         Try
             If dgFileAllegati.RowCount = 0 Then Exit Sub
 

@@ -736,7 +736,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Opens the scanning dialog for this document. The dialog receives the supplier's folder, this
     ''' form's name, the document id intIDFattura and the table name TabDocumenti.
     ''' </summary>
-    Private Sub btnAcquisisci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAcquisisci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcquisisci.Click
         Dim IDAnagrafica As Integer
 
         ' With no supplier entered, id 0 is passed to _pathcartellaNominativo.

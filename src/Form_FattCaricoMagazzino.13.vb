@@ -559,7 +559,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Removes the extra charge by zeroing its ID, description, rate, amount and VAT. Totals and
     ''' instalments are then recalculated, since both include the charge.
     ''' </summary>
-    Private Sub lmk_AnnullaSpesaAggintiva_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lmk_AnnullaSpesaAggintiva_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lmk_AnnullaSpesaAggintiva.LinkClicked
         txtIdSpesa.Text = Nothing
         txtSpesa.Text = Nothing
         txtAliqIvaSpesa.Text = FormatNumber(0, 2)
@@ -569,7 +569,7 @@ Partial Public Class Form_FattCaricoMagazzino
         InserisciRateInCollection()
     End Sub
 
-    Private Sub btnSpese_Click(sender As Object, e As EventArgs)
+    Private Sub btnSpese_Click(sender As Object, e As EventArgs) Handles btnSpese.Click
 
         ' The current charge values are kept before the dialog opens. If the user picks nothing
         ' (selection still 0), they are written back, so the fields end up as before.
@@ -603,7 +603,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' comma, for example "12.5" becomes "12,5". A comma is refused as the first character and when
     ''' one is already present past the start. Every other key becomes code 0.
     ''' </summary>
-    Private Sub txtImportoSpese_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtImportoSpese_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtImportoSpese.KeyPress
         Dim keyascii As Int16 = CInt(Asc(e.KeyChar))
         If (keyascii < 48 And keyascii <> 24 And keyascii <> 8) And e.KeyChar <> "." And e.KeyChar <> "," And e.KeyChar <> "-" Then
             keyascii = CShort(0)
@@ -620,7 +620,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Empty amount or rate count as zero. VAT is amount × rate / 100, so 50 at 22 gives 11. All
     ''' three fields are reformatted, then totals and instalments are recalculated.
     ''' </summary>
-    Private Sub txtImportoSpese_Validated(sender As Object, e As EventArgs)
+    Private Sub txtImportoSpese_Validated(sender As Object, e As EventArgs) Handles txtImportoSpese.Validated
         If bitAvviaFiltro = True Then
             Dim imp As Decimal
             Dim aliq As Decimal
@@ -652,7 +652,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' <summary>
     ''' Same key filter as the charge amount box, applied to the VAT rate.
     ''' </summary>
-    Private Sub txtAliqIvaSpesa_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtAliqIvaSpesa_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAliqIvaSpesa.KeyPress
         Dim keyascii As Int16 = CInt(Asc(e.KeyChar))
         If (keyascii < 48 And keyascii <> 24 And keyascii <> 8) And e.KeyChar <> "." And e.KeyChar <> "," And e.KeyChar <> "-" Then
             keyascii = CShort(0)

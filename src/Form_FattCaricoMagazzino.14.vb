@@ -21,7 +21,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' amount × rate / 100. For example, 100 at 22 gives 22. It then rewrites all three boxes in
     ''' display format and recomputes totals before the instalments.
     ''' </summary>
-    Private Sub txtAliqIvaSpesa_Validated(sender As Object, e As EventArgs)
+    Private Sub txtAliqIvaSpesa_Validated(sender As Object, e As EventArgs) Handles txtAliqIvaSpesa.Validated
         If bitAvviaFiltro = True Then
             Dim bImp, bAliq As Decimal
             Dim decImposta As Decimal
@@ -54,7 +54,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Filters keystrokes so the box accepts only digits, one decimal comma, backspace (8) and
     ''' Ctrl+X (24). A rejected key is replaced by Chr(0), which the TextBox does not insert.
     ''' </summary>
-    Private Sub txtScontoTot_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtScontoTot_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtScontoTot.KeyPress
         Dim kCh As Int16 = Asc(e.KeyChar)
 
         ' Control and punctuation codes below 48 ('0') are dropped, except backspace, Ctrl+X and
@@ -98,18 +98,18 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Any change to the total discount recomputes the document totals and then rebuilds the
     ''' instalments, in the same order the other handlers use.
     ''' </summary>
-    Private Sub txtScontoTot_Validated(sender As Object, e As EventArgs)
+    Private Sub txtScontoTot_Validated(sender As Object, e As EventArgs) Handles txtScontoTot.Validated
         CalcoloTotali()
         InserisciRateInCollection()
     End Sub
-    Private Sub txtScontoTot_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtScontoTot_GotFocus(sender As Object, e As EventArgs) Handles txtScontoTot.GotFocus
         YellowColor(txtScontoTot)
     End Sub
     ''' <summary>
     ''' An empty box is normalised to 0. Otherwise the text is parsed by DbDecimal, passed through
     ''' Single, and written back with the document's total decimal count.
     ''' </summary>
-    Private Sub txtScontoTot_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtScontoTot_LostFocus(sender As Object, e As EventArgs) Handles txtScontoTot.LostFocus
         WhiteColor(txtScontoTot)
         Dim bTmpSconto As Decimal
         If VerificaLunghezzaNulla.Len2(txtScontoTot.Text) = 0 Then
@@ -125,14 +125,14 @@ Partial Public Class Form_FattCaricoMagazzino
 
 #Region "Voci Libere"
 
-    Private Sub txtImportoSpese_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtImportoSpese_GotFocus(sender As Object, e As EventArgs) Handles txtImportoSpese.GotFocus
         YellowColor(txtImportoSpese)
     End Sub
     ''' <summary>
     ''' An empty expense amount becomes 0. Otherwise the text is converted to Decimal implicitly,
     ''' using the current culture, and redisplayed with the document's total decimals.
     ''' </summary>
-    Private Sub txtImportoSpese_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtImportoSpese_LostFocus(sender As Object, e As EventArgs) Handles txtImportoSpese.LostFocus
         WhiteColor(txtImportoSpese)
 
 
@@ -149,14 +149,14 @@ Partial Public Class Form_FattCaricoMagazzino
 
 #Region "Spese"
 
-    Private Sub txtAliqIvaSpesa_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqIvaSpesa_GotFocus(sender As Object, e As EventArgs) Handles txtAliqIvaSpesa.GotFocus
         YellowColor(txtAliqIvaSpesa)
     End Sub
     ''' <summary>
     ''' Normalises the expense VAT rate the same way as the amount. Here the rate is formatted with
     ''' the document's total decimal count, not with the fixed 2 used in txtAliqIvaSpesa_Validated.
     ''' </summary>
-    Private Sub txtAliqIvaSpesa_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtAliqIvaSpesa_LostFocus(sender As Object, e As EventArgs) Handles txtAliqIvaSpesa.LostFocus
 
         Dim bTmpSconto As Decimal
         If VerificaLunghezzaNulla.Len2(txtAliqIvaSpesa.Text) = 0 Then
@@ -175,7 +175,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Same keystroke filter as txtScontoTot_KeyPress: digits, a single non-leading decimal comma,
     ''' backspace and Ctrl+X.
     ''' </summary>
-    Private Sub txtInsScInRighe_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtInsScInRighe_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInsScInRighe.KeyPress
         Dim kCh As Int16 = Asc(e.KeyChar)
 
         If kCh < 48 And kCh <> 24 And kCh <> 8 Then
@@ -211,7 +211,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Opens AggScontiInRighe modally with the discount value, the trimmed discount title from
     ''' cmbSelSconto and the current number of grid rows. An empty box sends 0.
     ''' </summary>
-    Private Sub btnSelSconto_Click(sender As Object, e As EventArgs)
+    Private Sub btnSelSconto_Click(sender As Object, e As EventArgs) Handles btnSelSconto.Click
         Dim intSconto As Integer
         If VerificaLunghezzaNulla.Len2(txtInsScInRighe.Text) = 0 Then
             intSconto = 0
@@ -303,7 +303,7 @@ Partial Public Class Form_FattCaricoMagazzino
         Me.txtLibero2.Clear()
 
     End Sub
-    Private Sub del_Libero3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub del_Libero3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles del_Libero3.LinkClicked
         Me.txtLibero3.Clear()
     End Sub
     ''' <summary>

@@ -28,7 +28,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Price-list table whose four typed columns (article, price list, net price, gross price) are
     ''' defined in the Load handler.
     ''' </summary>
-    Dim DTListini As DataTable
+    Dim DTListini As New DataTable
 
     ''' <summary>
     ''' Returns True with dataSaldoDoc set when the box holds a date or is blank. When text is

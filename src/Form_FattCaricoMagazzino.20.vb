@@ -143,7 +143,7 @@ Partial Public Class Form_FattCaricoMagazzino
         '12/05/2023
         txtTotImportoPagamento.Text = FormatNumber(0, 2)
 
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
         opzDocSaldato.Checked = False
 
 

@@ -13,7 +13,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' <summary>
     ''' Cleared each time instalments are rebuilt from the payment method.
     ''' </summary>
-    Private ScadenzePagamenti As Collection
+    Private ScadenzePagamenti As New Collection
     ''' <summary>
     ''' Set from the invoice date when instalments are built. It is the base for every due date and
     ''' is passed to the expenses dialog.

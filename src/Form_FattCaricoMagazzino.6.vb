@@ -207,9 +207,9 @@ Partial Public Class Form_FattCaricoMagazzino
         curSpeseEsposteInFattura = 0
 
         Dim datDataOdierna As Date = Now
-        ' Hour, minute and second are not zero-padded, so 9 h 5 min 3 s is stored as "9:5:3";
-        ' strOra takes this exact text.
-        dteOra.Text = datDataOdierna.Hour.ToString & ":" & datDataOdierna.Minute.ToString & ":" & datDataOdierna.Second.ToString
+        ' Hour, minute and second are zero-padded ("09:05:03": Mono's DateTimePicker parses the
+        ' text exactly); strOra takes this exact text.
+        dteOra.Text = datDataOdierna.ToString("HH:mm:ss")
         strOra = dteOra.Text
 
         ' Everything after this runs only when the lot expiry check passes; otherwise the method
@@ -525,8 +525,8 @@ Partial Public Class Form_FattCaricoMagazzino
 
         ' Recupera data e ora
         Dim datDataOdierna As Date = Now
-        ' The time is stored unpadded, e.g. "14:7:9".
-        dteOra.Text = datDataOdierna.Hour.ToString & ":" & datDataOdierna.Minute.ToString & ":" & datDataOdierna.Second.ToString
+        ' The time is stored zero-padded, e.g. "14:07:09".
+        dteOra.Text = datDataOdierna.ToString("HH:mm:ss")
         Dim strOra As String = dteOra.Text
 
         ' Edits are gated only by the lot expiry check; the demo insertion limit applies to new

@@ -477,7 +477,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Removes the document in the current row of dgDocInclusi, the same as clicking its delete
     ''' cell.
     ''' </summary>
-    Private Sub btnEscludiSelezionato_Click(sender As Object, e As EventArgs)
+    Private Sub btnEscludiSelezionato_Click(sender As Object, e As EventArgs) Handles btnEscludiSelezionato.Click
         EliminaDocIncluso()
     End Sub
 

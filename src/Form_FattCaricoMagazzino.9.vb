@@ -710,11 +710,11 @@ Partial Public Class Form_FattCaricoMagazzino
         ' text into it on each key.
         If colIndex = ncol_DataScadLotto Then
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf MaskedtxtBox_KeyPress
-            txtDataScadenza.Text = vbNullString
+            txtDataScadenza.Text = ""
         End If
         If colIndex = nCol_DataProdLotto Then
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf MaskedtxtBox_KeyPress
-            txtDataScadenza.Text = vbNullString
+            txtDataScadenza.Text = ""
         End If
     End Sub
 

@@ -207,7 +207,7 @@ Partial Public Class Form_RegFatture
         txtSaldato.Text = FormatNumber(0, 2)
         txtDaSaldare.Text = FormatNumber(0, 2)
         txtTotImportoPagamento.Text = FormatNumber(0, 2)
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
         opzDocSaldato.Checked = False
         ' With the "paid" option unchecked, the payment panel goes back to the unpaid colour, and
         ' the link to change the payment date is hidden.

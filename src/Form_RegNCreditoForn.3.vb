@@ -238,7 +238,7 @@ Partial Public Class Form_RegNCreditoForn
         txtDaSaldare.Text = FormatNumber(0, 2)
         txtTotImportoPagamento.Text = FormatNumber(0, 2)
         lblNotaRate.Text = Nothing
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
         opzDocSaldato.Checked = False
         ' The salmon panel goes with the unticked settled option and the hidden date-edit link.
         panInfoPagDoc.BackColor = Color.Salmon

@@ -50,7 +50,7 @@ Public Class Form_StornaInFatturaForn
 
     ''' <summary>Importo della nota non ancora stornato: gli storni sono scritti negativi sulla nota.</summary>
     Private Function ResiduoNota() As Decimal
-        Dim ds As DataSet = SQL_DSTabPagamenti("WHERE IDDocumento = '" & intIDNota & "' AND TipoDocumento = 13 AND AccreditoIn = '" & Replace(strStorno, "'", "''") & "'", Nothing)
+        Dim ds As DataSet = SQL_DSTabPagamenti(" AND IDDocumento = '" & intIDNota & "' AND TipoDocumento = 13 AND AccreditoIn = '" & Replace(strStorno, "'", "''") & "'", Nothing)
         Dim decStornato As Decimal = 0
         For Each r As DataRow In ds.Tables(0).Rows
             decStornato += Mod_SqlDataHelper.DbDecimal(r("ImportoSaldato"))

@@ -73,7 +73,7 @@ Public Class FrmEsportaRIBA
     ''' controllo, CIN, ABI, CAB, conto).
     ''' </summary>
     Private Function CoordinateBanca(ByVal abi As String, ByVal cab As String, ByVal iban As String, ByVal nome As String) As String()
-        Dim strIban As String = Replace(Trim(iban), " ", "").ToUpperInvariant()
+        Dim strIban As String = Trim(iban).Replace(" ", "").ToUpperInvariant()
         If strIban.Length = 27 AndAlso strIban.StartsWith("IT") Then
             If Len2(abi) = 0 Then abi = strIban.Substring(5, 5)
             If Len2(cab) = 0 Then cab = strIban.Substring(10, 5)
@@ -117,7 +117,7 @@ Public Class FrmEsportaRIBA
             c.ABI = coord(0)
             c.CAB = coord(1)
             c.Conto = SafeText(b("CCNum")).Trim
-            Dim strIban As String = Replace(SafeText(b("IBAN")), " ", "").Trim
+            Dim strIban As String = Trim(SafeText(b("IBAN"))).Replace(" ", "")
             If Len2(c.Conto) = 0 AndAlso strIban.Length = 27 Then c.Conto = strIban.Substring(15, 12)
             c.CodiceSIA = SafeText(b("CodiceSIA")).Trim
         End If

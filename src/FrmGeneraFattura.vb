@@ -165,7 +165,8 @@ Public Class FrmGeneraFattura
             If Len2(strTelaio) <> 0 Then strVeicolo &= " - Telaio: " & strTelaio
             Dim strRif As String = "Rif. " & strDescrDoc & If(Len2(strVeicolo) = 0, "", vbCrLf & "Dati veicolo" & strVeicolo)
             FormDoc.InsIntestazInDettagli(intIDDoc, intTipoDoc, strRif)
-            Dim dsRighe As DataSet = If(intTipoDoc = 5, DS_DettagliOrdiniNonEvasi(intIDDoc, True), DSTabDocumenti_Dettaglio(intIDDoc, True))
+            ' Tutte le righe del documento (degli ordini quelle non evase), come la generazione dall'archivio.
+            Dim dsRighe As DataSet = If(intTipoDoc = 5, DS_DettagliOrdiniNonEvasi(intIDDoc, False), SQL_DSTabDocumentoDettaglio("WHERE IDDocumento = '" & intIDDoc & "'", "nPos"))
             FormDoc.SQL_InsDettagliDocIncluso(dsRighe, intIDDoc, intTipoDoc, strRif, False)
         Next
         Return FormDoc

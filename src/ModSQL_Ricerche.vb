@@ -13,7 +13,9 @@ Module ModSQL_Ricerche
     ''' ogni altro tipo (0 compreso) clienti e fornitori insieme (risultato 0).
     ''' </summary>
     Public Function TipoContattoPerDocumento(ByVal intIDTipoDoc As Integer, ByVal intTipoContatto As Integer) As Integer
-        If intTipoContatto <> 0 Then Return intTipoContatto
+        ' Il reso da cliente (17) usa la finestra dei DDT fornitori, che chiede i fornitori: la sua
+        ' controparte è un cliente.
+        If intTipoContatto <> 0 AndAlso intIDTipoDoc <> 17 Then Return intTipoContatto
         Select Case intIDTipoDoc
             Case 3, 4, 10, 11, 13, 14
                 Return 2

@@ -1,32 +1,13 @@
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' Disegno dei codici a barre delle etichette (i due tipi di TabTipiBarcode): EAN 13 per i codici
-''' di 13 cifre con la cifra di controllo giusta, CODE128 B per ogni altro testo (anche per i codici
-''' numerici di 12 cifre che AutoGeneraBarcode crea con il tipo CODE128 B). La cifra di controllo EAN viene da
-''' EAN13.ChecksumEAN13.
+''' Disegno dei codici a barre delle etichette (i due tipi di TabTipiBarcode): le barre le disegna
+''' ZXing.Net, EAN 13 per i codici di 13 cifre con la cifra di controllo giusta, CODE 128 per ogni
+''' altro testo (anche per i codici numerici di 12 cifre che AutoGeneraBarcode crea con il tipo
+''' CODE128 B). La cifra di controllo EAN viene da EAN13.ChecksumEAN13; qui restano la disposizione
+''' del codice e del testo nell'etichetta e la stampa dei fogli di etichette.
 ''' </summary>
 Module Mod_DisegnaBarcode
-
-    ' EAN 13: codici L delle cifre (R è il complemento di L, G è R letto al contrario) e parità
-    ' L/G delle sei cifre di sinistra secondo la prima cifra.
-    ReadOnly CodiciL() As String = {"0001101", "0011001", "0010011", "0111101", "0100011", "0110001", "0101111", "0111011", "0110111", "0001011"}
-    ReadOnly ParitaEAN() As String = {"LLLLLL", "LLGLGG", "LLGGLG", "LLGGGL", "LGLLGG", "LGGLLG", "LGGGLL", "LGLGLG", "LGLGGL", "LGGLGL"}
-
-    ' CODE 128: larghezze barra/spazio dei simboli 0-105, poi lo stop.
-    ReadOnly Simboli128() As String = {
-        "212222", "222122", "222221", "121223", "121322", "131222", "122213", "122312", "132212", "221213",
-        "221312", "231212", "112232", "122132", "122231", "113222", "123122", "123221", "223211", "221132",
-        "221231", "213212", "223112", "312131", "311222", "321122", "321221", "312212", "322112", "322211",
-        "212123", "212321", "232121", "111323", "131123", "131321", "112313", "132113", "132311", "211313",
-        "231113", "231311", "112133", "112331", "132131", "113123", "113321", "133121", "313121", "211331",
-        "231131", "213113", "213311", "213131", "311123", "311321", "331121", "312113", "312311", "332111",
-        "314111", "221411", "431111", "111224", "111422", "121124", "121421", "141122", "141221", "112214",
-        "112412", "122114", "122411", "142112", "142211", "241211", "221114", "413111", "241112", "134111",
-        "111242", "121142", "121241", "114212", "124112", "124211", "411212", "421112", "421211", "212141",
-        "214121", "412121", "111143", "111341", "131141", "114113", "114311", "411113", "411311", "113141",
-        "114131", "311141", "411131", "211412", "211214", "211232"}
-    Const Stop128 As String = "2331112"
 
     ''' <summary>True per un codice EAN 13 valido: 13 cifre con la cifra di controllo giusta.</summary>
     Public Function CodiceEAN13(ByVal strCodice As String) As Boolean
@@ -37,54 +18,18 @@ Module Mod_DisegnaBarcode
         Return New EAN13().ChecksumEAN13(strCodice.Substring(0, 12)) = AscW(strCodice(12)) - AscW("0"c)
     End Function
 
-    ''' <summary>Moduli (1 = barra, 0 = spazio) di un codice EAN 13 di 13 cifre.</summary>
-    Public Function ModuliEAN13(ByVal strCodice As String) As String
-        Dim sb As New System.Text.StringBuilder("101")
-        Dim parita As String = ParitaEAN(AscW(strCodice(0)) - 48)
-        For i As Integer = 1 To 6
-            Dim l As String = CodiciL(AscW(strCodice(i)) - 48)
-            If parita(i - 1) = "L"c Then sb.Append(l) Else sb.Append(StrReverse(Complemento(l)))
-        Next
-        sb.Append("01010")
-        For i As Integer = 7 To 12
-            sb.Append(Complemento(CodiciL(AscW(strCodice(i)) - 48)))
-        Next
-        sb.Append("101")
-        Return sb.ToString
-    End Function
-
-    Private Function Complemento(ByVal bit As String) As String
-        Return bit.Replace("0", "x").Replace("1", "0").Replace("x", "1")
-    End Function
-
-    ''' <summary>Moduli del codice CODE128 B (caratteri ASCII 32-127; gli altri diventano spazi).</summary>
-    Public Function ModuliCode128B(ByVal strTesto As String) As String
-        Dim valori As New List(Of Integer) From {104}
-        For Each c As Char In strTesto
-            Dim v As Integer = AscW(c) - 32
-            If v < 0 OrElse v > 95 Then v = 0
-            valori.Add(v)
-        Next
-        Dim somma As Integer = 104
-        For i As Integer = 1 To valori.Count - 1
-            somma += i * valori(i)
-        Next
-        valori.Add(somma Mod 103)
-
-        Dim sb As New System.Text.StringBuilder
-        For Each v As Integer In valori
-            sb.Append(LarghezzeInModuli(Simboli128(v)))
-        Next
-        sb.Append(LarghezzeInModuli(Stop128))
-        Return sb.ToString
-    End Function
-
-    Private Function LarghezzeInModuli(ByVal larghezze As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For i As Integer = 0 To larghezze.Length - 1
-            sb.Append(If(i Mod 2 = 0, "1"c, "0"c), AscW(larghezze(i)) - 48)
-        Next
-        Return sb.ToString
+    ''' <summary>
+    ''' Barre del codice (senza testo) disegnate da ZXing.Net, un pixel per modulo con la zona di
+    ''' rispetto di 5 moduli per lato: EAN 13 per un codice EAN 13 valido, altrimenti CODE 128
+    ''' (caratteri ASCII 32-126; gli altri diventano spazi).
+    ''' </summary>
+    Private Function ImmagineBarre(ByVal strCodice As String) As Bitmap
+        Dim bitEAN As Boolean = CodiceEAN13(strCodice)
+        If Not bitEAN Then strCodice = New String(strCodice.Select(Function(c) If(c < " "c OrElse c > "~"c, " "c, c)).ToArray())
+        Dim writer As New ZXing.BarcodeWriter With {
+            .Format = If(bitEAN, ZXing.BarcodeFormat.EAN_13, ZXing.BarcodeFormat.CODE_128),
+            .Options = New ZXing.Common.EncodingOptions With {.Width = 0, .Height = 1, .Margin = 5, .PureBarcode = True}}
+        Return writer.Write(strCodice)
     End Function
 
     ''' <summary>
@@ -95,19 +40,17 @@ Module Mod_DisegnaBarcode
         strCodice = Trim(strCodice)
         If Len2(strCodice) = 0 Then Return False
 
-        Dim moduli As String = If(CodiceEAN13(strCodice), ModuliEAN13(strCodice), ModuliCode128B(strCodice))
-
         ' Carattere in punti (alto circa un settimo dell'area), valido in ogni unità di pagina.
-        Using fnt As New Font("Arial", PuntiDaAltezza(g, area.Height * 0.14F), FontStyle.Regular, GraphicsUnit.Point)
+        Using fnt As New Font("Arial", PuntiDaAltezza(g, area.Height * 0.14F), FontStyle.Regular, GraphicsUnit.Point),
+              barre As Bitmap = ImmagineBarre(strCodice)
             Dim altezzaTesto As Single = fnt.GetHeight(g)
             Dim altezzaBarre As Single = Math.Max(1.0F, area.Height - altezzaTesto)
-            ' zona di rispetto di 5 moduli per lato
-            Dim modulo As Single = area.Width / (moduli.Length + 10)
-            Dim x As Single = area.X + modulo * 5
-            For Each m As Char In moduli
-                If m = "1"c Then g.FillRectangle(Brushes.Black, x, area.Y, modulo, altezzaBarre)
-                x += modulo
-            Next
+            ' un pixel per modulo allargato a tutta l'area, senza sfumare i bordi delle barre
+            Dim stato As Drawing2D.GraphicsState = g.Save()
+            g.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
+            g.PixelOffsetMode = Drawing2D.PixelOffsetMode.Half
+            g.DrawImage(barre, New RectangleF(area.X, area.Y, area.Width, altezzaBarre))
+            g.Restore(stato)
             Using sf As New StringFormat With {.Alignment = StringAlignment.Center}
                 g.DrawString(strCodice, fnt, Brushes.Black, New RectangleF(area.X, area.Y + altezzaBarre, area.Width, altezzaTesto + 2), sf)
             End Using

@@ -12,6 +12,8 @@ Public Class StampaEtichettePOS
 
     Private Sub StampaEtichettePOS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Icon = IconaProgramma()
+        ' Aperta dal menu senza InizializzaParametriStampa: le misure salvate (o quelle predefinite).
+        If Len2(txtLarghezza.Text) = 0 Then InizializzaParametriStampa()
         dgEtichette.DataSource = dtEtichette
         CollegaGrigliaEtichette(dgEtichette, AddressOf AggiornaAnteprima)
         colTaglia.Visible = (ModuloTaglieEColori = 1)

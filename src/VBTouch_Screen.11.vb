@@ -541,12 +541,12 @@ Partial Public Class VBTouch_Screen
         End If
 
 
-        ' The time is built without zero padding, e.g. 9:05:03 becomes "9:5:3". It is shown in
+        ' The time is built zero-padded (Mono parses the picker text exactly), "09:05:03". It is shown in
         ' dteOra and saved from that box's text.
         Dim strOra As Date = Now
-        Dim StrHour As String = strOra.Hour.ToString
-        Dim strMin As String = strOra.Minute.ToString
-        Dim strSecond As String = strOra.Second.ToString
+        Dim StrHour As String = strOra.Hour.ToString("00")
+        Dim strMin As String = strOra.Minute.ToString("00")
+        Dim strSecond As String = strOra.Second.ToString("00")
         dteOra.Text = StrHour & ":" & strMin & ":" & strSecond
 
         Dim strOraSql As String = dteOra.Text

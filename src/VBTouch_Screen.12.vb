@@ -64,12 +64,12 @@ Partial Public Class VBTouch_Screen
 
             Dim oraChiusuraCassaDetails As Date
             Dim ora As String, minuti As String, secondi As String, oraCompYEST As String
-            ' The time is built from Now without zero padding, so 9:05:03 becomes "9:5:3". That
+            ' The time is built from Now zero-padded (Mono parses the picker text exactly): "09:05:03". That
             ' text is shown in dteOra and sent to SQL_ModificaDoc as oraCompYEST.
             oraChiusuraCassaDetails = Now
-            ora = oraChiusuraCassaDetails.Hour.ToString
-            minuti = oraChiusuraCassaDetails.Minute.ToString
-            secondi = oraChiusuraCassaDetails.Second.ToString
+            ora = oraChiusuraCassaDetails.Hour.ToString("00")
+            minuti = oraChiusuraCassaDetails.Minute.ToString("00")
+            secondi = oraChiusuraCassaDetails.Second.ToString("00")
             dteOra.Text = ora & ":" & minuti & ":" & secondi
             oraCompYEST = dteOra.Text
 

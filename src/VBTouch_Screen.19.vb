@@ -119,7 +119,7 @@ Partial Public Class VBTouch_Screen
 
     Private Sub lnkCancellaDataSaldo_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkCancellaDataSaldo.LinkClicked
         ' Clears the balance date shown on the form; this only changes the text box.
-        Me.txtDataSaldoDoc.Text = Nothing
+        Me.txtDataSaldoDoc.Text = ""
     End Sub
 
     Private Sub linkModDataSaldoDoc_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkModDataSaldoDoc.LinkClicked

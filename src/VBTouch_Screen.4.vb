@@ -450,7 +450,7 @@ Partial Public Class VBTouch_Screen
         txtTotImportoPagamento.Text = FormatNumber(0, SQL_intNumDecTotDoc)
 
         dgRatePagamenti.Rows.Clear()
-        txtDataSaldoDoc.Text = Nothing
+        txtDataSaldoDoc.Text = ""
         opzDocSaldato.Checked = False
 
         '-------

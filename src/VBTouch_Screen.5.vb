@@ -207,12 +207,12 @@ Partial Public Class VBTouch_Screen
 
 
             Dim boolStatoSaldoDoc As Boolean = CBool(rst("Pagato"))
-            ' Stays Nothing when DataSaldoDoc is null, which leaves the masked box empty.
+            ' Stays empty when DataSaldoDoc is null, which leaves the masked box empty.
             Dim strDataSaldoDoc As String
             If rst("DataSaldoDoc") IsNot System.DBNull.Value Then
                 strDataSaldoDoc = CStr(rst("DataSaldoDoc"))
             Else
-                strDataSaldoDoc = Nothing
+                strDataSaldoDoc = ""
             End If
 
             'carico opzione documento saldato e data opzione documento saldato

@@ -12,7 +12,7 @@ Partial Public Class VBTouch_Screen
     ''' Emptied at the start of both instalment generators, so it must already hold a Collection
     ''' instance before either runs or Clear throws.
     ''' </summary>
-    Dim ScadenzePagamenti As Collection
+    Dim ScadenzePagamenti As New Collection
 
     Friend WithEvents checkClienteLibero As CheckBox
 

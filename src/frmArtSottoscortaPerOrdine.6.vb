@@ -814,13 +814,13 @@ Partial Public Class frmArtSottoscortaPerOrdine
         'ORA ATTUALE:
         Dim datOraAttuale As Date = Now
         'ORARIO ULTIMA MOD.DOC.
-        Dim strOraDoc As String = datOraAttuale.Hour.ToString
-        Dim strMinutiDoc As String = datOraAttuale.Minute.ToString
-        Dim strSecondiDoc As String = datOraAttuale.Second.ToString
+        Dim strOraDoc As String = datOraAttuale.Hour.ToString("00")
+        Dim strMinutiDoc As String = datOraAttuale.Minute.ToString("00")
+        Dim strSecondiDoc As String = datOraAttuale.Second.ToString("00")
 
-        ' Writes the current time back into the owner's dteOra without zero padding; for example 9
-        ' h 5 min 7 s gives "9:5:7". That same text becomes the last-modified time passed to the
-        ' header.
+        ' Writes the current time back into the owner's dteOra, zero-padded as Mono's DateTimePicker
+        ' parses exactly; for example 9 h 5 min 7 s gives "09:05:07". That same text becomes the
+        ' last-modified time passed to the header.
         CType(Me.Owner, FormSkIntervento).dteOra.Text = strOraDoc & ":" & strMinutiDoc & ":" & strSecondiDoc
 
         strOraUltimaModDoc = CType(Me.Owner, FormSkIntervento).dteOra.Text      'serve per aggiornare l'ora dell'ultima modifica del doc.

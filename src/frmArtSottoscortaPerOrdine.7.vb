@@ -229,14 +229,14 @@ Partial Public Class frmArtSottoscortaPerOrdine
             End If
 
 
-            ' The time string is not zero-padded: 9:05:03 becomes "9:5:3". It is written to the
-            ' owner's dteOra field first and then read back, so the screen shows the same time
-            ' that is stored.
+            ' The time string is zero-padded ("09:05:03"): Mono's DateTimePicker parses it exactly. It
+            ' is written to the owner's dteOra field first and then read back, so the screen shows
+            ' the same time that is stored.
             Dim dteOraCorrente As Date = Now
 
-            Dim dteOra As String = dteOraCorrente.Hour.ToString
-            Dim dteMinuti As String = dteOraCorrente.Minute.ToString
-            Dim dteSecondi As String = dteOraCorrente.Second.ToString
+            Dim dteOra As String = dteOraCorrente.Hour.ToString("00")
+            Dim dteMinuti As String = dteOraCorrente.Minute.ToString("00")
+            Dim dteSecondi As String = dteOraCorrente.Second.ToString("00")
 
             CType(Me.Owner, VBTouch_Screen).dteOra.Text = dteOra & ":" & dteMinuti & ":" & dteSecondi
 
@@ -551,13 +551,13 @@ Partial Public Class frmArtSottoscortaPerOrdine
             End If
 
 
-            ' Example: 14:07:09 becomes "14:7:9"; the text is stored on the owner first and the
-            ' insert uses what is read back.
+            ' Zero-padded ("14:07:09"), as Mono's DateTimePicker parses exactly; the text is stored on
+            ' the owner first and the insert uses what is read back.
             Dim dteOraCorrente As Date = Now
 
-            Dim dteOra As String = dteOraCorrente.Hour.ToString
-            Dim dteMinuti As String = dteOraCorrente.Minute.ToString
-            Dim dteSecondi As String = dteOraCorrente.Second.ToString
+            Dim dteOra As String = dteOraCorrente.Hour.ToString("00")
+            Dim dteMinuti As String = dteOraCorrente.Minute.ToString("00")
+            Dim dteSecondi As String = dteOraCorrente.Second.ToString("00")
 
             CType(Me.Owner, Form_Documenti).dteOra.Text = dteOra & ":" & dteMinuti & ":" & dteSecondi
 

@@ -428,6 +428,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
             ' Lines written from this form are never marked as somministrazione.
             Dim blnSomministrazione As Boolean = False
 
+            ' The dates go through ToNullableDate: an empty date cell holds "" (InserisciArticoloInRiga).
             ' The arguments are positional, so their order must match SQL_RegistraDettagliDoc
             ' exactly; the literal zeros and the final False are fixed values not taken from the
             ' grid, and every row of the same call shares NumeroDocumento, annoNum and intIDAnagr.
@@ -435,8 +436,8 @@ Partial Public Class frmArtSottoscortaPerOrdine
                                 quantita, listino, PrzUnit, 0, sconto1, sconto2, sconto3, TotaleImposta, imponibN, IDArt, IDcodiceIva, annoNum,
                                 intIDCategoria, PercentRic, prezzoAcquisto, ProvvNormalizzata, blnCalcolaMatRitAcconto, IDMagazzino,
                                 intIDTipoContoST, intIDDocOriginario, intIDTipoDocOriginario, ScaricaMagazzino, FatturaFornitore, SerialeLotto,
-                                DataScadenzaLotto, intIDTipologiaArt, 0, intIDTaglia, intIDColore, strTaglia, strColore, intIDForn, strNomeForn,
-                                DataProduzLotto, QtaConsegnata, QtaDaConsegnare, IDCentroDiCosto, EsclusoIntrastat, NumColli, blnSomministrazione, TotImponibileRicavo, intIDAnagr, intIDDicIntento, strNumProtocollo, dtDataRicevuta, 0, 0, 0, 0, False)
+                                ToNullableDate(DataScadenzaLotto), intIDTipologiaArt, 0, intIDTaglia, intIDColore, strTaglia, strColore, intIDForn, strNomeForn,
+                                ToNullableDate(DataProduzLotto), QtaConsegnata, QtaDaConsegnare, IDCentroDiCosto, EsclusoIntrastat, NumColli, blnSomministrazione, TotImponibileRicavo, intIDAnagr, intIDDicIntento, strNumProtocollo, ToNullableDate(dtDataRicevuta), 0, 0, 0, 0, False)
 
             ' Only type 5 documents record article IDs here, and rows with article ID zero are
             ' skipped so that only real articles are collected.

@@ -502,7 +502,8 @@ Public Class ConnessioneTds
     Private Shared Function CodificaDecimale(d As Decimal, precisione As Integer, scala As Integer) As Byte()
         Dim bits = Decimal.GetBits(d)
         Dim scalaAtt = (bits(3) >> 16) And &HFF
-        Dim mant = New BigInteger(CUInt(bits(0))) + (New BigInteger(CUInt(bits(1))) << 32) + (New BigInteger(CUInt(bits(2))) << 64)
+        ' the three words are unsigned: CUInt of a word with its top bit set would overflow
+        Dim mant = New BigInteger(CLng(bits(0)) And &HFFFFFFFFL) + (New BigInteger(CLng(bits(1)) And &HFFFFFFFFL) << 32) + (New BigInteger(CLng(bits(2)) And &HFFFFFFFFL) << 64)
         If scala > scalaAtt Then
             mant *= BigInteger.Pow(10, scala - scalaAtt)
         ElseIf scala < scalaAtt Then

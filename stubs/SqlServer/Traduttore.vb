@@ -934,6 +934,7 @@ Public Class Traduttore
 
     ''' <summary>Rewrites the expressions of one level (and, first, of the groups inside it).</summary>
     Public Sub Espressioni(l As List(Of Nodo))
+        AvereSenzaAggregati(l)
         Applica(l)
         Pivot(l)
         For Each n In l
@@ -1000,6 +1001,47 @@ Public Class Traduttore
             i += 1
         End While
         Concatenazioni(l)
+    End Sub
+
+    Private Shared ReadOnly Aggregati As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+        "SUM", "COUNT", "COUNT_BIG", "MIN", "MAX", "AVG", "STDEV", "STDEVP", "VAR", "VARP", "GROUPING", "STRING_AGG", "CHECKSUM_AGG"}
+
+    Private Shared Function ConAggregato(l As List(Of Nodo)) As Boolean
+        For i = 0 To l.Count - 1
+            If l(i).Tipo = TT.Gruppo Then
+                If ConAggregato(l(i).Figli) Then Return True
+            ElseIf (l(i).Tipo = TT.Parola OrElse l(i).Tipo = TT.Nome) AndAlso Aggregati.Contains(l(i).Testo) AndAlso i + 1 < l.Count AndAlso l(i + 1).Tipo = TT.Gruppo Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' A HAVING with no aggregate only tests the grouped expressions, which SQL Server allows
+    ''' (GROUP BY a - b … HAVING a - b &lt;&gt; 0) but MariaDB refuses when a column appears only inside
+    ''' a grouped expression. The same condition as a WHERE keeps the same groups, so it moves there.
+    ''' </summary>
+    Private Shared Sub AvereSenzaAggregati(l As List(Of Nodo))
+        Dim h = l.FindIndex(Function(x) x.E("HAVING"))
+        If h < 0 Then Return
+        Dim fine = l.FindIndex(h + 1, Function(x) x.E("ORDER", "UNION", "EXCEPT", "INTERSECT", "OPTION", "FOR"))
+        If fine < 0 Then fine = l.Count
+        Dim cond = l.GetRange(h + 1, fine - h - 1)
+        If cond.Count = 0 OrElse ConAggregato(cond) Then Return
+        Dim sel = l.FindLastIndex(h, Function(x) x.E("SELECT"))
+        Dim g = l.FindLastIndex(h, Function(x) x.E("GROUP"))
+        If sel < 0 OrElse g < sel Then Return
+        Dim w = l.FindLastIndex(g, g - sel, Function(x) x.E("WHERE"))
+        l.RemoveRange(h, fine - h)
+        Dim condGruppo As New Nodo With {.Tipo = TT.Gruppo, .Spazio = True, .Figli = cond}
+        If w < 0 Then
+            l.InsertRange(g, {New Nodo With {.Tipo = TT.Parola, .Testo = "WHERE", .Spazio = True}, condGruppo})
+        Else
+            Dim prima As New Nodo With {.Tipo = TT.Gruppo, .Spazio = True, .Figli = l.GetRange(w + 1, g - w - 1)}
+            l.RemoveRange(w + 1, g - w - 1)
+            l.InsertRange(w + 1, {prima, New Nodo With {.Tipo = TT.Parola, .Testo = "AND", .Spazio = True}, condGruppo})
+        End If
     End Sub
 
     ''' <summary>Output name and expression of each item of a subquery's select list; testa gets SELECT [DISTINCT] [TOP n], coda FROM ….</summary>
