@@ -226,11 +226,12 @@ Public Class ImportaXML
         If id = 0 AndAlso Len2(strCF) <> 0 Then id = cl._sqlScalar_int("SELECT MIN(IDAnagrafica) FROM ANAGRAFICA WHERE CodiceFiscale = '" & Replace(strCF, "'", "''") & "' AND (bitFornitore = 'True' OR TipoContatto = 2)", Nothing)
         If id <> 0 Then Return id
         Dim par As New Dictionary(Of String, Object) From {
-            {"@TipoContatto", 2}, {"@IDAzienda", intIDAziendaCorrente}, {"@DescrizioneNominativo", strNome}, {"@RagSociale", strNome},
+            {"@TipoContatto", 2}, {"@IDTipologia", 1}, {"@IDAzienda", intIDAziendaCorrente}, {"@DescrizioneNominativo", strNome}, {"@RagSociale", strNome},
             {"@Piva", strPiva}, {"@CodiceFiscale", strCF}, {"@Indirizzo", strIndirizzo}, {"@Cap", strCap}, {"@Città", strCitta},
             {"@Provincia", strProv}, {"@Nazione", strNazione}, {"@bitCliente", False}, {"@bitFornitore", True}, {"@bitDisabilita", False}}
-        cl._ExecuteNonQueryParam("INSERT INTO ANAGRAFICA ([TipoContatto], [IDAzienda], [DescrizioneNominativo], [RagSociale], [Piva], [CodiceFiscale], [Indirizzo], [Cap], [Città], [Provincia], [Nazione], [bitCliente], [bitFornitore], [bitDisabilita]) " &
-                                 "VALUES (@TipoContatto, @IDAzienda, @DescrizioneNominativo, @RagSociale, @Piva, @CodiceFiscale, @Indirizzo, @Cap, @Città, @Provincia, @Nazione, @bitCliente, @bitFornitore, @bitDisabilita)", par)
+        ' IDTipologia 1 (Società): le schede dei documenti leggono la tipologia senza controllare il NULL.
+        cl._ExecuteNonQueryParam("INSERT INTO ANAGRAFICA ([TipoContatto], [IDTipologia], [IDAzienda], [DescrizioneNominativo], [RagSociale], [Piva], [CodiceFiscale], [Indirizzo], [Cap], [Città], [Provincia], [Nazione], [bitCliente], [bitFornitore], [bitDisabilita]) " &
+                                 "VALUES (@TipoContatto, @IDTipologia, @IDAzienda, @DescrizioneNominativo, @RagSociale, @Piva, @CodiceFiscale, @Indirizzo, @Cap, @Città, @Provincia, @Nazione, @bitCliente, @bitFornitore, @bitDisabilita)", par)
         Return cl._sqlScalar_int("SELECT MAX(IDAnagrafica) FROM ANAGRAFICA WHERE TipoContatto = 2", Nothing)
     End Function
 
