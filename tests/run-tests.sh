@@ -29,6 +29,10 @@ import sys, xml.etree.ElementTree as ET
 try:
     a = ET.parse(sys.argv[1]).getroot().find('assembly')
     p, f, e = int(a.get('passed')), int(a.get('failed')), int(a.get('errors', 0))
+    for t in a.iter('test'):
+        if t.get('result') == 'Fail':
+            m = t.find('failure/message')
+            print('FAIL', t.get('name'), ':', (m.text or '').strip()[:400] if m is not None else '')
 except Exception:
     p, f, e = 0, 1, 0
 print(f"{p} passed, {f + e} failed")

@@ -33,7 +33,7 @@ Public Class Sessione
         If cn Is Nothing Then
             cn = New MySqlConnection(StringaMariaDb)
             cn.Open()
-            NonQuery("SET SESSION sql_mode = 'NO_BACKSLASH_ESCAPES,ANSI_QUOTES,NO_ENGINE_SUBSTITUTION', NAMES utf8mb4 COLLATE " & Collazione)
+            NonQuery("SET SESSION sql_mode = 'NO_BACKSLASH_ESCAPES,ANSI_QUOTES,NO_ENGINE_SUBSTITUTION', NAMES utf8mb4 COLLATE " & Collazione & ", tx_isolation = 'READ-COMMITTED'")
         End If
         Usa(If(String.IsNullOrEmpty(db), "master", db), Nothing)
         dbIniziale = dbCorrente

@@ -82,6 +82,7 @@ Module Program
         ctx.Response.StatusCode = stato
         ctx.Response.ContentType = tipo
         ctx.Response.ContentLength64 = b.Length
+        ctx.Response.KeepAlive = False
         ctx.Response.OutputStream.Write(b, 0, b.Length)
         ctx.Response.Close()
     End Sub

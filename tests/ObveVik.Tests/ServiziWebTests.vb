@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -168,13 +169,19 @@ Public Class ServiziWebTests
     ''' window sends this site's unsent document with its line to the central store (marked as made
     ''' by this till, so the other sites receive it), receives with its line the document another
     ''' site left there, then closes and frees the central lock. The licence server never grants
-    ''' the service, so the main window's button only names the module to buy.
+    ''' the service, so the main window's button only names the module to buy. Receiving replaces
+    ''' the site's shared tables (users, VAT codes, …) with the central ones, so the site is a copy
+    ''' of the archive.
     ''' </summary>
     <Fact>
     Public Sub SincronizzazioneTraSedi_InviaERiceveUnDocumento()
         Dim cassa As String = Trim(ObveVik.Mod_CreaFileConfig._IdentificativoCASSA())
         Dim f As ObveVik.FrmCaricamentoDati = Nothing
+        Dim copia = Path.Combine(Path.GetTempPath(), "obvevik-test-sede.bak")
         Try
+            Banco.Esegui("BACKUP DATABASE AMDatabase TO DISK = N'" & copia & "'")
+            Banco.Esegui("RESTORE DATABASE TestSede FROM DISK = N'" & copia & "'")
+            ObveVik.DB_connessione.strNomeDBCorrente = "TestSede"
             Using r As New RispostaAiMessaggi(), p As New ObveVik.PannelloPrincipale()
                 Evento(p, "btnSincronizzaTraSedi_Click")
                 Assert.Contains(r.Messaggi, Function(m) m.StartsWith("Per informazioni sull'acquisto del modulo per la gestione dei dati tra sedi distaccate"))
@@ -215,13 +222,13 @@ Public Class ServiziWebTests
         Finally
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
             ObveVik.VariabiliGlobali.bitModalitàWeb = False
-            For Each db In {"", "WSSincr"}
-                For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
-                               "DELETE FROM MovimentazioneArticoli WHERE IDDocumento IN (SELECT IDDocumento FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18')",
-                               "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
-                    If db = "" Then Banco.Esegui(s) Else Archivio(db, s)
-                Next
+            ObveVik.DB_connessione.strNomeDBCorrente = ""
+            For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
+                Archivio("WSSincr", s)
             Next
+            Banco.Esegui("IF DB_ID('TestSede') IS NOT NULL DROP DATABASE TestSede")
+            File.Delete(copia)
         End Try
     End Sub
 

@@ -1,0 +1,812 @@
+Imports System.Windows.Forms
+Imports ObveVik
+
+''' <summary>
+''' Jobs E1–E16, S11, S12, S15, S16: articles, stock movements, loads and unloads, transfers,
+''' inventory, under-stock, statistics, import, labels, lots and serials, copies to other archives.
+''' </summary>
+Public Class MagazzinoTests
+
+    Private Const MARCA As String = "TEST MAG"
+
+    Public Sub New()
+        Banco.Prepara()
+        VariabiliGlobali.intIDUtenteConnesso = 1
+        VariabiliGlobali.intIDAziendaCorrente = CInt(Banco.Scalare("SELECT MIN(IDAzienda) FROM AZIENDA"))
+    End Sub
+
+    ''' <summary>
+    ''' Runs apertura (which opens a window of type T, modal or not, as the program does) and runs
+    ''' azione on the window once it shows; closes it if azione left it open.
+    ''' </summary>
+    Private Shared Sub ConFinestra(Of T As Form)(apertura As Action, azione As Action(Of T))
+        Dim errore As Exception = Nothing
+        Dim fatto As Boolean = False
+        Dim finestra As T = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                If f Is Nothing Then Return
+                timer.Stop()
+                fatto = True
+                finestra = f
+                Try
+                    azione(f)
+                Catch ex As Exception
+                    errore = ex
+                End Try
+                If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+            End Sub
+        timer.Start()
+        Try
+            apertura()
+            While Not fatto AndAlso Application.OpenForms.OfType(Of T)().Any()
+                Application.DoEvents()
+            End While
+        Finally
+            timer.Stop()
+            timer.Dispose()
+            ' Una finestra modale chiusa resta solo nascosta: si libera qui e non dal finalizzatore.
+            If finestra IsNot Nothing AndAlso Not finestra.IsDisposed AndAlso Not finestra.Visible Then finestra.Dispose()
+        End Try
+        If errore IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & errore.Message, errore)
+        Assert.True(fatto, GetType(T).Name & " non si è aperta")
+    End Sub
+
+    ''' <summary>Pumps the program's messages until condizione holds or ms pass; returns condizione.</summary>
+    Private Shared Function Attendi(condizione As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
+        Dim fine = Date.Now.AddMilliseconds(ms)
+        While Not condizione() AndAlso Date.Now < fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condizione()
+    End Function
+
+    ''' <summary>Values of one data column in the grid's rows.</summary>
+    Private Shared Function Colonna(dg As DataGridView, nomeColonnaDati As String) As List(Of String)
+        Return dg.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso TypeOf r.DataBoundItem Is DataRowView).
+            Select(Function(r) Convert.ToString(CType(r.DataBoundItem, DataRowView).Row(nomeColonnaDati)).Trim).ToList()
+    End Function
+
+    ''' <summary>A movement written straight into the table, to set up stock for a job.</summary>
+    Private Shared Sub Movimento(idArt As Integer, idMag As Integer, caricato As Decimal, scaricato As Decimal, Optional lotto As String = Nothing, Optional scadenza As String = Nothing, Optional prezzo As Decimal = 10D, Optional conto As String = "Costo", Optional data As Date = Nothing)
+        Banco.Esegui("INSERT INTO MovimentazioneArticoli (IDAzienda, IDArticolo, CodiceArticolo, Descrizione, IDMagazzino, Caricato, Scaricato, PrezzoUnitario, ImportoTotale, TipoMovimento, Reso, DataOperazione, SerialeLotto, Scadenza, IDTipologiaArticolo, IDDocumento, IDTipoDoc, TipologiaConto) " &
+                     "SELECT IDAzienda, IDArticolo, CodiceArticolo, Descrizione, " & idMag & ", " & Str(caricato) & ", " & Str(scaricato) & ", " & Str(prezzo) & ", " & Str(prezzo * (caricato + scaricato)) & ", '" & If(caricato > 0, "CARICO", "SCARICO") & "', 0, '" & If(data = Nothing, Date.Today, data).ToString("yyyyMMdd") & "', " &
+                     If(lotto Is Nothing, "NULL", "'" & lotto & "'") & ", " & If(scadenza Is Nothing, "NULL", "'" & scadenza & "'") & ", IDTipologiaArticolo, 0, 0, '" & conto & "' FROM ARTICOLI WHERE IDArticolo = " & idArt)
+    End Sub
+
+    Private Shared Function NuovoID(sqlInsert As String, tabella As String, colonnaID As String) As Integer
+        Banco.Esegui(sqlInsert)
+        Return CInt(Banco.Scalare("SELECT MAX(" & colonnaID & ") FROM " & tabella))
+    End Function
+
+    Private Shared Function NuovoMagazzino(nome As String) As Integer
+        Return NuovoID("INSERT INTO TabMagazzini (Magazzino, IDAzienda) VALUES ('" & nome & "', " & VariabiliGlobali.intIDAziendaCorrente & ")", "TabMagazzini", "IDMagazzino")
+    End Function
+
+    ''' <summary>An article as the article master saves it, with its price in list 1.</summary>
+    Private Shared Function NuovoArticolo(codice As String, Optional tipologia As Integer = 1, Optional prezzoForn As Decimal = 10D, Optional idMag As Integer = 0, Optional qtaMinima As Single = 0) As Integer
+        Dim id = NuovoID("INSERT INTO ARTICOLI (IDAzienda, CodiceArticolo, Descrizione, UM, IDCodiceIva, AliquotaIva, IDTipologiaArticolo, PrezzoFornitore, PrezzoFornitoreIvato, IDMagazzinoAssociato, QtàMinima, QtàDisponibile, IDcategorie) VALUES (" &
+                       VariabiliGlobali.intIDAziendaCorrente & ", '" & codice & "', '" & MARCA & " " & codice & "', 'PZ', 1, 22, " & tipologia & ", " & Str(prezzoForn) & ", " & Str(prezzoForn * 1.22D) & ", " & idMag & ", " & Str(qtaMinima) & ", 0, 0)", "ARTICOLI", "IDArticolo")
+        Banco.Esegui("INSERT INTO TabListiniPrezzi (IDArticolo, IDListino, Prezzo, PrezzoIvato, IDCodiceIva, AliquotaIva, CodiceArticolo) VALUES (" & id & ", 1, " & Str(prezzoForn * 2) & ", " & Str(prezzoForn * 2.44D) & ", 1, 22, '" & codice & "')")
+        Return id
+    End Function
+
+    ''' <summary>A supplier (tipo 2) or customer (tipo 1) that pays cash by default.</summary>
+    Private Shared Function NuovoFornitore(Optional tipo As Integer = 2) As Integer
+        Dim idPag = NuovoID("INSERT INTO TabModalitaPagamento (descrizione, Predefinito, AccreditoIn, PagamentoImmediato, TipoPagamento, IDBanca, nGiorniAdd, opzGiorniAdd) VALUES ('" & MARCA & " contanti', 0, 'Cassa', 1, 'Contanti', 0, 0, 0)", "TabModalitaPagamento", "IDModPagamento")
+        Dim nome = MARCA & If(tipo = 2, " FORNITORE", " CLIENTE")
+        Return NuovoID("INSERT INTO ANAGRAFICA (IDAzienda, TipoContatto, DescrizioneNominativo, RagSociale, bitFornitore, bitCliente, bitDisabilita, IDModPagamento) VALUES (" & VariabiliGlobali.intIDAziendaCorrente & ", " & tipo & ", '" & nome & "', '" & nome & "', " & If(tipo = 2, "1, 0", "0, 1") & ", 0, " & idPag & ")", "ANAGRAFICA", "IDAnagrafica")
+    End Function
+
+    Private Shared Sub Pulisci()
+        Dim documenti = "SELECT IDDocumento FROM TabDocumenti WHERE IDAnagrafica IN (SELECT IDAnagrafica FROM ANAGRAFICA WHERE DescrizioneNominativo LIKE '" & MARCA & "%') OR RagSociale_Nominativo LIKE 'Da " & MARCA & "%'"
+        For Each tabella In {"TabDocumenti_Dettaglio", "TabPagamenti", "MovimentazioneArticoli"}
+            Banco.Esegui("DELETE FROM " & tabella & " WHERE IDDocumento IN (" & documenti & ")")
+        Next
+        Banco.Esegui("DELETE FROM TabDocumenti WHERE IDAnagrafica IN (SELECT IDAnagrafica FROM ANAGRAFICA WHERE DescrizioneNominativo LIKE '" & MARCA & "%') OR RagSociale_Nominativo LIKE 'Da " & MARCA & "%'")
+        Banco.Esegui("DELETE FROM MovimentazioneArticoli WHERE Descrizione LIKE '" & MARCA & "%' OR CodiceArticolo LIKE 'TMAG%'")
+        Banco.Esegui("DELETE FROM TabListiniPrezzi WHERE IDArticolo IN (SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo LIKE 'TMAG%')")
+        Banco.Esegui("DELETE FROM BARCODE_VARIANTI WHERE IDArticolo IN (SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo LIKE 'TMAG%')")
+        Banco.Esegui("DELETE FROM ARTICOLI WHERE CodiceArticolo LIKE 'TMAG%'")
+        Banco.Esegui("DELETE FROM ANAGRAFICA WHERE DescrizioneNominativo LIKE '" & MARCA & "%'")
+        Banco.Esegui("DELETE FROM TabMagazzini WHERE Magazzino LIKE '" & MARCA & "%'")
+        Banco.Esegui("DELETE FROM TabModalitaPagamento WHERE descrizione LIKE '" & MARCA & "%'")
+    End Sub
+
+    Private Shared Function Giacenza(idArt As Integer, Optional idMag As Integer = 0) As Decimal
+        Return CDec(Banco.Scalare("SELECT ISNULL(SUM(Caricato - Scaricato), 0) FROM MovimentazioneArticoli WHERE IDArticolo = " & idArt & If(idMag <> 0, " AND IDMagazzino = " & idMag, "")))
+    End Function
+
+    ''' <summary>E4/E5: a load and an unload typed in their windows move the stock and the average cost.</summary>
+    <Fact>
+    Public Sub CaricoScarico_GiacenzaECostoMedio()
+        Pulisci()
+        Try
+            Dim idMag = NuovoMagazzino(MARCA & " A")
+            Dim idArt = NuovoArticolo("TMAG1", prezzoForn:=10D, idMag:=idMag)
+            Dim idForn = NuovoFornitore()
+            NuovoFornitore(1)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                Dim owner As New Form
+                ConFinestra(Of Carico)(Sub() AperturaForm.visCarico(owner, idArt, 0, idForn, idMag),
+                    Sub(f)
+                        Assert.Equal(CStr(idMag), CStr(f.cmbMagazzino.SelectedValue))
+                        f.txtQtà.Text = "4"
+                        f.btnCarica.PerformClick()
+                    End Sub)
+                Assert.Equal(4D, Giacenza(idArt, idMag))
+                Banco.Esegui("UPDATE ARTICOLI SET PrezzoFornitore = 16, PrezzoFornitoreIvato = 19.52 WHERE IDArticolo = " & idArt)
+                ConFinestra(Of Carico)(Sub() AperturaForm.visCarico(owner, idArt, 0, idForn, idMag),
+                    Sub(f)
+                        f.txtQtà.Text = "2"
+                        f.btnCarica.PerformClick()
+                        Assert.Equal(6D, Decimal.Parse(f.txtQtàDisponibile.Text))
+                        Assert.Equal(12D, Decimal.Parse(f.txtCostoMedio.Text))
+                    End Sub)
+                Assert.Equal(6.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
+                ConFinestra(Of Scarica)(Sub() AperturaForm.visSCarica(owner, idArt, 0, idForn, idMag),
+                    Sub(f)
+                        f.opzCliente.Checked = True
+                        ScegliNominativo(f.btnNominativo, MARCA & " CLIENTE")
+                        f.txtQtà.Text = "5"
+                        f.btnScarica.PerformClick()
+                    End Sub)
+                Assert.Equal(1D, Giacenza(idArt, idMag))
+                Assert.Equal(1.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
+                Assert.Equal(2, r.Messaggi.Where(Function(m) m = "Operazione di Carico Effettuata").Count())
+                Assert.Contains(r.Messaggi, Function(m) m.StartsWith("Operazione di Scarico Effettuata"))
+            End Using
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E1 and S15: a new article typed in the article master is saved with its minimum stock, a
+    ''' price in every enabled price list and a generated EAN-13 barcode whose check digit is right.
+    ''' </summary>
+    <Fact>
+    Public Sub Articolo_NuovoConListiniEBarcode()
+        Pulisci()
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConBarcodeEAN13(Sub() ConFinestra(Of Form_Articoli)(Sub() AperturaForm.NuovoArticoloInAnagrafica(New Form),
+                    Sub(f)
+                        f.txtCodArticolo.Text = "TMAGNUOVO"
+                        f.txtDescrizione.Text = MARCA & " articolo nuovo"
+                        f.txtQtàMinima.Text = "3"
+                        f.dgListiniPrezzi.Item("dgList_Prz4Dec", 0).Value = 20D
+                        f.dgListiniPrezzi.Item("dgList_PrezzoIvato", 0).Value = 24.4D
+                        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lnkGeneraBarcode, {New LinkLabelLinkClickedEventArgs(Nothing)})
+                        f.btnRegArt.PerformClick()
+                    End Sub))
+            End Using
+            Dim idArt = CInt(Banco.Scalare("SELECT ISNULL(MAX(IDArticolo), 0) FROM ARTICOLI WHERE CodiceArticolo = 'TMAGNUOVO'"))
+            Assert.NotEqual(0, idArt)
+            Assert.Equal(3.0F, CSng(Banco.Scalare("SELECT QtàMinima FROM ARTICOLI WHERE IDArticolo = " & idArt)))
+            Assert.Equal(Banco.Conta("TabListiniDescrizione", "abilitato = 1"), Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArt))
+            Assert.Equal(20D, CDec(Banco.Scalare("SELECT TOP 1 Prezzo FROM TabListiniPrezzi WHERE IDArticolo = " & idArt & " ORDER BY IDListino")))
+            VerificaEAN13(CStr(Banco.Scalare("SELECT Barcode FROM ARTICOLI WHERE IDArticolo = " & idArt)))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E2: the article list filters as the description and the code are typed, and exports what it shows to Excel.</summary>
+    <Fact>
+    Public Sub ElencoArticoli_FiltraMentreSiScriveEdEsporta()
+        Pulisci()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_esporta.xlsx")
+        Try
+            NuovoArticolo("TMAGBULLONE")
+            NuovoArticolo("TMAGDADO")
+            Banco.Esegui("UPDATE ARTICOLI SET Descrizione = 'TMAGZ bullone zincato' WHERE CodiceArticolo = 'TMAGBULLONE'")
+            ConFinestra(Of Elenco_Articoli)(Sub() AperturaForm.visElencoArticoli(New Form),
+                Sub(f)
+                    f.chkFiltraInTempoReale.Checked = True
+                    f.txtDescrizione.ForeColor = Drawing.Color.Black
+                    f.txtDescrizione.Text = "TMAGZ bull"
+                    Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGBULLONE"})), "descrizione: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
+                    f.txtDescrizione.Text = ""
+                    f.txtCodArticolo.Text = "TMAGDA"
+                    Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGDADO"})), "codice: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
+                    ' Esportazione in Excel degli articoli filtrati.
+                    Using r As New RispostaAiMessaggi(DialogResult.OK)
+                        ConFinestra(Of FrmEsportaArticoli)(Sub() f.MnuEsportaFiltrati.PerformClick(),
+                            Sub(esporta) ConFileScelto(Sub() esporta.btnOK.PerformClick(), file))
+                        Assert.Contains(r.Messaggi, Function(m) m.StartsWith("File Excel creato correttamente"))
+                    End Using
+                End Sub)
+            Using wb As New ClosedXML.Excel.XLWorkbook(file)
+                Dim ws = wb.Worksheet(1)
+                Assert.Equal("Cod.Articolo", ws.Cell(1, 2).GetString())
+                Assert.Equal("TMAGDADO", ws.Cell(2, 2).GetString().Trim)
+                Assert.True(ws.Cell(3, 2).IsEmpty(), "riga 3: " & ws.Cell(3, 2).GetString() & " righe " & ws.LastRowUsed().RowNumber())
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E3: the movements list finds the movements of an article by its code.</summary>
+    <Fact>
+    Public Sub Movimenti_ElencoPerArticolo()
+        Pulisci()
+        Try
+            Dim idMag = NuovoMagazzino(MARCA & " A")
+            Dim idArt = NuovoArticolo("TMAGMOV")
+            Dim giorno As New Date(2001, 2, 3)
+            Movimento(idArt, idMag, 5, 0, data:=giorno)
+            Movimento(idArt, idMag, 0, 2, data:=giorno)
+            ConFinestra(Of Form_Movimenti)(Sub() AperturaForm.visMovimenti(),
+                Sub(f)
+                    f.dteDataInizio.Value = giorno
+                    f.dteDataFine.Value = giorno
+                    f.opzDate.PerformClick()
+                    f.txtCodArticolo.Text = "TMAGMOV"
+                    Assert.True(Attendi(Function() f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 2), "righe: " & f.dgMovimenti.RowCount)
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E8: a transfer document moves stock from one warehouse to the other.</summary>
+    <Fact>
+    Public Sub Spostamento_TraMagazzini()
+        Pulisci()
+        Dim idDoc As Integer
+        Try
+            Dim idA = NuovoMagazzino(MARCA & " A")
+            Dim idB = NuovoMagazzino(MARCA & " B")
+            Dim idArt = NuovoArticolo("TMAGSPOST")
+            Movimento(idArt, idA, 10, 0)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of FormSpostaTraMagazzini)(Sub() AperturaForm.ApriDocSpostamentoMagazzino(New Form, 0, True),
+                    Sub(f)
+                        f.cmbMagazzinoDa.SelectedValue = idA
+                        f.cmbMagazzinoA.SelectedValue = idB
+                        f.txtCercaArticolo.Text = "TMAGSPOST"
+                        f.btnCercaArticolo.PerformClick()
+                        Assert.Equal(10D, Decimal.Parse(f.txtGiacenzaOrigine.Text))
+                        f.txtQta.Text = "4"
+                        f.btnAggiungiRiga.PerformClick()
+                        f.btnRegistra.PerformClick()
+                        idDoc = f.intIDDocumento
+                    End Sub)
+            End Using
+            Assert.NotEqual(0, idDoc)
+            Assert.Equal(6D, Giacenza(idArt, idA))
+            Assert.Equal(4D, Giacenza(idArt, idB))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E10: under-stock lists an article below its minimum, and one at its minimum only on request.</summary>
+    <Fact>
+    Public Sub Sottoscorta_ElencaArticoliSottoLaScortaMinima()
+        Pulisci()
+        Try
+            Dim idMag = NuovoMagazzino(MARCA & " A")
+            Dim idSotto = NuovoArticolo("TMAGSOTTO", qtaMinima:=5)
+            Dim idPari = NuovoArticolo("TMAGPARI", qtaMinima:=5)
+            Dim idSopra = NuovoArticolo("TMAGSOPRA", qtaMinima:=5)
+            Movimento(idSotto, idMag, 2, 0)
+            Movimento(idPari, idMag, 5, 0)
+            Movimento(idSopra, idMag, 9, 0)
+            ConFinestra(Of Form_SituazioniScorte)(Sub() AperturaForm.visArticoliInEsaurimento(),
+                Sub(f)
+                    f.txtCerca.Text = "TMAG"
+                    Dim codici = Function() Colonna(f.dgArticoli, "CodiceArticolo").OrderBy(Function(c) c).ToList()
+                    Assert.Equal({"TMAGSOTTO"}, codici())
+                    f.chkAncheUguale.Checked = True
+                    Assert.Equal({"TMAGPARI", "TMAGSOTTO"}, codici())
+                    Dim riga = CType(f.dgArticoli.DataSource, DataTable).Select("CodiceArticolo = 'TMAGSOTTO'")(0)
+                    Assert.Equal(3D, CDec(riga("QtaDaOrdinare")))
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>Sends a key to a control as the keyboard would (its KeyDown handlers run).</summary>
+    Private Shared Sub Premi(c As Control, tasto As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Opens a stock document as apertura does and picks its supplier or customer by name.</summary>
+    Private Shared Function NuovoDocumentoMagazzino(apertura As Action, nominativo As String) As Form_FattCaricoMagazzino
+        apertura()
+        Dim doc = Application.OpenForms.OfType(Of Form_FattCaricoMagazzino)().Last()
+        Application.DoEvents()
+        ScegliNominativo(doc.btnVisFornitori, nominativo)
+        Return doc
+    End Function
+
+    ''' <summary>Runs azione with EAN 13 as the default barcode type, then puts the default back.</summary>
+    Private Shared Sub ConBarcodeEAN13(azione As Action)
+        Dim predefinito = CInt(Banco.Scalare("SELECT MIN(ID) FROM TabTipiBarcode WHERE predefinito = 1"))
+        Try
+            Banco.Esegui("UPDATE TabTipiBarcode SET predefinito = CASE WHEN Tipo = 'EAN 13' THEN 1 ELSE 0 END")
+            azione()
+        Finally
+            Banco.Esegui("UPDATE TabTipiBarcode SET predefinito = CASE WHEN ID = " & predefinito & " THEN 1 ELSE 0 END")
+        End Try
+    End Sub
+
+    ''' <summary>13 digits, the last one the EAN-13 check digit of the other twelve (weights 1, 3, 1, 3…).</summary>
+    Private Shared Sub VerificaEAN13(barcode As String)
+        Assert.Matches("^[0-9]{13}$", barcode)
+        Dim somma = Enumerable.Range(0, 12).Sum(Function(i) (AscW(barcode(i)) - 48) * If(i Mod 2 = 0, 1, 3))
+        Assert.Equal((10 - somma Mod 10) Mod 10, AscW(barcode(12)) - 48)
+    End Sub
+
+    ''' <summary>Picks the contact called nome in the name list that the button opens.</summary>
+    Private Shared Sub ScegliNominativo(pulsante As Button, nome As String)
+        ConFinestra(Of Form_RicercaNominativi)(Sub() pulsante.PerformClick(),
+            Sub(ric)
+                ric.txtCercaNominativo.Text = nome
+                ric.dgGrid.CurrentCell = ric.dgGrid.Rows(0).Cells(1)
+                ric.btnOK.PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' E6/E7: a non-fiscal load document (type 15) and a non-fiscal unload document (type 21)
+    ''' move the stock of their lines.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentiNonFiscali_CaricoEScarico()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGDOC", idMag:=1)
+            NuovoFornitore()
+            NuovoFornitore(1)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                For Each tipo In {15, 21}
+                    Dim doc = NuovoDocumentoMagazzino(Sub() AperturaForm.NuovoMovCaricoNonFiscale(New Form, tipo), If(tipo = 15, MARCA & " FORNITORE", MARCA & " CLIENTE"))
+                    Try
+                        doc.txtCodArticolo.Text = "TMAGDOC"
+                        Premi(doc.txtCodArticolo, Keys.Return)
+                        doc.txtQta.Text = If(tipo = 15, "5", "2")
+                        Premi(doc.txtQta, Keys.Return)
+                        Assert.Equal(1, doc.dgDettagli.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+                        doc.btnRegistra.PerformClick()
+                        Application.DoEvents()
+                    Finally
+                        doc.Close()
+                    End Try
+                    Assert.Equal(If(tipo = 15, 5D, 3D), Giacenza(idArt))
+                Next
+            End Using
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    Private Shared Sub Evento(c As Control, nomeMetodo As String, e As EventArgs)
+        c.GetType().GetMethod(nomeMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' E9: the inventory shows the stock of one warehouse valued at the weighted average cost of
+    ''' the loads, its print receives the same rows, and a stock adjustment from it sets the stock.
+    ''' </summary>
+    <Fact>
+    Public Sub Inventario_GiacenzaValorizzataEStampa()
+        Pulisci()
+        Try
+            Dim idA = NuovoMagazzino(MARCA & " A")
+            Dim idB = NuovoMagazzino(MARCA & " B")
+            Dim idArt = NuovoArticolo("TMAGINV")
+            Movimento(idArt, idA, 4, 0, prezzo:=10D)
+            Movimento(idArt, idA, 2, 0, prezzo:=16D)
+            Movimento(idArt, idA, 0, 1)
+            Movimento(idArt, idB, 3, 0, prezzo:=10D)
+            ConFinestra(Of Frm_Inventario)(Sub() AperturaForm.visInventario(),
+                Sub(f)
+                    f.cmbTipoInventario.SelectedItem = "Valorizzazione gestionale"
+                    f.cmbValorizzazione.SelectedItem = "Costo medio ponderato"
+                    f.cmbMagazzino.SelectedItem = MARCA & " A"
+                    Evento(f.cmbMagazzino, "OnSelectionChangeCommitted", EventArgs.Empty)
+                    f.txtCodArticolo.Text = "TMAGINV"
+                    Dim riga = Function() f.dgInventario.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(x) Convert.ToString(x.Cells("CodiceArticolo").Value).Trim = "TMAGINV")
+                    Assert.True(Attendi(Function() riga() IsNot Nothing AndAlso f.dgInventario.RowCount = 1), "righe " & f.dgInventario.RowCount)
+                    Assert.Equal(5D, CDec(riga().Cells("Giacenza").Value))
+                    Assert.Equal(Math.Round(102D / 9D, 4), Math.Round(CDec(riga().Cells("PrzAcqScontato").Value), 4))
+                    ConFinestra(Of FrmStampaInventario)(Sub() f.btStampa.PerformClick(),
+                        Sub(s)
+                            Dim dati = CType(s.DTableInventarioBindingSource.DataSource, DataSet).Tables("ARTICOLI")
+                            Assert.Equal({"TMAGINV"}, dati.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("CodiceArticolo")).Trim))
+                        End Sub)
+                    ' Rettifica della giacenza della riga: il magazzino passa a 8.
+                    f.dgInventario.CurrentCell = riga().Cells("Giacenza")
+                    Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                        ConFinestra(Of RettificaGiacenza)(Sub() f.btnRettiGiacenza.PerformClick(),
+                            Sub(rett)
+                                rett.txtNuovaGiacenza.Text = "8"
+                                rett.btnRegistra.PerformClick()
+                            End Sub)
+                    End Using
+                    Assert.True(Attendi(Function() riga() IsNot Nothing AndAlso CDec(riga().Cells("Giacenza").Value) = 8D), "giacenza dopo la rettifica")
+                End Sub)
+            Assert.Equal(8D, Giacenza(idArt, idA))
+            Assert.Equal(3D, Giacenza(idArt, idB))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E11: sales statistics per article net the customers' returns and value the cost at the average cost.</summary>
+    <Fact>
+    Public Sub Statistiche_VenditeResiEMargine()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGSTAT")
+            Banco.Esegui("UPDATE ARTICOLI SET CostoMedio = 10 WHERE IDArticolo = " & idArt)
+            Movimento(idArt, 1, 0, 3, prezzo:=20D, conto:="Ricavo")
+            Movimento(idArt, 1, 0, 1, prezzo:=20D, conto:="Ricavo")
+            Movimento(idArt, 1, 1, 0, prezzo:=20D, conto:="Ricavo")
+            Movimento(idArt, 1, 9, 0, prezzo:=10D)
+            ConFinestra(Of FrmStatisticheArticoli)(Sub() Call (New FrmStatisticheArticoli).ShowDialog(),
+                Sub(f)
+                    f.txtCerca.Text = "TMAGSTAT"
+                    f.btnFiltra.PerformClick()
+                    Dim r = CType(f.dgStatistiche.DataSource, DataView).Cast(Of DataRowView).Single().Row
+                    Assert.Equal(2, CInt(r("NumVendite")))
+                    Assert.Equal(4D, CDec(r("QtaVenduta")))
+                    Assert.Equal(1D, CDec(r("QtaResa")))
+                    Assert.Equal(60D, CDec(r("Fatturato")))
+                    Assert.Equal(30D, CDec(r("Costo")))
+                    Assert.Equal(30D, CDec(r("Margine")))
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>Runs apertura and, when the file dialog it opens shows, chooses percorso in it.</summary>
+    Private Shared Sub ConFileScelto(apertura As Action, percorso As String)
+        Dim fatto As Boolean = False
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = "DialogForm")
+                If f Is Nothing Then Return
+                timer.Stop()
+                fatto = True
+                Dim dlg = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                Dim tipo = GetType(FileDialog)
+                CType(tipo.GetField("fileNameComboBox", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg), ComboBox).Text = percorso
+                tipo.GetMethod("OnClickOpenSaveButton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg, {dlg, EventArgs.Empty})
+            End Sub
+        timer.Start()
+        Try
+            apertura()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+        Assert.True(fatto, "finestra di scelta del file non aperta")
+    End Sub
+
+    ''' <summary>
+    ''' E12: articles read from an .xlsx sheet, with their columns chosen in the window, are
+    ''' inserted with price and VAT code; importing the sheet again updates them.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportaArticoli_DaFoglioExcel()
+        Pulisci()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_import.xlsx")
+        Try
+            For Each prezzo In {12.5, 14.0}
+                Using wb As New ClosedXML.Excel.XLWorkbook()
+                    Dim ws = wb.Worksheets.Add("Articoli")
+                    ws.Cell(1, 1).Value = "Codice" : ws.Cell(1, 2).Value = "Descrizione" : ws.Cell(1, 3).Value = "Prezzo" : ws.Cell(1, 4).Value = "Iva"
+                    ws.Cell(2, 1).Value = "TMAGIMP1" : ws.Cell(2, 2).Value = MARCA & " importato uno" : ws.Cell(2, 3).Value = prezzo : ws.Cell(2, 4).Value = 22
+                    ws.Cell(3, 1).Value = "TMAGIMP2" : ws.Cell(3, 2).Value = MARCA & " importato due" : ws.Cell(3, 3).Value = 3 : ws.Cell(3, 4).Value = 10
+                    wb.SaveAs(file)
+                End Using
+                Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                    ConFinestra(Of ImportaArticoli)(Sub() Call (New ImportaArticoli).ShowDialog(),
+                        Sub(f)
+                            ConFileScelto(Sub() f.btnCerca.PerformClick(), file)
+                            Assert.Equal("Articoli", f.cmbElencoFogli.Text)
+                            f.btnVisualizzaDati.PerformClick()
+                            f.cmbCodArticolo.Text = "Codice"
+                            f.cmbDescrizione.Text = "Descrizione"
+                            f.cmbPrzFornitoreImp.Text = "Prezzo"
+                            f.cmbAliqIva.Text = "Iva"
+                            f.btnImportaDati.PerformClick()
+                        End Sub)
+                    Assert.Contains("Dati importati correttamente!", r.Messaggi)
+                End Using
+                Assert.Equal(1, Banco.Conta("ARTICOLI", "CodiceArticolo = 'TMAGIMP1'"))
+                Assert.Equal(CDec(prezzo), CDec(Banco.Scalare("SELECT PrezzoFornitore FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP1'")))
+                Assert.Equal(2, CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP2'")))
+            Next
+        Finally
+            IO.File.Delete(file)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E13 and S12: the label sheet print from the menu lays out the copies of an article found by its barcode on A4 sheets; an article searched by description is picked in the article list.</summary>
+    <Fact>
+    Public Sub Etichette_FogliDiEtichettePerArticolo()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGETIC")
+            NuovoArticolo("TMAGETIC2")
+            Banco.Esegui("UPDATE ARTICOLI SET Barcode = '4006381333931' WHERE IDArticolo = " & idArt)
+            ConFinestra(Of StampaEtichettePOS)(Sub() Call (New StampaEtichettePOS With {.Owner = New Form}).ShowDialog(),
+                Sub(f)
+                    f.nudNumEtichette.Value = 30
+                    f.txtCercaArticolo.Text = "4006381333931"
+                    f.btnAggiungi.PerformClick()
+                    Assert.Equal("Etichette da stampare: 30", f.lblTotEtichette.Text)
+                    Dim perFoglio = CInt(f.nudColonne.Value * f.nudRighe.Value)
+                    Assert.True(perFoglio > 1, "foglio di " & perFoglio & " etichette")
+                    Assert.Equal("Pagina 1 di " & Math.Ceiling(30 / perFoglio), f.lblPagina.Text)
+                    Assert.Equal("TMAGETIC", CStr(CType(f.dgEtichette.DataSource, DataTable).Rows(0)("CodiceArticolo")))
+                    ' Un articolo cercato per descrizione si sceglie nell'elenco che si apre.
+                    f.nudNumEtichette.Value = 2
+                    f.txtCercaArticolo.Text = MARCA & " TMAGETIC2"
+                    ConFinestra(Of dlgArticoli)(Sub() f.btnAggiungi.PerformClick(),
+                        Sub(d)
+                            Assert.Equal(1, d.dgElencoArticoli.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+                            d.dgElencoArticoli.CurrentCell = d.dgElencoArticoli.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                            Premi(d.dgElencoArticoli, Keys.Return)
+                        End Sub)
+                    Assert.Equal("TMAGETIC2", CStr(CType(f.dgEtichette.DataSource, DataTable).Rows(1)("CodiceArticolo")))
+                    Assert.Equal("Etichette da stampare: 32", f.lblTotEtichette.Text)
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' S15: the barcode window of an article without a code generates an EAN-13 code with the
+    ''' right check digit, saves it, and its label preview carries a readable barcode of it.
+    ''' </summary>
+    <Fact>
+    Public Sub Barcode_GeneraEAN13EAnteprimaLeggibile()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGBAR")
+            ConBarcodeEAN13(Sub() ConFinestra(Of frmBarcode)(Sub() AperturaForm.visCreaBarcodeArticoli(New Form, idArt, MARCA & " TMAGBAR", ""),
+                Sub(f)
+                    f.btnGeneraBarcode.PerformClick()
+                    Dim barcode = CStr(Banco.Scalare("SELECT Barcode FROM ARTICOLI WHERE IDArticolo = " & idArt))
+                    VerificaEAN13(barcode)
+                    Assert.Equal(1, Banco.Conta("BARCODE_VARIANTI", "IDArticolo = " & idArt & " AND Barcode = '" & barcode & "'"))
+                    f.dgBarcode.CurrentCell = f.dgBarcode.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    Dim letto = New ZXing.BarcodeReader().Decode(CType(f.picBarcode.Image, Drawing.Bitmap))
+                    Assert.NotNull(letto)
+                    Assert.Equal(barcode, letto.Text)
+                    Assert.Equal(ZXing.BarcodeFormat.EAN_13, letto.BarcodeFormat)
+                End Sub))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E14: the price-list print hands the report the articles with their price in the chosen list, net or with VAT.</summary>
+    <Fact>
+    Public Sub StampaListino_PrezziDelListinoScelto()
+        Pulisci()
+        Try
+            NuovoArticolo("TMAGLIST1", prezzoForn:=5D)
+            NuovoArticolo("TMAGLIST2", prezzoForn:=10D)
+            ConFinestra(Of StampaListino)(Sub() Call (New StampaListino).ShowDialog(),
+                Sub(f)
+                    f.cmbListino.SelectedValue = 1
+                    f.txtCerca.Text = MARCA
+                    f.chkPrezziIvati.Checked = True
+                    f.btnAnteprima.PerformClick()
+                    Dim dati = CType(f.rptListino.LocalReport.DataSources(0).Value, DataTable)
+                    Assert.Equal({"TMAGLIST1", "TMAGLIST2"}, dati.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("Codice")).Trim).OrderBy(Function(c) c))
+                    Assert.Equal(24.4D, dati.Rows.Cast(Of DataRow).Where(Function(x) CStr(x("Codice")).Trim = "TMAGLIST2").Select(Function(x) CDec(x("Prezzo"))).Single())
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E15: the lot and expiry status lists the lots of an article and filters the expired ones and those expiring soon; its print opens.</summary>
+    <Fact>
+    Public Sub SituazioneLotti_ScadutiEInScadenza()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGLOTTO", tipologia:=2)
+            Movimento(idArt, 1, 10, 0, lotto:="TMAGL-OK", scadenza:=Date.Today.AddDays(5).ToString("yyyyMMdd"))
+            Movimento(idArt, 1, 3, 0, lotto:="TMAGL-SCAD", scadenza:=Date.Today.AddDays(-1).ToString("yyyyMMdd"))
+            Movimento(idArt, 1, 4, 0, lotto:="TMAGL-LONT", scadenza:=Date.Today.AddDays(60).ToString("yyyyMMdd"))
+            ConFinestra(Of Form_SituazioneLottiSeriali)(Sub() Call (New Form_SituazioneLottiSeriali With {.Owner = New Form}).Show(),
+                Sub(f)
+                    Dim lotti = Function() CType(f.dgSerialiLotti.DataSource, DataSet).Tables("ARTICOLI").Rows.Cast(Of DataRow).Select(Function(x) CStr(x("SerialeLotto")).Trim).OrderBy(Function(c) c).ToList()
+                    f.opzNessunFiltroScad.PerformClick()
+                    f.txtDescrizione.Text = MARCA & " TMAGLOTTO"
+                    Assert.Equal({"TMAGL-LONT", "TMAGL-OK", "TMAGL-SCAD"}, lotti())
+                    f.opzScaduti.PerformClick()
+                    Assert.Equal({"TMAGL-SCAD"}, lotti())
+                    f.opzInScadTra.PerformClick()
+                    f.txtNumGGAllaScad.Text = "10"
+                    Assert.Equal({"TMAGL-OK"}, lotti())
+                    ConFinestra(Of StampaLottiSeriali)(Sub() f.btnStampa.PerformClick(), Sub(s) Assert.True(s.Visible))
+                    f.Close()
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E16: traceability shows the component lots that went into a product lot, and from a
+    ''' component lot the product lot that contains it.
+    ''' </summary>
+    <Fact>
+    Public Sub Tracciabilita_ComponentiEProdottoDiUnLotto()
+        Pulisci()
+        Try
+            Dim idProd = NuovoArticolo("TMAGPROD", tipologia:=2)
+            Dim idComp = NuovoArticolo("TMAGCOMP", tipologia:=2)
+            Movimento(idProd, 1, 5, 0, lotto:="TMAGP1", scadenza:=Date.Today.AddDays(30).ToString("yyyyMMdd"))
+            Movimento(idComp, 1, 10, 0, lotto:="TMAGC1", scadenza:=Date.Today.AddDays(90).ToString("yyyyMMdd"))
+            Movimento(idComp, 1, 0, 2, lotto:="TMAGC1", scadenza:=Date.Today.AddDays(90).ToString("yyyyMMdd"))
+            Banco.Esegui("UPDATE MovimentazioneArticoli SET SerialeLottoPadre = 'TMAGP1' WHERE IDArticolo = " & idComp & " AND Scaricato > 0")
+            Using r As New RispostaAiMessaggi()
+                ConFinestra(Of Form_TraceLottiSeriali)(Sub() Call (New Form_TraceLottiSeriali With {.Owner = New Form}).ShowDialog(),
+                    Sub(f)
+                        Dim righe = Function() CType(f.dgSerialiLotti.DataSource, DataSet).Tables("ARTICOLI").Rows.Cast(Of DataRow).Select(Function(x) CStr(x("CodiceArticolo")).Trim & "/" & CStr(x("SerialeLotto")).Trim).ToList()
+                        f.opzMostraComponenti.PerformClick()
+                        f.txtLottoSeriale.Text = "TMAGP1"
+                        Assert.Equal({"TMAGCOMP/TMAGC1"}, righe())
+                        f.opzMostraElemPadre.PerformClick()
+                        f.txtLottoSeriale.Text = "TMAGC1"
+                        Assert.Equal({"TMAGPROD/TMAGP1"}, righe())
+                    End Sub)
+                Assert.Empty(r.Messaggi)
+            End Using
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' S11: a lot article on a load document line asks for its lot and expiry, and the registered
+    ''' document loads the stock into that lot.
+    ''' </summary>
+    <Fact>
+    Public Sub LottoSuRigaDocumento_CaricaNelLotto()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGLOTDOC", tipologia:=2, idMag:=1)
+            NuovoFornitore()
+            Dim scadenza = Date.Today.AddDays(40)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                Dim doc = NuovoDocumentoMagazzino(Sub() AperturaForm.NuovoMovCaricoNonFiscale(New Form, 15), MARCA & " FORNITORE")
+                Try
+                    doc.txtCodArticolo.Text = "TMAGLOTDOC"
+                    Premi(doc.txtCodArticolo, Keys.Return)
+                    doc.txtQta.Text = "6"
+                    ConFinestra(Of Form_CaricaSerialiLotti)(Sub() Premi(doc.txtQta, Keys.Return),
+                        Sub(l)
+                            l.txtLottoSeriale.Text = "TMAGLD1"
+                            l.txtDataScadenza.Text = scadenza.ToString("dd/MM/yyyy")
+                            l.btnAggiungiAlDoc.PerformClick()
+                        End Sub)
+                    Assert.Equal(1, doc.dgDettagli.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+                    doc.btnRegistra.PerformClick()
+                    Application.DoEvents()
+                Finally
+                    doc.Close()
+                End Try
+            End Using
+            Assert.Equal(6D, CDec(Banco.Scalare("SELECT ISNULL(SUM(Caricato), 0) FROM MovimentazioneArticoli WHERE IDArticolo = " & idArt & " AND SerialeLotto = 'TMAGLD1'")))
+            Assert.Equal(scadenza.Date, CDate(Banco.Scalare("SELECT MAX(Scadenza) FROM MovimentazioneArticoli WHERE IDArticolo = " & idArt)).Date)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' S12: on a purchase invoice with stock load an article is picked in the article picker, and a
+    ''' code that does not exist yet is registered as a new article on the fly and inserted.
+    ''' </summary>
+    <Fact>
+    Public Sub SceltaArticolo_DaElencoEoNuovoAlVolo()
+        Pulisci()
+        Try
+            NuovoArticolo("TMAGSCELTO", idMag:=1)
+            NuovoFornitore()
+            Dim doc As Form_FattCaricoMagazzino = Nothing
+            Try
+                Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                    doc = NuovoDocumentoMagazzino(Sub() AperturaForm.NuovoRegFattCarico(New Form, 10), MARCA & " FORNITORE")
+                    doc.txtNumFatt.Text = "TMAG/1"
+                    ConFinestra(Of selezionaArt)(Sub() doc.btnArticoli.PerformClick(),
+                        Sub(sel)
+                            sel.txtDescrizione.Text = MARCA & " TMAGSCELTO"
+                            Assert.True(Attendi(Function() sel.dgArticolo.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 1), "righe " & sel.dgArticolo.RowCount)
+                            sel.dgArticolo.CurrentCell = sel.dgArticolo.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible AndAlso c.OwningColumn.Name.Contains("Descr"))
+                            Evento(sel.dgArticolo, "OnDoubleClick", EventArgs.Empty)
+                        End Sub)
+                End Using
+                ' Il codice che non c'è: Sì a registrarlo, poi No a registrarne un altro (la scheda si chiude).
+                Dim siRegistra As New RispostaAiMessaggi(DialogResult.Yes)
+                Try
+                    doc.txtCodArticolo.Text = "TMAGVOLO"
+                    ConFinestra(Of Form_Articoli)(Sub() Premi(doc.txtCodArticolo, Keys.Return),
+                        Sub(art)
+                            siRegistra.Dispose()
+                            Assert.Equal("TMAGVOLO", art.txtCodArticolo.Text)
+                            art.txtDescrizione.Text = MARCA & " nuovo dal documento"
+                            Using noAltro As New RispostaAiMessaggi(DialogResult.No)
+                                art.btnRegArt.PerformClick()
+                                Assert.Contains(noAltro.Messaggi, Function(m) m.StartsWith("Registrazione articolo effettuata!"))
+                            End Using
+                        End Sub)
+                    Assert.Contains(siRegistra.Messaggi, Function(m) m.StartsWith("Codice Articolo inesistente"))
+                Finally
+                    siRegistra.Dispose()
+                End Try
+                Dim codici = doc.dgDettagli.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) Convert.ToString(x.Cells("CodArticolo").Value).Trim).ToList()
+                Assert.Equal({"TMAGSCELTO", "TMAGVOLO"}, codici)
+            Finally
+                If doc IsNot Nothing Then
+                    Using r As New RispostaAiMessaggi(DialogResult.No)
+                        doc.Close()
+                    End Using
+                End If
+            End Try
+            Assert.Equal(1, Banco.Conta("ARTICOLI", "CodiceArticolo = 'TMAGVOLO' AND Descrizione = '" & MARCA & " nuovo dal documento'"))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>S16: an article is copied, with its price lists, into another company archive on the same server.</summary>
+    <Fact>
+    Public Sub CopiaInArchivi_ArticoloInAltroArchivio()
+        Pulisci()
+        Dim bak = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_archivio.bak")
+        Try
+            Banco.Esegui("BACKUP DATABASE AMDatabase TO DISK = N'" & bak & "'")
+            Banco.Esegui("RESTORE DATABASE TmagArchivio FROM DISK = N'" & bak & "'")
+            Banco.Esegui("INSERT INTO AZIENDA (Denominazione, NomeArchivio, PathDB) VALUES ('" & MARCA & " ARCHIVIO', 'TmagArchivio', '')")
+            Dim idArt = NuovoArticolo("TMAGCOPIA")
+            Dim selezionati As New Collection
+            selezionati.Add(CStr(idArt))
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of CopiaInArchivi)(Sub() AperturaForm.visCopiaInArchivi(New Form, "Articoli", selezionati),
+                    Sub(f)
+                        Dim riga = f.dgAziende.Rows.Cast(Of DataGridViewRow).Single(Function(x) Convert.ToString(x.Cells(2).Value) = "TmagArchivio")
+                        f.dgAziende.CurrentCell = riga.Cells(2)
+                        f.btnSeleziona.PerformClick()
+                        f.btnCopia.PerformClick()
+                    End Sub)
+                Assert.Contains("Operazione Conclusa!", r.Messaggi)
+            End Using
+            Assert.Equal(1, CInt(Banco.Scalare("SELECT COUNT(*) FROM TmagArchivio.dbo.ARTICOLI WHERE CodiceArticolo = 'TMAGCOPIA' AND Descrizione = '" & MARCA & " TMAGCOPIA'")))
+            Assert.Equal(20D, CDec(Banco.Scalare("SELECT L.Prezzo FROM TmagArchivio.dbo.TabListiniPrezzi L INNER JOIN TmagArchivio.dbo.ARTICOLI A ON A.IDArticolo = L.IDArticolo WHERE A.CodiceArticolo = 'TMAGCOPIA' AND L.IDListino = 1")))
+        Finally
+            Banco.Esegui("DELETE FROM AZIENDA WHERE NomeArchivio = 'TmagArchivio'")
+            Try
+                Banco.Esegui("DROP DATABASE TmagArchivio")
+            Catch
+            End Try
+            IO.File.Delete(bak)
+            Pulisci()
+        End Try
+    End Sub
+
+End Class
