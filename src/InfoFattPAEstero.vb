@@ -15,7 +15,7 @@ Public Class InfoFattPAEstero
             " - Partita IVA: l'identificativo fiscale del cliente nel suo stato, senza il prefisso del paese.",
             "   Se il cliente non ne ha uno, lasciare vuoto: nel file si scrive 99999999999.",
             " - Codice destinatario (Cod. Ufficio PA): XXXXXXX (sette X).",
-            " - Indirizzo, città e CAP del cliente: nel file il CAP diventa 00000 e la provincia EE.",
+            " - Indirizzo, città e CAP del cliente: nel file il CAP diventa 00000 e la provincia non si scrive.",
             "",
             "Nel documento:",
             " - aliquote IVA con la natura corretta (ad esempio N3.2 cessioni intracomunitarie, N3.1 esportazioni);",
