@@ -16,8 +16,15 @@ Public Module Banco
 
     Private _pronto As Boolean
 
-    ''' <summary>Loads the applicationSettings of ObveVik.exe.config into My.Settings, once.</summary>
+    ''' <summary>
+    ''' Loads the applicationSettings of ObveVik.exe.config into My.Settings, once. Each call also
+    ''' gives the test's thread the message-loop context the program's UI thread has, so the
+    ''' windows' Await continuations come back to it as in the program.
+    ''' </summary>
     Public Sub Prepara()
+        If Not TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext Then
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        End If
         If _pronto Then Return
         Dim doc As New XmlDocument()
         doc.Load(Path.Combine(Path.GetDirectoryName(GetType(Banco).Assembly.Location), "ObveVik.exe.config"))
