@@ -552,15 +552,6 @@ Public Class DocumentiTests
         Return DocumentiDelCliente(1).Last()
     End Function
 
-    ''' <summary>While alive, picks the named entry in the name list the program opens.</summary>
-    Private Shared Function ScegliNellElenco(nome As String) As IDisposable
-        Return New QuandoSiApre(Of ObveVik.Form_RicercaNominativi)(
-            Sub(f)
-                f.txtCercaNominativo.Text = nome
-                f.dgGrid.CurrentCell = f.dgGrid.Rows(0).Cells(1)
-                f.btnOK.PerformClick()
-            End Sub)
-    End Function
 
     Private Shared Sub ScegliCliente(doc As ObveVik.Form_Documenti)
         Using p = ScegliNellElenco(CLIENTE)
@@ -595,41 +586,10 @@ Public Class DocumentiTests
             End Sub)
     End Function
 
-    ''' <summary>Picks an entry of a drop-down list as the user does (SelectionChangeCommitted).</summary>
-    Private Shared Sub ScegliInElenco(c As ComboBox, valore As Object)
-        c.SelectedValue = valore
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Clicks a grid cell as the mouse does (current cell, then CellClick).</summary>
-    Private Shared Sub ClickCella(cella As DataGridViewCell)
-        cella.DataGridView.CurrentCell = cella
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cella.DataGridView, {New DataGridViewCellEventArgs(cella.ColumnIndex, cella.RowIndex)})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Clicks a control as the mouse does (a check box toggles, then raises Click).</summary>
-    Private Shared Sub Clicca(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Sends a key to a control as the keyboard does (KeyDown).</summary>
-    Private Shared Sub Premi(c As Control, tasto As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Lets the program's queued work (awaited loads) run until the condition holds, at most 5 s.</summary>
-    Private Shared Sub Attendi(condizione As Func(Of Boolean))
-        Dim fine = Now.AddSeconds(5)
-        Do
-            Application.DoEvents()
-            If condizione() Then Exit Do
-            Threading.Thread.Sleep(20)
-        Loop While Now < fine
-    End Sub
 
     ' ------------------------------------------------------------------ what the program wrote
 

@@ -348,46 +348,11 @@ Public Class FatturaPATests
         Return XDocument.Load(Directory.GetFiles(cartella, "*.xml").Single())
     End Function
 
-    Private Shared Function ScegliNellElenco(nome As String) As IDisposable
-        Return New QuandoSiApre(Of ObveVik.Form_RicercaNominativi)(
-            Sub(f)
-                f.txtCercaNominativo.Text = nome
-                f.dgGrid.CurrentCell = f.dgGrid.Rows(0).Cells(1)
-                f.btnOK.PerformClick()
-            End Sub)
-    End Function
 
-    Private Shared Sub ScegliInElenco(c As ComboBox, valore As Object)
-        c.SelectedValue = valore
-        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
 
-    Private Shared Sub Clicca(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Double-clicks a grid cell as the mouse does (current cell, then CellDoubleClick).</summary>
-    Private Shared Sub DoppioClic(cella As DataGridViewCell)
-        cella.DataGridView.CurrentCell = cella
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cella.DataGridView, {New DataGridViewCellEventArgs(cella.ColumnIndex, cella.RowIndex)})
-        Application.DoEvents()
-    End Sub
 
-    Private Shared Sub Premi(c As Control, tasto As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
-        Application.DoEvents()
-    End Sub
 
-    Private Shared Sub Attendi(condizione As Func(Of Boolean))
-        Dim fine = Now.AddSeconds(5)
-        Do
-            Application.DoEvents()
-            If condizione() Then Exit Do
-            Threading.Thread.Sleep(20)
-        Loop While Now < fine
-    End Sub
 
     ' ------------------------------------------------------------------ what the program wrote
 

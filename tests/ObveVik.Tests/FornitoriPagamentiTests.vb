@@ -477,11 +477,6 @@ Public Class FornitoriPagamentiTests
         Return f.dgRate.Rows.Cast(Of DataGridViewRow).Select(Function(x) CDate(x.Cells("colScadenza").Value).ToShortDateString & " " & CDec(x.Cells("colImporto").Value).ToString("0.##") & " " & Convert.ToString(x.Cells("colMovimento").Value)).ToList()
     End Function
 
-    ''' <summary>Sends a key to a control as the keyboard does (KeyDown).</summary>
-    Private Shared Sub Premi(c As Control, tasto As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>A mouse click (OnCellContentClick) or double click (OnCellDoubleClick) on a grid cell.</summary>
     Private Shared Sub Clicca(dg As DataGridView, evento As String, colonna As Integer, riga As Integer)

@@ -1,0 +1,66 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' What the user does with the mouse and the keyboard, done on the program's windows as Windows
+''' Forms does it (the protected On… methods raise the events the windows handle).
+''' </summary>
+Public Module Gesti
+
+    Private Const PROTETTO As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ''' <summary>While alive, picks the named entry in the name list the program opens.</summary>
+    Public Function ScegliNellElenco(nome As String) As IDisposable
+        Return New QuandoSiApre(Of ObveVik.Form_RicercaNominativi)(
+            Sub(f)
+                f.txtCercaNominativo.Text = nome
+                f.dgGrid.CurrentCell = f.dgGrid.Rows(0).Cells(1)
+                f.btnOK.PerformClick()
+            End Sub)
+    End Function
+
+    ''' <summary>Picks an entry of a drop-down list as the user does (SelectionChangeCommitted).</summary>
+    Public Sub ScegliInElenco(c As ComboBox, valore As Object)
+        c.SelectedValue = valore
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", PROTETTO).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks a grid cell as the mouse does (current cell, then CellClick).</summary>
+    Public Sub ClickCella(cella As DataGridViewCell)
+        SuCella(cella, "OnCellClick")
+    End Sub
+
+    ''' <summary>Double-clicks a grid cell as the mouse does (current cell, then CellDoubleClick).</summary>
+    Public Sub DoppioClic(cella As DataGridViewCell)
+        SuCella(cella, "OnCellDoubleClick")
+    End Sub
+
+    Private Sub SuCella(cella As DataGridViewCell, evento As String)
+        cella.DataGridView.CurrentCell = cella
+        GetType(DataGridView).GetMethod(evento, PROTETTO).Invoke(cella.DataGridView, {New DataGridViewCellEventArgs(cella.ColumnIndex, cella.RowIndex)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks a control as the mouse does (a check box toggles, then raises Click).</summary>
+    Public Sub Clicca(c As Control)
+        GetType(Control).GetMethod("OnClick", PROTETTO).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Sends a key to a control as the keyboard does (KeyDown).</summary>
+    Public Sub Premi(c As Control, tasto As Keys)
+        GetType(Control).GetMethod("OnKeyDown", PROTETTO).Invoke(c, {New KeyEventArgs(tasto)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Lets the program's queued work (awaited loads) run until the condition holds, at most 5 s.</summary>
+    Public Sub Attendi(condizione As Func(Of Boolean))
+        Dim fine = Now.AddSeconds(5)
+        Do
+            Application.DoEvents()
+            If condizione() Then Exit Do
+            Threading.Thread.Sleep(20)
+        Loop While Now < fine
+    End Sub
+
+End Module
