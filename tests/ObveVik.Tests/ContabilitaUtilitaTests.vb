@@ -15,42 +15,6 @@ Public Class ContabilitaUtilitaTests
         VariabiliGlobali.intIDAziendaCorrente = CInt(Banco.Scalare("SELECT MIN(IDAzienda) FROM AZIENDA"))
     End Sub
 
-    ''' <summary>
-    ''' Runs apertura (which opens a window of type T modally, as the program does) and, once the
-    ''' window shows, runs azione on it; closes the window if azione left it open.
-    ''' </summary>
-    Private Shared Sub ConFinestra(Of T As Form)(apertura As Action, azione As Action(Of T))
-        Dim errore As Exception = Nothing
-        Dim fatto As Boolean = False
-        Dim trovata As T = Nothing
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                If f Is Nothing Then Return
-                timer.Stop()
-                fatto = True
-                trovata = f
-                Try
-                    azione(f)
-                Catch ex As Exception
-                    errore = ex
-                End Try
-                If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-            End Sub
-        timer.Start()
-        Try
-            apertura()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-            ' A window closed after ShowDialog is not disposed: it is disposed here, not by the finalizer.
-            If trovata IsNot Nothing AndAlso Not trovata.IsDisposed Then trovata.Dispose()
-        End Try
-        If errore IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & errore.Message, errore)
-        Assert.True(fatto, GetType(T).Name & " non si è aperta")
-    End Sub
-
     Private Shared Function Importo(etichetta As Label) As Decimal
         Return Decimal.Parse(etichetta.Text.Replace("€", "").Trim, Globalization.NumberStyles.Number, New Globalization.CultureInfo("it-IT"))
     End Function
