@@ -185,7 +185,7 @@ Public Class Form_ElencoLottiSeriali
         ' A bound null arrives as DBNull, which is mapped to Nothing so the owner's text box ends
         ' up empty instead of showing a null marker.
         If dgElencoSerialiLotti("DataProdLotto_", dgElencoSerialiLotti.CurrentRow.Index).Value Is Convert.DBNull Then
-            dataProdLotto = Nothing
+            dataProdLotto = ""
         Else
             dataProdLotto = dgElencoSerialiLotti("DataProdLotto_", dgElencoSerialiLotti.CurrentRow.Index).Value
         End If

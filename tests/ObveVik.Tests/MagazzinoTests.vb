@@ -90,7 +90,7 @@ Public Class MagazzinoTests
     Private Shared Function NuovoArticolo(codice As String, Optional tipologia As Integer = 1, Optional prezzoForn As Decimal = 10D, Optional idMag As Integer = 0, Optional qtaMinima As Single = 0) As Integer
         Dim id = NuovoID("INSERT INTO ARTICOLI (IDAzienda, CodiceArticolo, Descrizione, UM, IDCodiceIva, AliquotaIva, IDTipologiaArticolo, PrezzoFornitore, PrezzoFornitoreIvato, IDMagazzinoAssociato, QtàMinima, QtàDisponibile, IDcategorie) VALUES (" &
                        VariabiliGlobali.intIDAziendaCorrente & ", '" & codice & "', '" & MARCA & " " & codice & "', 'PZ', 1, 22, " & tipologia & ", " & Str(prezzoForn) & ", " & Str(prezzoForn * 1.22D) & ", " & idMag & ", " & Str(qtaMinima) & ", 0, 0)", "ARTICOLI", "IDArticolo")
-        Banco.Esegui("INSERT INTO TabListiniPrezzi (IDArticolo, IDListino, Prezzo, PrezzoIvato, IDCodiceIva, AliquotaIva, CodiceArticolo) VALUES (" & id & ", 1, " & Str(prezzoForn * 2) & ", " & Str(prezzoForn * 2.44D) & ", 1, 22, '" & codice & "')")
+        Banco.Esegui("INSERT INTO TabListiniPrezzi (IDArticolo, IDListino, Prezzo, PrezzoIvato, IDCodiceIva, AliquotaIva, CodiceArticolo, percRicarico, sconto1, sconto2, sconto3, ImportoFisso, AggAutomDaPrzBase, IDPrzBase, Manuale, PrzBaseSelezionato) VALUES (" & id & ", 1, " & Str(prezzoForn * 2) & ", " & Str(prezzoForn * 2.44D) & ", 1, 22, '" & codice & "', 0, 0, 0, 0, 0, 0, 0, 0, 0)")
         Return id
     End Function
 
@@ -391,7 +391,7 @@ Public Class MagazzinoTests
     End Sub
 
     Private Shared Sub Evento(c As Control, nomeMetodo As String, e As EventArgs)
-        c.GetType().GetMethod(nomeMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {e})
+        c.GetType().GetMethod(nomeMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
         Application.DoEvents()
     End Sub
 
@@ -436,6 +436,13 @@ Public Class MagazzinoTests
                             End Sub)
                     End Using
                     Assert.True(Attendi(Function() riga() IsNot Nothing AndAlso CDec(riga().Cells("Giacenza").Value) = 8D), "giacenza dopo la rettifica")
+                    ' Dalla colonna dei movimenti: giacenza per magazzino e movimenti del magazzino scelto.
+                    ConFinestra(Of MovimPerMag)(Sub() Evento(f.dgInventario, "OnCellContentClick", New DataGridViewCellEventArgs(f.dgInventario.Columns("colVisMovArticolo").Index, riga().Index)),
+                        Sub(m)
+                            Dim giacenze = CType(m.dgMagazzini.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(x) CStr(x("Magazzino")).Trim & " " & CDbl(x("Giacenza"))).ToList()
+                            Assert.Equal({MARCA & " A 8", MARCA & " B 3"}, giacenze)
+                            Assert.Equal(4, CType(m.dgMovimenti.DataSource, DataTable).Rows.Count)
+                        End Sub)
                 End Sub)
             Assert.Equal(8D, Giacenza(idArt, idA))
             Assert.Equal(3D, Giacenza(idArt, idB))
@@ -673,6 +680,18 @@ Public Class MagazzinoTests
                         f.opzMostraElemPadre.PerformClick()
                         f.txtLottoSeriale.Text = "TMAGC1"
                         Assert.Equal({"TMAGPROD/TMAGP1"}, righe())
+                        ' Il lotto da tracciare si sceglie anche tra i lotti dell'articolo.
+                        f.opzMostraComponenti.PerformClick()
+                        f.txtLottoSeriale.Text = ""
+                        ConFinestra(Of serialeXarticolo)(Sub() f.btnElencoSeriali.PerformClick(),
+                            Sub(s)
+                                s.txtCercaArticolo.Text = "TMAGPROD"
+                                s.btnCercaArticolo.PerformClick()
+                                Assert.Equal("N. 1", s.lblNumRec.Text)
+                                s.btnOK.PerformClick()
+                            End Sub)
+                        Assert.Equal("TMAGP1", f.txtLottoSeriale.Text)
+                        Assert.Equal({"TMAGCOMP/TMAGC1"}, righe())
                     End Sub)
                 Assert.Empty(r.Messaggi)
             End Using
@@ -701,10 +720,20 @@ Public Class MagazzinoTests
                     ConFinestra(Of Form_CaricaSerialiLotti)(Sub() Premi(doc.txtQta, Keys.Return),
                         Sub(l)
                             l.txtLottoSeriale.Text = "TMAGLD1"
-                            l.txtDataScadenza.Text = scadenza.ToString("dd/MM/yyyy")
+                            l.txtDataScadenza.Text = scadenza.AddDays(3).ToString("dd/MM/yyyy")
                             l.btnAggiungiAlDoc.PerformClick()
                         End Sub)
                     Assert.Equal(1, doc.dgDettagli.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+                    ' Una scadenza non valida scritta sulla riga si chiede di nuovo nella finestra della data del lotto.
+                    Dim col = doc.dgDettagli.Columns("DataScadLotto").Index
+                    doc.dgDettagli.CurrentCell = doc.dgDettagli.Item(col, 0)
+                    doc.dgDettagli.Item(col, 0).Value = "31/02/2020"
+                    ConFinestra(Of InsDataScadLotto)(Sub() Evento(doc.dgDettagli, "OnCellEndEdit", New DataGridViewCellEventArgs(col, 0)),
+                        Sub(d)
+                            Assert.Equal("TMAGLD1", d.txtLottoSeriale.Text)
+                            d.txtDataScadenza.Text = scadenza.ToString("dd/MM/yyyy")
+                            d.btnOK.PerformClick()
+                        End Sub)
                     doc.btnRegistra.PerformClick()
                     Application.DoEvents()
                 Finally
@@ -805,6 +834,232 @@ Public Class MagazzinoTests
             Catch
             End Try
             IO.File.Delete(bak)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>Brings forward the tab page that holds the control, as a user clicking its tab.</summary>
+    Private Shared Sub MostraScheda(c As Control)
+        Dim p = c.Parent
+        While p IsNot Nothing AndAlso Not TypeOf p Is TabPage
+            p = p.Parent
+        End While
+        If p IsNot Nothing Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' E2 and S15: the articles ticked in the article list get their minimum stock and brand
+    ''' updated in bulk, then a barcode generated in bulk (one that already has a code keeps it).
+    ''' </summary>
+    <Fact>
+    Public Sub ElencoArticoli_AggiornaEBarcodeDeiSelezionati()
+        Pulisci()
+        Try
+            Dim idSenza = NuovoArticolo("TMAGSEL1")
+            Dim idCon = NuovoArticolo("TMAGSEL2")
+            Banco.Esegui("UPDATE ARTICOLI SET Barcode = '4006381333931' WHERE IDArticolo = " & idCon)
+            VariabiliGlobali.CollectionArtInDoc.Clear()
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConBarcodeEAN13(Sub() ConFinestra(Of Elenco_Articoli)(Sub() AperturaForm.visElencoArticoli(New Form),
+                    Sub(f)
+                        f.chkFiltraInTempoReale.Checked = True
+                        f.txtCodArticolo.Text = "TMAGSEL"
+                        Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").Count = 2), "righe " & f.dgArticolo.RowCount)
+                        For i = 0 To 1
+                            Evento(f.dgArticolo, "OnCellContentClick", New DataGridViewCellEventArgs(f.dgArticolo.Columns("seleziona").Index, i))
+                        Next
+                        ConFinestra(Of Form_AggiornaDatiProdotto)(Sub() Evento(f.lnkAggiornaDatiProdotto, "OnClick", EventArgs.Empty),
+                            Sub(a)
+                                a.chkScortaMinima.Checked = True
+                                a.txtScortaMinima.Text = "7"
+                                a.chkMarca.Checked = True
+                                a.txtMarca.Text = "TMAGMARCA"
+                                a.btnAggiorna.PerformClick()
+                            End Sub)
+                        ConFinestra(Of prgBarcodeGen)(Sub() Evento(f.lnkGeneraBarcode, "OnClick", EventArgs.Empty), Sub(g) Attendi(Function() g.IsDisposed OrElse Not g.Visible))
+                    End Sub))
+            End Using
+            Assert.Equal(2, Banco.Conta("ARTICOLI", "CodiceArticolo LIKE 'TMAGSEL%' AND QtàMinima = 7 AND MarcaArticolo = 'TMAGMARCA'"))
+            VerificaEAN13(CStr(Banco.Scalare("SELECT Barcode FROM ARTICOLI WHERE IDArticolo = " & idSenza)))
+            Assert.Equal("4006381333931", CStr(Banco.Scalare("SELECT Barcode FROM ARTICOLI WHERE IDArticolo = " & idCon)).Trim)
+        Finally
+            VariabiliGlobali.CollectionArtInDoc.Clear()
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E1: in the article master a list price is generated from the supplier price with a markup
+    ''' and saved with the article; the supplier-discount history shows the discount columns chosen.
+    ''' </summary>
+    <Fact>
+    Public Sub SchedaArticolo_PrezzoListinoDaRicaricoEColonneSconti()
+        Pulisci()
+        Dim sc2 = Mod_CreaFileConfig._visColSc2FornitoriStorico()
+        Try
+            Dim idArt = NuovoArticolo("TMAGRIC", prezzoForn:=10D)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of Form_Articoli)(Sub() AperturaForm.ApriArticoloInAnagarafica(New Form, idArt),
+                    Sub(f)
+                        Dim dg = f.dgListiniPrezzi
+                        MostraScheda(dg)
+                        Dim riga = dg.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("dgList_IDListino").Value) = 1).Index
+                        dg.CurrentCell = dg.Item("dgList_GeneraPrezzi", riga)
+                        ConFinestra(Of FrmGeneraPrzListino)(Sub() Evento(dg, "OnCellClick", New DataGridViewCellEventArgs(dg.Columns("dgList_GeneraPrezzi").Index, riga)),
+                            Sub(g)
+                                g.chkPrezzoBase.Checked = True
+                                g.cmbPrezzoBase.SelectedValue = 0
+                                g.txtRicarico.Text = "50"
+                                Assert.Equal(15D, Decimal.Parse(g.txtPrezzoNetto.Text))
+                                Assert.Equal(18.3D, Decimal.Parse(g.txtPrezzoIvato.Text))
+                                g.btnOK.PerformClick()
+                            End Sub)
+                        Assert.Equal(15D, CDec(dg.Item("dgList_Prezzo", riga).Value))
+                        f.btnRegArt.PerformClick()
+                        ' Colonne dello storico sconti fornitore: clic destro sulla griglia.
+                        MostraScheda(f.dgElencoSconti)
+                        ConFinestra(Of frmVisColSconti)(Sub() Evento(f.dgElencoSconti, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)),
+                            Sub(v)
+                                v.chkSconto2.Checked = Not sc2
+                                v.btnOK.PerformClick()
+                            End Sub)
+                        Assert.Equal(Not sc2, f.dgElencoSconti.Columns("Col_Sconto2").Visible)
+                    End Sub)
+            End Using
+            Assert.Equal(15D, CDec(Banco.Scalare("SELECT Prezzo FROM TabListiniPrezzi WHERE IDArticolo = " & idArt & " AND IDListino = 1")))
+            Assert.Equal(Not sc2, Mod_CreaFileConfig._visColSc2FornitoriStorico())
+        Finally
+            Mod_CreaFileConfig._AggiornaSc2InStoricoFornitori(sc2)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E1: the movements of an article shown in its master go to the movements print with the sold and bought totals.</summary>
+    <Fact>
+    Public Sub SchedaArticolo_StampaMovimenti()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGSTMOV")
+            Movimento(idArt, 1, 5, 0, prezzo:=10D)
+            Movimento(idArt, 1, 0, 2, prezzo:=20D, conto:="Ricavo")
+            Banco.Esegui("UPDATE MovimentazioneArticoli SET ImportoTotIvato = ImportoTotale * 1.22 WHERE IDArticolo = " & idArt)
+            ConFinestra(Of Form_Articoli)(Sub() AperturaForm.ApriArticoloInAnagarafica(New Form, idArt),
+                Sub(f)
+                    MostraScheda(f.dgVendite)
+                    f.opzTutto.Checked = True
+                    f.opzEDFinoAdOggi.PerformClick()
+                    ConFinestra(Of FormReportMovimentiArticolo)(Sub() f.btnStampaMovimentiArticolo.PerformClick(),
+                        Sub(s)
+                            Dim righe = CType(s.rptMovimenti.LocalReport.DataSources(0).Value, List(Of ReportMovimentoArticolo))
+                            Assert.Equal({"CARICO 5 0", "SCARICO 0 2"}, righe.Select(Function(x) x.Movimento.Trim & " " & CDbl(x.Caricato) & " " & CDbl(x.Scaricato)).OrderBy(Function(c) c))
+                            Dim par = CType(GetType(Microsoft.Reporting.WinForms.LocalReport).GetField("_parametri", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(s.rptMovimenti.LocalReport), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+                            Dim valore = Function(nome As String) Decimal.Parse(New String(par.Single(Function(x) x.Name = nome).Values(0).Where(Function(ch) Char.IsDigit(ch) OrElse ch = ","c).ToArray()))
+                            Assert.Equal({40D, 50D}, {valore("par_TotImportoVenduto"), valore("par_TotImportoAcquistato")})
+                        End Sub)
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E1: an assembled article prints its bill of materials for the quantity to produce (required,
+    ''' available and to order per component), and a lot component it unloaded gets its lot picked.
+    ''' </summary>
+    <Fact>
+    Public Sub ArticoloAssemblato_DistintaELottiDeiComponenti()
+        Pulisci()
+        Try
+            Dim idAss = NuovoArticolo("TMAGASS")
+            Dim idComp = NuovoArticolo("TMAGASSCOMP", tipologia:=2, prezzoForn:=3D)
+                        Banco.Esegui("INSERT INTO ARTICOLI_PROD (IDArticolo, IDArtProd, CodArticoloProd, DescrizioneProd, Quantità, PrezzoFornitore, IDCodiceIva, IDMovArticoli, IDTipoConto, IDTipologia) VALUES (" & idAss & ", " & idComp & ", 'TMAGASSCOMP', '" & MARCA & " TMAGASSCOMP', 2, 3, 1, 0, 0, 2)")
+            Movimento(idComp, 1, 10, 0, lotto:="TMAGCL1", scadenza:=Date.Today.AddDays(30).ToString("yyyyMMdd"))
+            Movimento(idComp, 1, 0, 4)
+            Banco.Esegui("UPDATE MovimentazioneArticoli SET IDArtAssemblato = " & idAss & ", CodProduzione = 1 WHERE IDArticolo = " & idComp & " AND Scaricato > 0")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 6 WHERE IDArticolo = " & idComp)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of Form_Articoli)(Sub() AperturaForm.ApriArticoloInAnagarafica(New Form, idAss),
+                    Sub(f)
+                        MostraScheda(f.dgElementiArtAss)
+                        Assert.Equal(1, f.dgElementiArtAss.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+                        f.txtQtaDaProdurre.Text = "4"
+                        ConFinestra(Of Form_StampaDistinta)(Sub() f.btnStampaDistinta.PerformClick(),
+                            Sub(s)
+                                Dim riga = CType(s.rptDistinta.LocalReport.DataSources(0).Value, DataTable).Rows.Cast(Of DataRow).Single()
+                                Assert.Equal("TMAGASSCOMP", CStr(riga("Codice")))
+                                Assert.Equal({8.0, 6.0, 2.0, 24.0}, {CDbl(riga("Qtà richiesta")), CDbl(riga("Qtà disponibile")), CDbl(riga("Qtà da ordinare")), CDbl(riga("Importo"))})
+                            End Sub)
+                        MostraScheda(f.btnMovimSerialiLotti)
+                        ConFinestra(Of FormInsLottiSerialiArtAssembl)(Sub() f.btnMovimSerialiLotti.PerformClick(),
+                            Sub(l)
+                                Assert.Equal("N. 1", l.lblNumRec.Text)
+                                ConFinestra(Of Form_CaricaSerialiLotti)(Sub() Evento(l.dgMovimenti, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0)),
+                                    Sub(c)
+                                        ConFinestra(Of Form_ElencoLottiSeriali)(Sub() c.btnApriElencoSerialiLotti.PerformClick(), Sub(el) el.btnSeleziona.PerformClick())
+                                        Assert.Equal("TMAGCL1", c.txtLottoSeriale.Text.Trim)
+                                        c.btnAggiungiAlDoc.PerformClick()
+                                    End Sub)
+                                Assert.Equal("TMAGCL1", CStr(CType(l.dgMovimenti.DataSource, DataSet).Tables(0).Rows(0)("SerialeLotto")).Trim)
+                            End Sub)
+                    End Sub)
+            End Using
+            Assert.Equal(1, Banco.Conta("MovimentazioneArticoli", "IDArticolo = " & idComp & " AND Scaricato = 4 AND SerialeLotto = 'TMAGCL1'"))
+        Finally
+            Banco.Esegui("DELETE FROM ARTICOLI_PROD WHERE CodArticoloProd LIKE 'TMAG%'")
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' E12: the Excel article import reads a VAT code column through the codes associated in its
+    ''' VAT window and an article-type column through the texts set in its type window.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportaArticoli_CodiciIvaETipologieAssociati()
+        Pulisci()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_import_assoc.xlsx")
+        Dim lotti = Mod_CreaFileConfig._Associazione_LottiEScadenza()
+        Dim idIva10 = CInt(Banco.Scalare("SELECT MIN(IDCodiceIva) FROM TabellaCodiciIva WHERE AliquotaIva = 10"))
+        Dim codImport = Banco.Scalare("SELECT CodIvaImport FROM TabellaCodiciIva WHERE IDCodiceIva = " & idIva10)
+        Try
+            Using wb As New ClosedXML.Excel.XLWorkbook()
+                Dim ws = wb.Worksheets.Add("Articoli")
+                ws.Cell(1, 1).Value = "Codice" : ws.Cell(1, 2).Value = "Descrizione" : ws.Cell(1, 3).Value = "CodIva" : ws.Cell(1, 4).Value = "Tipo"
+                ws.Cell(2, 1).Value = "TMAGASSOC" : ws.Cell(2, 2).Value = MARCA & " associato" : ws.Cell(2, 3).Value = "TMAGI10" : ws.Cell(2, 4).Value = "TMAG A LOTTI"
+                wb.SaveAs(file)
+            End Using
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of ImportaArticoli)(Sub() Call (New ImportaArticoli).ShowDialog(),
+                    Sub(f)
+                        ConFinestra(Of frmAssociaCodIva)(Sub() Evento(f.lnkAssociaCodiciIva, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)),
+                            Sub(a)
+                                Dim riga = a.dgCodiciIva.Rows.Cast(Of DataGridViewRow).Single(Function(x) CInt(x.Cells("colIDCodiceIva").Value) = idIva10)
+                                riga.Cells("colCodIvaImport").Value = "TMAGI10"
+                                a.btnSalva.PerformClick()
+                            End Sub)
+                        ConFinestra(Of frmAssociaTipologie)(Sub() Evento(f.lnkAssociaTipologie, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)),
+                            Sub(t)
+                                Assert.Equal(lotti, t.txtLottiScadenza.Text)
+                                t.txtLottiScadenza.Text = "TMAG A LOTTI"
+                                t.btnSalva.PerformClick()
+                            End Sub)
+                        ConFileScelto(Sub() f.btnCerca.PerformClick(), file)
+                        f.btnVisualizzaDati.PerformClick()
+                        f.cmbCodArticolo.Text = "Codice"
+                        f.cmbDescrizione.Text = "Descrizione"
+                        f.cmbCodiciIva.Text = "CodIva"
+                        f.cmbTipologiaArt.Text = "Tipo"
+                        f.btnImportaDati.PerformClick()
+                    End Sub)
+                Assert.Contains("Dati importati correttamente!", r.Messaggi)
+            End Using
+            Assert.Equal(idIva10, CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC'")))
+            Assert.Equal(2, CInt(Banco.Scalare("SELECT IDTipologiaArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC'")))
+        Finally
+            Mod_CreaFileConfig._Aggiorna_Associazione_LottiEScadenza(lotti)
+            Banco.Esegui("UPDATE TabellaCodiciIva SET CodIvaImport = " & If(codImport Is DBNull.Value OrElse codImport Is Nothing, "NULL", "'" & CStr(codImport) & "'") & " WHERE IDCodiceIva = " & idIva10)
+            IO.File.Delete(file)
             Pulisci()
         End Try
     End Sub
