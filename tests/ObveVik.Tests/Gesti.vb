@@ -64,13 +64,13 @@ Public Module Gesti
     End Sub
 
     ''' <summary>
-    ''' Runs apertura (which opens a window of type T modally, as the program does) and, once the
-    ''' window shows, runs azione on it; closes the window if azione left it open.
+    ''' Runs apertura (which opens a window of type T, modal or not, as the program does) and runs
+    ''' azione on the window once it shows; closes it if azione left it open.
     ''' </summary>
     Public Sub ConFinestra(Of T As Form)(apertura As Action, azione As Action(Of T))
         Dim errore As Exception = Nothing
         Dim fatto As Boolean = False
-        Dim trovata As T = Nothing
+        Dim finestra As T = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
@@ -78,7 +78,7 @@ Public Module Gesti
                 If f Is Nothing Then Return
                 timer.Stop()
                 fatto = True
-                trovata = f
+                finestra = f
                 Try
                     azione(f)
                 Catch ex As Exception
@@ -89,11 +89,14 @@ Public Module Gesti
         timer.Start()
         Try
             apertura()
+            While Not fatto AndAlso Application.OpenForms.OfType(Of T)().Any()
+                Application.DoEvents()
+            End While
         Finally
             timer.Stop()
             timer.Dispose()
-            ' A window closed after ShowDialog is not disposed: it is disposed here, not by the finalizer.
-            If trovata IsNot Nothing AndAlso Not trovata.IsDisposed Then trovata.Dispose()
+            ' A window closed after ShowDialog is only hidden: it is disposed here, not by the finalizer.
+            If finestra IsNot Nothing AndAlso Not finestra.IsDisposed AndAlso Not finestra.Visible Then finestra.Dispose()
         End Try
         If errore IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & errore.Message, errore)
         Assert.True(fatto, GetType(T).Name & " non si è aperta")

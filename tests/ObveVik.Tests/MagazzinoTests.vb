@@ -15,45 +15,6 @@ Public Class MagazzinoTests
         VariabiliGlobali.intIDAziendaCorrente = CInt(Banco.Scalare("SELECT MIN(IDAzienda) FROM AZIENDA"))
     End Sub
 
-    ''' <summary>
-    ''' Runs apertura (which opens a window of type T, modal or not, as the program does) and runs
-    ''' azione on the window once it shows; closes it if azione left it open.
-    ''' </summary>
-    Private Shared Sub ConFinestra(Of T As Form)(apertura As Action, azione As Action(Of T))
-        Dim errore As Exception = Nothing
-        Dim fatto As Boolean = False
-        Dim finestra As T = Nothing
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                If f Is Nothing Then Return
-                timer.Stop()
-                fatto = True
-                finestra = f
-                Try
-                    azione(f)
-                Catch ex As Exception
-                    errore = ex
-                End Try
-                If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-            End Sub
-        timer.Start()
-        Try
-            apertura()
-            While Not fatto AndAlso Application.OpenForms.OfType(Of T)().Any()
-                Application.DoEvents()
-            End While
-        Finally
-            timer.Stop()
-            timer.Dispose()
-            ' Una finestra modale chiusa resta solo nascosta: si libera qui e non dal finalizzatore.
-            If finestra IsNot Nothing AndAlso Not finestra.IsDisposed AndAlso Not finestra.Visible Then finestra.Dispose()
-        End Try
-        If errore IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & errore.Message, errore)
-        Assert.True(fatto, GetType(T).Name & " non si è aperta")
-    End Sub
-
     ''' <summary>Pumps the program's messages until condizione holds or ms pass; returns condizione.</summary>
     Private Shared Function Attendi(condizione As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
         Dim fine = Date.Now.AddMilliseconds(ms)
@@ -315,11 +276,6 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>Sends a key to a control as the keyboard would (its KeyDown handlers run).</summary>
-    Private Shared Sub Premi(c As Control, tasto As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Opens a stock document as apertura does and picks its supplier or customer by name.</summary>
     Private Shared Function NuovoDocumentoMagazzino(apertura As Action, nominativo As String) As Form_FattCaricoMagazzino
         apertura()
