@@ -391,6 +391,8 @@ Partial Public Class VBTouch_Screen
     ''' the row is highlighted as a whole.
     ''' </summary>
     Public Sub SelezionaRigaInserita(ByVal intIDIndice As Integer)
+        ' .NET makes a cell selected in a single-selection grid the current one; Mono does not.
+        dgDettagli.CurrentCell = dgDettagli.Item(nCol_Descrizione, intIDIndice)
         dgDettagli.Item(nCol_Descrizione, intIDIndice).Selected = True
         dgDettagli.CurrentRow.Selected = True
     End Sub
