@@ -53,9 +53,9 @@ Public Module Gesti
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Lets the program's queued work (awaited loads) run until the condition holds, at most 5 s.</summary>
+    ''' <summary>Lets the program's queued work (awaited loads) run until the condition holds, at most 15 s (a window left open by another test may keep the message loop busy for a while).</summary>
     Public Sub Attendi(condizione As Func(Of Boolean))
-        Dim fine = Now.AddSeconds(5)
+        Dim fine = Now.AddSeconds(15)
         Do
             Application.DoEvents()
             If condizione() Then Exit Do

@@ -16,7 +16,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>Pumps the program's messages until condizione holds or ms pass; returns condizione.</summary>
-    Private Shared Function Attendi(condizione As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
+    Private Shared Function Attendi(condizione As Func(Of Boolean), Optional ms As Integer = 15000) As Boolean
         Dim fine = Date.Now.AddMilliseconds(ms)
         While Not condizione() AndAlso Date.Now < fine
             Application.DoEvents()
