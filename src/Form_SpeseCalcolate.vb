@@ -77,12 +77,14 @@ Public Class Form_SpeseCalcolate
             Exit Sub
         End If
         Dim frm As Object = Me.Owner
+        ' The boxes are Friend members of the owner, which late binding does not reach: found by name.
+        Dim casella = Function(nome As String) CType(Me.Owner.Controls.Find(nome, True)(0), TextBox)
         Dim decAliquota As Decimal = 0
-        Decimal.TryParse(frm.txtAliqIvaSpesa.Text, decAliquota)
-        frm.txtSpesa.Text = String.Join(", ", descrizioni)
-        frm.txtImportoSpese.Text = FormatNumber(decImporto, SQL_intNumDecTotDoc)
-        frm.txtAliqIvaSpesa.Text = FormatNumber(decAliquota, 2)
-        frm.txtImpostaSpesa.Text = FormatNumber(decImporto * decAliquota / 100, SQL_intNumDecTotDoc)
+        Decimal.TryParse(casella("txtAliqIvaSpesa").Text, decAliquota)
+        casella("txtSpesa").Text = String.Join(", ", descrizioni)
+        casella("txtImportoSpese").Text = FormatNumber(decImporto, SQL_intNumDecTotDoc)
+        casella("txtAliqIvaSpesa").Text = FormatNumber(decAliquota, 2)
+        casella("txtImpostaSpesa").Text = FormatNumber(decImporto * decAliquota / 100, SQL_intNumDecTotDoc)
         frm.CalcoloTotali()
         Me.Close()
     End Sub

@@ -19,7 +19,7 @@ Public Class frmModListini
         intIDCodiceIva = intIDCodIva
         Dim intListinoRiga As Integer = 0
         Try
-            intListinoRiga = CInt(Mod_SqlDataHelper.DbDecimal(CType(frm, Object).dgDettagli.Rows(numRiga).Cells("Listino").Value))
+            intListinoRiga = CInt(Mod_SqlDataHelper.DbDecimal(CType(frm.Controls.Find("dgDettagli", True)(0), DataGridView).Rows(numRiga).Cells("Listino").Value))
         Catch ex As Exception
         End Try
         InizializzaScelta(frm, intListinoRiga, numRiga)

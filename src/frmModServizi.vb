@@ -73,7 +73,8 @@ Public Class frmModServizi
             Exit Sub
         End If
         Dim frm As Object = Me.Owner
-        Dim dg As DataGridView = frm.dgDettagli
+        ' dgDettagli is a Friend member of the owner, out of reach of late binding: found by name.
+        Dim dg As DataGridView = CType(Me.Owner.Controls.Find("dgDettagli", True)(0), DataGridView)
         dg.Item("Descrizione", _numRIga).Value = Trim(txtDescrizione.Text)
         dg.Item("UnitàM", _numRIga).Value = Trim(cmbUM.Text)
         dg.Item("PrzUnit4dec", _numRIga).Value = valImporto

@@ -26,7 +26,9 @@ Public Class frmTipoDoc
     Private Sub btnTipo_Click(sender As Object, e As EventArgs)
         Dim voce As ToolStripItem = CType(CType(sender, Button).Tag, ToolStripItem)
         Me.Close()
-        voce.PerformClick()
+        ' The archive acts on its menu's ItemClicked, which PerformClick of an item of a menu never
+        ' shown does not raise: the menu raises it as a click on the item would.
+        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(voce.Owner, {New ToolStripItemClickedEventArgs(voce)})
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
