@@ -6,6 +6,8 @@ cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 # The program is Italian: numbers and dates are read and written in the it-IT culture.
 export LANG=it_IT.UTF-8
+# No sound card here: the program's beeps go to a null sound device (stubs/Audio).
+export ALSA_CONFIG_PATH="/usr/share/alsa/alsa.conf:$(pwd)/stubs/Audio/asound.conf"
 dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
 # CI starts from an empty data folder, so the schema is loaded fresh.
 export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-data}"
