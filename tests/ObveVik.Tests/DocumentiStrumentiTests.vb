@@ -318,21 +318,7 @@ Public Class DocumentiStrumentiTests
         Return archivio
     End Function
 
-    Private Shared Function ScegliNellElenco(nome As String) As IDisposable
-        Return New QuandoSiApre(Of ObveVik.Form_RicercaNominativi)(
-            Sub(f)
-                f.txtCercaNominativo.Text = nome
-                f.dgGrid.CurrentCell = f.dgGrid.Rows(0).Cells(1)
-                f.btnOK.PerformClick()
-            End Sub)
-    End Function
 
-    Private Shared Sub AggiungiRiga(doc As ObveVik.Form_Documenti, codice As String, qta As String)
-        doc.txtCodArticolo.Text = codice
-        Premi(doc.txtCodArticolo, Keys.Return)
-        doc.txtQta.Text = qta
-        Premi(doc.txtQta, Keys.Return)
-    End Sub
 
     ''' <summary>Double-clicks a line's cell and picks, in the dialog it opens, the row whose column holds the text.</summary>
     Private Shared Sub Scegli(Of T As ObveVik.frmModSceltaRiga)(doc As ObveVik.Form_Documenti, riga As Integer, colonna As String, colonnaScelta As String, testo As String)
@@ -348,33 +334,9 @@ Public Class DocumentiStrumentiTests
         Assert.True(aperta, colonna)
     End Sub
 
-    Private Shared Sub Registra(doc As ObveVik.Form_Documenti)
-        Using p As New QuandoSiApre(Of ObveVik.msgConferma)(Sub(f) f.btnSi.PerformClick())
-            doc.btnRegistra.PerformClick()
-        End Using
-        Application.DoEvents()
-    End Sub
 
-    Private Shared Sub Premi(c As Control, tasto As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(tasto)})
-        Application.DoEvents()
-    End Sub
 
-    ''' <summary>Double-clicks a grid cell as the mouse does (current cell, then CellDoubleClick).</summary>
-    Private Shared Sub DoppioClic(cella As DataGridViewCell)
-        cella.DataGridView.CurrentCell = cella
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cella.DataGridView, {New DataGridViewCellEventArgs(cella.ColumnIndex, cella.RowIndex)})
-        Application.DoEvents()
-    End Sub
 
-    Private Shared Sub Attendi(condizione As Func(Of Boolean))
-        Dim fine = Now.AddSeconds(5)
-        Do
-            Application.DoEvents()
-            If condizione() Then Exit Do
-            Threading.Thread.Sleep(20)
-        Loop While Now < fine
-    End Sub
 
     ' ------------------------------------------------------------------ what the program wrote
 

@@ -559,21 +559,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>Types an article code, Return, a quantity, Return.</summary>
-    Private Shared Sub AggiungiRiga(doc As ObveVik.Form_Documenti, codice As String, qta As String)
-        doc.txtCodArticolo.Text = codice
-        Premi(doc.txtCodArticolo, Keys.Return)
-        doc.txtQta.Text = qta
-        Premi(doc.txtQta, Keys.Return)
-    End Sub
 
-    ''' <summary>Clicks Registra, confirming the save of a document with VAT-inclusive prices.</summary>
-    Private Shared Sub Registra(doc As ObveVik.Form_Documenti)
-        Using p As New QuandoSiApre(Of ObveVik.msgConferma)(Sub(f) f.btnSi.PerformClick())
-            doc.btnRegistra.PerformClick()
-        End Using
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>While alive, answers the program's file chooser with the given file.</summary>
     Private Shared Function ScegliFile(percorso As String) As IDisposable

@@ -315,19 +315,7 @@ Public Class FatturaPATests
         Return doc
     End Function
 
-    Private Shared Sub AggiungiRiga(doc As ObveVik.Form_Documenti, codice As String, qta As String)
-        doc.txtCodArticolo.Text = codice
-        Premi(doc.txtCodArticolo, Keys.Return)
-        doc.txtQta.Text = qta
-        Premi(doc.txtQta, Keys.Return)
-    End Sub
 
-    Private Shared Sub Registra(doc As ObveVik.Form_Documenti)
-        Using p As New QuandoSiApre(Of ObveVik.msgConferma)(Sub(f) f.btnSi.PerformClick())
-            doc.btnRegistra.PerformClick()
-        End Using
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>
     ''' "Crea fattura elettronica" of the document, written into the test folder (emptied first);

@@ -18,6 +18,22 @@ Public Module Gesti
             End Sub)
     End Function
 
+    ''' <summary>Types an article code and its quantity on a document, each confirmed with Enter.</summary>
+    Public Sub AggiungiRiga(doc As ObveVik.Form_Documenti, codice As String, qta As String)
+        doc.txtCodArticolo.Text = codice
+        Premi(doc.txtCodArticolo, Keys.Return)
+        doc.txtQta.Text = qta
+        Premi(doc.txtQta, Keys.Return)
+    End Sub
+
+    ''' <summary>Clicks Registra, confirming the save of a document with VAT-inclusive prices.</summary>
+    Public Sub Registra(doc As ObveVik.Form_Documenti)
+        Using p As New QuandoSiApre(Of ObveVik.msgConferma)(Sub(f) f.btnSi.PerformClick())
+            doc.btnRegistra.PerformClick()
+        End Using
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Picks an entry of a drop-down list as the user does (SelectionChangeCommitted).</summary>
     Public Sub ScegliInElenco(c As ComboBox, valore As Object)
         c.SelectedValue = valore
