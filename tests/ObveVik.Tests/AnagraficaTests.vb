@@ -78,6 +78,34 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
+    ''' D1: a city picked from the list of towns (button beside Città) fills CAP and province and
+    ''' keeps the country, which is saved with the customer.
+    ''' </summary>
+    <Fact>
+    Public Sub Cliente_ComuneDallElencoTieneLaNazione()
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                Modale.Gestisci(Of FrmAnagrafiche)(
+                    Sub() AperturaForm.NuovoInAnagrafica(Nothing, 1),
+                    Sub(f)
+                        f.txtRagSocialeCL.Text = "PROVA D1 COMUNE"
+                        Modale.Gestisci(Of Elenco_ComuniRegistrati2)(
+                            Sub() f.btnElencoComuni.PerformClick(),
+                            Sub(elenco)
+                                elenco.txtCercaComune.Text = "Genova"
+                                elenco.btnOK.PerformClick()
+                            End Sub)
+                        Assert.Equal({"Genova", "16121", "GE", "Italia"}, {f.txtCittà.Text, f.txtCAPCL.Text, f.txtPrCL.Text, f.txtNazione.Text})
+                        f.btnRegistraCL.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal(1, Banco.Conta("ANAGRAFICA", "RagSociale = 'PROVA D1 COMUNE' AND Città = 'Genova' AND Nazione = 'Italia'"))
+        Finally
+            Banco.Esegui("DELETE FROM ANAGRAFICA WHERE RagSociale = 'PROVA D1 COMUNE'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' D2: the Fornitori button registers a supplier; the form's search list offers suppliers
     ''' only, so a customer with a similar name is not among them.
     ''' </summary>
