@@ -3,8 +3,8 @@ Imports System.Text
 ''' <summary>
 ''' Statistiche di vendita per articolo nel periodo: dai movimenti di vendita (scarichi con
 ''' tipologia "Ricavo") e dai resi dei clienti (carichi "Ricavo"), numero di vendite, quantità
-''' venduta e resa, fatturato netto, prezzo medio, costo (al costo medio dell'articolo), margine e
-''' data dell'ultima vendita.
+''' venduta e resa, fatturato netto, prezzo medio, costo (al costo medio ponderato dei
+''' carichi dell'articolo, come nell'inventario), margine e data dell'ultima vendita.
 ''' </summary>
 Public Class FrmStatisticheArticoli
 
@@ -27,7 +27,8 @@ Public Class FrmStatisticheArticoli
         Dim strReso As String = "M.TipologiaConto = 'Ricavo' AND M.TipoMovimento = 'CARICO'"
 
         Dim sb As New StringBuilder
-        sb.Append("SELECT A.IDArticolo, A.CodiceArticolo, A.Descrizione, C.categoria, ISNULL(A.CostoMedio, 0) AS CostoMedio, ")
+        sb.Append("SELECT A.IDArticolo, A.CodiceArticolo, A.Descrizione, C.categoria, ISNULL((SELECT SUM(ISNULL(MC.ImportoTotale, 0)) / NULLIF(SUM(ISNULL(MC.Caricato, 0)), 0) FROM MovimentazioneArticoli MC " &
+                  "WHERE MC.IDArticolo = A.IDArticolo AND MC.TipoMovimento = 'CARICO' AND MC.TipologiaConto IN (N'Costo', N'Attività') AND ISNULL(MC.Caricato, 0) > 0), 0) AS CostoMedio, ")
         sb.Append("SUM(CASE WHEN " & strVendita & " THEN 1 ELSE 0 END) AS NumVendite, ")
         sb.Append("SUM(CASE WHEN " & strVendita & " THEN ISNULL(M.Scaricato, 0) ELSE 0 END) AS QtaVenduta, ")
         sb.Append("SUM(CASE WHEN " & strReso & " THEN ISNULL(M.Caricato, 0) ELSE 0 END) AS QtaResa, ")
@@ -41,7 +42,7 @@ Public Class FrmStatisticheArticoli
             Dim strCerca As String = Apici(Trim(txtCerca.Text))
             sb.Append(" AND (A.Descrizione LIKE '%" & strCerca & "%' OR A.CodiceArticolo LIKE '" & strCerca & "%')")
         End If
-        sb.Append(" GROUP BY A.IDArticolo, A.CodiceArticolo, A.Descrizione, C.categoria, A.CostoMedio")
+        sb.Append(" GROUP BY A.IDArticolo, A.CodiceArticolo, A.Descrizione, C.categoria")
 
         Dim dt As DataTable = cl._DataSet(sb.ToString, "Statistiche").Tables(0)
         dt.Columns.Add("PrezzoMedio", GetType(Decimal))

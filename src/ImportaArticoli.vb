@@ -850,7 +850,7 @@ Public Class ImportaArticoli
                                     Dim infoPiuRighe As Boolean = False
                                     Call SQL_InserisciMovimentiInMagazzino(DataDoc, IDCategoriaArt, strCategoria, idArt, strCodArticolo, strDescrizione, 0, "", Caricoqta, SCarqta,
                                                                         TotValore, DescriMovim, AnnoDoc, IVADoc, IDFornitore, IDScaglione, IDCausaleMovimento, IDDocOrigine,
-                                                                        idMagazzinoOrigine, idUtenteConnesso, idIvaArt, AliquotaIva, SottoscortaCheck, CaricoScarico, CapprimanotaF, strDataPrimanota, intIDTipoArt, 0, 0, 0, 0, Nothing, Nothing, 0,
+                                                                        idMagazzinoOrigine, idUtenteConnesso, idIvaArt, AliquotaIva, SottoscortaCheck, CaricoScarico, CapprimanotaF, Nothing, intIDTipoArt, 0, 0, 0, 0, Nothing, Nothing, 0,
                                                                         NomeMagPred, IDmagF, strCarUscit, idCauDocuF, idTipDocF, numDocf, NomedocF, SerieDocF, 0, "", Nothing, False, "", 0, 0, infoPiuRighe, 0)
 
                                     SQL_AggiornaGiacenzaInTabArticoli(idArt)

@@ -413,7 +413,6 @@ Public Class MagazzinoTests
         Pulisci()
         Try
             Dim idArt = NuovoArticolo("TMAGSTAT")
-            Banco.Esegui("UPDATE ARTICOLI SET CostoMedio = 10 WHERE IDArticolo = " & idArt)
             Movimento(idArt, 1, 0, 3, prezzo:=20D, conto:="Ricavo")
             Movimento(idArt, 1, 0, 1, prezzo:=20D, conto:="Ricavo")
             Movimento(idArt, 1, 1, 0, prezzo:=20D, conto:="Ricavo")
@@ -429,6 +428,52 @@ Public Class MagazzinoTests
                     Assert.Equal(60D, CDec(r("Fatturato")))
                     Assert.Equal(30D, CDec(r("Costo")))
                     Assert.Equal(30D, CDec(r("Margine")))
+                End Sub)
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E11: an article loaded by a supplier document at 6,50 and sold by a DDT is costed at the price of its load.</summary>
+    <Fact>
+    Public Sub Statistiche_CostoDalCaricoDelFornitore()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGCOSTO", prezzoForn:=6.5D, idMag:=1)
+            NuovoFornitore()
+            NuovoFornitore(1)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                Dim carico = NuovoDocumentoMagazzino(Sub() AperturaForm.NuovoMovCaricoNonFiscale(New Form, 15), MARCA & " FORNITORE")
+                Try
+                    carico.txtCodArticolo.Text = "TMAGCOSTO"
+                    Premi(carico.txtCodArticolo, Keys.Return)
+                    carico.txtQta.Text = "5"
+                    Premi(carico.txtQta, Keys.Return)
+                    carico.btnRegistra.PerformClick()
+                    Application.DoEvents()
+                Finally
+                    carico.Close()
+                End Try
+                AperturaForm.NuovoDocumentoDiVendita(New Form, 1, Nothing)
+                Dim ddt = Application.OpenForms.OfType(Of Form_Documenti)().Last()
+                Try
+                    Using p = ScegliNellElenco(MARCA & " CLIENTE")
+                        ddt.btnClienti.PerformClick()
+                    End Using
+                    AggiungiRiga(ddt, "TMAGCOSTO", "2")
+                    Registra(ddt)
+                Finally
+                    ddt.Close()
+                End Try
+            End Using
+            ConFinestra(Of FrmStatisticheArticoli)(Sub() Call (New FrmStatisticheArticoli).ShowDialog(),
+                Sub(f)
+                    f.txtCerca.Text = "TMAGCOSTO"
+                    f.btnFiltra.PerformClick()
+                    Dim r = CType(f.dgStatistiche.DataSource, DataView).Cast(Of DataRowView).Single().Row
+                    Assert.Equal(26D, CDec(r("Fatturato")))
+                    Assert.Equal(13D, CDec(r("Costo")))
+                    Assert.Equal(13D, CDec(r("Margine")))
                 End Sub)
         Finally
             Pulisci()
@@ -494,6 +539,43 @@ Public Class MagazzinoTests
                 Assert.Equal(1, Banco.Conta("ARTICOLI", "CodiceArticolo = 'TMAGIMP1'"))
                 Assert.Equal(CDec(prezzo), CDec(Banco.Scalare("SELECT PrezzoFornitore FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP1'")))
                 Assert.Equal(2, CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP2'")))
+            Next
+        Finally
+            IO.File.Delete(file)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E12: a sheet of three articles with a quantity column chosen as stock imports every row with its stock.</summary>
+    <Fact>
+    Public Sub ImportaArticoli_ConGiacenza()
+        Pulisci()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_import_giac.xlsx")
+        Try
+            Using wb As New ClosedXML.Excel.XLWorkbook()
+                Dim ws = wb.Worksheets.Add("Articoli")
+                ws.Cell(1, 1).Value = "Codice" : ws.Cell(1, 2).Value = "Descrizione" : ws.Cell(1, 3).Value = "Qta"
+                For n = 1 To 3
+                    ws.Cell(n + 1, 1).Value = "TMAGGIAC" & n : ws.Cell(n + 1, 2).Value = MARCA & " giacenza " & n : ws.Cell(n + 1, 3).Value = n * 4
+                Next
+                wb.SaveAs(file)
+            End Using
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of ImportaArticoli)(Sub() Call (New ImportaArticoli).ShowDialog(),
+                    Sub(f)
+                        ConFileScelto(Sub() f.btnCerca.PerformClick(), file)
+                        f.btnVisualizzaDati.PerformClick()
+                        f.cmbCodArticolo.Text = "Codice"
+                        f.cmbDescrizione.Text = "Descrizione"
+                        f.cmbGiacenza.Text = "Qta"
+                        f.btnImportaDati.PerformClick()
+                    End Sub)
+                Assert.Contains("Dati importati correttamente!", r.Messaggi)
+            End Using
+            For n = 1 To 3
+                Dim idArt = CInt(Banco.Scalare("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGGIAC" & n & "'"))
+                Assert.Equal(n * 4D, Giacenza(idArt))
+                Assert.Equal(n * 4.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
             Next
         Finally
             IO.File.Delete(file)
