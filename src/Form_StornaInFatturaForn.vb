@@ -1,9 +1,10 @@
 ''' <summary>
 ''' Versione fornitore di Form_StornaInFatture: storna l'importo di una nota di accredito del
 ''' fornitore (tipo 13) nelle sue fatture d'acquisto (tipi 3 e 10) ancora da saldare. Come lo
-''' storno dei clienti scrive due pagamenti saldati "Fuori Cassa\Storno Fattura": l'importo in
-''' uscita sulla fattura e lo stesso importo negativo in entrata sulla nota; poi aggiorna i saldi
-''' dei due documenti e le rate della nota nel form proprietario (Form_RegNCreditoForn).
+''' storno dei clienti elimina le rate non saldate della fattura e scrive due pagamenti saldati
+''' "Fuori Cassa\Storno Fattura": l'importo in uscita sulla fattura e lo stesso importo in entrata
+''' sulla nota, che così risulta saldata; poi aggiorna i saldi dei due documenti e le rate della
+''' nota nel form proprietario (Form_RegNCreditoForn).
 ''' </summary>
 Public Class Form_StornaInFatturaForn
 
@@ -48,14 +49,14 @@ Public Class Form_StornaInFatturaForn
         Next
     End Sub
 
-    ''' <summary>Importo della nota non ancora stornato: gli storni sono scritti negativi sulla nota.</summary>
+    ''' <summary>Importo della nota non ancora stornato: gli storni sono scritti sulla nota come pagamenti saldati.</summary>
     Private Function ResiduoNota() As Decimal
         Dim ds As DataSet = SQL_DSTabPagamenti(" AND IDDocumento = '" & intIDNota & "' AND TipoDocumento = 13 AND AccreditoIn = '" & Replace(strStorno, "'", "''") & "'", Nothing)
         Dim decStornato As Decimal = 0
         For Each r As DataRow In ds.Tables(0).Rows
             decStornato += Mod_SqlDataHelper.DbDecimal(r("ImportoSaldato"))
         Next
-        Return valImportoNota + decStornato
+        Return valImportoNota - decStornato
     End Function
 
     Private Sub Form_StornaInFatturaForn_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -85,12 +86,15 @@ Public Class Form_StornaInFatturaForn
         If MessageBox.Show("Stornare " & FormatNumber(decImporto, 2) & " della nota di accredito nella fattura N° " & riga("N. Fattura").ToString & "?",
                            My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
 
-        ' The invoice receives a settled outgoing entry, the note the same amount negated.
+        ' As in the customer version the offset replaces the invoice's open instalments; the invoice
+        ' receives a settled outgoing entry, the note the same amount as a settled incoming one.
+        cl._ExecuteNonQueryParam("DELETE FROM TabPagamenti WHERE IDDocumento = @IDDocumento AND TipoDocumento = @TipoDocumento AND Saldato = 0",
+                                 New Dictionary(Of String, Object) From {{"@IDDocumento", intIDFattura}, {"@TipoDocumento", intTipoFattura}})
         RegistraStorno(intIDFattura, intTipoFattura, riga("DescrizioneDoc").ToString, riga("N. Fattura").ToString, riga("Data"),
                        Mod_SqlDataHelper.DbDecimal(riga("Totale")), decImporto, False, True)
         Dim decTotNota As Decimal = cl._sqlScalar_dec("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = '" & intIDNota & "'")
         RegistraStorno(intIDNota, 13, strDescrizioneNota, cl.sqlScalar_str("SELECT NumFattFornitore FROM TabDocumenti WHERE IDDocumento = '" & intIDNota & "'"),
-                       dteDataPagamento.Value.Date, decTotNota, decImporto * -1, True, False)
+                       dteDataPagamento.Value.Date, decTotNota, decImporto, True, False)
 
         FiltraFatture()
         txtImportoOperazione.Text = FormatNumber(ResiduoNota(), SQL_intNumDecTotDoc)

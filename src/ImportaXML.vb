@@ -4,15 +4,15 @@ Imports System.Xml.Linq
 
 ''' <summary>
 ''' Importa le fatture elettroniche ricevute dai fornitori (file FatturaPA .xml, o .p7m firmati)
-''' come fatture d'acquisto con carico (tipo 10) del programma: il fornitore è cercato per partita
+''' come registrazioni di fattura fornitore (tipo 3) del programma: il fornitore è cercato per partita
 ''' IVA o codice fiscale e, se manca, aggiunto all'anagrafica; testata, righe e rate sono scritte
-''' con SQL_RegistraNuovoDoc, SQL_RegistraDettagliDoc e SQL_RegistraPagamenti come fa la
-''' registrazione della fattura. Le righe non hanno articolo, quindi non muovono il magazzino.
+''' con SQL_RegistraNuovoDoc, SQl_InsertInTabRegFatturaPagamenti_Dettaglio e SQL_RegistraPagamenti
+''' come fa Form_RegFatture. Il magazzino non si muove.
 ''' Una fattura già importata (stesso fornitore, numero e data) è saltata.
 ''' </summary>
 Public Class ImportaXML
 
-    Const intTipoDocImport As Integer = 10
+    Const intTipoDocImport As Integer = 3
     Dim dtFile As DataTable
 
     Private Sub ImportaXML_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -167,7 +167,7 @@ Public Class ImportaXML
 
         SQL_RegistraNuovoDoc(intTipoDocImport, "", intIDFornitore, 2, 0, strNome, strIndirizzo, strCitta, strProv, strCap, strNazione, strPiva, strCF,
                              strNome, strIndirizzo, strCitta, strProv, strCap, strNazione, 0,
-                             intNumDoc, "", CStr(intNumDoc), intAnno, dataReg, "", "", "", "", "", "", "",
+                             intNumDoc, Nothing, CStr(intNumDoc), intAnno, dataReg, "", "", "", "", "", "", "",
                              0, totImponibile, totImposta, totIvato, totIvato - ritenuta, "", strNote, Nothing, "", 0, intIDUtenteConnesso, 0,
                              "", 0D, 0D, "", 0D, 0D, 0, 0, CSng(ritenuta), 0, 0, 0D, totIvato - ritenuta, 0D, False,
                              strNumFatt, dataFatt, "", Nothing, strCassa, DataNow.ToShortTimeString, False, 0, False, False, 0, "",
@@ -177,32 +177,17 @@ Public Class ImportaXML
         If intIDDoc = 0 Then Return "Errore: documento non registrato"
 
         ' Righe.
-        Dim nPos As Integer = 0
         For Each linea As XElement In beni.Elements().Where(Function(el) el.Name.LocalName = "DettaglioLinee")
-            nPos += 1
             Dim aliquota As Decimal = Numero(Valore(linea, "AliquotaIVA"))
             Dim natura As String = Valore(linea, "Natura")
             Dim strCondIva As String = "AliquotaIva = " & aliquota.ToString(Globalization.CultureInfo.InvariantCulture)
             Dim intIDCodIva As Integer = 0
             If aliquota = 0 AndAlso Len2(natura) <> 0 Then intIDCodIva = cl._sqlScalar_int("SELECT MIN(IDCodiceIva) FROM TabellaCodiciIva WHERE AliquotaIva = 0 AND Natura = '" & Replace(natura, "'", "''") & "'", Nothing)
             If intIDCodIva = 0 Then intIDCodIva = cl._sqlScalar_int("SELECT MIN(IDCodiceIva) FROM TabellaCodiciIva WHERE " & strCondIva, Nothing)
-            Dim qta As Decimal = If(Figlio(linea, "Quantita") Is Nothing, 1D, Numero(Valore(linea, "Quantita")))
             Dim totale As Decimal = Numero(Valore(linea, "PrezzoTotale"))
-            Dim sconti As New List(Of Single)
-            For Each sc As XElement In linea.Elements().Where(Function(el) el.Name.LocalName = "ScontoMaggiorazione")
-                Dim perc As Single = CSng(Numero(Valore(sc, "Percentuale")))
-                sconti.Add(If(Valore(sc, "Tipo") = "MG", -perc, perc))
-            Next
-            While sconti.Count < 3
-                sconti.Add(0)
-            End While
-            Dim strCodArt As String = Valore(linea, "CodiceArticolo", "CodiceValore")
             Dim imposta As Decimal = Math.Round(totale * aliquota / 100, 2)
-            SQL_RegistraDettagliDoc(intIDDoc, intTipoDocImport, CStr(intNumDoc), strCodArt, Valore(linea, "Descrizione"), "", Valore(linea, "UnitaMisura"), aliquota, CSng(qta), 0,
-                                    Numero(Valore(linea, "PrezzoUnitario")), 0D, sconti(0), sconti(1), sconti(2), imposta, totale, 0, intIDCodIva, intAnno,
-                                    0, 0, 0D, 0, Valore(linea, "Ritenuta") = "SI", 0, 0, 0, 0, False, False, "", Nothing, 5, 0,
-                                    0, 0, "", "", 0, "", Nothing, 0, 0, 0, False, 0, False, 0D, intIDFornitore,
-                                    0, "", Nothing, 0, 0, 0, nPos, False)
+            ' Come Form_RegFatture.ScriviNeiDettagli: importo, codice IVA, descrizione, imponibile e imposta.
+            SQl_InsertInTabRegFatturaPagamenti_Dettaglio(intIDDoc, totale, intIDCodIva, aliquota, Valore(linea, "Descrizione"), totale, imposta, 0, Valore(linea, "Ritenuta") = "SI", 0, 0, 0, False)
         Next
 
         ' Rate.

@@ -61,6 +61,7 @@ Public Class DocumentiTests
         Banco.Esegui("DELETE FROM TabPagamenti WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabDocInclusiFatturePA WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabElencoFatturePA WHERE IDDocumento IN " & docs)
+        Banco.Esegui("DELETE FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = '" & CODART & "' OR IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM MovimentazioneArticoli WHERE CodiceArticolo = '" & CODART & "' OR IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabDocumenti WHERE " & DOCUMENTI_DI_PROVA)
@@ -243,7 +244,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>S4: a supplier's FatturaPA file imported as a purchase invoice (type 10).</summary>
+    ''' <summary>S4: a supplier's FatturaPA file imported as a registered supplier invoice (type 3).</summary>
     <Fact>
     Public Sub ImportaXML_RegistraLaFatturaDelFornitore()
         Directory.CreateDirectory(cartella)
@@ -298,12 +299,12 @@ Public Class DocumentiTests
         Assert.StartsWith("Importata", esiti(0))
         Assert.Equal("Già importata", esiti(1))
         Dim fornitore = CInt(Banco.Scalare("SELECT IDAnagrafica FROM ANAGRAFICA WHERE TipoContatto = 2 AND Piva = '07731905999'"))
-        Dim t = Riga("SELECT IDDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, TotaleImponibile, TotaleIVA, TotaleIvato FROM TabDocumenti WHERE TipoDocumento = 10 AND " & DOCUMENTI_DI_PROVA)
+        Dim t = Riga("SELECT IDDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, TotaleImponibile, TotaleIVA, TotaleIvato FROM TabDocumenti WHERE TipoDocumento = 3 AND " & DOCUMENTI_DI_PROVA)
         Assert.Equal(fornitore, CInt(t("IDAnagrafica")))
         Assert.Equal("A-77", CStr(t("NumFattFornitore")).Trim())
         Assert.Equal(New Date(2026, 3, 5), CDate(t("DataFattFornitore")).Date)
         Assert.Equal({50D, 11D, 61D}, {CDec(t("TotaleImponibile")), CDec(t("TotaleIVA")), CDec(t("TotaleIvato"))})
-        Assert.Equal("Bulloni", CStr(Banco.Scalare("SELECT Descrizione FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & CInt(t("IDDocumento")))).Trim())
+        Assert.Equal("Bulloni", CStr(Banco.Scalare("SELECT Descrizione FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento = " & CInt(t("IDDocumento")))).Trim())
         Assert.Equal(61D, CDec(Banco.Scalare("SELECT SUM(ImportoRata) FROM TabPagamenti WHERE IDDocumento = " & CInt(t("IDDocumento")))))
     End Sub
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Jobs G1-G4, G6, G7 (supplier documents), H1-H5 (due dates, balances, cheques, Ri.Ba., due-dates
+''' Jobs G1-G7 (supplier documents), H1-H5 (due dates, balances, cheques, Ri.Ba., due-dates
 ''' desk), S5 (instalments and payments on a document), S9 (scan without a scanner), S10 (attachments).
 ''' </summary>
 Public Class FornitoriPagamentiTests
@@ -172,6 +172,48 @@ Public Class FornitoriPagamentiTests
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Saldato"))).ToArray())
     End Sub
 
+    ' ------------------------------------------------------------------ G5 imported e-invoice
+
+    <Fact>
+    Public Sub ImportaXML_FatturaRegistrataNellaNumerazioneDelleFattureFornitore()
+        Dim idForn = NuovoFornitore(30)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "test_fp_fattura.xml")
+        Dim fattura = <?xml version="1.0" encoding="utf-8"?>
+                      <FatturaElettronica versione="FPR12">
+                          <FatturaElettronicaHeader><CedentePrestatore><DatiAnagrafici>
+                              <IdFiscaleIVA><IdPaese>IT</IdPaese><IdCodice>09876543210</IdCodice></IdFiscaleIVA>
+                              <Anagrafica><Denominazione>TEST FP FORNITORE</Denominazione></Anagrafica>
+                          </DatiAnagrafici></CedentePrestatore></FatturaElettronicaHeader>
+                          <FatturaElettronicaBody>
+                              <DatiGenerali><DatiGeneraliDocumento><Data>2026-03-05</Data><Numero>XML-9</Numero><ImportoTotaleDocumento>61.00</ImportoTotaleDocumento></DatiGeneraliDocumento></DatiGenerali>
+                              <DatiBeniServizi>
+                                  <DettaglioLinee><Descrizione>Consulenza</Descrizione><PrezzoUnitario>50.00</PrezzoUnitario><PrezzoTotale>50.00</PrezzoTotale><AliquotaIVA>22.00</AliquotaIVA></DettaglioLinee>
+                                  <DatiRiepilogo><AliquotaIVA>22.00</AliquotaIVA><ImponibileImporto>50.00</ImponibileImporto><Imposta>11.00</Imposta></DatiRiepilogo>
+                              </DatiBeniServizi>
+                          </FatturaElettronicaBody>
+                      </FatturaElettronica>
+        fattura.Save(file)
+        Try
+            Using m As New MessaggiBrevi
+                Dim importa As New ObveVik.ImportaXML
+                importa.Show()
+                Using d = ScegliFile(file, "Open")
+                    importa.btnScegliFile.PerformClick()
+                End Using
+                importa.btnImporta.PerformClick()
+                importa.Close()
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+        ' a registered supplier invoice, its line kept as such an invoice keeps it
+        Dim t = Tabella("SELECT IDDocumento, NumeroDocumento, AnnoDocumento FROM TabDocumenti WHERE IDAnagrafica = " & idForn & " AND TipoDocumento = 3 AND NumSec IS NULL")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(50D, CDec(Banco.Scalare("SELECT TotaleImponibile FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento = " & CInt(t.Rows(0)("IDDocumento")))))
+        ' the next invoice registered by hand takes the following number
+        Assert.Equal(CInt(t.Rows(0)("NumeroDocumento")) + 1, ObveVik.Mod_FunzioniSQL.SQL_NuovoNumeroDoc(CInt(t.Rows(0)("AnnoDocumento")), Nothing, 3))
+    End Sub
+
     ' ------------------------------------------------------------------ G6 credit note and offset
 
     <Fact>
@@ -203,8 +245,44 @@ Public Class FornitoriPagamentiTests
             doc.Close()
             Assert.Equal(61D, CDec(Banco.Scalare("SELECT TotaleSaldato FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
             Assert.Equal(61D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idFatt & " AND Saldato = 1 AND Uscita = 1")))
-            Assert.Equal(-61D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idNota & " AND AccreditoIn LIKE 'Fuori Cassa%'")))
+            Assert.Equal(61D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idNota & " AND AccreditoIn LIKE 'Fuori Cassa%'")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NotaCreditoFornitore_StornoSaldaLaNota_LaFatturaResta332SenzaLeVecchieRate()
+        Dim idForn = NuovoFornitore(30)
+        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, DataDocumento, AnnoDocumento, TotaleIvato, TotaleSaldato, DescrizioneDoc) VALUES (1, 3, " & idForn & ", 'RF-51', '2026-01-10', '2026-01-10', 2026, 415, 0, 'Fattura prova storno')")
+        Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
+        Banco.Esegui("INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, IDAnagrafica, TipoContatto, ImportoDocumento, ImportoRata, ImportoSaldato, ImportoResiduo, Saldato, Entrata, Uscita, DataScadenzaRata) VALUES (1, " & idFatt & ", 3, " & idForn & ", 2, 415, 415, 0, 415, 0, 0, 1, '2026-02-10')")
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "NC-8"
+            doc.opzInsPrzIvato.Checked = True
+            doc.txtDescrizione.Text = "Reso merce"
+            doc.cmbIVA.SelectedValue = idIva
+            doc.txtImporto.Text = "83"
+            doc.btnAggiungiAlDoc.PerformClick()
+            doc.btnRegistra.PerformClick()
+            Application.DoEvents()
+            Dim idNota = CInt(doc.txtIDFattura.Text)
+            Using st As New QuandoSiApre(Of ObveVik.Form_StornaInFatturaForn)(Sub(f)
+                                                                                f.btnStorna.PerformClick()
+                                                                                f.Close()
+                                                                            End Sub)
+                doc.dgDettagli.CurrentCell = doc.dgDettagli.Rows(0).Cells("colStornaInFattura")
+                Clicca(doc.dgDettagli, "OnCellContentClick", doc.dgDettagli.CurrentCell.ColumnIndex, 0)
+            End Using
+            Assert.Equal({"83,00", "0,00"}, {doc.txtSaldato.Text, doc.txtDaSaldare.Text})
+            doc.Close()
+            Assert.Equal(0D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idNota)))
+        End Using
+        Assert.Equal(332D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
+        ' the offset replaces the invoice's open instalments
+        Assert.Equal(0, Banco.Conta("TabPagamenti", "IDDocumento = " & idFatt & " AND Saldato = 0"))
     End Sub
 
     ' ------------------------------------------------------------------ H1, S5 due dates
@@ -288,6 +366,27 @@ Public Class FornitoriPagamentiTests
             ass.Close()
         End Using
         Assert.Equal(1, Banco.Conta("TabPagamenti", "IDDocumento = " & idDoc & " AND AssegnoIncassato = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub SituazioneAssegni_StatoAssegno_PannelloDellAssegnoAttivo()
+        FatturaConRate(NuovoCliente())
+        Dim attivo As Boolean
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim ass As New ObveVik.FrmSituazioneAssegni
+            ass.Show()
+            Application.DoEvents()
+            ass.txtCerca.Text = CLIENTE
+            ass.btnAggiorna.PerformClick()
+            Using p As New QuandoSiApre(Of ObveVik.frmImpostaPagato)(Sub(f)
+                                                                        attivo = f.panStatoAssegni.Enabled
+                                                                        f.Close()
+                                                                    End Sub)
+                ass.btnAzione.PerformClick()
+            End Using
+            ass.Close()
+        End Using
+        Assert.True(attivo)
     End Sub
 
     ' ------------------------------------------------------------------ H4 Ri.Ba. file
