@@ -86,10 +86,11 @@ Public Class Form_StornaInFatturaForn
         If MessageBox.Show("Stornare " & FormatNumber(decImporto, 2) & " della nota di accredito nella fattura N° " & riga("N. Fattura").ToString & "?",
                            My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
 
-        ' As in the customer version the offset replaces the invoice's open instalments; the invoice
-        ' receives a settled outgoing entry, the note the same amount as a settled incoming one.
-        cl._ExecuteNonQueryParam("DELETE FROM TabPagamenti WHERE IDDocumento = @IDDocumento AND TipoDocumento = @TipoDocumento AND Saldato = 0",
-                                 New Dictionary(Of String, Object) From {{"@IDDocumento", intIDFattura}, {"@TipoDocumento", intTipoFattura}})
+        ' As in the customer version the offset replaces the open instalments (here of both documents);
+        ' the invoice receives a settled outgoing entry, the note the same amount as a settled incoming one.
+        Dim strEliminaRate As String = "DELETE FROM TabPagamenti WHERE IDDocumento = @IDDocumento AND TipoDocumento = @TipoDocumento AND Saldato = 0"
+        cl._ExecuteNonQueryParam(strEliminaRate, New Dictionary(Of String, Object) From {{"@IDDocumento", intIDFattura}, {"@TipoDocumento", intTipoFattura}})
+        cl._ExecuteNonQueryParam(strEliminaRate, New Dictionary(Of String, Object) From {{"@IDDocumento", intIDNota}, {"@TipoDocumento", 13}})
         RegistraStorno(intIDFattura, intTipoFattura, riga("DescrizioneDoc").ToString, riga("N. Fattura").ToString, riga("Data"),
                        Mod_SqlDataHelper.DbDecimal(riga("Totale")), decImporto, False, True)
         Dim decTotNota As Decimal = cl._sqlScalar_dec("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = '" & intIDNota & "'")

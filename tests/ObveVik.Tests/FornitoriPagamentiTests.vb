@@ -255,6 +255,7 @@ Public Class FornitoriPagamentiTests
         Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, DataDocumento, AnnoDocumento, TotaleIvato, TotaleSaldato, DescrizioneDoc) VALUES (1, 3, " & idForn & ", 'RF-51', '2026-01-10', '2026-01-10', 2026, 415, 0, 'Fattura prova storno')")
         Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
         Banco.Esegui("INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, IDAnagrafica, TipoContatto, ImportoDocumento, ImportoRata, ImportoSaldato, ImportoResiduo, Saldato, Entrata, Uscita, DataScadenzaRata) VALUES (1, " & idFatt & ", 3, " & idForn & ", 2, 415, 415, 0, 415, 0, 0, 1, '2026-02-10')")
+        Dim idNota As Integer
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
             ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
             Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
@@ -268,7 +269,7 @@ Public Class FornitoriPagamentiTests
             doc.btnAggiungiAlDoc.PerformClick()
             doc.btnRegistra.PerformClick()
             Application.DoEvents()
-            Dim idNota = CInt(doc.txtIDFattura.Text)
+            idNota = CInt(doc.txtIDFattura.Text)
             Using st As New QuandoSiApre(Of ObveVik.Form_StornaInFatturaForn)(Sub(f)
                                                                                 f.btnStorna.PerformClick()
                                                                                 f.Close()
@@ -281,8 +282,8 @@ Public Class FornitoriPagamentiTests
             Assert.Equal(0D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idNota)))
         End Using
         Assert.Equal(332D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
-        ' the offset replaces the invoice's open instalments
-        Assert.Equal(0, Banco.Conta("TabPagamenti", "IDDocumento = " & idFatt & " AND Saldato = 0"))
+        ' the offset replaces the open instalments of both documents
+        Assert.Equal(0, Banco.Conta("TabPagamenti", "IDDocumento IN (" & idFatt & ", " & idNota & ") AND Saldato = 0"))
     End Sub
 
     ' ------------------------------------------------------------------ H1, S5 due dates
