@@ -21,9 +21,10 @@ Partial Public Class Form_Impostazioni
     ''' <summary>
     ''' Reads the company header, the two other branches, the tax and bank data and the logo
     ''' settings from the first tab. The logo name and copy mode are stored, and the logo file is
-    ''' copied, on every call. The AZIENDA row is written only while Registra is False. That same
-    ''' path then reloads the current company ID and, for any archive other than AMDatabase, copies
-    ''' the key identity fields into that archive.
+    ''' copied, on every call. In new-company mode (Registra True, set by NuovaAzienda) the company is
+    ''' inserted into AZIENDA and becomes the current one if it has the lowest ID. Otherwise the
+    ''' current AZIENDA row is updated; that path then reloads the current company ID and, for any
+    ''' archive other than AMDatabase, copies the key identity fields into that archive.
     ''' </summary>
     Sub AggiornaDatiScheda1()
 
@@ -121,12 +122,21 @@ Partial Public Class Form_Impostazioni
             Call _AggtipologiaPathLogo("NoCopia")
         End If
 
-        ' The flag is read here, before the Registra check, but only the update below uses it.
+        ' The flag is read here, before the Registra check, for the insert or the update below.
         Dim bitIvaPerCassa As Boolean
         bitIvaPerCassa = opzIvaPerCassa.Checked
 
-        ' While Registra is True nothing from this tab reaches AZIENDA; only the logo handling
-        ' above has run.
+        ' In new-company mode the company is inserted, with the same values the update below
+        ' passes (PEC excepted: SQL_INSERT_AZIENDA has no slot for it).
+        If Registra = True Then
+            SQL_INSERT_AZIENDA(strRagSociale, strTel1, strTel2, strTelFax, strEmail, strSitoWeb, strIndirizzo, strCittà, strPv, strCap,
+                               strIndirizzo_Sede1, strCittà_Sede1, strProvincia_Sede1, strCAP_Sede1, strTelefono_Sede1, strFax_Sede1,
+                               strIndirizzo_Sede2, strCittà_Sede2, strProvincia_Sede2, strCAP_Sede2, strTelefono_Sede2, strFax_Sede2,
+                               strPIva, strCF, strNumCCIAA, strAttività, strAmministratore, 0, strBanca, strCodiceIBAN, "", "", "", "", "", "",
+                               strPathLogo, bitIvaPerCassa, strNAzione, strCodNazione, strCapSociale)
+            intIDAziendaCorrente = cl._sqlScalar_int("SELECT MIN(IDAzienda) AS UltimoID FROM AZIENDA", Nothing)
+        End If
+
         If Registra = False Then
             ' Arguments are positional. The literal 0 and the six empty strings fill slots between
             ' the IBAN and the logo path that this form does not edit, so adding or moving a

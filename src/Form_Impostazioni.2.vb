@@ -37,8 +37,6 @@ Partial Public Class Form_Impostazioni
 
         Me.Icon = VariabiliGlobali.IconaProgramma()
 
-        Registra = False '***non eseguo azione change ripristino dati salvati
-
         '***Attivazione o disattivazione opzione uso servizio Fatture cartacee per gestione corrispettivi
         If VariabiliGlobali.ModuloFatturaElettronica = 1 Then
 

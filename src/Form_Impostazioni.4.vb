@@ -194,6 +194,8 @@ Partial Public Class Form_Impostazioni
         ' Svuota i campi
         '
         PulisciCampiAzienda()
+        ' The emptied company tab is the one to fill, so the save writes it with no click on its header.
+        intNUmApertureSk1 = 1
         ' The settings reset also reads the default VAT code from the database, so a new company
         ' starts with that rate filled in rather than blank.
         PulisciCampiImpostazioni()

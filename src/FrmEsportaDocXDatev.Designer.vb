@@ -148,7 +148,6 @@ Partial Class FrmEsportaDocXDatev
         Me.txtBerater.Name = "txtBerater"
         Me.txtBerater.Size = New System.Drawing.Size(80, 21)
         Me.txtBerater.TabIndex = 5
-        Me.txtBerater.Text = "1001"
         '
         'lblMandant
         '
@@ -163,7 +162,6 @@ Partial Class FrmEsportaDocXDatev
         Me.txtMandant.Name = "txtMandant"
         Me.txtMandant.Size = New System.Drawing.Size(80, 21)
         Me.txtMandant.TabIndex = 6
-        Me.txtMandant.Text = "1"
         '
         'lblLunghezzaConti
         '

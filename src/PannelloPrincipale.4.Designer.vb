@@ -305,7 +305,7 @@ Partial Class PannelloPrincipale
         Me.lblNomeArchivio.Name = "lblNomeArchivio"
         Me.lblNomeArchivio.Size = New System.Drawing.Size(145, 17)
         Me.lblNomeArchivio.TabIndex = 6
-        Me.lblNomeArchivio.Text = "Database: AMDatabase"
+        Me.lblNomeArchivio.Text = "Archivio:"
         '
         'lblUtentecorrente
         '
@@ -316,7 +316,7 @@ Partial Class PannelloPrincipale
         Me.lblUtentecorrente.Name = "lblUtentecorrente"
         Me.lblUtentecorrente.Size = New System.Drawing.Size(90, 17)
         Me.lblUtentecorrente.TabIndex = 5
-        Me.lblUtentecorrente.Text = "Utente: Admin"
+        Me.lblUtentecorrente.Text = "Utente corrente"
         '
         'PanelTestata
         '
@@ -440,7 +440,7 @@ Partial Class PannelloPrincipale
         Me.lblAziendaCorrente.Name = "lblAziendaCorrente"
         Me.lblAziendaCorrente.Size = New System.Drawing.Size(222, 25)
         Me.lblAziendaCorrente.TabIndex = 4
-        Me.lblAziendaCorrente.Text = "Azienda: Officina Esempio s.r.l."
+        Me.lblAziendaCorrente.Text = "Azienda:"
         '
         'lblNomeVersioneSelezionata
         '

@@ -288,6 +288,36 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
+    ''' Job A6: with no company stored the start opens the settings in new-company mode; its save
+    ''' stores the company typed there.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimaAzienda_IlSalvataggioInNuovaAziendaLaRegistra()
+        Dim login = Banco.Scalare("SELECT DBAttivaLogin FROM TAB_PARAMETRI")
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.OK),
+                  a As New AzioneSuFinestre("Form_Impostazioni", Sub(f)
+                                                                    Dim d = CType(f, ObveVik.Form_Impostazioni)
+                                                                    d.txtRagSociale.Text = "TEST AVVIO PRIMA AZIENDA"
+                                                                    d.txtPIVA.Text = "01234567890"
+                                                                    d.btnSalva.PerformClick()
+                                                                    d.Close()
+                                                                End Sub)
+                ' As AvviaPannello does when AZIENDA is empty.
+                Dim impostazioni As New ObveVik.Form_Impostazioni
+                impostazioni.NuovaAzienda()
+                impostazioni.btnSalva.Text = "Registra Nuova Azienda"
+                impostazioni.ShowDialog()
+                Assert.Equal({"Dati aggiornati correttamente!"}, r.Messaggi)
+            End Using
+            Assert.Equal("01234567890", Banco.Scalare("SELECT PartitaIVA FROM AZIENDA WHERE Denominazione = 'TEST AVVIO PRIMA AZIENDA'"))
+        Finally
+            Banco.Esegui("DELETE FROM AZIENDA WHERE Denominazione = 'TEST AVVIO PRIMA AZIENDA'")
+            Banco.Esegui("UPDATE TAB_PARAMETRI SET DBAttivaLogin = " & If(CBool(login), 1, 0))
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Job A7: the "what's new" and activity-log intro windows open once; after they have been
     ''' dismissed (the intro with "don't show again") the next start opens neither.
     ''' </summary>
