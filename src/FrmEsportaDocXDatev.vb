@@ -57,7 +57,7 @@ Public Class FrmEsportaDocXDatev
     Public Sub Filtra()
         If bitCaricamento Then Exit Sub
         Dim intTipo As Integer = DbInteger(cmbTipoDoc.SelectedValue)
-        Dim strSQL As String = "SELECT IDDocumento, TipoDocumento, IDAnagrafica, RagSociale_Nominativo, NumeroDocumento, Numerazione, NumSec, NumFattFornitore, " &
+        Dim strSQL As String = "SELECT IDDocumento, TipoDocumento, IDAnagrafica, RagSociale_Nominativo, Numerazione, NumFattFornitore, " &
                                "DataDocumento, TotaleImponibile, TotaleIVA, TotaleIvato, NettoAPagare, Esportato FROM TabDocumenti WHERE TipoDocumento IN (" &
                                If(intTipo = 0, TIPI_DATEV, CStr(intTipo)) & ")" & FiltroDataDaA("DataDocumento", dteDal.Value, dteAl.Value)
         If chkSoloNonEsportati.Checked Then strSQL &= " AND ISNULL(Esportato, 0) = 0"
@@ -75,11 +75,11 @@ Public Class FrmEsportaDocXDatev
         lblNumDoc.Text = "Documenti: " & dtDocumenti.Rows.Count
     End Sub
 
-    ''' <summary>Numero del documento: quello del fornitore per gli acquisti, altrimenti numero, numerazione e serie.</summary>
+    ''' <summary>Numero del documento come lo mostrano archivio e stampe: quello del fornitore per gli acquisti, altrimenti la numerazione (numero, anno e serie).</summary>
     Private Shared Function NumeroDocumento(ByVal rw As DataRow) As String
         Dim intTipo As Integer = DbInteger(rw("TipoDocumento"))
         If Not Vendita(intTipo) AndAlso Len2(SafeText(rw("NumFattFornitore"))) <> 0 Then Return SafeText(rw("NumFattFornitore")).Trim
-        Return (SafeText(rw("NumeroDocumento")).Trim & SafeText(rw("Numerazione")).Trim & SafeText(rw("NumSec")).Trim).Trim
+        Return SafeText(rw("Numerazione")).Trim
     End Function
 
     ''' <summary>Testo DATEV: tra virgolette, con le virgolette raddoppiate, al più della lunghezza data.</summary>

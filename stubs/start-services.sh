@@ -64,7 +64,7 @@ if [ ! -f "$WSBIN/WebServices.dll" ] || [ -n "$(find "$STUBS/WebServices" -name 
         || { cat "$DATA/webservices-build.log" >&2; exit 1; }
 fi
 if ! (exec 3<>/dev/tcp/127.0.0.1/8085) 2>/dev/null; then
-    nohup dotnet "$WSBIN/WebServices.dll" >"$DATA/webservices.log" 2>&1 &
+    WS_PROGETTO="$ROOT/src/ObveVik.vbproj" nohup dotnet "$WSBIN/WebServices.dll" >"$DATA/webservices.log" 2>&1 &
     echo $! >"$DATA/webservices.pid"
     aspetta "web-service stand-ins" bash -c "exec 3<>/dev/tcp/127.0.0.1/8085"
 fi

@@ -1,10 +1,12 @@
 ' Stand-in dei tre servizi web SOAP che il programma chiama (System.Web.Services, SOAP 1.1 document/literal,
 ' namespace http://tempuri.org/), in ascolto su http://127.0.0.1:8085/:
-'   /WebActiManager/Service1.asmx  servizio licenze: rifiuta sempre (nessuna licenza, nessun servizio a pagamento)
+'   /WebActiManager/Service1.asmx  servizio licenze: rifiuta sempre (nessuna licenza, nessun servizio a pagamento);
+'                                  il suo archivio (WebActiManager) tiene il catalogo dei programmi
 '   /WSSincrEmpty/Service1.asmx    sincronizzazione tra sedi: lavora sul proprio archivio centrale (WSSincr)
 '   /WsOrderCloud/Service1.asmx    ordini web: lavora sul proprio archivio (OrderCloud)
 ' GET ...?WSDL risponde con un documento WSDL semplice (StatoConnessione.IsInternetAvailable lo legge).
-' Archivio: WS_SINCR_DB e WS_ORDINI_DB (stringhe di connessione; con "Port=" si usa MariaDB, altrimenti SQL Server).
+' Archivio: WS_LICENZE_DB, WS_SINCR_DB e WS_ORDINI_DB (stringhe di connessione; con "Port=" si usa MariaDB, altrimenti
+' SQL Server); WS_PROGETTO è il progetto del programma, di cui il catalogo prende la versione.
 Imports System.IO
 Imports System.Net
 Imports System.Text
@@ -20,7 +22,9 @@ Module Program
 
     Sub Main(args As String())
         Dim porta As String = If(Environment.GetEnvironmentVariable("WS_PORT"), "8085")
-        Servizi("/WebActiManager/Service1.asmx") = New ServizioLicenze()
+        Servizi("/WebActiManager/Service1.asmx") = New ServizioLicenze(New Archivio(If(Environment.GetEnvironmentVariable("WS_LICENZE_DB"),
+            "Data Source=127.0.0.1,14330;Initial Catalog=WebActiManager;User ID=sa;Password=ObveVik;Encrypt=False;TrustServerCertificate=True")),
+            Environment.GetEnvironmentVariable("WS_PROGETTO"))
         Servizi("/WSSincrEmpty/Service1.asmx") = New ServizioSincronizzazione(New Archivio(If(Environment.GetEnvironmentVariable("WS_SINCR_DB"),
             "Data Source=127.0.0.1,14330;Initial Catalog=WSSincr;User ID=sa;Password=ObveVik;Encrypt=False;TrustServerCertificate=True")),
             If(Environment.GetEnvironmentVariable("WS_SINCR_MODELLO"), "AMDatabase"))

@@ -529,8 +529,8 @@ Public Class ContabilitaUtilitaTests
         Dim dal As New Date(2017, 3, 1)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "contut_datev_" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            Banco.Esegui("INSERT INTO TabDocumenti (TipoDocumento, DataDocumento, AnnoDocumento, NumeroDocumento, RagSociale_Nominativo, IDAnagrafica, DescrizioneDoc, TotaleImponibile, TotaleIVA, TotaleIvato, NettoAPagare) VALUES (2, " &
-                         Sql(dal.AddDays(4)) & ", 2017, 17, 'Müller GmbH', 42, '" & MARCA & "', 100, 22, 122, 122)")
+            Banco.Esegui("INSERT INTO TabDocumenti (TipoDocumento, DataDocumento, AnnoDocumento, NumeroDocumento, RagSociale_Nominativo, IDAnagrafica, DescrizioneDoc, TotaleImponibile, TotaleIVA, TotaleIvato, NettoAPagare, Numerazione) VALUES (2, " &
+                         Sql(dal.AddDays(4)) & ", 2017, 17, 'Müller GmbH', 42, '" & MARCA & "', 100, 22, 122, 122, '17/2017')")
             Banco.Esegui("INSERT INTO TabDocumenti (TipoDocumento, DataDocumento, AnnoDocumento, NumFattFornitore, RagSociale_Nominativo, IDAnagrafica, DescrizioneDoc, TotaleImponibile, TotaleIVA, TotaleIvato, NettoAPagare) VALUES (3, " &
                          Sql(dal.AddDays(9)) & ", 2017, 'A-55', 'Ricambi Srl', 7, '" & MARCA & "', 50, 11, 61, 61)")
             Using r As New RispostaAiMessaggi()
@@ -556,12 +556,34 @@ Public Class ContabilitaUtilitaTests
             Assert.Contains(";1001;204;20170101;", righe(0))
             Assert.Equal(4, righe.Length)
             Assert.StartsWith("122,00;""S"";""EUR"";;;;10042;", righe(2))
-            Assert.EndsWith(";0503;""17"";"""";;""Müller GmbH""", righe(2))
+            Assert.EndsWith(";0503;""17/2017"";"""";;""Müller GmbH""", righe(2))
             Assert.StartsWith("61,00;""H"";""EUR"";;;;70007;", righe(3))
             Assert.Equal(2, Banco.Conta("TabDocumenti", "DescrizioneDoc = '" & MARCA & "' AND Esportato = 1"))
         Finally
             Banco.Esegui("DELETE FROM TabDocumenti WHERE DescrizioneDoc = '" & MARCA & "'")
             If IO.File.Exists(file) Then IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ''' <summary>K8: the window's number is the one of the archive: the numbering for sales, the supplier's for purchases.</summary>
+    <Fact>
+    Public Sub Datev_NumeroComeNellArchivio()
+        Try
+            For Each v In {"2, 1, 'B', '1/2016B', NULL", "12, 1, '', '1/2016', NULL", "10, 3, '', '3/2016', 'F-9'"}
+                Banco.Esegui("INSERT INTO TabDocumenti (TipoDocumento, NumeroDocumento, NumSec, Numerazione, NumFattFornitore, DataDocumento, AnnoDocumento, RagSociale_Nominativo, IDAnagrafica, DescrizioneDoc, TotaleIvato) VALUES (" &
+                             v & ", '2016-12-05', 2016, 'Numeri Srl', 5, '" & MARCA & "', 122)")
+            Next
+            ApriFormExportDatev(Nothing, 0)
+            Dim f = Application.OpenForms.OfType(Of FrmEsportaDocXDatev)().Single()
+            Try
+                f.dteDal.Value = New Date(2016, 12, 1)
+                f.dteAl.Value = New Date(2016, 12, 31)
+                Assert.Equal({"1/2016B", "1/2016", "F-9"}, f.dgDocumenti.Rows.Cast(Of DataGridViewRow)().Select(Function(x) CStr(x.Cells("Documento").Value)))
+            Finally
+                f.Close()
+            End Try
+        Finally
+            Banco.Esegui("DELETE FROM TabDocumenti WHERE DescrizioneDoc = '" & MARCA & "'")
         End Try
     End Sub
 

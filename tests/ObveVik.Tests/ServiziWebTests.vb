@@ -89,6 +89,30 @@ Public Class ServiziWebTests
     End Sub
 
     ''' <summary>
+    ''' K13: "Cerca aggiornamenti" reads the version in the licence server's software catalogue: at the
+    ''' build's version no update is needed; with a newer one there it goes on to the update routine.
+    ''' </summary>
+    <Fact>
+    Public Sub CercaAggiornamenti_VersioneDelCatalogo()
+        Dim versione = CStr(Archivio("WebActiManager", "SELECT NumVersione FROM TabSoftware WHERE Nome = 'ObveVik'"))
+        Try
+            Using r As New RispostaAiMessaggi(), p As New ObveVik.PannelloPrincipale()
+                Evento(p, "MnuCercaAggiornamento_Click")
+                Assert.StartsWith("Aggiornamenti non necessari." & vbNewLine & "La versione " & versione & " installata è l'ultima rilasciata.", r.Messaggi.Single())
+                r.Messaggi.Clear()
+                Archivio("WebActiManager", "UPDATE TabSoftware SET NumVersione = '" & (CInt(versione) + 1) & "' WHERE Nome = 'ObveVik'")
+                Evento(p, "MnuCercaAggiornamento_Click")
+                Assert.Empty(r.Messaggi)
+                ' The update routine runs on its own thread, which hands over to the window and ends.
+                Dim th = CType(p.GetType().GetField("thAgg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p), Threading.Thread)
+                Assert.True(Attendi(Function() Not th.IsAlive, 15))
+            End Using
+        Finally
+            Archivio("WebActiManager", "UPDATE TabSoftware SET NumVersione = '" & versione & "' WHERE Nome = 'ObveVik'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' L3: an order placed in the web-order store becomes a sales order (type 5) with its line and
     ''' shows in the window's list, and the web order is marked imported; importing again makes no
     ''' copy, and an order for an unknown customer stays pending with its reason. The licence server
