@@ -181,6 +181,8 @@ Public Class Sessione
                             For k = 0 To r.FieldCount - 1
                                 Try
                                     v(k) = r.GetValue(k)
+                                    ' MariaDB's zero date (read as DateTime.MinValue) stands where SQL Server has 1900-01-01
+                                    If TypeOf v(k) Is DateTime AndAlso CDate(v(k)) = DateTime.MinValue Then v(k) = New DateTime(1900, 1, 1)
                                 Catch ex As InvalidCastException
                                     v(k) = DBNull.Value
                                 End Try
@@ -405,7 +407,7 @@ Public Class Sessione
             cmd.Parameters.AddWithValue("@p2", colonna)
             Using r = cmd.ExecuteReader()
                 If Not r.Read() Then Return Nothing
-                Return {If(r.IsDBNull(0), Nothing, r.GetString(0)), r.GetString(1), r.GetString(2), r.GetString(3), If(r.GetString(4).EndsWith("text"), "T", "")}
+                Return {If(r.IsDBNull(0), Nothing, r.GetString(0)), r.GetString(1), r.GetString(2), r.GetString(3), If(r.GetString(4).EndsWith("text"), "T", ""), r.GetString(4)}
             End Using
         End Using
     End Function

@@ -71,7 +71,7 @@ Public Interface IContesto
     ReadOnly Property TranCount As Integer
     Function TipoColonna(nome As String) As Integer   ' 1 text, -1 not text, 0 unknown
     Property TipoVariabile(nome As String) As String
-    Function InfoColonna(tabella As String, colonna As String) As String()   ' {default, extra, comment, key}
+    Function InfoColonna(tabella As String, colonna As String) As String()   ' {default, extra, comment, key, "T" for text, data type}
     Function TipoVincolo(tabella As String, nome As String) As String
     Function ByteRiga(tabella As String) As Integer
 End Interface
@@ -442,6 +442,7 @@ Public Class Traduttore
             l(1).Spazio = True
         End If
         Espressioni(l)
+        If w = "INSERT" OrElse w = "UPDATE" Then TestiInDate(l, w)
         If w = "SELECT" Then
             ' SELECT @x = expr, … assigns instead of returning rows
             Dim i = 1
@@ -454,6 +455,40 @@ Public Class Traduttore
             End If
         End If
         a.Sql.Add(Scrivi(l))
+    End Sub
+
+    ''' <summary>INSERT t (…) VALUES (…), … and UPDATE t SET c = …: each text value goes through TestoInData with its column.</summary>
+    Private Sub TestiInDate(l As List(Of Nodo), w As String)
+        Dim i = If(l.Count > 1 AndAlso l(1).E("INTO"), 2, 1)
+        Dim tab = NomeOggetto(l, i)
+        If i + 1 >= l.Count Then Return
+        If w = "UPDATE" AndAlso l(i).E("SET") Then
+            Dim fine = l.FindIndex(i, Function(x) x.E("WHERE"))
+            For Each parte In Virgole(l.GetRange(i + 1, If(fine < 0, l.Count, fine) - i - 1))
+                If parte.Count = 3 AndAlso parte(1).S("=") Then TestoInData(tab, parte(0).Testo, parte(2))
+            Next
+        ElseIf w = "INSERT" AndAlso l(i).Tipo = TT.Gruppo AndAlso l(i + 1).E("VALUES") Then
+            Dim colonne = Virgole(l(i).Figli)
+            For Each riga In l.Skip(i + 2).TakeWhile(Function(x) x.Tipo = TT.Gruppo OrElse x.S(",")).Where(Function(x) x.Tipo = TT.Gruppo)
+                Dim valori = Virgole(riga.Figli)
+                For k = 0 To Math.Min(colonne.Count, valori.Count) - 1
+                    If colonne(k).Count = 1 AndAlso valori(k).Count = 1 Then TestoInData(tab, colonne(k)(0).Testo, valori(k)(0))
+                Next
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Text written to a date column is converted as SQL Server converts it for the program's
+    ''' Italian login (date format dmy): '' and blanks are 1900-01-01, 'dd/MM/yyyy' is day first.
+    ''' MariaDB would store its zero date for both.
+    ''' </summary>
+    Private Sub TestoInData(tab As String, colonna As String, v As Nodo)
+        If v.Tipo <> TT.Stringa Then Return
+        Dim data = If(v.Testo.Trim() = "", "1900-01-01", DataIso(v.Testo))
+        If data = v.Testo Then Return
+        Dim info = ctx.InfoColonna(tab, colonna)
+        If info IsNot Nothing AndAlso (info(5) = "datetime" OrElse info(5) = "date") Then v.Testo = data
     End Sub
 
     ''' <summary>The select-list items of a SELECT at this level (first node of each item is shared with l).</summary>

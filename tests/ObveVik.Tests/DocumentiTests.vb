@@ -403,6 +403,49 @@ Public Class DocumentiTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' M1: an invoice reopened from the archive and saved again (its empty delivery date is
+    ''' stored as SQL Server stores '', 1900-01-01) is listed under every period of the archive.
+    ''' </summary>
+    <Fact>
+    Public Sub ArchivioDocumenti_FatturaRiapertaESalvataSiElencaInOgniPeriodo()
+        Dim periodoPrima = ObveVik.Mod_CreaFileConfig._VisStatoCampoTesto("FiltraPer", "ArchivioDocumenti")
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                Dim doc = Compila(2, "FIMM", "1")
+                Registra(doc)
+                doc.Close()
+                Dim id = DocumentiDelCliente(2).Single()
+
+                ObveVik.AperturaForm.ApriArchivioDoc(Principale(), 0)
+                Dim archivio = Application.OpenForms.OfType(Of ObveVik.ArchivioDocumenti)().Last()
+                ScegliInElenco(archivio.cmbTipoDoc, 2)
+                Using p = ScegliNellElenco(CLIENTE)
+                    archivio.btnClienti.PerformClick()
+                End Using
+                Attendi(Function() archivio.dgElenco.RowCount = 1)
+                archivio.dgElenco.CurrentCell = archivio.dgElenco.Rows(0).Cells("Numerazione")
+                archivio.btnModifica.PerformClick()
+                Dim aperto = Application.OpenForms.OfType(Of ObveVik.Form_Documenti)().Last()
+                ' The stock check counts only movements of other documents (the test's load has none): the user goes on.
+                Using q As New QuandoSiApre(Of ObveVik.frmMsgListaArticoli)(Sub(f) f.btnOK.PerformClick())
+                    Registra(aperto)
+                End Using
+                aperto.Close()
+                For Each periodo In {archivio.opzAdOggi, archivio.opzAnno}
+                    archivio.dgElenco.DataSource = Nothing
+                    periodo.PerformClick()
+                    Attendi(Function() archivio.dgElenco.RowCount = 1)
+                    Assert.Equal({id}, archivio.dgElenco.Rows.Cast(Of DataGridViewRow).Select(Function(x) CInt(x.Cells("IDDocumento").Value)))
+                Next
+                NessunAvviso(r)
+                Assert.Equal(New Date(1900, 1, 1), CDate(Banco.Scalare("SELECT DataConsegna FROM TabDocumenti WHERE IDDocumento = " & id)))
+            End Using
+        Finally
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCampoTesto("FiltraPer", "ArchivioDocumenti", If(periodoPrima, ""))
+        End Try
+    End Sub
+
     ''' <summary>S1: the print preview hands the report the document's header, lines and totals.</summary>
     <Fact>
     Public Sub AnteprimaStampa_MostraIDatiDelDocumento()
