@@ -474,7 +474,7 @@ Public Class DocumentiTests
         Banco.Esegui("INSERT INTO TabServerEmail (DescrizioneAccount, ServerSMTP, PortaSMTP, EnableSSL, Credenziali, ConfermaDiLettura, EmailMIttente, NomeMittente, Predefinito) VALUES ('TEST DOC', '127.0.0.1', '2525', 0, 0, 0, 'test.doc@localhost', 'Test documenti', 0)")
         Dim idAccount = CInt(Banco.Scalare("SELECT MAX(IDServerPosta) FROM TabServerEmail WHERE DescrizioneAccount = 'TEST DOC'"))
         Dim pathPrima = ObveVik.Mod_CreaFileConfig._PathFilePDF()
-        Dim posta = "/tmp/obvevik-data/mail"
+        Dim posta = IO.Path.Combine(If(Environment.GetEnvironmentVariable("OBVEVIK_DATA"), "/tmp/obvevik-data"), "mail")
         Dim mailPrima = If(Directory.Exists(posta), Directory.GetFiles(posta).Length, 0)
         Try
             Directory.CreateDirectory(cartella)
