@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Windows.Forms
 
@@ -359,6 +360,56 @@ Public Class SistemaTests
             Next
             AvvioTests.ChiudiPannello()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a closed window left to the finalizer lays out its owner on the finalizer thread
+    ''' (Dispose(False), Owner = Nothing, RemoveOwnedForm), where measuring text can fail; the
+    ''' program's config (legacyUnhandledExceptionPolicy) keeps the process alive. The windows run in
+    ''' a child test run, which loads ObveVik.exe with its config: an exception there ends only the child.
+    ''' </summary>
+    <Fact>
+    Public Sub Finalizzatore_EccezioneDiUnaFinestraNonChiudeIlProgramma()
+        If Environment.GetEnvironmentVariable("OBVEVIK_FINALIZZATORE") = "1" Then
+            Dim ui = Threading.Thread.CurrentThread
+            Dim apri = Sub()
+                           ' The vehicle models list opens a new model (Nuovo: Owner = Me); both are closed and left to the finalizer.
+                           Dim elenco As New ObveVik.DlgModelli_Veicoli
+                           AddHandler elenco.Layout, Sub()
+                                                         If Threading.Thread.CurrentThread IsNot ui Then Throw New InvalidOperationException("misura del testo fuori dal thread delle finestre")
+                                                     End Sub
+                           Dim nuovo As New Timer With {.Interval = 200, .Enabled = True}
+                           AddHandler nuovo.Tick, Sub()
+                                                      nuovo.Stop()
+                                                      elenco.btnNuovo.PerformClick()
+                                                      elenco.btnEsci.PerformClick()
+                                                  End Sub
+                           Dim chiudi As New Timer With {.Interval = 200, .Enabled = True}
+                           AddHandler chiudi.Tick, Sub()
+                                                       For Each f In Application.OpenForms.OfType(Of ObveVik.InsVeicoliModelli)().ToList()
+                                                           f.Close()
+                                                       Next
+                                                   End Sub
+                           elenco.ShowDialog()
+                           nuovo.Dispose()
+                           chiudi.Dispose()
+                       End Sub
+            apri()
+            For i = 1 To 3
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            Next
+            Return
+        End If
+        Dim avvio As New ProcessStartInfo("mono", "xunit.console.exe ObveVik.Tests.dll -noshadow -parallel none -method ObveVik.Tests.SistemaTests.Finalizzatore_EccezioneDiUnaFinestraNonChiudeIlProgramma") With {
+            .WorkingDirectory = Path.GetDirectoryName(GetType(SistemaTests).Assembly.Location), .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        avvio.EnvironmentVariables("OBVEVIK_FINALIZZATORE") = "1"
+        Using figlio = Process.Start(avvio)
+            Dim errori = figlio.StandardError.ReadToEndAsync()
+            Dim uscita = figlio.StandardOutput.ReadToEnd()
+            figlio.WaitForExit()
+            Assert.True(figlio.ExitCode = 0 AndAlso uscita.Contains("Total: 1, Errors: 0, Failed: 0"), uscita & errori.Result)
+        End Using
     End Sub
 
 End Class
