@@ -291,6 +291,9 @@ Partial Public Class Form_Articoli
 
 #Region "Gestione Listini"
 
+    ' True mentre dgListiniPrezzi_CellValueChanged scrive le celle della riga modificata.
+    Private ListiniInCalcolo As Boolean
+
     ' Parametri Passati per la formula inversa
     'intCodIvaListino - PrezzoListino - PrezzoIvato - Percentuale - Ricarico Fisso -  sc1 - sc2 - sc3 - IDPrzBase 
     'e siccome ho il prezzo iva esclusa il parametro DBNull
@@ -298,9 +301,9 @@ Partial Public Class Form_Articoli
 
         ' Keeps the price cells of the edited row consistent. Editing the net price or the
         ' VAT-inclusive price derives the other, and editing the markup or the first discount
-        ' rebuilds the price from a base. The handler writes cells of the same row, so those
-        ' writes raise this event again.
-        If dgListiniPrezzi.Rows.Count = 0 Then Exit Sub
+        ' rebuilds the price from a base. The handler writes cells of the same row; the event
+        ' those writes raise (under Mono even for an equal value) is not handled again.
+        If dgListiniPrezzi.Rows.Count = 0 OrElse ListiniInCalcolo Then Exit Sub
 
         ' The edited position comes from CurrentCell, not from the event arguments, so the row and
         ' column are those of the focused cell.
@@ -397,6 +400,7 @@ Partial Public Class Form_Articoli
         'Disabilito Provisoriamente che la colonna mi aggiorni il Value per non scatenare 
         'Una confusione con lo scorporoIva
         '<MODIFICA> Il Prezzo visualizzato é quello che viene 
+        ListiniInCalcolo = True
         dgListiniPrezzi.Columns("dgList_Prz4Dec").DataPropertyName = Nothing
         ' Edits to sc2, sc3, RicFisso or any other column match no Case and change nothing. Every
         ' path then reaches the line that sets DataPropertyName back to "Prezzo".
@@ -533,6 +537,7 @@ Partial Public Class Form_Articoli
         'in altre circostnaze diverse dalle Celle Prezzi
         'riassegnare il valore
         dgListiniPrezzi.Columns("dgList_Prz4Dec").DataPropertyName = "Prezzo"
+        ListiniInCalcolo = False
 
     End Sub 'dgListiniPrezzi_CellValueChanged
 

@@ -156,6 +156,39 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' E1: in a new article, the markup typed in a price list row gives that row's net and
+    ''' VAT-inclusive prices from the purchase price, and the article is saved with them.
+    ''' </summary>
+    <Fact>
+    Public Sub Articolo_RicaricoDelListinoDaIPrezzi()
+        Pulisci()
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of Form_Articoli)(Sub() AperturaForm.NuovoArticoloInAnagrafica(New Form),
+                    Sub(f)
+                        f.txtCodArticolo.Text = "TMAGRICARICO"
+                        f.txtDescrizione.Text = MARCA & " articolo ricarico"
+                        f.txtPrzListinoCostr.Text = "10"
+                        Evento(f.txtPrzListinoCostr, "OnKeyPress", New KeyPressEventArgs("0"c))
+                        Evento(f.txtPrzListinoCostr, "OnValidated", EventArgs.Empty)
+                        Dim dg = f.dgListiniPrezzi
+                        MostraScheda(dg)
+                        Dim riga = dg.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("dgList_IDListino").Value) = 1).Index
+                        dg.CurrentCell = dg.Item("dgList_percRic", riga)
+                        dg.BeginEdit(True)
+                        dg.EditingControl.Text = "50"
+                        dg.EndEdit()
+                        Assert.Equal({15D, 15D, 18.3D, 50D}, {"dgList_Prz4Dec", "dgList_Prezzo", "dgList_PrezzoIvato", "dgList_percRic"}.Select(Function(c) Math.Round(CDec(dg.Item(c, riga).Value), 2)))
+                        f.btnRegArt.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal(15D, CDec(Banco.Scalare("SELECT Prezzo FROM TabListiniPrezzi WHERE IDListino = 1 AND IDArticolo = (SELECT MAX(IDArticolo) FROM ARTICOLI WHERE CodiceArticolo = 'TMAGRICARICO')")))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
     ''' <summary>E2: the article list filters as the description and the code are typed, and exports what it shows to Excel.</summary>
     <Fact>
     Public Sub ElencoArticoli_FiltraMentreSiScriveEdEsporta()
