@@ -686,8 +686,8 @@ Public Class QuandoSiApre(Of T As Form)
 
     ''' <summary>
     ''' Also disposes the windows it acted on: a closed dialog is not disposed by the program, and
-    ''' Mono's finalizer of a window whose owner is still alive touches that owner and ends the
-    ''' process.
+    ''' Mono's finalizer of a window whose owner is still alive lays out that owner off the UI
+    ''' thread.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Stop()
