@@ -218,39 +218,6 @@ Public Class FornitoriPagamentiTests
 
     <Fact>
     Public Sub NotaCreditoFornitore_StornataNellaFattura()
-        Dim idForn = NuovoFornitore(30, 60)
-        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, DataDocumento, AnnoDocumento, TotaleIvato, TotaleSaldato, DescrizioneDoc) VALUES (1, 3, " & idForn & ", 'RF-50', '2026-01-10', '2026-01-10', 2026, 244, 0, 'Fattura prova storno')")
-        Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
-        Using r As New RispostaAiMessaggi(DialogResult.Yes)
-            ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
-            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
-            Application.DoEvents()
-            doc.FiltraDatiFornitore(idForn)
-            doc.txtNumFatt.Text = "NC-7"
-            doc.opzInsPrzIvato.Checked = True
-            doc.txtDescrizione.Text = "Reso merce"
-            doc.cmbIVA.SelectedValue = idIva
-            doc.txtImporto.Text = "61"
-            doc.btnAggiungiAlDoc.PerformClick()
-            doc.btnRegistra.PerformClick()
-            Application.DoEvents()
-            Dim idNota = CInt(doc.txtIDFattura.Text)
-            Using st As New QuandoSiApre(Of ObveVik.Form_StornaInFatturaForn)(Sub(f)
-                                                                                f.btnStorna.PerformClick()
-                                                                                f.Close()
-                                                                            End Sub)
-                doc.dgDettagli.CurrentCell = doc.dgDettagli.Rows(0).Cells("colStornaInFattura")
-                Clicca(doc.dgDettagli, "OnCellContentClick", doc.dgDettagli.CurrentCell.ColumnIndex, 0)
-            End Using
-            doc.Close()
-            Assert.Equal(61D, CDec(Banco.Scalare("SELECT TotaleSaldato FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
-            Assert.Equal(61D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idFatt & " AND Saldato = 1 AND Uscita = 1")))
-            Assert.Equal(61D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idNota & " AND AccreditoIn LIKE 'Fuori Cassa%'")))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub NotaCreditoFornitore_StornoSaldaLaNota_LaFatturaResta332SenzaLeVecchieRate()
         Dim idForn = NuovoFornitore(30)
         Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, NumFattFornitore, DataFattFornitore, DataDocumento, AnnoDocumento, TotaleIvato, TotaleSaldato, DescrizioneDoc) VALUES (1, 3, " & idForn & ", 'RF-51', '2026-01-10', '2026-01-10', 2026, 415, 0, 'Fattura prova storno')")
         Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
@@ -280,6 +247,7 @@ Public Class FornitoriPagamentiTests
             Assert.Equal({"83,00", "0,00"}, {doc.txtSaldato.Text, doc.txtDaSaldare.Text})
             doc.Close()
             Assert.Equal(0D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idNota)))
+            Assert.Equal(83D, CDec(Banco.Scalare("SELECT ImportoSaldato FROM TabPagamenti WHERE IDDocumento = " & idFatt & " AND Saldato = 1 AND Uscita = 1")))
         End Using
         Assert.Equal(332D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
         ' the offset replaces the open instalments of both documents
