@@ -8,6 +8,9 @@ export MONO_IOMAP=all
 export LANG=it_IT.UTF-8
 # No sound card here: the program's beeps go to a null sound device (stubs/Audio).
 export ALSA_CONFIG_PATH="/usr/share/alsa/alsa.conf:$(pwd)/stubs/Audio/asound.conf"
+# Mono's file dialog opens first in the desktop folder; a bare machine has none, and the dialog then
+# stops on a warning box.
+mkdir -p "$HOME/Desktop"
 dotnet build tests/ObveVik.Tests/ObveVik.Tests.vbproj -nologo -v q -c Debug
 # CI starts from an empty data folder, so the schema is loaded fresh.
 export OBVEVIK_DATA="${OBVEVIK_DATA:-/tmp/obvevik-data}"
