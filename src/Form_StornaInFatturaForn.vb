@@ -38,6 +38,10 @@ Public Class Form_StornaInFatturaForn
                                "TotaleIvato AS Totale, ISNULL(TotaleSaldato, 0) AS Saldato, TotaleIvato - ISNULL(TotaleSaldato, 0) AS Residuo, DescrizioneDoc " &
                                "FROM TabDocumenti WHERE IDAnagrafica = '" & intIDFornitore & "' AND TipoDocumento IN (3, 10) ORDER BY DataDocumento"
         dgFatture.DataSource = cl._DataSet(strSQL, "TabDocumenti").Tables(0)
+    End Sub
+
+    ''' <summary>Nasconde le colonne interne e formatta gli importi ogni volta che la griglia ne crea le colonne, anche alla prima apertura.</summary>
+    Private Sub dgFatture_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles dgFatture.DataBindingComplete
         For Each c As String In {"IDDocumento", "TipoDocumento", "DescrizioneDoc"}
             If dgFatture.Columns.Contains(c) Then dgFatture.Columns(c).Visible = False
         Next

@@ -237,13 +237,18 @@ Public Class FornitoriPagamentiTests
             doc.btnRegistra.PerformClick()
             Application.DoEvents()
             idNota = CInt(doc.txtIDFattura.Text)
+            Dim vista As String = Nothing
             Using st As New QuandoSiApre(Of ObveVik.Form_StornaInFatturaForn)(Sub(f)
+                                                                                ' the first view, as shown: only number, date and formatted amounts
+                                                                                vista = String.Join("|", f.dgFatture.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.HeaderText)) &
+                                                                                        "|" & f.dgFatture.Rows(0).Cells("Totale").FormattedValue.ToString
                                                                                 f.btnStorna.PerformClick()
                                                                                 f.Close()
                                                                             End Sub)
                 doc.dgDettagli.CurrentCell = doc.dgDettagli.Rows(0).Cells("colStornaInFattura")
                 Clicca(doc.dgDettagli, "OnCellContentClick", doc.dgDettagli.CurrentCell.ColumnIndex, 0)
             End Using
+            Assert.Equal("N. Fattura|Data|Totale|Saldato|Residuo|" & FormatNumber(415, ObveVik.SQL_intNumDecTotDoc()), vista)
             Assert.Equal({"83,00", "0,00"}, {doc.txtSaldato.Text, doc.txtDaSaldare.Text})
             doc.Close()
             Assert.Equal(0D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idNota)))
