@@ -549,11 +549,15 @@ Partial Public Class Form_Articoli
     ''' <summary>
     ''' Maps a base-price index to the price it stands for: 0 is the purchase price in
     ''' txtPrzAcq4Dec, DicPrzBase.PrezzoScontato the discounted price in txtPrzSc4Dec, and the
-    ''' DicPrzBase.Prezzo1 to Prezzo10 cases read dgList_Prz4Dec from the grid.
+    ''' DicPrzBase.Prezzo1 to Prezzo10 cases read dgList_Prz4Dec from the grid row whose
+    ''' dgList_IDListino is the index.
     ''' </summary>
     Public Function RecuperaPrezzoBaseXIndiceBase(ByVal indicePrzBase As Integer) As Decimal
         Dim PrzBase As Decimal
         Dim IndGridPrezzi As Integer
+        For Each riga As DataGridViewRow In dgListiniPrezzi.Rows
+            If DbInteger(riga.Cells("dgList_IDListino").Value) = indicePrzBase Then IndGridPrezzi = riga.Index
+        Next
         Select Case indicePrzBase
             Case 0
                 ' Convert.ToDecimal parses with the current culture and throws on empty or

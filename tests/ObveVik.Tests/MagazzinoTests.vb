@@ -158,7 +158,9 @@ Public Class MagazzinoTests
 
     ''' <summary>
     ''' E1: in a new article, the markup typed in a price list row gives that row's net and
-    ''' VAT-inclusive prices from the purchase price, and the article is saved with them.
+    ''' VAT-inclusive prices from the purchase price, and the article is saved with them. A row
+    ''' based on another list (Genera...) takes that list's price, on a typed markup and when the
+    ''' purchase price changes.
     ''' </summary>
     <Fact>
     Public Sub Articolo_RicaricoDelListinoDaIPrezzi()
@@ -169,21 +171,42 @@ Public Class MagazzinoTests
                     Sub(f)
                         f.txtCodArticolo.Text = "TMAGRICARICO"
                         f.txtDescrizione.Text = MARCA & " articolo ricarico"
-                        f.txtPrzListinoCostr.Text = "10"
-                        Evento(f.txtPrzListinoCostr, "OnKeyPress", New KeyPressEventArgs("0"c))
-                        Evento(f.txtPrzListinoCostr, "OnValidated", EventArgs.Empty)
+                        Dim prezzoAcquisto = Sub(testo As String)
+                                                 f.txtPrzListinoCostr.Text = testo
+                                                 Evento(f.txtPrzListinoCostr, "OnKeyPress", New KeyPressEventArgs("0"c))
+                                                 Evento(f.txtPrzListinoCostr, "OnValidated", EventArgs.Empty)
+                                             End Sub
+                        prezzoAcquisto("10")
                         Dim dg = f.dgListiniPrezzi
                         MostraScheda(dg)
-                        Dim riga = dg.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("dgList_IDListino").Value) = 1).Index
-                        dg.CurrentCell = dg.Item("dgList_percRic", riga)
-                        dg.BeginEdit(True)
-                        dg.EditingControl.Text = "50"
-                        dg.EndEdit()
-                        Assert.Equal({15D, 15D, 18.3D, 50D}, {"dgList_Prz4Dec", "dgList_Prezzo", "dgList_PrezzoIvato", "dgList_percRic"}.Select(Function(c) Math.Round(CDec(dg.Item(c, riga).Value), 2)))
+                        Dim rigaDi = Function(id As Integer) dg.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("dgList_IDListino").Value) = id).Index
+                        Dim ricarico = Sub(riga As Integer, testo As String)
+                                           dg.CurrentCell = dg.Item("dgList_percRic", riga)
+                                           dg.BeginEdit(True)
+                                           dg.EditingControl.Text = testo
+                                           dg.EndEdit()
+                                       End Sub
+                        ricarico(rigaDi(1), "50")
+                        Assert.Equal({15D, 15D, 18.3D, 50D}, {"dgList_Prz4Dec", "dgList_Prezzo", "dgList_PrezzoIvato", "dgList_percRic"}.Select(Function(c) Math.Round(CDec(dg.Item(c, rigaDi(1)).Value), 2)))
+                        ' Listino 3 at 20, Listino 4 based on it.
+                        ricarico(rigaDi(3), "100")
+                        Dim r4 = rigaDi(4)
+                        dg.CurrentCell = dg.Item("dgList_GeneraPrezzi", r4)
+                        ConFinestra(Of FrmGeneraPrzListino)(Sub() Evento(dg, "OnCellClick", New DataGridViewCellEventArgs(dg.Columns("dgList_GeneraPrezzi").Index, r4)),
+                            Sub(g)
+                                g.cmbPrezzoBase.SelectedValue = 3
+                                g.txtRicarico.Text = "10"
+                                g.btnOK.PerformClick()
+                            End Sub)
+                        ricarico(r4, "20")
+                        Assert.Equal(24D, Math.Round(CDec(dg.Item("dgList_Prz4Dec", r4).Value), 2))
+                        ' A new purchase price takes Listino 3 to 40 and Listino 4 after it.
+                        prezzoAcquisto("20")
+                        Assert.Equal(48D, Math.Round(CDec(dg.Item("dgList_Prz4Dec", r4).Value), 2))
                         f.btnRegArt.PerformClick()
                     End Sub)
             End Using
-            Assert.Equal(15D, CDec(Banco.Scalare("SELECT Prezzo FROM TabListiniPrezzi WHERE IDListino = 1 AND IDArticolo = (SELECT MAX(IDArticolo) FROM ARTICOLI WHERE CodiceArticolo = 'TMAGRICARICO')")))
+            Assert.Equal({30D, 48D}, {1, 4}.Select(Function(id) CDec(Banco.Scalare("SELECT Prezzo FROM TabListiniPrezzi WHERE IDListino = " & id & " AND IDArticolo = (SELECT MAX(IDArticolo) FROM ARTICOLI WHERE CodiceArticolo = 'TMAGRICARICO')"))))
         Finally
             Pulisci()
         End Try
