@@ -395,9 +395,8 @@ Partial Public Class Form_Documenti
         ' Only in this setup does ScaricaMagazzino visibility come from its own setting instead of
         ' a fixed value.
         dgDettagli.Columns("ScaricaMagazzino").Visible = _MostraColInDDTResoAFornitore("vis_ScaricaMagazzino")
-        ' bitMostraGiacenza is never assigned for returns. The column therefore takes whatever the
-        ' field holds: False by default, or the value left by another setup method run earlier on
-        ' this form.
+        ' The stock column reads the return-to-supplier value of vis_Giacenza.
+        bitMostraGiacenza = _MostraColInDDTResoAFornitore("vis_Giacenza")
         dgDettagli.Columns("Giacenza").Visible = bitMostraGiacenza
         If _GestLottiSeriali() Then
             dgDettagli.Columns("SerialeLotto").Visible = _MostraColInDDTResoAFornitore("vis_SerialeLotto")
