@@ -580,8 +580,12 @@ Module AperturaForm
 
     End Sub
     Public Sub closeAvvio()
-        Dim frm As New Avvio
-        frm.Close()
+        For Each frm As Form In Application.OpenForms
+            If TypeOf frm Is Avvio Then
+                frm.Close()
+                Exit For
+            End If
+        Next
     End Sub
     Public Sub visLogin(ByVal frm As Form)
         Dim login As New LoginUtente
@@ -1422,7 +1426,7 @@ Module AperturaForm
     Public Sub NuovaRegNotaAccFornitore(ByVal frm As Form)
         intTipoDocumento = 13
         If VerificaPrivilegiAperturaDocVendita(intTipoDocumento) = True Then
-            If VerificaFormAperto(Form_RegFatture.Name) Then
+            If VerificaFormAperto(Form_RegNCreditoForn.Name) Then
                 MessageBox.Show("Form Reg. Nota Di Credito da Fornitore!", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
