@@ -65,10 +65,10 @@ Public Class ArchivioContratti
         Dim intAnnoDoc As Integer
 
         ' The year is read even when the "Per Anno" option is off, because it is only used by the
-        ' PerAnno case of the query. Text typed into cmbAnno1 that is not a number makes
-        ' Convert.ToInt32 throw.
+        ' PerAnno case of the query. Text typed into cmbAnno1 that is not a number is read as
+        ' 0.
         If Len2(cmbAnno1.Text) Then
-            intAnnoDoc = Convert.ToInt32(cmbAnno1.Text)
+            If Not Integer.TryParse(cmbAnno1.Text, intAnnoDoc) Then intAnnoDoc = 0
         Else
             intAnnoDoc = 0
         End If
@@ -244,8 +244,11 @@ Public Class ArchivioContratti
         ' The connection is opened for the Fill and closed right after it. The DataSet keeps the
         ' rows after the connection is closed.
         cn.Open()
-        da.Fill(ds, "TabContrattiCompravendita")
-        cn.Close()
+        Try
+            da.Fill(ds, "TabContrattiCompravendita")
+        Finally
+            cn.Close()
+        End Try
         DSArchivioDocumentiContratti = ds
     End Function
 
@@ -513,7 +516,7 @@ Public Class ArchivioContratti
                 FiltraContratti()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -628,7 +631,7 @@ Public Class ArchivioContratti
         Try
             VisualizzaDoc()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -695,7 +698,7 @@ Public Class ArchivioContratti
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     Attendere.Close()
-
+                    MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Else
                 myCollect.Clear()
@@ -722,7 +725,13 @@ Public Class ArchivioContratti
                 Catch ex As Exception
                     Me.Cursor = Cursors.Default
                     Attendere.Close()
-
+                    MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ' The rows deleted before the failure leave the list; a refresh that fails
+                    ' too has already been reported by the message above.
+                    Try
+                        FiltraContratti()
+                    Catch
+                    End Try
                 End Try
             Else
                 myCollect.Clear()
@@ -740,7 +749,7 @@ Public Class ArchivioContratti
         Try
             VisualizzaDoc()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
