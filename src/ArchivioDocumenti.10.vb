@@ -263,7 +263,7 @@ Partial Public Class ArchivioDocumenti
                                 dsDatiDoc = ModSQL_TabDocumentoDettaglio.SQL_DSTabDocumentoDettaglio("WHERE IDDocumento = '" & IDDocumento & "'", "nPos")
                             End If
 
-                            Dim stringaTarga As String
+                            Dim stringaTarga As String = ""
                             ' The vehicle suffix lists both plate and chassis, or only the one
                             ' that is present. Example: Targa "X1" with an empty Telaio gives a
                             ' new line followed by "Dati veicolo - Targa: X1".
@@ -297,6 +297,7 @@ Partial Public Class ArchivioDocumenti
                         '' **** Visualizza FORM
                         ''*********************
                         FormDoc.ShowDialog()
+                        FormDoc.Dispose()
 
                     Else
 
@@ -404,6 +405,7 @@ Partial Public Class ArchivioDocumenti
                         ' IDTipoDoc still holds the type of the last document read above. When
                         ' that type is 5, a QtaDaConsegnare <> 0 condition is appended at the end
                         ' of the filter.
+                        sbFilData2.Append(") ")
                         If IDTipoDoc = 5 Then
                             sbFilData2.Append(" AND QtaDaConsegnare <> 0 ")
                         End If
@@ -427,7 +429,7 @@ Partial Public Class ArchivioDocumenti
                                                "IDarticolo,UnitàMisura,IDCodiceIva,AliquotaIVA,Listino,PrezzoAcquisto, Provvigione," &
                                                " CalcRitAcconto, IDMagazzino, IDCategorie, IDTipoConto , IDTipologiaArticolo, SerialeLotto,Scadenza,DataProduzioneLotto,IDCentroDicosto,NumColli,IDTaglia,IDColore,Taglia,Colore,IDOrigineOrdine,IDOrigineDDT " &
                                                " FROM TabDocumenti_Dettaglio " &
-                                               " WHERE (IDDocumento = '" & IDPrimoDoc & "') AND (IDTipologiaArticolo <> '99') " & sbFilData2.ToString.Substring(0) &
+                                               " WHERE ((IDDocumento = '" & IDPrimoDoc & "') AND (IDTipologiaArticolo <> '99') " & sbFilData2.ToString.Substring(0) &
                                                " GROUP BY CodiceArticolo, Descrizione, PrezzoUnitario, Sconto1, Sconto2, Sconto3, " &
                                                "Scarica, Categoria,IDarticolo,UnitàMisura,IDCodiceIva,AliquotaIVA  , Listino, PrezzoAcquisto, Provvigione," &
                                                " CalcRitAcconto, IDMagazzino, IDCategorie, IDTipoConto, IDTipologiaArticolo, SerialeLotto,Scadenza,DataProduzioneLotto,IDCentroDicosto,NumColli,IDTaglia,IDColore,Taglia,Colore,IDOrigineOrdine,IDOrigineDDT"
@@ -788,6 +790,7 @@ Partial Public Class ArchivioDocumenti
                                 ' ShowDialog blocks until the touch-screen form is closed. The
                                 ' wait state was already reset just above.
                                 frmBanco.ShowDialog()
+                                frmBanco.Dispose()
                             End If
 
                         Else
