@@ -154,7 +154,7 @@ Partial Public Class ArchivioDocumenti
                 For Each s As Int32 In CollectionDocSelect
 
                     'se il documento selezionato ancora non risulta convertito lo converto istantaneamente   
-                    If SQL_RicavaIDDocGenerato(IDDocScelto) = 0 Then
+                    If SQL_RicavaIDDocGenerato(s) = 0 Then
 
                         ' If the header query returns several rows, the loop keeps overwriting the
                         ' same variables, so the last row's values win.
@@ -258,11 +258,10 @@ Partial Public Class ArchivioDocumenti
                         'Note nell'aggiornamento DDL
 
                         'intestazione n° x DOCX del
-                        Dim strNoteStaffa As String
+                        Dim strNoteStaffa As String = ""
                         ' Builds the optional vehicle line. With plate AB123 and chassis X9 it
                         ' reads "Dati veicolo - Targa: AB123 - Telaio: X9". With only one of them,
-                        ' only that field appears. With neither, no branch assigns strNoteStaffa
-                        ' here.
+                        ' only that field appears. With neither, strNoteStaffa stays empty.
                         If VerificaLunghezzaNulla.Len2(strTarga) <> 0 And VerificaLunghezzaNulla.Len2(strTelaio) <> 0 Then
                             strNoteStaffa = vbNewLine & "Dati veicolo - Targa: " & strTarga & " - Telaio: " & strTelaio
                         ElseIf VerificaLunghezzaNulla.Len2(strTarga) <> 0 And VerificaLunghezzaNulla.Len2(strTelaio) = 0 Then
@@ -315,7 +314,7 @@ Partial Public Class ArchivioDocumenti
                 For Each s As Int32 In CollectionDocSelect
 
                     'se il documento selezionato ancora non risulta convertito lo converto istantaneamente   
-                    If SQL_RicavaIDDocGenerato(IDDocScelto) = 0 Then
+                    If SQL_RicavaIDDocGenerato(s) = 0 Then
 
                         DS = SQL_DSTabDocumenti(s)
                         For i As Integer = 0 To DS.Tables(0).Rows.Count - 1
@@ -416,7 +415,7 @@ Partial Public Class ArchivioDocumenti
                         'Note nell'aggiornamento DDL
 
                         'intestazione n° x DOCX del
-                        Dim strNoteStaffa As String
+                        Dim strNoteStaffa As String = ""
                         ' Same vehicle line rules as in the type 16 branch.
                         If VerificaLunghezzaNulla.Len2(strTarga) <> 0 And VerificaLunghezzaNulla.Len2(strTelaio) <> 0 Then
                             strNoteStaffa = vbNewLine & "Dati veicolo - Targa: " & strTarga & " - Telaio: " & strTelaio
@@ -478,7 +477,7 @@ Partial Public Class ArchivioDocumenti
                 ' Attendere stays open during the whole copy loop and is closed just before the
                 ' dialog opens.
                 Attendere.Show()
-                Me.Cursor = Cursor
+                Me.Cursor = Cursors.WaitCursor
 
                 'trovo il documento associato al documento selezionato
                 For Each s As Int32 In CollectionDocSelect
