@@ -114,19 +114,19 @@ Partial Public Class ArchivioDocumenti
             dgElenco.Columns("Acconto").DefaultCellStyle.Format = RicavaFormattazioneNumeri(SQL_intNumDecTotDoc, _TipoValuta())
             dgElenco.Columns("RitAcconto").DefaultCellStyle.Format = RicavaFormattazioneNumeri(SQL_intNumDecTotDoc, _TipoValuta())
 
-            ' The saved period is stored as its label text; PerformClick selects the matching
+            ' The saved period is stored as its label text; InvokeOnClick selects the matching
             ' radio button and runs its click handler while bitAvviaFiltro is still False. An
             ' empty or unmatched value leaves the designer's default option.
             Dim sFiltraPer As String
             sFiltraPer = _VisStatoCampoTesto("FiltraPer", Me.Name)
             If sFiltraPer = "Fino ad Oggi" Then
-                opzAdOggi.PerformClick()
+                InvokeOnClick(opzAdOggi, EventArgs.Empty)
             ElseIf sFiltraPer = "Mese corrente" Then
-                opzMeseCorrente.PerformClick()
+                InvokeOnClick(opzMeseCorrente, EventArgs.Empty)
             ElseIf sFiltraPer = "Per Anno" Then
-                opzAnno.PerformClick()
+                InvokeOnClick(opzAnno, EventArgs.Empty)
             ElseIf sFiltraPer = "Giorno corrente" Then
-                opzGiornoCorr.PerformClick()
+                InvokeOnClick(opzGiornoCorr, EventArgs.Empty)
             End If
 
             'PARTI PAGINAZIONE
@@ -188,6 +188,7 @@ Partial Public Class ArchivioDocumenti
         ' CloseConnection ties the connection to the reader, so closing the reader on either exit
         ' path also closes the connection.
         Dim myReader As SqlDataReader = cl._command_for_SqlDataReader(strSqlTokenEsistBlocco).ExecuteReader(CommandBehavior.CloseConnection)
+        Try
         Dim strToken, strGuid, strApiKey As String
         strApiKey = _ApiKeyFattPro()
         ' Without an API key nothing is requested; the reader is closed before leaving so its
@@ -215,7 +216,9 @@ Partial Public Class ArchivioDocumenti
                 cl._sql_comando("UPDATE TabElencoFatturePA SET [status_desc] = '" & Replace(strStatusDesc, "'", "''") & "' WHERE token = '" & Replace(strToken, "'", "''") & "'")
             End If
         End While
-        myReader.Close()
+        Finally
+            myReader.Close()
+        End Try
 
         GC.Collect()
         GC.WaitForPendingFinalizers()
