@@ -341,7 +341,7 @@ Partial Public Class ArchivioDocumenti
                             AperturaForm.ApriResoDaCliente(Me, strIDDocGenerato, intTipoDocGen)
 
                         Case 20
-                            AperturaForm.ApriDocSpostamentoMagazzino(Me, intIDDoc, False)
+                            AperturaForm.ApriDocSpostamentoMagazzino(Me, strIDDocGenerato, False)
                         Case Else
                             AperturaForm.ApriDocumentoDiVendita(Me, strIDDocGenerato, intTipoDocGen, strTipoFattura)
                     End Select
@@ -520,7 +520,7 @@ Partial Public Class ArchivioDocumenti
                 ' DataDocumento has no null check. A DBNull here throws, and the Catch then skips
                 ' every column after it.
                 dtDataDocumento = dsrRecord.Tables(0).Rows(i).Item("DataDocumento")
-                dgElenco.Item("DataFattFornitore", intRowSelect).Value = dtDataDocumento
+                dgElenco.Item("DataDocumento", intRowSelect).Value = dtDataDocumento
                 strDescrizioneDoc = Trim(dsrRecord.Tables(0).Rows(i).Item("DescrizioneDoc").ToString)
                 dgElenco.Item("DescrizioneDoc", intRowSelect).Value = strDescrizioneDoc
                 strRgSociale_Nominativo = Trim(dsrRecord.Tables(0).Rows(i).Item("RagSociale_Nominativo").ToString)
@@ -615,14 +615,20 @@ Partial Public Class ArchivioDocumenti
 
     ''' <summary>
     ''' Deletes one document through SQL_ProcEliminazioneDocumento, then calls FiltraRecord to
-    ''' reload the list so the deleted row disappears. The type passed along is always read from the
-    ''' grid's current row, not looked up from the id argument. The parameter hides the form-level
-    ''' intIDDoc.
+    ''' reload the list so the deleted row disappears. The type passed along is read from the grid
+    ''' row holding the id argument, or from the current row when no row holds it. The parameter
+    ''' hides the form-level intIDDoc.
     ''' </summary>
     Sub EliminaDoc(ByVal intIDDoc As Integer)
         Dim intRowSelect As Integer
         Dim intTipoDocumento As Integer
         intRowSelect = dgElenco.CurrentRow.Index
+        For Each rigaDoc As DataGridViewRow In dgElenco.Rows
+            If Convert.ToString(rigaDoc.Cells("IDDocumento").Value) = intIDDoc.ToString() Then
+                intRowSelect = rigaDoc.Index
+                Exit For
+            End If
+        Next
         intTipoDocumento = dgElenco.Item("TipoDocumento", intRowSelect).Value
         ModSQL_AggDocumenti.SQL_ProcEliminazioneDocumento(intIDDoc, intTipoDocumento)
 
@@ -649,17 +655,17 @@ Partial Public Class ArchivioDocumenti
         If dgElenco.RowCount = 0 Then Exit Sub
         ' After the loop, intIDDocSel holds the id of the last row enumerated from SelectedRows.
         ' With a single selection, that is the selected document.
+        ' The follow-up check runs on every id. When one has a generated document, the message
+        ' names it through SQL_RicavaTipoDocGenerato and nothing is deleted.
         For Each riga As DataGridViewRow In dgElenco.SelectedRows
             intIDDocSel = riga.Cells("IDDocumento").Value
             CollectionDocSelect.Add(intIDDocSel)
+            If Not SQL_RicavaIDDocGenerato(intIDDocSel) = 0 Then
+                MessageBox.Show("Il documento selezionato è incluso nel documento " & vbCrLf & vbCrLf & SQL_RicavaTipoDocGenerato(intIDDocSel) & vbCrLf & "Per procedere è necessario annullare il documento generato ", "Eliminazione Documento non consentita", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                CollectionDocSelect.Clear()
+                Exit Sub
+            End If
         Next
-        ' The follow-up check uses that one id. When it has a generated document, the message
-        ' names it through SQL_RicavaTipoDocGenerato and nothing is deleted.
-        If Not SQL_RicavaIDDocGenerato(intIDDocSel) = 0 Then
-            MessageBox.Show("Il documento selezionato è incluso nel documento " & vbCrLf & vbCrLf & SQL_RicavaTipoDocGenerato(intIDDocSel) & vbCrLf & "Per procedere è necessario annullare il documento generato ", "Eliminazione Documento non consentita", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            CollectionDocSelect.Clear()
-            Exit Sub
-        End If
 
         If Not CollectionDocSelect.Count = 0 Then
             ' A single selected row gets a singular prompt and is deleted by its id directly.
@@ -676,6 +682,7 @@ Partial Public Class ArchivioDocumenti
                     Catch ex As Exception
                         Me.Cursor = Cursors.Default
                         Attendere.Close()
+                        MessageBox.Show(ex.Message, "Eliminazione Documento", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 
                     End Try
@@ -689,16 +696,25 @@ Partial Public Class ArchivioDocumenti
                         Me.Cursor = Cursors.WaitCursor
                         Attendere.Show()
                         ' Each EliminaDoc call runs FiltraRecord, so the grid is refiltered after
-                        ' every deletion. EliminaDoc reads the type from whichever row is current
-                        ' at that moment.
+                        ' every deletion. EliminaDoc reads the type from the grid row holding
+                        ' each id.
+                        Dim strErrori As String = ""
                         For Each objIDDoc As Object In CollectionDocSelect
-                            EliminaDoc(CInt(objIDDoc))
+                            Try
+                                EliminaDoc(CInt(objIDDoc))
+                            Catch exDoc As Exception
+                                strErrori &= objIDDoc.ToString() & ": " & exDoc.Message & vbCrLf
+                            End Try
                         Next
                         Me.Cursor = Cursors.Default
                         Attendere.Close()
+                        If Not strErrori = "" Then
+                            MessageBox.Show("Impossibile eliminare i documenti:" & vbCrLf & strErrori, "Eliminazione Documento", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        End If
                     Catch ex As Exception
                         Me.Cursor = Cursors.Default
                         Attendere.Close()
+                        MessageBox.Show(ex.Message, "Eliminazione Documento", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                     End Try
                 Else
