@@ -470,11 +470,10 @@ Partial Public Class ArchivioDocumenti
             strQueryWhere.Append(" AND TabDocumenti.IDCassa LIKE '" & Trim(Apici(strIDCassa)) & "%'")
         End If
 
-        ' strIDCentroDiCosto is an Integer, so "<> Nothing" means nonzero. The number is turned
-        ' into text for the LIKE, so 12 gives "IDCentroDiCosto LIKE '12%'", which also matches ids
-        ' such as 120.
+        ' strIDCentroDiCosto is an Integer, so "<> Nothing" means nonzero. The number is compared
+        ' exactly, so 12 gives "IDCentroDiCosto = '12'".
         If strIDCentroDiCosto <> Nothing Then
-            strQueryWhere.Append(" AND TabDocumenti.IDCentroDiCosto LIKE '" & Trim(strIDCentroDiCosto) & "%'")
+            strQueryWhere.Append(" AND TabDocumenti.IDCentroDiCosto = '" & strIDCentroDiCosto & "'")
         End If
 
         If strNumDoc <> Nothing Then
@@ -603,7 +602,7 @@ Partial Public Class ArchivioDocumenti
                    ROW_NUMBER() OVER ({0}) AS RowNum
                    FROM TabDocumenti
                    LEFT OUTER JOIN TabElencoFatturePA ON TabDocumenti.IDDocumento = TabElencoFatturePA.IDDocumento 
-                  WHERE TabDocumenti.IDDocumento > 0 ", strQueryOrder) & strQueryWhere.ToString.Substring(0) & " )
+                  WHERE TabDocumenti.IDDocumento > 0 ", If(strQueryOrder, " ORDER BY TabDocumenti.IDDocumento")) & strQueryWhere.ToString.Substring(0) & " )
                      SELECT *
                     FROM Results_CTE
                     WHERE RowNum BETWEEN " & intDa & " AND " & intA & " 
