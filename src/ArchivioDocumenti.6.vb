@@ -81,10 +81,14 @@ Partial Public Class ArchivioDocumenti
         ' they keep their previous values.
         Try
             For i = 0 To DSArchivioDoc.Tables(0).Rows.Count - 1
-                ' TotaleImponibile and TotaleIVA are added without the DBNull test used for the
-                ' three columns below, so a null in either ends the method through the Catch.
-                TotImp += DSArchivioDoc.Tables(0).Rows(i).Item("TotaleImponibile")
-                TotIVA += DSArchivioDoc.Tables(0).Rows(i).Item("TotaleIVA")
+                ' A null TotaleImponibile or TotaleIVA counts as zero, as for the three columns
+                ' below.
+                If DSArchivioDoc.Tables(0).Rows(i).Item("TotaleImponibile") IsNot DBNull.Value Then
+                    TotImp += DSArchivioDoc.Tables(0).Rows(i).Item("TotaleImponibile")
+                End If
+                If DSArchivioDoc.Tables(0).Rows(i).Item("TotaleIVA") IsNot DBNull.Value Then
+                    TotIVA += DSArchivioDoc.Tables(0).Rows(i).Item("TotaleIVA")
+                End If
                 '---per evitare l'errore "Specified cast is not valid" in caso di campo vuoto---
                 If DSArchivioDoc.Tables(0).Rows(i).Item("TotaleVenduto") Is DBNull.Value Then     '---> Se c'è un campo vuoto, sostituisco con zero
                     TotVenduto += 0
