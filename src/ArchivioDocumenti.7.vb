@@ -111,14 +111,14 @@ Partial Public Class ArchivioDocumenti
 
             Case 9 'Ricevuta fiscale
                 baritvm = _MostraPrzIvatiInRicFisc()
-                AperturaForm.visRegDocPDF_Multiplo(Me, intTipoDocumento, intIDDoc, "", "", "", baritvm, CollDoc_DaInviare, bitDataProdLottoUgualeADataDoc, bitInviaEmailDOpoPDF, _DSElencoDocInvioMultiplo, bitPresenzaMail)
+                AperturaForm.visRegDocPDF_Multiplo(Me, intTipoDoc, intIDDoc, "", "", "", baritvm, CollDoc_DaInviare, bitDataProdLottoUgualeADataDoc, bitInviaEmailDOpoPDF, _DSElencoDocInvioMultiplo, bitPresenzaMail)
 
             Case 13
 
             Case 16 ' buono di lavoro sk o rapportino di intervento
                 baritvm = _MostraPrzIvatiInSkInterv()
 
-                AperturaForm.visRegDocPDF_Multiplo(Me, intTipoDocumento, intIDDoc, "", "", "", baritvm, CollDoc_DaInviare, bitDataProdLottoUgualeADataDoc, bitInviaEmailDOpoPDF, _DSElencoDocInvioMultiplo, bitPresenzaMail)
+                AperturaForm.visRegDocPDF_Multiplo(Me, intTipoDoc, intIDDoc, "", "", "", baritvm, CollDoc_DaInviare, bitDataProdLottoUgualeADataDoc, bitInviaEmailDOpoPDF, _DSElencoDocInvioMultiplo, bitPresenzaMail)
         End Select
 
     End Sub
@@ -386,7 +386,7 @@ Partial Public Class ArchivioDocumenti
                     frmNew.Owner = frm
                     frmNew.Registra = True
                     frmNew.ValorizzaNumCol()
-                    frmNew.Inizializza(intTipoDocumento)
+                    frmNew.Inizializza(intIDTipoDoc)
 
                     frmNew.PulisciCampi()
                     ' The source document is loaded first, and NuovoDocumentoDuplicato then makes
@@ -604,7 +604,7 @@ Partial Public Class ArchivioDocumenti
                 Next
 
                 ' The wait cursor and window are cleared here on success and in the Catch on
-                ' failure; a failure shows no message.
+                ' failure; a failure shows the error message.
                 Me.Cursor = Cursors.Default
                 Attendere.Close()
                 MessageBox.Show("Operazione conclusa!")
@@ -613,6 +613,7 @@ Partial Public Class ArchivioDocumenti
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             Attendere.Close()
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
