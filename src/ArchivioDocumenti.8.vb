@@ -34,7 +34,8 @@ Partial Public Class ArchivioDocumenti
                 Call FiltraRecord()
             End If
         Catch ex As Exception
-
+            Call LogErrore(ex)
+            MessageBox.Show("Errore durante la selezione del nominativo." & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -255,7 +256,11 @@ Partial Public Class ArchivioDocumenti
             Next
 
             ' With no documents listed there is nothing to print and the method returns.
-            If colDocumenti.Count = 0 Then Exit Sub
+            If colDocumenti.Count = 0 Then
+                My.Forms.Attendere.Close()
+                Cursor = Cursors.Default
+                Exit Sub
+            End If
 
             For Each z In colDocumenti
                 stringa.Append(" OR IDDocumento  = '" & z & "'")
@@ -408,10 +413,12 @@ Partial Public Class ArchivioDocumenti
 
 
         Catch ex As Exception
-            ' On any failure the wait form is closed and the cursor restored, and no report or
-            ' message is shown.
+            ' On any failure the wait form is closed and the cursor restored, and the error is
+            ' logged and shown instead of the report.
             My.Forms.Attendere.Close()
             Cursor = Cursors.Default
+            Call LogErrore(ex)
+            MessageBox.Show("Errore durante la creazione della stampa dei dettagli." & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -647,8 +654,8 @@ Partial Public Class ArchivioDocumenti
     ''' Writes BitCreato to XMLGenerato in TabElencoFatturePA for the document of each selected row,
     ''' and mirrors the value in the grid cell. The Boolean is concatenated into the SQL as the text
     ''' 'True' or 'False', so the update relies on the database converting that text to the flag
-    ''' column. If a row fails, the rows already updated stay changed, and the Catch only closes the
-    ''' wait form and restores the cursor, with no message.
+    ''' column. If a row fails, the rows already updated stay changed, and the Catch closes the
+    ''' wait form, restores the cursor, and logs and shows the error.
     ''' </summary>
     Public Sub ReimpostaXMLCreato(ByVal BitCreato As Boolean)
         Try
@@ -669,6 +676,8 @@ Partial Public Class ArchivioDocumenti
         Catch ex As Exception
             My.Forms.Attendere.Close()
             Cursor = Cursors.Default
+            Call LogErrore(ex)
+            MessageBox.Show("Operazione non completata: alcuni documenti potrebbero non essere stati aggiornati." & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
