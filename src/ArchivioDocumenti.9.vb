@@ -30,10 +30,11 @@ Partial Public Class ArchivioDocumenti
             Me.Cursor = Cursors.Default
             MessageBox.Show("Operazione completata!", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-            ' On failure the wait form and cursor are restored, but no message is shown. The user
-            ' gets no signal that only some rows may have been updated.
+            ' On failure the wait form and cursor are restored and the error is shown, since only
+            ' some rows may have been updated.
             Attendere.Close()
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -62,6 +63,7 @@ Partial Public Class ArchivioDocumenti
         Catch ex As Exception
             Attendere.Close()
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -90,6 +92,7 @@ Partial Public Class ArchivioDocumenti
         Catch ex As Exception
             Attendere.Close()
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -157,6 +160,7 @@ Partial Public Class ArchivioDocumenti
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -181,6 +185,7 @@ Partial Public Class ArchivioDocumenti
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -204,6 +209,7 @@ Partial Public Class ArchivioDocumenti
                 FiltraRecord()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -216,6 +222,7 @@ Partial Public Class ArchivioDocumenti
         finestra.Owner = Me
         finestra._TipoVoce = tipoVoce
         finestra.ShowDialog()
+        finestra.Dispose()
     End Sub
 
     Private Sub txtLibero1_GotFocus(sender As Object, e As EventArgs) Handles txtLibero1.GotFocus
