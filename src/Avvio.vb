@@ -38,6 +38,8 @@ Public NotInheritable Class Avvio
     End Sub
 
     Private Sub tim_Tick(sender As Object, e As EventArgs) Handles tim.Tick
+        tim.Stop()
+        tim.Dispose()
         PannelloPrincipale.TimerDissolvenza.Start()
         Me.Close()
     End Sub
