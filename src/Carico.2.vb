@@ -99,14 +99,14 @@ Partial Public Class Carico
     End Sub
 
     Private Sub txtQtà_LostFocus(sender As Object, e As EventArgs) Handles txtQtà.LostFocus
-        ' The value is parsed as Decimal and stored in a Single. Non-numeric text makes
-        ' Convert.ToDecimal throw, and an empty box is shown as zero.
+        ' The value is parsed and stored in a Single. Non-numeric text and an empty box are
+        ' shown as zero.
         Dim DcmQta As Single
         WhiteColor(txtQtà)
         If Len2(txtQtà.Text) = 0 Then
             DcmQta = 0
-        Else
-            DcmQta = Convert.ToDecimal(txtQtà.Text)
+        ElseIf Not Single.TryParse(txtQtà.Text, DcmQta) Then
+            DcmQta = 0
         End If
         ' "N" formatting uses the current culture's group separator and default decimal count.
         txtQtà.Text = String.Format("{0:N}", DcmQta)
@@ -152,7 +152,9 @@ Partial Public Class Carico
         Dim AliquotaIVA As Integer
 
         WhiteColor(txtPrzListinoCostr)
-        Call txtPrzListinoCostr.Text.Replace(".", ",")
+        ' With a comma present, or three digits after the last dot, the dots are the group
+        ' separators FormatNumber writes (1.234,50 or 1.234); only another dot becomes the comma.
+        If InStr(txtPrzListinoCostr.Text, ",") = 0 And Len(txtPrzListinoCostr.Text) - InStrRev(txtPrzListinoCostr.Text, ".") <> 3 Then txtPrzListinoCostr.Text = txtPrzListinoCostr.Text.Replace(".", ",")
         If Len2(txtPrzListinoCostr.Text) = 0 Then
             PrzListinoCstr = 0
         ElseIf txtPrzListinoCostr.Text = "," Then
@@ -335,9 +337,11 @@ Partial Public Class Carico
                     strQuery = "AND CodiceArticolo = '" & Trim(Apici(txtCodArticolo.Text)) & "' "
                     SelezionaArticolo(SQL_DSArticoli(strQuery))
                 ElseIf SQL_VerEsistenzaCodArtCheIniziaPer(Trim(txtCodArticolo.Text)) Then
+                    intElementoSel = 0
                     AperturaForm.visElencoArticoli_Small(Me, 0, Trim(txtCodArticolo.Text), Nothing, 0)
-                    ' Uses whatever the list left in intElementoSel; it is not reset beforehand
-                    ' here.
+                    ' intElementoSel is reset beforehand, so 0 means the list was closed without
+                    ' choosing.
+                    If intElementoSel = 0 Then Exit Sub
                     intIDArticolo = intElementoSel
                     strQuery = String.Format("AND IDArticolo = {0} ", intIDArticolo)
                     txtIDArticolo.Text = intIDArticolo
@@ -471,6 +475,7 @@ Partial Public Class Carico
     Private Sub cmbMagazzino_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbMagazzino.SelectedIndexChanged
         ' Keeps the intIDMagazzino field in step with the combo before refreshing the stock
         ' figures.
+        If TypeOf cmbMagazzino.SelectedValue Is DataRowView Then Exit Sub
         intIDMagazzino = cmbMagazzino.SelectedValue
 
         Call AggiornaSituazionaMagazzino(intIDMagazzino)
