@@ -453,7 +453,9 @@ dteDataOperaz,
     Private Sub txtPrzAcquistoIvato_LostFocus(sender As System.Object, e As System.EventArgs) Handles txtPrzListinoCostruttoreIvato.LostFocus
         WhiteColor(txtPrzListinoCostruttoreIvato)
 
-        txtPrzListinoCostruttoreIvato.Text.Replace(".", ",")
+        ' With a comma present, or three digits after the last dot, the dots are the group
+        ' separators FormatNumber writes (1.234,50 or 1.234); only another dot becomes the comma.
+        If InStr(txtPrzListinoCostruttoreIvato.Text, ",") = 0 And Len(txtPrzListinoCostruttoreIvato.Text) - InStrRev(txtPrzListinoCostruttoreIvato.Text, ".") <> 3 Then txtPrzListinoCostruttoreIvato.Text = txtPrzListinoCostruttoreIvato.Text.Replace(".", ",")
 
         Dim decPrzListinoCostruttIvato As Decimal
 
@@ -615,9 +617,11 @@ dteDataOperaz,
         End If
 
         txtPrzAcqSc.Text = FormatNumber(decPrzAcqSc, SQL_intNumDecPrz)
-        ' The 4-decimal net price is rebuilt by extracting VAT from the VAT-inclusive text just
-        ' written. It may therefore differ slightly from what was typed.
-        txtPrzSc4Dec.Text = FormatNumber(scorporoIVA(txtPrzAcqScIvato.Text, intIDCodIva), 4)
+        ' When empty, the 4-decimal net price is rebuilt by extracting VAT from the VAT-inclusive
+        ' text just written. It may therefore differ slightly from what was typed.
+        If Len2(txtPrzSc4Dec.Text) = 0 Then
+            txtPrzSc4Dec.Text = FormatNumber(scorporoIVA(txtPrzAcqScIvato.Text, intIDCodIva), 4)
+        End If
 
 
     End Sub
