@@ -202,7 +202,7 @@ Partial Public Class Carico
 
     ''' <summary>
     ''' Back-calculates the first discount from list price and purchase price: (list − purchase) ×
-    ''' 100 / list. Discounts 2 and 3 only trigger a confirmation and are not part of the formula.
+    ''' 100 / list. Discounts 2 and 3 are not part of the formula; if set, they are cleared after confirmation.
     ''' </summary>
     Private Sub btnCalcPercSconto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcPercSconto.Click
         ' The text must parse as a decimal; PulisciCampi keeps this box formatted as zero, so it
@@ -263,6 +263,8 @@ Partial Public Class Carico
                 ' with two decimals.
                 strScF1 = ((strPrzListCostr - strPrzAcq) * 100) / strPrzListCostr
                 Me.txtScForn1.Text = FormatNumber(strScF1, 2)
+                Me.txtScForn2.Text = Nothing
+                Me.txtScForn3.Text = Nothing
 
             End If
         Else
@@ -402,9 +404,9 @@ Partial Public Class Carico
                 End If
                 Exit Sub
             Else
-                txtIDFornitore.Text = intElementoSel
                 ' intElementoSel is numeric, so the concatenated text is just the ID's digits.
                 strNominativo = cl.sqlScalar_str("SELECT DescrizioneNominativo FROM ANAGRAFICA WHERE IDAnagrafica = " & intElementoSel)
+                txtIDFornitore.Text = intElementoSel
                 txtFornitore.Text = Trim(strNominativo)
             End If
 
@@ -438,8 +440,8 @@ Partial Public Class Carico
     End Sub
 
     ''' <summary>
-    ''' Backspace wipes the article and the whole screen. Any other key opens the article list
-    ''' seeded with that key's character.
+    ''' Backspace wipes the article and the whole screen. A letter, digit or space key opens the
+    ''' article list seeded with that key's character, unless the list is already open.
     ''' </summary>
     Private Sub txtDescrArticolo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDescrArticolo.KeyDown
 
@@ -453,12 +455,16 @@ Partial Public Class Carico
             Case Keys.NumPad0 To Keys.NumPad9
                 ' Number-pad key codes sit 0x30 above the digit characters: NumPad7 is 103, and
                 ' 103 − 48 = 55, the character '7'.
-                Call VisualizzaFormDlgArticoli(Convert.ToChar(e.KeyCode - &H30))
+                If VerificaFormAperto("dlgArticoli") = False Then
+                    Call VisualizzaFormDlgArticoli(Convert.ToChar(e.KeyCode - &H30))
+                End If
 
-            Case Else
+            Case Keys.Space, Keys.D0 To Keys.D9, Keys.A To Keys.Z
                 ' The key code itself is used as the character, so the A key (65) seeds the search
                 ' with an upper-case 'A'.
-                Call VisualizzaFormDlgArticoli(Convert.ToChar(e.KeyCode))
+                If VerificaFormAperto("dlgArticoli") = False Then
+                    Call VisualizzaFormDlgArticoli(Convert.ToChar(e.KeyCode))
+                End If
 
         End Select
 
@@ -529,7 +535,7 @@ Partial Public Class Carico
                 If Len2(txtFornitore.Text) = 0 Then
                     Call ApriDLgRicerca()
                 Else
-                    Call ApriDLgRicerca(Convert.ToChar(e.KeyCode))
+                    Call ApriDLgRicerca(txtFornitore.Text)
                 End If
             Case Keys.Back
                 txtFornitore.Text = Nothing
