@@ -267,8 +267,7 @@ Partial Public Class ClScrittureContabili
 
     ''' <summary>
     ''' Inserts the current property values as one new journal line. Any failure is shown to the
-    ''' user in a message box and the method then returns normally, so the caller has no way to tell
-    ''' whether the row was written.
+    ''' user in a message box and then rethrown, so the caller knows the row was not written.
     ''' </summary>
     Public Sub RegIn_TabLibroGiornale()
         ' The column list and the VALUES list must stay in the same order, but the parameters
@@ -325,9 +324,10 @@ Partial Public Class ClScrittureContabili
                 Console.WriteLine("RowsAffected: {0}", rowsAffected)
                 connection.Close()
             Catch e As Exception
-                ' Only the exception text is shown; the error is not rethrown or logged anywhere
-                ' else.
+                ' The exception text is shown, then the error is rethrown to the caller; it is not
+                ' logged anywhere else.
                 MessageBox.Show(e.Message)
+                Throw
             End Try
         End Using
 
