@@ -145,6 +145,7 @@ Public Class Class_DbComuni
         Dim strConn = DB_connessione.ChangeDatabaseInConnectionString(DB_connessione.strConnServer, "dbComuni")
         Dim ConnObj = New SqlConnection(strConn)
         ConnObj.Open()
+        Try
 
         Dim DSet As New DataSet
         DSet.Reset()
@@ -158,7 +159,9 @@ Public Class Class_DbComuni
         _DSdbComuniParam = DSet
 
 
-        ConnObj.Close()
+        Finally
+            ConnObj.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -201,6 +204,7 @@ Public Class Class_DbComuni
 
         Dim ConnObj = New SqlConnection(strConn)
         ConnObj.Open()
+        Try
 
         'Numero dei Comuni
         '
@@ -217,7 +221,9 @@ Public Class Class_DbComuni
             _sqlScalarParam_int = CInt(CmdObj.ExecuteScalar())
         End If
 
-        ConnObj.Close()
+        Finally
+            ConnObj.Close()
+        End Try
         Return _sqlScalarParam_int
     End Function
     ''' <summary>
