@@ -177,7 +177,7 @@ Partial Public Class ContrattiCompravendita
     ''' SQL_NuovoNumeroDoc returns one more than the highest NumContratto among contracts whose
     ''' DataStipulaContratto falls in the given calendar year, so numbering restarts at 1 each year.
     ''' Example: stored numbers 3, 7 and 12 give 13, and a year with no contracts gives 1. Any
-    ''' exception is caught without a message, and the function then returns the Integer default of
+    ''' exception is caught and shown in a message, and the function then returns the Integer default of
     ''' 0.
     ''' </summary>
     Public Function SQL_NuovoNumeroDoc(ByVal intAnnoDoc As Integer) As Integer
@@ -203,6 +203,7 @@ Partial Public Class ContrattiCompravendita
                 conn.Close()
             Catch ex As Exception
                 conn.Close()
+                System.Windows.Forms.MessageBox.Show("Impossibile calcolare il nuovo numero del contratto: " & ex.Message, "Errore", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             End Try
         End Using
         Return NuovoNumDoc
