@@ -229,13 +229,13 @@ Partial Public Class ContrattiCompravendita
 
     Private Sub txtImporto_LostFocus(sender As Object, e As EventArgs) Handles txtImporto.LostFocus
         ' Each branch below assigns this before FormatNumber runs, so the field always ends up
-        ' holding a formatted number unless the conversion throws.
+        ' holding a formatted number.
         Dim Valuta As Decimal
 
         ' The highlight is cleared before any parsing, so the field turns white even if the
         ' conversion below throws.
         WhiteColor(txtImporto)
-        txtImporto.Text.Replace(".", ",")
+        If InStr(txtImporto.Text, ",") = 0 And Len(txtImporto.Text) - InStrRev(txtImporto.Text, ".") <> 3 Then txtImporto.Text = txtImporto.Text.Replace(".", ",")
 
         ' When Len2 returns zero, the field is treated as empty and becomes 0. With two decimal
         ' places under a comma-decimal culture, it is then shown as 0,00.
@@ -247,11 +247,11 @@ Partial Public Class ContrattiCompravendita
             If txtImporto.Text = "," Then
                 Valuta = 0
             Else
-                ' This implicit String-to-Decimal conversion uses the current culture. Under a
+                ' This String-to-Decimal conversion uses the current culture. Under a
                 ' culture with comma decimals and dot grouping, "1.500,5" becomes 1500.5. Text
-                ' that is not a number makes the conversion throw InvalidCastException out of this
+                ' that is not a number is treated as zero instead of throwing out of this
                 ' handler.
-                Valuta = txtImporto.Text
+                If Not Decimal.TryParse(txtImporto.Text, Valuta) Then Valuta = 0
             End If
         End If
 
@@ -272,7 +272,7 @@ Partial Public Class ContrattiCompravendita
         Dim Valuta As Decimal
 
         WhiteColor(txtImportoCauzione)
-        txtImportoCauzione.Text.Replace(".", ",")
+        If InStr(txtImportoCauzione.Text, ",") = 0 And Len(txtImportoCauzione.Text) - InStrRev(txtImportoCauzione.Text, ".") <> 3 Then txtImportoCauzione.Text = txtImportoCauzione.Text.Replace(".", ",")
 
         ' As for the amount, when Len2 returns zero the deposit becomes 0 rather than being left
         ' blank.
@@ -282,7 +282,7 @@ Partial Public Class ContrattiCompravendita
             If txtImportoCauzione.Text = "," Then
                 Valuta = 0
             Else
-                Valuta = txtImportoCauzione.Text
+                If Not Decimal.TryParse(txtImportoCauzione.Text, Valuta) Then Valuta = 0
             End If
         End If
 
