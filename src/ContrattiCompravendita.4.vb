@@ -294,7 +294,8 @@ Partial Public Class ContrattiCompravendita
 ",@Cilindrata,@DataImmatricolazione,@DataUltimaRevisione,@DataProssimaRevisione,@DataUltimoTagliando,@ProvenienzaEstera,@Accessori,@NumProprietariPrecedenti,@StatoConservazioneAutomezzo , " &
 "@ModalitàPagamento,@Prezzo,@ImportoCauzione,@ForoDiCompetenza,@Annotazioni " &
 ",@LuogoConsegna,@DataConsegna,@OraConsegna, @InGaranzia, @DataScadenzaGaranzia, " &
-"@ProlungaGaranzia) "
+"@ProlungaGaranzia); " &
+"SELECT CAST(SCOPE_IDENTITY() AS int)"
 
         Else
             ' The UPDATE writes every column, so the whole row is overwritten with the current
@@ -446,36 +447,39 @@ Partial Public Class ContrattiCompravendita
             command.Parameters.AddWithValue("@InGaranzia", blnInGaranzia)
             command.Parameters.AddWithValue("@DataScadenzaGaranzia", strDataScadGaranzia)
             command.Parameters.AddWithValue("@ProlungaGaranzia", bProlunga)
-            ' Runs only when a vehicle ID is present, keeping the vehicle record's committed and
-            ' sold flags in step with the contract checkboxes.
-            If intIDVeicolo <> 0 Then
-                Dim bolImpegnato As Boolean = chkImpegnato.Checked
-                Dim bolVenduto As Boolean = chkVenduto.Checked
-                ' The Booleans are concatenated as text, so the statement carries 'True' or
-                ' 'False' in quotes and the vehicle row is matched by IDVeicoloCliente.
-                cl._sql_comando("UPDATE TabVeicoli_SchedaCliente SET Impegnato = '" & bolImpegnato & "' , Venduto = '" & bolVenduto & "' WHERE IDVeicoloCliente ='" & intIDVeicolo & "'")
-            End If
-            ' Only opening the connection and running the contract statement are inside the Try; a
-            ' failure shows the exception text and restores the cursor.
+            ' Opening the connection, running the contract statement and the vehicle update are
+            ' inside the Try; a failure shows the exception text, restores the cursor and stops.
             Try
                 connection.Open()
-                command.ExecuteNonQuery()
+                If Registra = True Then
+                    intIDContratto = CInt(command.ExecuteScalar()) 'recupera l'id appena inserito
+                Else
+                    command.ExecuteNonQuery()
+                End If
                 connection.Close()
+                ' Runs only when a vehicle ID is present, keeping the vehicle record's committed and
+                ' sold flags in step with the contract checkboxes.
+                If intIDVeicolo <> 0 Then
+                    Dim bolImpegnato As Boolean = chkImpegnato.Checked
+                    Dim bolVenduto As Boolean = chkVenduto.Checked
+                    ' The Booleans are concatenated as text, so the statement carries 'True' or
+                    ' 'False' in quotes and the vehicle row is matched by IDVeicoloCliente.
+                    cl._sql_comando("UPDATE TabVeicoli_SchedaCliente SET Impegnato = '" & bolImpegnato & "' , Venduto = '" & bolVenduto & "' WHERE IDVeicoloCliente ='" & intIDVeicolo & "'")
+                End If
                 Cursor = Cursors.Default
                 My.Forms.Attendere.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Cursor = Cursors.Default
                 My.Forms.Attendere.Close()
+                Exit Sub
             End Try
         End Using
         ' Registra still holds the mode chosen at the start of the save, so this branch matches
         ' the statement that was run.
         If Registra = True Then
-            ' The highest IDContratto is taken as the ID of the row just inserted and stored in
-            ' intIDContratto, which the UPDATE's WHERE clause uses on later saves.
-            Dim SQLString$ = "SELECT MAX(IDContratto) AS UltimoID FROM TabContrattiCompravendita WHERE IDContratto > '0'"
-            intIDContratto = cl._sqlScalar_int(SQLString, Nothing) 'recupera l'ultimo id inserito
+            ' intIDContratto already holds the ID returned by the INSERT, which the UPDATE's
+            ' WHERE clause uses on later saves.
             ' The new ID is shown in txtIDContratto through an implicit Integer-to-String
             ' conversion.
             txtIDContratto.Text = intIDContratto
