@@ -75,13 +75,14 @@ Partial Public Class ContrattiCompravendita
             Dim intRighe As Integer = dtsDatiComuni.Tables(0).Rows.Count - 1
             Dim intRiga As Integer
             ' Every returned row overwrites the same box, so if two rows came back the text would
-            ' hold the second row's Comune. Any exception is caught and ignored, leaving the box
+            ' hold the second row's Comune. Any exception is shown to the user, leaving the box
             ' as the last completed step left it.
             For intRiga = 0 To intRighe Step 1
                 txtLuogoDiNascitaVenditore.Text = dtsDatiComuni.Tables(0).Rows(intRiga)("Comune")
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -110,6 +111,7 @@ Partial Public Class ContrattiCompravendita
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -187,6 +189,7 @@ Partial Public Class ContrattiCompravendita
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -235,6 +238,7 @@ Partial Public Class ContrattiCompravendita
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -308,6 +312,7 @@ Partial Public Class ContrattiCompravendita
                 txtPrVenditore.Text = dtsDatiComuni.Tables(0).Rows(intRiga)("Sigla")
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -336,6 +341,7 @@ Partial Public Class ContrattiCompravendita
                 txtPrAcquirente.Text = dtsDatiComuni.Tables(0).Rows(intRiga)("Sigla")
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
@@ -347,13 +353,15 @@ Partial Public Class ContrattiCompravendita
     Private Sub btnMarca_Click(sender As Object, e As EventArgs) Handles btnMarca.Click
         intElementoSel = 0
         DlgMarcheVeicolo.ShowDialog()
+        Dim objMarcaPrec As Object = cmbMarca.SelectedValue
         ' The reload must come before setting SelectedValue, or an ID created in the dialog would
         ' not yet be in the data source.
         PopolaCmbMarcaAuto()
         If intElementoSel = vbEmpty Or intElementoSel = 0 Then
-            ' The combo is positioned on whatever ID the dialog left in intElementoSel, including
-            ' 0 when nothing was chosen.
-            cmbMarca.SelectedValue = intElementoSel
+            ' Nothing was chosen, so the make selected before the dialog opened is put back.
+            If objMarcaPrec IsNot Nothing Then
+                cmbMarca.SelectedValue = objMarcaPrec
+            End If
         Else
             cmbMarca.SelectedValue = intElementoSel
         End If
