@@ -144,6 +144,8 @@ Partial Public Class Scarica
 
             End If
         Catch ex As Exception
+            PulisciCampi()
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
     End Sub
