@@ -464,7 +464,11 @@ Public Class DlgElencoServizi
 
         ' Quantity is read from numRiga as set by the caller, before numRiga is re-read from the
         ' current cell; the two agree because both callers set it from CurrentCell just before.
-        qtaInserita = dgServizi("Quantità", numRiga).Value
+        If Not IsDBNull(dgServizi("Quantità", numRiga).Value) Then
+            qtaInserita = dgServizi("Quantità", numRiga).Value
+        Else
+            qtaInserita = 0
+        End If
 
         Dim cel As DataGridViewCell
         cel = dgServizi.CurrentCell
@@ -477,9 +481,17 @@ Public Class DlgElencoServizi
 
         UnitaMisura = Trim(dgServizi("UnitàMisura", numRiga).Value)
 
-        AliqIVA = dgServizi("AliquotaIVA", numRiga).Value
+        If Not IsDBNull(dgServizi("AliquotaIVA", numRiga).Value) Then
+            AliqIVA = dgServizi("AliquotaIVA", numRiga).Value
+        Else
+            AliqIVA = 0
+        End If
 
-        IDAliquotaIva = dgServizi("IdCodiceIva", numRiga).Value
+        If Not IsDBNull(dgServizi("IdCodiceIva", numRiga).Value) Then
+            IDAliquotaIva = dgServizi("IdCodiceIva", numRiga).Value
+        Else
+            IDAliquotaIva = 0
+        End If
 
         If Not IsDBNull(dgServizi("Prezzo", numRiga).Value) Then
             prezzoImponibile = dgServizi("Prezzo", numRiga).Value
@@ -691,7 +703,7 @@ Public Class DlgElencoServizi
                 If intIDTipoConto = 0 Then
                     frmDoc.dgDettagli.Item(colTipoConto, ultimaRiga).Value = "Selezionare Tipo di Conto"
                 Else
-                    frmDoc.dgDettagli.Item(colTipoConto, ultimaRiga).Value = Trim(dgServizi("Tipologia", numRiga).Value) & "  (Apri...)"
+                    frmDoc.dgDettagli.Item(colTipoConto, ultimaRiga).Value = Trim(SQL_RicavaTipologiaConto(intIDTipoConto)) & "  (Apri...)"
                 End If
 
 
@@ -814,7 +826,7 @@ Public Class DlgElencoServizi
                 If intIDTipoConto = 0 Then
                     frmSk.dgDettagli.Item(colTipoConto, ultimaRiga).Value = "Selezionare Tipo di Conto"
                 Else
-                    frmSk.dgDettagli.Item(colTipoConto, ultimaRiga).Value = Trim(dgServizi("Tipologia", numRiga).Value) & "  (Apri...)"
+                    frmSk.dgDettagli.Item(colTipoConto, ultimaRiga).Value = Trim(SQL_RicavaTipologiaConto(intIDTipoConto)) & "  (Apri...)"
                 End If
                 frmSk.dgDettagli.Item(PrezUnit4dec, ultimaRiga).Value = prezzoImponibile
                 frmSk.dgDettagli.Item(PrzIvaEscl, ultimaRiga).Value = prezzoImponibile
@@ -1055,6 +1067,7 @@ Public Class DlgElencoServizi
         Call frm.Nuovo()
 
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -1135,6 +1148,7 @@ Public Class DlgElencoServizi
 
         Call frm.PopolaTextBox()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 
