@@ -46,6 +46,7 @@ Public Class DlgElencoServizi_CodTariffa
         VisTutto()
 
         Registra = True ' le righe saranno inserite in un nuovo record
+        Nuovo()
     End Sub
 
     Sub VisTutto()
@@ -277,7 +278,12 @@ Public Class DlgElencoServizi_CodTariffa
             ' The index is captured before the row is removed from the database.
             Dim riga As Integer = dgGrid.CurrentRow.Index
 
-            SQL_Elimina_InTabCodTariffa(intIDCodTariffa)
+            Try
+                SQL_Elimina_InTabCodTariffa(intIDCodTariffa)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
 
             dgGrid.CurrentCell = dgGrid(1, riga)
 
@@ -305,7 +311,7 @@ Public Class DlgElencoServizi_CodTariffa
         '  Eliminiamo la riga dal DataBase
         '----------------------------------
         Dim sSQL As String
-        Dim conn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+        Using conn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
         conn.Open()
         sSQL = "DELETE FROM TabServiziOfferti_CodTariffa " &
                " WHERE IDCodTariffa = '" & intID & "'"
@@ -313,6 +319,7 @@ Public Class DlgElencoServizi_CodTariffa
         commi.ExecuteNonQuery()
 
         conn.Close()
+        End Using
 
     End Sub
 
