@@ -46,6 +46,7 @@ Public Class DlgMarca_Articolo
         intElementoSel = 0
         VisTutto()
         Registra = True
+        Nuovo()
     End Sub
 
     ''' <summary>
@@ -186,6 +187,7 @@ Public Class DlgMarca_Articolo
                 VisTutto()
                 txtDescrizione.Clear()
                 intID = 0
+                Nuovo()
             Case vbNo
                 Exit Sub
         End Select
