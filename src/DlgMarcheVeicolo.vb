@@ -48,6 +48,7 @@ Public Class DlgMarcheVeicolo
         ' Set after binding so the dialog opens in insert mode, whatever RowEnter did while the
         ' grid filled.
         Registra = True
+        Nuovo()
     End Sub
 
 
@@ -176,6 +177,7 @@ Public Class DlgMarcheVeicolo
             ' Zeroed after the reload, so pressing Delete again does nothing until another row is
             ' entered.
             intIDMarca = 0
+            Nuovo()
         ElseIf msg = System.Windows.Forms.DialogResult.No Then
         End If
     End Sub
