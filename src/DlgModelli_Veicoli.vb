@@ -72,6 +72,8 @@ Public Class DlgModelli_Veicoli
     Private Sub dgElencoModelli_DoubleClick(sender As Object, e As EventArgs) Handles dgElencoModelli.DoubleClick
         ' seleziona elemento cliccato
 
+        If dgElencoModelli.HitTest(dgElencoModelli.PointToClient(Control.MousePosition).X, dgElencoModelli.PointToClient(Control.MousePosition).Y).RowIndex < 0 Then Exit Sub
+
         ConfermaOK = True
 
         If dgElencoModelli.Rows.Count = 0 Then
@@ -294,11 +296,13 @@ Public Class DlgModelli_Veicoli
             ' statement goes through cl._sql_comando. Either way, filtra reloads the grid
             ' afterwards.
             If bitModalitàWeb = False Then
-                Dim connection As SqlConnection = New SqlConnection(DB_connessione.strConnServer())
-                connection.Open()
-                Dim command As SqlCommand = New SqlCommand(sSQL, connection)
-                command.ExecuteNonQuery()
-                connection.Close()
+                Using connection As SqlConnection = New SqlConnection(DB_connessione.strConnServer())
+                    connection.Open()
+                    Using command As SqlCommand = New SqlCommand(sSQL, connection)
+                        command.ExecuteNonQuery()
+                    End Using
+                    connection.Close()
+                End Using
             Else
                 cl._sql_comando(sSQL)
             End If
@@ -321,8 +325,6 @@ Public Class DlgModelli_Veicoli
 
         Try
 
-            ConfermaOK = True
-
             Dim r As Int32
 
             r = dgElencoModelli.CurrentRow.Index
@@ -334,6 +336,7 @@ Public Class DlgModelli_Veicoli
 
             intElementoSel = dgElencoModelli("IDModello", r).Value
 
+            ConfermaOK = True
             Me.Close()
             Exit Sub
 
