@@ -50,6 +50,7 @@ Public Class DlgModello_Marca_Art
         intElementoSel = 0
         VisTutto()
         Registra = True
+        Nuovo()
     End Sub
 
 
@@ -226,9 +227,10 @@ Public Class DlgModello_Marca_Art
             cl._sql_comando(Sql)
             VisTutto()
             txtDescrizione.Clear()
-            ' Clears the target so a Modifica right after this exits, unless a row is entered
-            ' again.
+            ' Clears the target and returns to insert mode, so a save right after this inserts a
+            ' new row unless a row is entered again.
             intID = 0
+            Nuovo()
 
         ElseIf result = vbNo Then
             Exit Sub
