@@ -42,12 +42,6 @@ Public Class DlgTipoVeicoli
         ' Reset before anything else, so a value left from an earlier opening does not count as a
         ' pick.
         intElementoSel = 0
-        Dim SQLString As String = "SELECT * FROM TabVeicolo_Tipo Order by Descrizione "
-        Dim dataSet As DataSet = cl._DataSet(SQLString, "TabVeicolo_Tipo")
-        dgGrid.DataSource = dataSet.Tables("TabVeicolo_Tipo")
-        ' Start in insert mode; RowEnter switches to edit mode once a row becomes current.
-        Registra = True
-
         'verifica esistenza campo
         Dim iError As Integer = verificaEsistColonnaInDB("TabVeicolo_Tipo", "CodTipo")
         ' A result of 0 leads to adding the CodTipo column and filling every existing row with an
@@ -57,6 +51,13 @@ Public Class DlgTipoVeicoli
             CreaColonnaInDB("TabVeicolo_Tipo", "CodTipo", "nvarchar (500)")
             cl._sql_comando("UPDATE TabVeicolo_Tipo SET [CodTipo] = ''")
         End If
+
+        Dim SQLString As String = "SELECT * FROM TabVeicolo_Tipo Order by Descrizione "
+        Dim dataSet As DataSet = cl._DataSet(SQLString, "TabVeicolo_Tipo")
+        dgGrid.DataSource = dataSet.Tables("TabVeicolo_Tipo")
+        ' Start in insert mode; RowEnter switches to edit mode once a row becomes current.
+        Registra = True
+        Nuovo()
 
     End Sub
     ''' <summary>
@@ -90,6 +91,7 @@ Public Class DlgTipoVeicoli
             Select Case result
                 Case DialogResult.Yes
                     Modifica()
+                    VisTutto()
                     Nuovo()
                 Case DialogResult.No
 
@@ -181,18 +183,20 @@ Public Class DlgTipoVeicoli
                 & " WHERE IDTipoVeicolo = '" & intIDTipoVeicolo & "'"
                 numR = dgGrid.CurrentRow.Index
                 If bitModalitàWeb = False Then
-                    Dim MyServerConnection As New SqlConnection(DB_connessione.strConnServer)
-                    MyServerConnection.Open()
+                    Using MyServerConnection As New SqlConnection(DB_connessione.strConnServer)
+                        MyServerConnection.Open()
 
-                    Dim MySQLCommand As New SqlCommand(Sql, MyServerConnection)
-                    MySQLCommand.ExecuteNonQuery()
-                    MyServerConnection.Close()
+                        Dim MySQLCommand As New SqlCommand(Sql, MyServerConnection)
+                        MySQLCommand.ExecuteNonQuery()
+                        MyServerConnection.Close()
+                    End Using
                 Else
                     cl._sql_comando(Sql)
                 End If
                 VisTutto()
                 txtDescrizione.Clear()
                 intIDTipoVeicolo = 0
+                Nuovo()
 
             Case DialogResult.No
                 Exit Sub
@@ -240,7 +244,7 @@ Public Class DlgTipoVeicoli
         For r = 0 To MaxR
             txtID.Text = dataSet.Tables(0).Rows(r)("IDTipoVeicolo")
             txtDescrizione.Text = dataSet.Tables(0).Rows(r)("Descrizione")
-            txtCodTipo.Text = dataSet.Tables(0).Rows(r)("CodTipo")
+            txtCodTipo.Text = dataSet.Tables(0).Rows(r)("CodTipo").ToString()
         Next
     End Sub
     ''' <summary>
