@@ -55,6 +55,7 @@ Public Class DlgVociStatoSkLavoro
         ' Set after the grid is bound, so the save button starts in insert mode. Any later
         ' RowEnter switches it back to edit mode.
         Registra = True
+        Nuovo()
 
     End Sub
 
@@ -230,15 +231,16 @@ Public Class DlgVociStatoSkLavoro
                 numRighe = Me.dgGrid.CurrentRow.Index
 
                 strID = "DELETE FROM TabVeicoli_StatoSchedaLavoro  WHERE ID = '" & intID & "'"
-                ' After the delete the grid is reloaded, the text is cleared and intID is set to
-                ' 0. A second Delete press with no new row entered then exits at the zero check.
+                ' After the delete the grid is reloaded, the text is cleared and Nuovo restores
+                ' insert mode with intID set to 0. A second Delete press with no new row entered
+                ' then exits at the zero check.
                 VariabiliGlobali.cl._sql_comando(strID)
 
                 VisTutto()
 
                 txtDescrizione.Clear()
 
-                intID = 0
+                Nuovo()
 
             Case vbNo
 
