@@ -47,9 +47,9 @@ Partial Public Class Form_Documenti
         ' Every detail row is visited and selected only when both its included ID and its included
         ' type equal the removed document; all other rows are deselected. SelectedRows then holds
         ' exactly the rows to delete. Example: removing document 15 of type 5 selects rows tagged
-        ' 15/5 but leaves rows tagged 15/4. Do...Loop Until tests after the body, so the body runs
-        ' at least once.
-        Do
+        ' 15/5 but leaves rows tagged 15/4. Do While tests before the body, so an empty grid is
+        ' skipped.
+        Do While intRiInd2 < dgDettagli.RowCount
             intIDDInc = dgDettagli.Item(nCol_IDDocIncluso, intRiInd2).Value
             intTDInc = dgDettagli.Item(nCol_IDTipoDocIncluso, intRiInd2).Value
             If intIDDInc = intIDDoc And intTDInc = intTipoDoc Then
@@ -62,7 +62,7 @@ Partial Public Class Form_Documenti
                 dgDettagli.Rows(intIDRiga).Selected = False
             End If
             intRiInd2 += 1
-        Loop Until intRiInd2 = dgDettagli.RowCount
+        Loop
 
         ' Each selected row is removed through its current index, read just before the removal.
         For Each vButtonRows In dgDettagli.SelectedRows
@@ -427,9 +427,14 @@ Partial Public Class Form_Documenti
         adoDoc.SelectCommand.Parameters.Add("@IDTipoDocIncluso", SqlDbType.Int).Value = intIDTipoDocIncluso
         DSDoc = New DataSet
 
-        connDoc.Open()
-        adoDoc.Fill(DSDoc, "TabDocumenti_Dettaglio")
-        connDoc.Close()
+        Try
+            connDoc.Open()
+            adoDoc.Fill(DSDoc, "TabDocumenti_Dettaglio")
+        Finally
+            connDoc.Close()
+            connDoc.Dispose()
+            adoDoc.Dispose()
+        End Try
 
         If DSDoc.Tables("TabDocumenti_Dettaglio").Rows.Count > 1 Then
             strDoc = "più Documenti"
@@ -586,7 +591,7 @@ Partial Public Class Form_Documenti
     ''' intElementoSel is cleared before visNumSec and read afterwards to learn which secondary
     ''' numbering was chosen. With none chosen, the text typed in cmbNr2 is put back. Otherwise
     ''' cmbNr2 gets the numbering's Descrizione, and with Registra true a new number is requested
-    ''' for the year of DataDoc. The empty Catch ignores any error, leaving the fields as far as
+    ''' for the year of DataDoc. Any error is shown in a message box, leaving the fields as far as
     ''' they were set.
     ''' </summary>
     Private Sub btnNumerazione_Click(sender As Object, e As EventArgs) Handles btnNumerazione.Click
@@ -632,7 +637,12 @@ Partial Public Class Form_Documenti
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(
+            "Errore durante l'assegnazione della numerazione." & Environment.NewLine & ex.Message,
+            "Numerazione",
+            MessageBoxButtons.OK,
+            MessageBoxIcon.Error
+        )
         End Try
 
     End Sub
