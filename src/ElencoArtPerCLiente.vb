@@ -369,7 +369,7 @@ Public Class ElencoArtPerCLiente
         ' Column 0 is ID, the first column added in the designer. Reordering the grid columns
         ' would change what this reads.
         intID = CInt(dgArtAssociati.Item(0, e.RowIndex).Value)
-        intIDMagArt = CInt(dgArtAssociati.Item("IDMagazzino", e.RowIndex).Value)
+        intIDMagArt = DbInteger(dgArtAssociati.Item("IDMagazzino", e.RowIndex).Value)
         cmbMagazzino.SelectedValue = intIDMagArt
         numRiga = 0
         numRiga = e.RowIndex
@@ -465,6 +465,7 @@ Public Class ElencoArtPerCLiente
             Dim dt As DataTable = SQL_DT_ARTICOLI_CLIENTE_Form(NormalizzaFiltroCliente(strCondizAND), "AC.Descrizione", limitaRecord)
 
             dgArtAssociati.DataSource = dt
+            Dim numeroRigheCaricate As Integer = dt.Rows.Count
             AggiornaVisibilitaFiltroDataUltimoPrezzo()
 
             ' With associated prices the stored values are shown as they are. The other two
@@ -474,9 +475,9 @@ Public Class ElencoArtPerCLiente
                 AggiornaPrezziDatagrid()
             End If
 
-            ' Runs after the price update, so with the date filter on the count and the notice
-            ' reflect the rows that remain after removal.
-            AggiornaInfoLimiteRecord(limitaRecord, dgArtAssociati.RowCount)
+            ' The notice uses the rows loaded by the query, while the count runs after the price
+            ' update and reflects the rows that remain after removal.
+            AggiornaInfoLimiteRecord(limitaRecord, numeroRigheCaricate)
             AggiornaConteggioArticoliCliente()
             If dgArtAssociati.Columns.Contains("ID") Then
                 dgArtAssociati.Columns("ID").Visible = False
