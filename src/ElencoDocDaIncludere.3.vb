@@ -372,6 +372,8 @@ Partial Public Class ElencoDocDaIncludere
     Private Sub dgDettegli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettegli.CellClick
         Try
             Dim selectedCell As DataGridViewCell = dgDettegli.CurrentCell
+            ' An empty list has no current cell: a click there changes nothing.
+            If selectedCell Is Nothing Then Exit Sub
             Dim indexRow = selectedCell.RowIndex
             Dim indexCol = selectedCell.ColumnIndex
             Dim IDRiga As Integer
@@ -401,7 +403,7 @@ Partial Public Class ElencoDocDaIncludere
                 dgDoc.Item("ScegliDoc", dgDoc.CurrentCell.RowIndex).Value = True
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -709,7 +711,7 @@ Partial Public Class ElencoDocDaIncludere
 
             Cursor = Cursors.Default
             Attendere.Close()
-
+            MessageBox.Show("Operazione non conclusa: " & ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
