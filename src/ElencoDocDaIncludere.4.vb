@@ -27,8 +27,8 @@ Partial Public Class ElencoDocDaIncludere
 
     ''' <summary>
     ''' Toggles the check box by hand, recolours the row and tells SelezionaRigheDettagli to select
-    ''' or deselect its lines. The totals are then recomputed. Any exception is swallowed, so a
-    ''' failed step leaves the grid as it stood at that moment, with no message to the user.
+    ''' or deselect its lines. The totals are then recomputed. Any exception is shown to the user in
+    ''' a message, and a failed step leaves the grid as it stood at that moment.
     ''' </summary>
     Private Sub dgDoc_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDoc.CellClick
         Try
@@ -37,6 +37,8 @@ Partial Public Class ElencoDocDaIncludere
             Dim intCol As Integer
             'TESTO SU QUALE CELLA DELLA DATAGRID VIEW è STATO FATTO IL CLICK e PRELEVO LA RIGA E COLONNA
             dgCELL = dgDoc.CurrentCell
+            ' An empty list has no current cell: a click there changes nothing.
+            If dgCELL Is Nothing Then Exit Sub
             intRow = dgCELL.RowIndex
             intCol = dgCELL.ColumnIndex
             ' SE LA COLONNA DEL CLICK COINCIDE CON LA COLONNA DELLA CHECK BOX ESEGUO IL TEST
@@ -58,6 +60,7 @@ Partial Public Class ElencoDocDaIncludere
             CalcoloTotaliDocSelezionati()  ' aggiorno i totali
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
