@@ -37,7 +37,8 @@ Public Class ElencoEticPerStampa
         If dgArtPerEtichetta.Rows.Count <> 0 Then
             Dim R As Integer = dgArtPerEtichetta.CurrentRow.Index
             Dim C As Integer = dgArtPerEtichetta.CurrentCell.ColumnIndex
-            If dgArtPerEtichetta.Rows(R).Cells("colStampa").ColumnIndex = C Then
+            Dim ptClick As Point = dgArtPerEtichetta.PointToClient(Control.MousePosition)
+            If dgArtPerEtichetta.Rows(R).Cells("colStampa").ColumnIndex = C AndAlso dgArtPerEtichetta.HitTest(ptClick.X, ptClick.Y).Type = DataGridViewHitTestType.Cell Then
                 Dim intID As Integer = dgArtPerEtichetta.Item("col_ID", R).Value
                 Dim strValoreDaSettare As Boolean
                 If dgArtPerEtichetta.Item("colStampa", R).Value Then
