@@ -237,11 +237,12 @@ Partial Public Class Elenco_Articoli
         If dgArticolo.RowCount = 0 Then Exit Sub
         Dim i As Integer = Nothing
         Dim conteggio As Integer = Nothing
-        ' Rows are scanned from index 0. The loop stops at the first row whose checkbox value is
-        ' DBNull, so rows after it are not examined.
+        ' Rows are scanned from index 0. A row whose checkbox value is DBNull is skipped and
+        ' scanning continues with the next row.
         Do Until i = dgArticolo.RowCount
             If dgArticolo.Item("seleziona", i).Value Is DBNull.Value Then
-                Exit Do
+                i += 1
+                Continue Do
             Else
                 Dim [boolean] = CType(dgArticolo.Item("seleziona", i).Value, Boolean)
             End If
