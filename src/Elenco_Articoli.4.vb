@@ -104,7 +104,7 @@ Partial Public Class Elenco_Articoli
         End If
 
 
-        strCondizWhereFiltrati = Trim(strConSeleziona.ToString & strCodicI.ToString & codiciCodArtsostituiti)
+        strCondizWhereFiltrati = Trim(strConSeleziona.ToString & " AND (1=1 " & strCodicI.ToString & codiciCodArtsostituiti & ")")
 
 
         'FILTRO  Sensa paginazione
@@ -117,7 +117,7 @@ Partial Public Class Elenco_Articoli
                                             $"A.CodiceArtSostituito, A.IDTipologiaArticolo, A.AliquotaIva, A.Finitura, A.CodFinitura, A.Misure, A.Sc1Art, A.Sc2Art, A.Sc3Art, A.PrzAcqScontato, A.PrzAcqScontatoIvato, A.CodiceFornitore " &
                                                   "FROM  ARTICOLI A " &
                                          "LEFT OUTER JOIN CATEGORIE ON A.IDcategorie = CATEGORIE.IDcategorie " &
-                                         "WHERE 1=1 " & strConSeleziona.ToString.Substring(0) & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & " " &
+                                         "WHERE 1=1 " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") " &
                                          "ORDER BY A.Descrizione"
             Else
                 Dim numIDListinoCorrente As Integer = cmbListino.SelectedValue
@@ -129,7 +129,7 @@ Partial Public Class Elenco_Articoli
                                                   "FROM  ARTICOLI A " &
                                          "LEFT OUTER JOIN TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo " &
                                          "LEFT OUTER JOIN CATEGORIE ON A.IDcategorie =CATEGORIE.IDcategorie " &
-                                         "WHERE 1=1 AND (TabListiniPrezzi.IDListino = " & numIDListinoCorrente & ") " & strConSeleziona.ToString.Substring(0) & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & " " &
+                                         "WHERE 1=1 AND (TabListiniPrezzi.IDListino = " & numIDListinoCorrente & ") " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") " &
                                          "ORDER BY A.Descrizione"
             End If
 
@@ -145,7 +145,7 @@ Partial Public Class Elenco_Articoli
                 SELECT A.*, CATEGORIE.categoria,  ROW_NUMBER() OVER (ORDER BY A.Descrizione) AS RowNum
                 FROM ARTICOLI A
                 LEFT OUTER JOIN CATEGORIE ON A.IDcategorie = CATEGORIE.IDcategorie            
-                WHERE 1=1  " & strConSeleziona.ToString.Substring(0) & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & " )
+                WHERE 1=1  " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") )
             
                 SELECT *
                 FROM Results_CTE
@@ -160,7 +160,7 @@ Partial Public Class Elenco_Articoli
                 FROM ARTICOLI A
                 LEFT OUTER JOIN CATEGORIE ON A.IDcategorie = CATEGORIE.IDcategorie
                 LEFT OUTER JOIN  TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo 
-                WHERE 1=1  AND TabListiniPrezzi.IDListino = " & numIDListinoCorrente & " " & strConSeleziona.ToString.Substring(0) & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & " )
+                WHERE 1=1  AND TabListiniPrezzi.IDListino = " & numIDListinoCorrente & " " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") )
             
                 SELECT *
                 FROM Results_CTE
@@ -227,8 +227,11 @@ Partial Public Class Elenco_Articoli
         Dim ds As New DataSet
 
         cn.Open()
-        da.Fill(ds, "ARTICOLI")
-        cn.Close()
+        Try
+            da.Fill(ds, "ARTICOLI")
+        Finally
+            cn.Close()
+        End Try
 
         Return ds
     End Function
@@ -357,6 +360,11 @@ Partial Public Class Elenco_Articoli
 
         If CollectionArtInDoc.Count = 0 Then
             MsgBox("Selezionare gli articoli cliccando sugli appositi check.", MsgBoxStyle.Information, "Nessun Articolo selezionato")
+            Exit Sub
+        ElseIf CollectionArtInDoc.Count > 1000 Then
+            Dim strMessaggio As String = "Sono stati selezionati troppi record! " & vbCrLf &
+                                         "Il numero max di record selezionabili per questa operazione è 1000"
+            MsgBox(strMessaggio, MsgBoxStyle.Exclamation, "attenzione")
             Exit Sub
         ElseIf CollectionArtInDoc.Count > 100 Then
             Dim strMessaggio As String = "Sono stati selezionati più di " & CollectionArtInDoc.Count & " record " & vbCrLf &
