@@ -13,9 +13,9 @@ Partial Public Class Elenco_Articoli
     Private Sub btnClienti_Click(sender As Object, e As EventArgs) Handles btnClienti.Click
         Try
             intElementoSel = 0
-            AperturaForm.visElencoNominativiPerDoc(Me, 0, 2)
             Dim strRagSociale As String
             strRagSociale = Trim(txtCercaXNominativo.Text)
+            AperturaForm.visElencoNominativiPerDoc(Me, 0, 2)
             ' Altrimenti se non ha selezionato alcun elemnto sull' archivio imposto
             If intElementoSel = 0 Or intElementoSel = 0 Then
                 ' If nothing was picked, a blank or all-space search text is cleared to Nothing
@@ -41,7 +41,7 @@ Partial Public Class Elenco_Articoli
                 FiltraRecord()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
