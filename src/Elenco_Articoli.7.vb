@@ -167,8 +167,8 @@ Partial Public Class Elenco_Articoli
                 End If
                 totQtaDisp += numQtaDisp
                 totValUnit += numPrcFornit
+                totValTot += numQtaDisp * numPrcFornit
             Next
-            totValTot = totQtaDisp * totValUnit
             txtTotQtaDisponibile.Text = FormatNumber(totQtaDisp, 2)
             txtTotValoreUnitario.Text = Format(totValUnit, RicavaFormattazioneNumeri(SQL_intNumDecTotDoc(), _TipoValuta()))
             txtTotValoreTotale.Text = Format(totValTot, RicavaFormattazioneNumeri(SQL_intNumDecTotDoc(), _TipoValuta()))
