@@ -93,11 +93,12 @@ Public Class Elenco_ComuniRegistrati2
             Dim strNazione As String = Trim(cmbStati.Text)
             ' Maps the displayed country name to its table name. A missing table is reported and
             ' the previous _NomeTab is kept.
-            _NomeTab = cl_dbComuni._ClNomeTabella(strNazione)
-            If _NomeTab = Nothing Then
+            Dim strTab As String = cl_dbComuni._ClNomeTabella(strNazione)
+            If strTab = Nothing Then
                 MessageBox.Show("la Tabella " & strNazione & "non è disponibile", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            _NomeTab = strTab
 
             FiltraRecord()
         End If
@@ -111,14 +112,16 @@ Public Class Elenco_ComuniRegistrati2
     Private Sub cmbNazione_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbNazione.SelectedIndexChanged
         If Len2(cmbNazione.Text) Then
             Dim strNazione As String = Trim(cmbNazione.Text)
-            _NomeTab = cl_dbComuni._ClNomeTabella(strNazione)
-            If _NomeTab = Nothing Then
+            Dim strTab As String = cl_dbComuni._ClNomeTabella(strNazione)
+            If strTab = Nothing Then
                 MessageBox.Show("la Tabella " & strNazione & "non è disponibile", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            _NomeTab = strTab
             txtCercaComune.Clear()
             txtCercaXCap.Clear()
             txtSiglaProv.Clear()
+            PopolaCmbRegione()
             cmbRegione.Text = Nothing
             FiltraRecord()
         End If
@@ -277,6 +280,7 @@ Public Class Elenco_ComuniRegistrati2
 
 
         If Len2(strComune) = False Then strComune = ""
+        txtCercaComune.Text = strComune
         Dim strCAP As String
         Dim strSigla As String
         Dim strRegione As String
