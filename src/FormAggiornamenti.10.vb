@@ -12,7 +12,7 @@ Partial Public Class FormAggiornamenti
         ' Every routine in this class opens its own connection from strConnServer() and closes it
         ' before returning, so no connection or session setting carries over from one step to the
         ' next.
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' The existence test reads INFORMATION_SCHEMA.COLUMNS filtered only by table name, so any
         ' visible table named TabRifCodici makes the CREATE be skipped, whatever its schema or
@@ -36,6 +36,7 @@ Partial Public Class FormAggiornamenti
         ' connection on the next line ends it.
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
         ' The CREATE has already run in autocommit mode on the closed connection, so the row count
         ' taken by the seeding routine sees the table, empty if it was just made.
@@ -57,7 +58,7 @@ Partial Public Class FormAggiornamenti
         Dim NumRecord As Integer = SQL_ContaNumRecord_InTab("TabRifCodici", Nothing)
         If NumRecord <> 0 Then Exit Sub
 
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' Rows are grouped by Oggetto and Riferimento. For payment rows, Codice is the external
         ' code and UgualeA the local label it matches; for example, ModalitaPagamento MP05 pairs
@@ -144,6 +145,7 @@ SET IDENTITY_INSERT [TabRifCodici] OFF
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
 
     End Sub
@@ -154,7 +156,7 @@ SET IDENTITY_INSERT [TabRifCodici] OFF
     ''' electronic invoice codes. It is safe to call on every upgrade run.
     ''' </summary>
     Sub Crea_TabCodificaFattPA()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' As with TabRifCodici, only the table name is checked. An existing TabCodificaFattPA with
         ' different columns is left as it is, and the seed below would then run against it.
@@ -173,6 +175,7 @@ SET IDENTITY_INSERT [TabRifCodici] OFF
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
         ' The seed runs whether or not the CREATE fired, so an existing but empty table also
         ' receives the defaults.
@@ -195,7 +198,7 @@ SET IDENTITY_INSERT [TabRifCodici] OFF
         ' to this batch.
         If NumRecord <> 0 Then Exit Sub
 
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' The MP family here runs complete from MP01 to MP21, while TabRifCodici maps only a
         ' subset; MP04, for example, has a description here but no ModalitaPagamento row there.
@@ -517,6 +520,7 @@ SET IDENTITY_INSERT [TabCodificaFattPA] OFF
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
 
     End Sub
@@ -529,7 +533,7 @@ SET IDENTITY_INSERT [TabCodificaFattPA] OFF
     ''' the new column because no default is given.
     ''' </summary>
     Sub AddColonna_IDcategoriaClienteInAnagraficaEInTabDocumenti()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' The two IF statements are independent, since each condition controls only the ALTER
         ' TABLE right after it. The concatenation relies on the trailing space of each piece to
@@ -542,6 +546,7 @@ SET IDENTITY_INSERT [TabCodificaFattPA] OFF
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -552,7 +557,7 @@ SET IDENTITY_INSERT [TabCodificaFattPA] OFF
     ''' foreign key is declared, so those columns accept any int or NULL.
     ''' </summary>
     Sub Crea_TabCategoriaCliente()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' The trailing SET ANSI_PADDING OFF lies outside the IF, so it runs on every call. It
         ' comes after the CREATE, so it has no effect on how the new columns are defined, and it
@@ -571,6 +576,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -582,7 +588,7 @@ SET ANSI_PADDING OFF "
     ''' 'True' one and keeps its current Evaso.
     ''' </summary>
     Sub Script_AggiornaOrdiniVenditaNonEvasiInTabDocumenti()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' No transaction or row-count check is involved, so the update simply overwrites Evaso on
         ' all matching rows each time it runs. Repeating it gives the same result.
@@ -593,6 +599,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -605,7 +612,7 @@ SET ANSI_PADDING OFF "
     ''' 0 and the other non-zero, so their order does not matter.
     ''' </summary>
     Sub Script_AggiornaOrdiniVenditaEvasiInTabDocumenti()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' NULL in IDDocGenerato makes the <> 0 test unknown rather than true, so such rows are
         ' skipped here as well.
@@ -616,6 +623,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -625,7 +633,7 @@ SET ANSI_PADDING OFF "
     ''' combination untouched.
     ''' </summary>
     Sub Script_AggiornaOrdiniAcquistiNonEvasiInTabDocumenti()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         Dim strSQL As String = "UPDATE TabDocumenti
   SET [Evaso] =  'False' 
@@ -634,6 +642,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -645,7 +654,7 @@ SET ANSI_PADDING OFF "
     ''' same type.
     ''' </summary>
     Sub Script_AggiornaOrdiniAcquistiEvasiInTabDocumenti()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         Dim strSQL As String = "UPDATE TabDocumenti
   SET [Evaso] =  'True' 
@@ -654,6 +663,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
@@ -664,7 +674,7 @@ SET ANSI_PADDING OFF "
     ''' detail lines. Lines of headers marked 'False' are never reset.
     ''' </summary>
     Sub Script_AggiornaCampi_TabDocumenti_Dettaglio_OrdiniEvasi()
-        Dim cn As SqlConnection = New SqlConnection(strConnServer())
+        Using cn As SqlConnection = New SqlConnection(strConnServer())
         cn.Open()
         ' AND binds tighter than OR, so the WHERE reads as (IDTipoDocumento '5' and header Evaso
         ' 'True') or (IDTipoDocumento '4' and header Evaso 'True'). The correlated subquery finds
@@ -679,6 +689,7 @@ SET ANSI_PADDING OFF "
         Dim cmd As New SqlCommand(strSQL, cn)
         Dim rd As SqlDataReader = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 
