@@ -24,7 +24,7 @@ Partial Public Class FormAggiornamenti
     ''' </summary>
     Public Sub Script_AggiornaCampi_TabDocumenti_Dettaglio_OrdiniNonEvasi()
 
-        Dim myConn As New SqlConnection(DB_connessione.strConnServer)
+        Using myConn As New SqlConnection(DB_connessione.strConnServer)
         myConn.Open()
 
         Dim strsql As String
@@ -46,6 +46,7 @@ Partial Public Class FormAggiornamenti
         ' connection is closed on the next line.
         Dim myReader As SqlDataReader = Comm.ExecuteReader
         myConn.Close()
+        End Using
 
     End Sub
 
