@@ -166,15 +166,15 @@ SET IDENTITY_INSERT [TabColori] OFF
 
         ' Drops five TabBarcode columns and adds PathFileImmagine. Each statement is guarded
         ' through INFORMATION_SCHEMA, so a rerun skips whatever is already done, and each dropped
-        ' column loses its data. Any exception is discarded, so the caller cannot tell whether the
-        ' changes ran. Statements that ran before a failing one stay applied, because the batch
-        ' has no transaction.
+        ' column loses its data. Any exception is passed on to the caller. Statements that ran
+        ' before a failing one stay applied, because the batch has no transaction.
         Try
             Dim cn As SqlConnection
             Dim dbCmd As SqlCommand
             Dim strsql As String
 
             cn = New SqlConnection(strConnServer)
+            Using cn
             cn.Open()
 
             'elimina campi che con gli aggiornamenti non servono piu'
@@ -200,9 +200,11 @@ ALTER TABLE TabBarcode ADD PathFileImmagine nvarchar(500)
             dbCmd = New SqlCommand(strsql, cn)
             dbCmd.ExecuteReader()
             cn.Close()
+            End Using
 
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
@@ -560,7 +562,7 @@ ALTER TABLE TabMemo ADD IDAzienda int
             Dim strsql As String
             Dim dbCmd As SqlCommand
 
-            Dim cn As New SqlConnection(strConnServer)
+            Using cn As New SqlConnection(strConnServer)
             cn.Open()
             ' The rename runs only while ID is absent, so a second run does nothing.
             ' AggTabListiniDescrizione_Crea_IDListino_int adds IDListino only if it is missing, so
@@ -572,6 +574,7 @@ EXEC sp_rename 'TabListiniDescrizione.IDListino', 'ID', 'COLUMN'"
             dbCmd = New SqlCommand(strsql, cn)
             dbCmd.ExecuteReader()
             cn.Close()
+            End Using
 
 
         Catch ex As Exception
