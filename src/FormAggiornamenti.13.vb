@@ -431,8 +431,8 @@ Partial Public Class FormAggiornamenti
     End Sub
 
     ''' <summary>
-    ''' A row is chosen when either column is NULL, and then both are set to 0. Example:
-    ''' FuoriCassaBancaE 50 with FuoriCassaBancaU NULL ends as 0 and 0. The columns come from
+    ''' A row is chosen when either column is NULL, and then only the NULL column is set to 0. Example:
+    ''' FuoriCassaBancaE 50 with FuoriCassaBancaU NULL ends as 50 and 0. The columns come from
     ''' AddColonnaFuoriCassaBancaInTabPrimaNotaContabile, which must run first.
     ''' </summary>
     Sub AggiornaValoriNulliInTabPrimaNotaContabile()
@@ -441,8 +441,8 @@ Partial Public Class FormAggiornamenti
         cn.Open()
 
         Dim sql As String = "UPDATE [TabPrimaNotaContabile]  " &
-                            "SET [FuoriCassaBancaE] = '0'  " &
-                            " ,[FuoriCassaBancaU] = '0'  " &
+                            "SET [FuoriCassaBancaE] = ISNULL([FuoriCassaBancaE], 0)  " &
+                            " ,[FuoriCassaBancaU] = ISNULL([FuoriCassaBancaU], 0)  " &
                             "  WHERE [FuoriCassaBancaE] IS NULL OR [FuoriCassaBancaU] IS NULL  "
 
         Dim cm As New SqlCommand(sql, cn)
@@ -493,13 +493,14 @@ Partial Public Class FormAggiornamenti
 
     ''' <summary>
     ''' For each loaded row, looks up the document whose Numerazione equals the row's
-    ''' NumeroDocumento and writes that ID into every TabPrimaNota row with the same number.
-    ''' Example: number "12/A" finds document 340, and all rows numbered "12/A" get 340. Rows that
+    ''' NumeroDocumento and writes that ID into every TabPrimaNota row of the current company with
+    ''' the same number. Example: number "12/A" finds document 340, and all of that company's rows
+    ''' numbered "12/A" get 340. Rows that
     ''' share a number repeat the same update with the same result.
     ''' </summary>
     Sub AggiornaValoreErratoInIDDocumento_IntabprimaNota()
 
-        Dim cn As New SqlConnection(strConnServer)
+        Using cn As New SqlConnection(strConnServer)
         cn.Open()
 
         Dim sql As String
@@ -525,10 +526,11 @@ Partial Public Class FormAggiornamenti
 
             sql = "UPDATE TabPrimaNota SET " &
                         "[IDDocumento] =  @IDDocumento " &
-                        "WHERE NumeroDocumento =  @NumeroDocumento"
+                        "WHERE NumeroDocumento =  @NumeroDocumento AND IDAzienda = @IDAzienda"
 
             cm = New SqlCommand(sql, cn)
             cm.Parameters.AddWithValue("@IDDocumento", selIDDoc)
+            cm.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorrente)
             cm.Parameters.AddWithValue("@NumeroDocumento", If(NumDoc, String.Empty))
             ' ExecuteNonQuery leaves no reader open on the shared connection, so the next loop
             ' iteration can run its own command on cn.
@@ -539,19 +541,27 @@ Partial Public Class FormAggiornamenti
         ds0 = Nothing
 
         cn.Close()
+        End Using
 
     End Sub
 
     ''' <summary>
     ''' Builds the lookup by concatenation and doubles single quotes so the literal stays valid; for
     ''' example, O'1 becomes 'O''1'. A Nothing number concatenates as an empty string, which gives
-    ''' Numerazione = ''.
+    ''' Numerazione = ''. Only documents of the current company are searched; none found gives 0.
     ''' </summary>
     Function sql_RicavaIDDocDaNumerazioneInTabDoc(strNumDoc As String)
 
-        Dim sql As String = "SELECT IDDocumento FROM TabDocumenti WHERE Numerazione = '" & Replace(strNumDoc, "'", "''") & "'"
+        Dim sql As String = "SELECT IDDocumento FROM TabDocumenti WHERE Numerazione = '" & Replace(strNumDoc, "'", "''") & "' AND IDAzienda = @IDAzienda"
 
-        Return cl._sqlScalar_int(sql, Nothing)
+        Using cn As New SqlConnection(strConnServer)
+            cn.Open()
+            Dim cm As New SqlCommand(sql, cn)
+            cm.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorrente)
+            Dim objID As Object = cm.ExecuteScalar()
+            If objID Is Nothing OrElse objID Is DBNull.Value Then Return 0
+            Return CInt(objID)
+        End Using
 
     End Function
 
@@ -591,16 +601,22 @@ Partial Public Class FormAggiornamenti
     End Sub
 
     ''' <summary>
-    ''' Checks only the single value that cl._sqlScalar_int returns for AliquotaPredef, using this
+    ''' Checks every non-NULL AliquotaPredef value as stored, using this
     ''' class's own IsNumeric rather than the Visual Basic one.
     ''' </summary>
     Function VerificaValoreNumericoInAliquotaPredef() As Boolean
 
-        If IsNumeric(cl._sqlScalar_int("SELECT AliquotaPredef FROM TAB_PARAMETRI", Nothing)) = False Then
-            Return False
-        Else
-            Return True
-        End If
+        Dim bolNumerico As Boolean = True
+        Using cn As New SqlConnection(strConnServer)
+            cn.Open()
+            Dim cm As New SqlCommand("SELECT AliquotaPredef FROM TAB_PARAMETRI", cn)
+            Using dr As SqlDataReader = cm.ExecuteReader()
+                While dr.Read()
+                    If Not dr.IsDBNull(0) AndAlso IsNumeric(dr.GetValue(0)) = False Then bolNumerico = False
+                End While
+            End Using
+        End Using
+        Return bolNumerico
 
     End Function
 
