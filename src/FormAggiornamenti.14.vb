@@ -94,13 +94,15 @@ Partial Public Class FormAggiornamenti
             ' the caller cannot tell from the return whether every rename completed.
             MessageBox.Show(ex.Message +
                 vbNewLine + "ERRORE NELLA SUB RinominaColonneIDContatore")
+        Finally
+            DBconnection.Dispose()
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Recreates, as nullable int columns, each column name that RinominaColonneIDContatore moved
-    ''' to IDOld. Unlike the rename routine it has no Try, so an error from opening the connection
+    ''' to IDOld. Unlike the rename routine it has no Catch, so an error from opening the connection
     ''' or from any statement in the batch propagates to the caller.
     ''' </summary>
     Public Sub AddColonnaID()
@@ -112,6 +114,7 @@ Partial Public Class FormAggiornamenti
 
         DBconnection.Open()
 
+        Try
         Dim sql As String
 
         ' Each guard checks INFORMATION_SCHEMA.COLUMNS by table and column name, and the pairs
@@ -169,6 +172,9 @@ Partial Public Class FormAggiornamenti
 
         ' Reached only when the whole batch ran without an exception.
         DBconnection.Close()
+        Finally
+            DBconnection.Dispose()
+        End Try
     End Sub
 
 End Class
