@@ -105,10 +105,13 @@ Partial Public Class FormAggiornamenti
         Dim command As New SqlClient.SqlCommand(query, connection)
         ' ExecuteReader is used only to send the batch; the DDL returns no rows and nothing is
         ' read from the result.
-        command.ExecuteReader()
-        ' Closing the connection ends the work of this routine; nothing from the batch is kept in
-        ' memory.
-        connection.Close()
+        Try
+            command.ExecuteReader()
+        Finally
+            ' Closing the connection ends the work of this routine; nothing from the batch is kept in
+            ' memory.
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -204,10 +207,13 @@ Partial Public Class FormAggiornamenti
         ' Same pattern as the NOT NULL routine: one command carries every table's ALTER in a
         ' single round trip.
         Dim command As New SqlClient.SqlCommand(query, connection)
-        ' Any SqlException raised by the batch propagates out of this call, and the Close on the
-        ' next line is then not reached.
-        command.ExecuteReader()
-        connection.Close()
+        ' Any SqlException raised by the batch propagates out of this call after the Finally
+        ' closes the connection.
+        Try
+            command.ExecuteReader()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -381,11 +387,11 @@ Partial Public Class FormAggiornamenti
                 ' connection reuse across iterations.
                 Dim connection As New SqlClient.SqlConnection(DB_connessione.strConnServer)
                 connection.Open()
-                ' The UPDATE has no WHERE, so one null row in memory sets PathFileLogo to an empty
-                ' string on every AZIENDA row, including rows that already held a path. The
+                ' The UPDATE sets PathFileLogo to an empty string only on AZIENDA rows where it is
+                ' NULL, so rows that already hold a path keep it. The
                 ' existence check in front makes the statement a no-op if the column is absent.
                 Dim query As String = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'AZIENDA' AND COLUMN_NAME = 'PathFileLogo')" &
-                "UPDATE AZIENDA SET [PathFileLogo] = '' "
+                "UPDATE AZIENDA SET [PathFileLogo] = '' WHERE [PathFileLogo] IS NULL "
                 Dim command As New SqlClient.SqlCommand(query, connection)
                 ' The UPDATE returns no rows; ExecuteReader serves only to execute it.
                 command.ExecuteReader()
