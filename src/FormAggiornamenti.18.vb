@@ -191,7 +191,7 @@ Partial Public Class FormAggiornamenti
         ' discarded, so the caller cannot tell whether the copy and drop took place.
         Try
 
-            Dim CnAcc As New SqlConnection(DB_connessione.strConnServer)
+            Using CnAcc As New SqlConnection(DB_connessione.strConnServer)
             CnAcc.Open()
 
             ' Order matters: the copy must complete before the drop, or the values in IDNominativo
@@ -213,6 +213,7 @@ Partial Public Class FormAggiornamenti
             Dim cmd As New SqlClient.SqlCommand(strSQL, CnAcc)
             cmd.ExecuteReader()
             CnAcc.Close()
+            End Using
 
         Catch ex As Exception
 
