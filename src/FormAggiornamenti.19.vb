@@ -437,14 +437,14 @@ Partial Public Class FormAggiornamenti
     End Sub
 
     ''' <summary>
-    ''' Fills PagamentoFineMese with False when a NULL is found. The loop bound comes from
-    ''' DSAziendaCorrente, while the rows inspected come from SQL_DSTabModalitaPagamento.
+    ''' Fills PagamentoFineMese with False when a NULL is found. The loop bound and the rows
+    ''' inspected both come from SQL_DSTabModalitaPagamento.
     ''' </summary>
     Public Sub VerificaValoreNulloInPagamentoFineMese()
 
-        ' The loop runs once per row of DSAziendaCorrente's first table. With 2 rows, it inspects
+        ' The loop runs once per row of the payment method table. With 2 rows, it inspects
         ' payment rows 0 and 1.
-        For i As Integer = 0 To DSAziendaCorrente().Tables(0).Rows.Count - 1
+        For i As Integer = 0 To SQL_DSTabModalitaPagamento(Nothing).Tables(0).Rows.Count - 1
 
             ' SQL_DSTabModalitaPagamento is called again on every pass, so each check reads the
             ' table as it is after any earlier UPDATE. Once one UPDATE has run, later checks find
@@ -456,12 +456,12 @@ Partial Public Class FormAggiornamenti
 
                 Dim strSQL As String
 
-                ' SQL Server converts the string 'False' to bit 0. The UPDATE has no WHERE clause,
-                ' so one NULL found anywhere sets every payment method to 0, including those that
-                ' were already 1.
+                ' SQL Server converts the string 'False' to bit 0. The WHERE clause limits the
+                ' UPDATE to rows that are NULL, so methods already set to 1 keep their value.
                 strSQL = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabModalitaPagamento' AND COLUMN_NAME = 'PagamentoFineMese')" &
                           "UPDATE TabModalitaPagamento " &
-                          "SET [PagamentoFineMese] = 'False';"
+                          "SET [PagamentoFineMese] = 'False' " &
+                          "WHERE [PagamentoFineMese] IS NULL;"
 
                 Dim command As SqlCommand = New SqlCommand(strSQL, cn)
                 Dim READER As SqlDataReader = command.ExecuteReader()
@@ -537,9 +537,11 @@ Partial Public Class FormAggiornamenti
         strSQL = "EXEC sp_rename 'VenditaAlBanco', 'TabDocumenti'"
 
         Dim command As SqlCommand = New SqlCommand(strSQL, cn)
-        Dim READER As SqlDataReader = command.ExecuteReader()
-
-        cn.Close()
+        Try
+            Dim READER As SqlDataReader = command.ExecuteReader()
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 
@@ -656,6 +658,9 @@ Partial Public Class FormAggiornamenti
 
         Dim cn As SqlConnection = New SqlConnection(DB_connessione.strConnServer())
         cn.Open()
+        ' The current definition is kept so it can be created again if the new one fails.
+        Dim cmdDef As SqlCommand = New SqlCommand("SELECT OBJECT_DEFINITION(OBJECT_ID('Vista_StampaFattura'))", cn)
+        Dim objDefPrecedente As Object = cmdDef.ExecuteScalar()
         ' Views are listed in INFORMATION_SCHEMA.COLUMNS, so this guard finds the view by name. If
         ' no view exists, the DROP is skipped and only the CREATE runs.
         Dim strSQL As String = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Vista_StampaFattura') " &
@@ -669,8 +674,8 @@ Partial Public Class FormAggiornamenti
         cn.Open()
         ' The INNER JOIN omits documents that have no detail rows. The CROSS JOIN repeats each
         ' detail line once per AZIENDA row: 3 lines and 2 companies give 6 rows. Every selected
-        ' column must exist in these tables, or CREATE VIEW fails after the old view has already
-        ' been dropped.
+        ' column must exist in these tables, or CREATE VIEW fails and the old definition is
+        ' created again.
         Dim strSQLV As String = "CREATE VIEW Vista_StampaFattura AS SELECT FattImmAcc.Numerazione, AZIENDA.Denominazione, AZIENDA.Fax, AZIENDA.Email, " &
                                "AZIENDA.SitoWeb, AZIENDA.Indirizzo,AZIENDA.Città, AZIENDA.Provincia, AZIENDA.Cap, AZIENDA.IndirizzoSO, " &
                                "AZIENDA.CittàSO, AZIENDA.ProvinciaSO, AZIENDA.CapSO,AZIENDA.CodIBAN, AZIENDA.BLOBData, FattImmAcc.AnnoDocumento, " &
@@ -689,8 +694,17 @@ Partial Public Class FormAggiornamenti
                                "FattImmAcc.Nazione_D2, FattImmAcc.Acconto " &
                                "FROM FattImmAcc INNER JOIN FattImmAcc_Dettaglio ON FattImmAcc.IDDocumento = FattImmAcc_Dettaglio.IDDocumento CROSS JOIN AZIENDA"
         Dim comm As SqlCommand = New SqlCommand(strSQLV, cn)
-        Dim readercomm As SqlDataReader = comm.ExecuteReader()
-        cn.Close()
+        Try
+            Dim readercomm As SqlDataReader = comm.ExecuteReader()
+        Catch
+            If objDefPrecedente IsNot Nothing AndAlso objDefPrecedente IsNot DBNull.Value Then
+                Dim commOld As SqlCommand = New SqlCommand(CStr(objDefPrecedente), cn)
+                commOld.ExecuteNonQuery()
+            End If
+            Throw
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 End Class
