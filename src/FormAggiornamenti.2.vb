@@ -2149,9 +2149,9 @@ Partial Public Class FormAggiornamenti
 
         End If
 
-        ' The table is dropped and rebuilt on every run in which it exists, so its rows are reset
-        ' to the four fixed entries each time.
-        If verificaEsistTabellaInDB("Tab_TipologiaSoggetto") = 1 Then
+        ' The table is dropped and rebuilt only while it exists without fixed entry 14, so its
+        ' rows are reset to the four fixed entries once and later rows are kept.
+        If verificaEsistTabellaInDB("Tab_TipologiaSoggetto") = 1 AndAlso cl._sqlScalar_int("SELECT COUNT(*) FROM Tab_TipologiaSoggetto WHERE IDTipologia = 14 AND Descrizione = 'Condominio/Associazione'", Nothing) = 0 Then
             EliminaTabella("Tab_TipologiaSoggetto")
 
             ' Seed 14 starts automatic ids at 14; the four fixed rows are inserted with explicit
@@ -2221,10 +2221,12 @@ Partial Public Class FormAggiornamenti
 
                 ' Runs before the drop below; rows from BARCODE_ARTICOLI keep the 'StockArticoli'
                 ' label set above.
-                Dim strCopy As String = "INSERT INTO [BARCODE_VARIANTI] " &
-                        "([IDArticolo],[Barcode],[Tipologia],[NPezzi]) " &
-                        " SELECT  [IDArticolo] ,[Barcode] ,[Tipologia] ,[NPezzi] FROM  BARCODE_ARTICOLI "
-                cl._sql_comando(strCopy)
+                If verificaEsistTabellaInDB("BARCODE_ARTICOLI") = 1 Then
+                    Dim strCopy As String = "INSERT INTO [BARCODE_VARIANTI] " &
+                            "([IDArticolo],[Barcode],[Tipologia],[NPezzi]) " &
+                            " SELECT  [IDArticolo] ,[Barcode] ,[Tipologia] ,[NPezzi] FROM  BARCODE_ARTICOLI "
+                    cl._sql_comando(strCopy)
+                End If
 
                 If verificaEsistTabellaInDB("BARCODE_ARTICOLI") = 1 Then
                     EliminaTabella("BARCODE_ARTICOLI")
@@ -2286,8 +2288,8 @@ Partial Public Class FormAggiornamenti
 
             Dim DsTabElFattPA As New DataSet
             ' For the year in the filter, invoices with XMLGenerato True are renumbered 1, 2, 3
-            ' and so on in the order the SELECT returns them, which has no ORDER BY.
-            DsTabElFattPA = cl._DataSet("SELECT * FROM TabElencoFatturePA WHERE Anno = '2020' AND XMLGenerato = 'True' ", "TabellaCodiciIva")
+            ' and so on in order of DataDoc and then ID.
+            DsTabElFattPA = cl._DataSet("SELECT * FROM TabElencoFatturePA WHERE Anno = '2020' AND XMLGenerato = 'True' ORDER BY DataDoc, ID ", "TabellaCodiciIva")
             Dim id As Integer
             Dim conta As Integer = 1
             For i = 0 To DsTabElFattPA.Tables(0).Rows.Count - 1
@@ -2354,12 +2356,16 @@ Partial Public Class FormAggiornamenti
         AggiornaValoreTipologiaInTab_TipoConto()
 
         If NUmVersTabella <= 2981 Then
-            ' Up to 2981, new TD codes are added and MP23 is inserted; no COUNT check precedes
-            ' this insert, so it runs once per database that passes the gate.
-            InsertNewCod_TD_FattPa()
+            ' Up to 2981, new TD codes are added and MP23 is inserted; a COUNT check precedes
+            ' each insert, so the TD codes and MP23 are added only when absent.
+            If cl._sqlScalar_int(" SELECT COUNT(*) FROM TabCodificaFattPA WHERE Codifica  = 'TD16'", Nothing) = 0 Then
+                InsertNewCod_TD_FattPa()
+            End If
 
-            Dim strSQLInsert As String = "INSERT INTO [TabCodificaFattPA] ([Codifica],[Descrizione],[TipoCodifica]) VALUES (N'MP23','PagoPA',N'MP')"
-            cl._sql_comando(strSQLInsert)
+            If cl._sqlScalar_int(" SELECT COUNT(*) FROM TabCodificaFattPA WHERE Codifica  = 'MP23'", Nothing) = 0 Then
+                Dim strSQLInsert As String = "INSERT INTO [TabCodificaFattPA] ([Codifica],[Descrizione],[TipoCodifica]) VALUES (N'MP23','PagoPA',N'MP')"
+                cl._sql_comando(strSQLInsert)
+            End If
         End If
 
         If verificaEsistTabellaInDB("TabServiziOfferti_Descrizione") = False Then
@@ -2407,6 +2413,7 @@ Partial Public Class FormAggiornamenti
                 Dim IDDescrizione As Integer = insDescrIn(vDescr)
                 cl._sql_comando("UPDATE TabServiziOfferti SET [IDDescrizione] = " & IDDescrizione & " WHERE IDServizi ='" & IDDescr & "'")
             End While
+            mySqlReader_Desc.Close()
             ''''aggiorna tabella moved
             EliminaColonnaInDB("TabServiziOfferti", "Descrizione")
 
