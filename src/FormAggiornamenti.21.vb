@@ -18,7 +18,7 @@ Partial Public Class FormAggiornamenti
         ' Each routine builds its own connection rather than sharing one, so routines can be
         ' called in any combination. No transaction wraps a batch, so if a statement fails
         ' partway, the statements before it stay applied.
-        Dim ConnDB As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+        Using ConnDB As New SqlClient.SqlConnection(DB_connessione.strConnServer)
         ConnDB.Open()
         ' Each IF covers only the single EXEC that follows it, so the four renames are
         ' independent: a detail table that was already renamed is skipped while the others still
@@ -38,6 +38,7 @@ Partial Public Class FormAggiornamenti
         ' batch produces no rows the code uses.
         cmd1.ExecuteReader()
         ConnDB.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -381,7 +382,7 @@ Partial Public Class FormAggiornamenti
     ''' AddColonneInTABMovimentazioneArticoli must run first.
     ''' </summary>
     Public Sub Crea_Vista_StatisticaArticoli()
-        Dim ConnDB As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+        Using ConnDB As New SqlClient.SqlConnection(DB_connessione.strConnServer)
         ConnDB.Open()
         Dim strCreaView As String = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Vista_StatisticaArticoli') " &
                        "DROP VIEW Vista_StatisticaArticoli;"
@@ -404,6 +405,7 @@ Partial Public Class FormAggiornamenti
         Dim cmd2 As New SqlClient.SqlCommand(strCreaView2, ConnDB)
         cmd2.ExecuteReader()
         ConnDB.Close()
+        End Using
     End Sub
     ''' <summary>
     ''' Builds the lot stock list: only articles whose IDTipologiaArticolo is 2, with one row per
