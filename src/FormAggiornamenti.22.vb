@@ -11,7 +11,7 @@ Partial Class FormAggiornamenti
     ''' name already exists.
     ''' </summary>
     Public Sub Crea_VISTALOTTIESERIALI()
-        Dim cn = New SqlClient.SqlConnection(strConnServer)
+        Using cn = New SqlClient.SqlConnection(strConnServer)
         cn.Open()
         ' The existence test searches INFORMATION_SCHEMA.COLUMNS, which lists the columns of views
         ' as well as tables, so it matches the view whenever it is present.
@@ -28,6 +28,7 @@ Partial Class FormAggiornamenti
         cmd = New SqlClient.SqlCommand(Str, cn)
         dr = cmd.ExecuteReader()
         cn.Close()
+        End Using
 
     End Sub
 End Class
