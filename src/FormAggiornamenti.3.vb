@@ -40,8 +40,9 @@ Partial Public Class FormAggiornamenti
             Using p As Process = Process.Start(psi)
                 ' Both streams are read to the end before waiting, so their text is available for
                 ' the error message.
+                Dim erroreTask As System.Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
                 Dim output As String = p.StandardOutput.ReadToEnd()
-                Dim errore As String = p.StandardError.ReadToEnd()
+                Dim errore As String = erroreTask.Result
                 p.WaitForExit()
 
                 ' On a nonzero exit, the message shows stderr if it has any non-blank text,
@@ -157,7 +158,7 @@ Partial Public Class FormAggiornamenti
             End Using
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
