@@ -336,19 +336,21 @@ VALUES (N'N3.2', N'Vend. a distanza no imp. art.41 c.1 lett.b DL331/93', N'N', N
 SET IDENTITY_INSERT [TabCodificaFattPA] OFF
 "
 
-        ' The command keeps SqlCommand's defaults: CommandType.Text, and a 30-second
-        ' CommandTimeout unless changed. The whole batch of about a hundred inserts runs under
-        ' that single timeout.
-        Dim cmd As New SqlCommand(strSQL, cn)
-        ' ExecuteReader sends the batch, and the inserts return no result set, so the returned
-        ' reader is never read. No BEGIN TRANSACTION wraps the statements, so each insert commits
-        ' on its own. If a later insert fails, rows inserted before it remain in the table.
-        cmd.ExecuteReader()
-
-        ' Closing the connection ends the session on which the SET options of the batch were in
-        ' effect. With SqlClient's default pooling, which applies unless the connection string
-        ' turns it off, the physical connection goes back to the pool.
-        cn.Close()
+        Try
+            ' The command keeps SqlCommand's defaults: CommandType.Text, and a 30-second
+            ' CommandTimeout unless changed. The whole batch of about a hundred inserts runs under
+            ' that single timeout.
+            Dim cmd As New SqlCommand(strSQL, cn)
+            ' ExecuteNonQuery sends the batch and processes every statement in it, so an error in
+            ' any insert is raised here. No BEGIN TRANSACTION wraps the statements, so each insert commits
+            ' on its own. If a later insert fails, rows inserted before it remain in the table.
+            cmd.ExecuteNonQuery()
+        Finally
+            ' Closing the connection ends the session on which the SET options of the batch were in
+            ' effect. With SqlClient's default pooling, which applies unless the connection string
+            ' turns it off, the physical connection goes back to the pool.
+            cn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Adds one service description to TabServiziOfferti_Descrizione and returns an IDDescrizione
@@ -426,16 +428,18 @@ INSERT INTO [TabCodificaFattPA] ([Codifica],[Descrizione],[TipoCodifica])VALUES 
 SET IDENTITY_INSERT [TabCodificaFattPA] OFF
 "
 
-        ' The command is built on the already-open connection with the default Text command type
-        ' and timeout. All twelve inserts therefore go to the server in one round trip.
-        Dim cmd As New SqlCommand(strSQL, cn)
-        ' As in the natura seeding, the reader goes unread because the inserts produce no result
-        ' set. There is no explicit transaction, so every insert that completes stays committed
-        ' even if a later one fails.
-        cmd.ExecuteReader()
-
-        ' Closing here ends the batch's session, so the SET options issued at the start of the
-        ' string apply to nothing beyond this call.
-        cn.Close()
+        Try
+            ' The command is built on the already-open connection with the default Text command type
+            ' and timeout. All twelve inserts therefore go to the server in one round trip.
+            Dim cmd As New SqlCommand(strSQL, cn)
+            ' As in the natura seeding, ExecuteNonQuery processes every statement, so an error in
+            ' any insert is raised. There is no explicit transaction, so every insert that completes stays committed
+            ' even if a later one fails.
+            cmd.ExecuteNonQuery()
+        Finally
+            ' Closing here ends the batch's session, so the SET options issued at the start of the
+            ' string apply to nothing beyond this call.
+            cn.Close()
+        End Try
     End Sub
 End Class
