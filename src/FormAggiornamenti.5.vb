@@ -74,6 +74,9 @@ Partial Public Class FormAggiornamenti
                 End If
             End If
         End If
+        If myCn2.State = ConnectionState.Open Then
+            myCn2.Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -111,6 +114,7 @@ Partial Public Class FormAggiornamenti
             ' empty segment, which SqlConnection accepts.
             myCon = New SqlConnection(StrConnessione & "; Connection Timeout=300 ")   'imposta a cinque minuti il timeout
             myCon.Open()
+            Try
 
 
             Dim myDataReadConf As SqlDataReader
@@ -123,10 +127,11 @@ Partial Public Class FormAggiornamenti
             Attendere.Text = "Creazione tabella " & strNomescript.Replace("GEO_", "")
             ' The whole file goes into one SqlCommand, which SqlClient sends as a single batch. It
             ' does not split the text on GO lines, so the script must be valid as one batch.
-            Dim script As String = fiDatabase.OpenText().ReadToEnd()
+            Dim script As String = File.ReadAllText(fiDatabase.FullName)
 
             '  Create the SQL Command object and specify the connection object
             CMD = New SqlCommand(script, myCon)
+            CMD.CommandTimeout = 300
 
             ' Try to execute the query
             myDataReadConf = CMD.ExecuteReader()
@@ -146,10 +151,12 @@ Partial Public Class FormAggiornamenti
             End If
 
             ' The connection is closed here whether or not the script returned rows. The cursor is
-            ' reset only when execution gets this far without an exception.
+            ' reset even when the script raises an exception.
+            Finally
             myCon.Close()
 
             Me.Cursor = Cursors.Default
+            End Try
 
         Catch ex As Exception
             ' Any failure, such as SQL errors in the script or an unreachable server, ends up in
@@ -189,7 +196,7 @@ Partial Public Class FormAggiornamenti
 
             ' As in GeneraScriptInTab, the file is sent as one batch, so GO separators must not
             ' appear in it.
-            Dim script As String = fiDatabase.OpenText().ReadToEnd()
+            Dim script As String = File.ReadAllText(fiDatabase.FullName)
 
             '  Create the SQL Command object and specify the connection object
             Dim CMD As New SqlCommand(script, myCn2)
@@ -570,8 +577,11 @@ Partial Public Class FormAggiornamenti
                        "WHERE TABLE_NAME = 'TAB_PARAMETRI' AND COLUMN_NAME = 'IntestStampaPreventivoVendita') " & _
                        "ALTER TABLE TAB_PARAMETRI DROP COLUMN IntestStampaPreventivoVendita "
         Dim cmd As New SqlCommand(strSQL, myCn)
-        myrd = cmd.ExecuteReader()
-        myCn.Close()
+        Try
+            myrd = cmd.ExecuteReader()
+        Finally
+            myCn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Adds one vehicle type with the given description to TabVeicolo_Tipo. The description is sent
