@@ -35,7 +35,7 @@ Partial Public Class FormAggiornamenti
         '-Affidabilita
         '-Nazione
 
-        Dim cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+        Using cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
         cn.Open()
 
         Dim strcmd1 As String
@@ -77,18 +77,19 @@ Partial Public Class FormAggiornamenti
         _CmdMsSql.ExecuteReader()
 
         cn.Close()
+        End Using
 
     End Sub
 
     ''' <summary>
     ''' Adds a nullable nvarchar(300) NomeFileImmagine column to ARTICOLI only when it is absent, so
-    ''' later runs change nothing. The empty Catch swallows any exception, including a failed
-    ''' connection, so the caller never learns whether the column was added.
+    ''' later runs change nothing. The Catch shows any exception, including a failed
+    ''' connection, to the user in a message box.
     ''' </summary>
     Sub AddcolNomeFileImmagine_InArticoli()
 
         Try
-            Dim cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+            Using cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
             cn.Open()
 
             Dim strcmd1 As String
@@ -99,8 +100,10 @@ Partial Public Class FormAggiornamenti
             _CmdMsSql.ExecuteReader()
 
             cn.Close()
+            End Using
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -128,7 +131,7 @@ Partial Public Class FormAggiornamenti
 
     ''' <summary>
     ''' Adds a nullable int column IDCentroDicosto to TabRegFatturaPagamenti_Dettaglio when it is
-    ''' missing. No default is given, so existing rows hold NULL in it. Errors are swallowed.
+    ''' missing. No default is given, so existing rows hold NULL in it. Errors are shown in a message box.
     ''' </summary>
     Sub AddCodCentroDiCostoInTabRegFatturaPagamenti_Dettaglio()
 
@@ -146,6 +149,7 @@ Partial Public Class FormAggiornamenti
             cn.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -154,13 +158,13 @@ Partial Public Class FormAggiornamenti
     ''' <summary>
     ''' Adds CodCentroDiCosto nvarchar(30) to ANAGRAFICA when it is missing, then backfills NULLs.
     ''' The backfill sits outside the SQL IF, so it runs on every call and not only when the column
-    ''' was just created. It is inside this Try, so the empty Catch also hides any failure of the
-    ''' backfill.
+    ''' was just created. It is inside this Try, so the Catch also shows any failure of the
+    ''' backfill in a message box.
     ''' </summary>
     Sub AddCodCentroDiCostoInAnagrafica()
 
         Try
-            Dim cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+            Using cn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
             cn.Open()
 
             Dim strcmd1 As String
@@ -171,11 +175,13 @@ Partial Public Class FormAggiornamenti
             _CmdMsSql.ExecuteReader()
 
             cn.Close()
+            End Using
 
             'Aggiorno se ci sono colonne vuote
             AggiornaValoriNulli_CodCentroDiCosto()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -367,7 +373,7 @@ Partial Public Class FormAggiornamenti
 
     ''' <summary>
     ''' Adds NumVersione nvarchar(20) to TAB_PARAMETRI when it is missing. Existing rows get NULL,
-    ''' and errors are swallowed.
+    ''' and errors are shown in a message box.
     ''' </summary>
     Sub CreaColNumVersione()
         Try
@@ -384,6 +390,7 @@ Partial Public Class FormAggiornamenti
             cn.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
