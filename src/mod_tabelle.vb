@@ -110,9 +110,10 @@ Module mod_tabelle
         ' from the assignment or from Open below.
         Connessione.ConnectionString = DB_connessione.strConnServer
         ' Open must come before the command is created and run, because SqlCommand needs an open
-        ' connection to execute. There is no Try block in this method, so an exception from Open
-        ' or from the command goes straight to the caller. No partial cleanup happens here.
+        ' connection to execute. An exception from Open or from the command goes to the caller;
+        ' once Open has succeeded, the Finally block below still closes the connection.
         Connessione.Open()
+        Try
 
         ' The whole chart is held as one concatenated string. SQL Server receives every statement
         ' in one batch instead of one round trip per row. The empty initial value is replaced at
@@ -332,7 +333,7 @@ Module mod_tabelle
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Sopravvenienze passive diverse', N'Costo', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Proventi da partecipazioni', N'Ricavo', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Interessi attivi v\controllate', N'Ricavo', N'') " +
-        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Interessi attivi vcollegate', N'Ricavo', N'') " +
+        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Interessi attivi v\collegate', N'Ricavo', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Interessi attivi v\controllante', N'Ricavo', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Interessi su titoli', N'Ricavo', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Utile su titoli', N'Ricavo', N'') " +
@@ -404,7 +405,7 @@ Module mod_tabelle
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Fondo rischi su crediti', N'Passività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Iva ns\credito', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Iva c\acconto', N'Attività', N'') " +
-        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Erario c\ritenute subite', N'Ricavo', N'') " +
+        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Erario c\ritenute subite', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Erario c\crediti d''imposta', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Crediti per Iva', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Irpeg c\acconto', N'Attività', N'') " +
@@ -416,7 +417,7 @@ Module mod_tabelle
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Crediti per cauzioni', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Personale c\acconti', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Crediti v\istituti previdenziali', N'Attività', N'') " +
-        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Debitori diversi', N'Passività', N'') " +
+        "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Debitori diversi', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Partecipazioni', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Azioni proprie da annullare', N'Attività', N'') " +
         "INSERT [dbo].[Tab_TipoConto] ([Descrizione], [Tipologia], [CodContropartita]) VALUES (N'Titoli', N'Attività', N'') " +
@@ -431,16 +432,19 @@ Module mod_tabelle
         ' connection opened above and is used only once.
         Dim ComandoPulituraBackup_cron As New SqlClient.SqlCommand(comando, Connessione)
         ' The batch runs here. The INSERT and SET statements return no result sets, and the
-        ' SqlDataReader that ExecuteReader returns is not stored or read. No transaction is
+        ' SqlDataReader that ExecuteReader returns is not read, only closed. No transaction is
         ' opened, so each INSERT is committed on its own under SQL Server's default autocommit
         ' mode. If a later statement fails, the rows already inserted stay in the table and a
         ' later call adds them again.
-        ComandoPulituraBackup_cron.ExecuteReader()
+        Using lettore As SqlClient.SqlDataReader = ComandoPulituraBackup_cron.ExecuteReader()
+        End Using
 
-        ' This line is reached only when Open and ExecuteReader complete without throwing. With
+        Finally
+        ' This line is reached whenever Open has succeeded, even if the command throws. With
         ' pooling on, which is the SqlClient default unless the connection string turns it off,
         ' Close hands the physical connection back to the pool instead of ending the session.
         Connessione.Close()
+        End Try
 
 
     End Sub
