@@ -43,28 +43,28 @@ Partial Public Class FormAggiornamenti
     ''' <summary>
     ''' Fills Entrate and Uscite from the six old cash, bank and out-of-cash columns. The UPDATE has
     ''' no WHERE clause, so it rewrites every row. For example, CassaEntrate 100, BancaEntrate 50
-    ''' and FuoriCassaBancaE 0 give Entrate 150. If any addend is NULL, SQL arithmetic makes the
-    ''' whole sum NULL.
+    ''' and FuoriCassaBancaE 0 give Entrate 150. A NULL addend counts as zero.
     ''' </summary>
     Public Sub AggiornaValoriIn_TabPrimaNotaContabile()
         Try
             Dim SQL As String
             Dim Comm As SqlCommand
-            Dim CN As New SqlConnection(DB_connessione.strConnServer())
+            Using CN As New SqlConnection(DB_connessione.strConnServer())
 
             CN.Open() 'Apertura connessione al database
 
             ' The IF EXISTS test checks only FuoriCassaBancaE and takes the presence of the other
             ' five source columns for granted.
             SQL = " IF EXISTS(SELECT * FROM INFORMATION_SCHEMA.COLUMNS  WHERE TABLE_NAME = 'TabPrimaNotaContabile' AND COLUMN_NAME = 'FuoriCassaBancaE' )" +
-                " UPDATE [TabPrimaNotaContabile]  SET [Entrate] = [CassaEntrate] + [BancaEntrate] + [FuoriCassaBancaE], [Uscite] = [CassaUscite] + [BancaUscite] + [FuoriCassaBancaU] "
+                " UPDATE [TabPrimaNotaContabile]  SET [Entrate] = ISNULL([CassaEntrate], 0) + ISNULL([BancaEntrate], 0) + ISNULL([FuoriCassaBancaE], 0), [Uscite] = ISNULL([CassaUscite], 0) + ISNULL([BancaUscite], 0) + ISNULL([FuoriCassaBancaU], 0) "
             Comm = New SqlCommand(SQL, CN)
             Comm.ExecuteReader() 'Eseguo la query
 
             CN.Close() 'chiusura connessione
+            End Using
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -479,7 +479,7 @@ Partial Public Class FormAggiornamenti
     Public Sub RinominaColonneInBARCODE_ARTICOLI()
         Dim SQL As String
         Dim Comm As SqlCommand
-        Dim CN As New SqlConnection(DB_connessione.strConnServer())
+        Using CN As New SqlConnection(DB_connessione.strConnServer())
 
         CN.Open()
         SQL = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'BARCODE_ARTICOLI' AND COLUMN_NAME = 'IDBarcode') EXEC sp_rename 'BARCODE_ARTICOLI.IDBarcode', 'ID', 'COLUMN'; "
@@ -487,6 +487,7 @@ Partial Public Class FormAggiornamenti
         Comm = New SqlCommand(SQL, CN)
         Comm.ExecuteReader()
         CN.Close()
+        End Using
 
     End Sub
 
