@@ -20,7 +20,7 @@ Partial Public Class FormAggiornamenti
     ''' </summary>
     Public Sub EliminaColonnaBarcodeFissoInTabParametri()
         Try
-            Dim cn As New SqlConnection(strConnServer)
+            Using cn As New SqlConnection(strConnServer)
             Dim cmd As SqlCommand
             Dim dr As SqlDataReader
             cn.Open()
@@ -30,6 +30,7 @@ Partial Public Class FormAggiornamenti
             cmd = New SqlCommand(strSql, cn)
             dr = cmd.ExecuteReader
             cn.Close()
+            End Using
         Catch ex As Exception
             ' Any failure, such as a missing table or a lost connection, ends the method quietly,
             ' and the caller gets no error.
@@ -39,7 +40,7 @@ Partial Public Class FormAggiornamenti
     End Sub
 
     Public Sub AggiornaValoriNulli_GenBarcode_InPArametri()
-        Dim cn As New SqlConnection(strConnServer)
+        Using cn As New SqlConnection(strConnServer)
         Dim cmd As SqlCommand
         Dim dr As SqlDataReader
         cn.Open()
@@ -52,6 +53,7 @@ Partial Public Class FormAggiornamenti
         cmd = New SqlCommand(strSql, cn)
         dr = cmd.ExecuteReader
         cn.Close()
+        End Using
 
     End Sub
 
@@ -559,10 +561,11 @@ Partial Public Class FormAggiornamenti
             Dim cmd As SqlCommand
             Dim dr As SqlDataReader
             cn.Open()
-            ' This UPDATE has no WHERE clause, so '/PA' is written to every TAB_PARAMETRI row,
-            ' including rows of other companies and rows that already had a value.
+            ' '/PA' is written only to TAB_PARAMETRI rows that have no value yet, so a value
+            ' already set for any company is kept.
             Dim strSql As String = "UPDATE TAB_PARAMETRI  " _
-                   & " SET [NumFattPA] =  '/PA' "
+                   & " SET [NumFattPA] =  '/PA' " _
+                   & " WHERE [NumFattPA] IS NULL OR [NumFattPA] = '' "
             cmd = New SqlCommand(strSql, cn)
             dr = cmd.ExecuteReader
             cn.Close()
