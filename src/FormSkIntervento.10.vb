@@ -362,6 +362,8 @@ Partial Public Class FormSkIntervento
                 End If
 
             Else
+                Me.Cursor = Cursors.Default
+                Attendere.Close()
                 MessageBoxAutoClose.Show("Data Consegna errata", "errore")
                 txtDataConsegna.Focus()
                 Exit Sub
@@ -380,6 +382,8 @@ Partial Public Class FormSkIntervento
                 End If
 
             Else
+                Me.Cursor = Cursors.Default
+                Attendere.Close()
                 MessageBoxAutoClose.Show("Data Ingresso errata", "errore")
                 txtDataIngresso.Focus()
                 Exit Sub
@@ -436,6 +440,8 @@ Partial Public Class FormSkIntervento
                 ' never saved.
                 If dgDettagli.RowCount = 0 Then
 
+                    Me.Cursor = Cursors.Default
+                    Attendere.Close()
                     MessageBoxAutoClose.Show("Non sono presenti articoli! Impossibile salvare!", "attenzione")
                     Exit Sub
                 End If
