@@ -342,6 +342,8 @@ Partial Public Class FormSkIntervento
 
             If Not IsDBNull(dgDettagli(ncol_NumColli, i).Value) Then
                 numColli = dgDettagli(ncol_NumColli, i).Value
+            Else
+                numColli = 0
             End If
 
             ' An empty supplier cell gives supplier ID 0.
@@ -351,8 +353,12 @@ Partial Public Class FormSkIntervento
                 FornRif = 0
             End If
 
-            ' Supplier name is copied with no fallback for an empty cell.
-            NomeFornRif = dgDettagli(ncol_NomeFornRif, i).Value
+            ' For supplier name, DBNull becomes an empty string.
+            If Not IsDBNull(dgDettagli(ncol_NomeFornRif, i).Value) Then
+                NomeFornRif = dgDettagli(ncol_NomeFornRif, i).Value
+            Else
+                NomeFornRif = ""
+            End If
 
             If Len2(dgDettagli(ncol_IDTipologiaArt, i).Value) = 0 Then
                 intIDTipologiaArt = 0
@@ -475,6 +481,7 @@ Partial Public Class FormSkIntervento
             dgDettagli(nCol_IDRiga, intRiga).Value = intIDRiga
             intRiga += 1
         End While
+        dttDett.Close()
     End Sub
 
 #End Region
