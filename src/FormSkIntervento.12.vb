@@ -330,6 +330,20 @@ Partial Public Class FormSkIntervento
                         Exit Sub
                     End If
 
+                    ' The balance date is checked before any write, for the types that use it.
+                    Select Case intTipoDocumento
+                        Case 2, 7, 12
+                            Dim txtDataSaldoChk As String = txtDataSaldoDoc.Text.Trim()
+                            Dim dataSaldoChk As Date
+                            If txtDataSaldoChk <> "" AndAlso txtDataSaldoChk <> "/  /" AndAlso txtDataSaldoChk <> "__/__/____" AndAlso Not Date.TryParse(txtDataSaldoChk, dataSaldoChk) Then
+                                Me.Cursor = Cursors.Default
+                                Attendere.Close()
+                                MessageBox.Show("Data saldo documento non valida.", "Errore data", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                txtDataSaldoDoc.Focus()
+                                Exit Sub
+                            End If
+                    End Select
+
 
                     Dim oraConsegna As String
                     ' A blank delivery time is passed as Nothing rather than as an empty string.
@@ -470,9 +484,8 @@ Partial Public Class FormSkIntervento
                                 ' Prova il parsing della data inserita dall'utente
                                 Dim dataInserita As Date
                                 ' Parsed with the current culture, and the time part is discarded.
-                                ' An unreadable date stops the method here, but the header,
-                                ' details and payments have already been rewritten, so only the
-                                ' balance-date update and the steps after it are skipped.
+                                ' An unreadable date is already rejected before any write, so
+                                ' the branch below is not expected to run.
                                 If Date.TryParse(txtDataTMP, dataInserita) Then
                                     vDataSaldoDocSendBack = dataInserita.Date ' solo la parte "data", senza orario
                                 Else
