@@ -339,12 +339,13 @@ Partial Public Class FormSkIntervento
         Dim TipoDoc As Integer
         Dim campo As String
         campo = "SELECT * FROM TabDocumenti WHERE IDDocumento = '" & intIDDocumento & "'"
-        Dim cn As New SqlConnection(strConnServer())
-        Dim da As New SqlDataAdapter(campo, cn)
         Dim ds As New DataSet
-        cn.Open()
-        da.Fill(ds, "TabDocumenti")
-        cn.Close()
+        Using cn As New SqlConnection(strConnServer())
+            Dim da As New SqlDataAdapter(campo, cn)
+            cn.Open()
+            da.Fill(ds, "TabDocumenti")
+            cn.Close()
+        End Using
 
         For iDoc = 0 To ds.Tables(0).Rows.Count - 1
             TipoDoc = ds.Tables(0).Rows(iDoc).Item("TipoDocumento")
