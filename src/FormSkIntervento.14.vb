@@ -292,6 +292,7 @@ Partial Public Class FormSkIntervento
                 dgDettagli.Item(nCol_Sconto3, intNumRigaArtIns).Value = decSconto3
 
             End While
+            myReader.Close()
 
             ' The row is selected and then recalculated only after all cells are written, so
             ' CalcoliInDettagli works on the final quantity, prices and discounts.
