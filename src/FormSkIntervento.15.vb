@@ -67,6 +67,7 @@ Partial Public Class FormSkIntervento
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -193,12 +194,12 @@ Partial Public Class FormSkIntervento
                     Exit Sub
                 End If
                 ' The stock check runs only when the AvvisaQtaInferiore parameter is on. If it
-                ' fails, the message is shown and the routine returns without setting e.Cancel or
-                ' saving.
+                ' fails, the message is shown, the close is cancelled and nothing is saved.
                 If cl.sqlScalar_bit("SELECT AvvisaQtaInferiore FROM TAB_PARAMETRI") = True Then
                     If ConsentiInserimento() = False Then
                         MessageBoxAutoClose.Show("Inserimento annullato" & vbCrLf &
                         "Eliminare gli articoli sottoscorta dal documento", "attenzione")
+                        e.Cancel = True
                         Exit Sub
                     End If
 
