@@ -249,8 +249,8 @@ Partial Public Class FormSkIntervento
     ''' </summary>
     Public Function verificaInsDataScadenzaLottoSuRiga(ByVal numRiga As Integer) As Boolean
 
-        If dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value = 2 Then
-            If Not (IsDBNull(dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value)) Then
+        If Not (IsDBNull(dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value)) Then
+            If dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value = 2 Then
                 'verifica inserimento data scad.lotto
                 If Not (VerificaInserimentoData(dgDettagli.Item(ncol_DataScadLotto, numRiga).Value)) Then
                     MessageBoxAutoClose.Show("Data Scadenza Lotto errata", "attenzione")
