@@ -593,8 +593,12 @@ End Sub
         Dim FrmAggDataSaldo As New FrmAggDataSaldoDoc
 
         Dim data As String
-        ' The id text is converted to Integer implicitly, so txtIDDoc must hold a number before
-        ' this link is used.
+        ' The id text is converted to Integer implicitly; an empty box means the document has not
+        ' been saved yet.
+        If Len2(txtIDDoc.Text) = 0 Then
+            MessageBoxAutoClose.Show("Registrare prima il documento!", "attenzione")
+            Exit Sub
+        End If
         Dim intIDDoc As Integer = txtIDDoc.Text
         FrmAggDataSaldo.Owner = Me
         ' "  /  /" is what the masked date box shows when blank; that case is passed on as Nothing
@@ -642,9 +646,9 @@ End Sub
         Dim t_n As Integer
         Dim ColelzIdDoc As New Collection
         ColelzIdDoc.Clear()
-        ' This conversion sits outside the Try, so txtIDDoc must already hold an integer; an id of
+        ' This conversion sits outside the Try, and an empty box counts as 0; an id of
         ' 0 means the document has not been saved yet.
-        Dim intIDDOc As Integer = Convert.ToInt32(txtIDDoc.Text)
+        Dim intIDDOc As Integer = If(Len2(txtIDDoc.Text) = 0, 0, Convert.ToInt32(txtIDDoc.Text))
         If intIDDOc = 0 Then
             MessageBoxAutoClose.Show("Registrare prima il documento!", "attenzione")
             Exit Sub
