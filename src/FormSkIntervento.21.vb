@@ -86,12 +86,12 @@ Partial Public Class FormSkIntervento
             ' The loop fills the fields from each returned row, so if several rows came back the
             ' last one would win. With no rows the vehicle fields keep their earlier values.
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1 Step 1
-                txtIDVeicoloCliente.Text = ds.Tables(0).Rows(i)("IDVeicoloCliente")
-                cmbMarca.Text = ds.Tables(0).Rows(i)("Marca")
-                txtModelloAuto.Text = ds.Tables(0).Rows(i)("ModelloAutomezzo")
-                txtTarga.Text = ds.Tables(0).Rows(i)("Targa")
-                txtTelaio.Text = ds.Tables(0).Rows(i)("Telaio")
-                txtKMPercorsi.Text = ds.Tables(0).Rows(i)("KmPercorsi")
+                txtIDVeicoloCliente.Text = ds.Tables(0).Rows(i)("IDVeicoloCliente").ToString
+                cmbMarca.Text = ds.Tables(0).Rows(i)("Marca").ToString
+                txtModelloAuto.Text = ds.Tables(0).Rows(i)("ModelloAutomezzo").ToString
+                txtTarga.Text = ds.Tables(0).Rows(i)("Targa").ToString
+                txtTelaio.Text = ds.Tables(0).Rows(i)("Telaio").ToString
+                txtKMPercorsi.Text = ds.Tables(0).Rows(i)("KmPercorsi").ToString
             Next i
 
             ' Called only after a vehicle has actually been loaded into the fields, so
@@ -110,13 +110,13 @@ Partial Public Class FormSkIntervento
         Dim strSQL As String = "SELECT * FROM TabVeicoli_SchedaCliente WHERE IDVeicoloCliente= '" & intIDVeicolo & "'"
         Dim ds As DataSet = cl._DataSet(strSQL, "TabVeicoli_SchedaCliente")
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1 Step 1
-            txtIDVeicoloCliente.Text = ds.Tables(0).Rows(i)("IDVeicoloCliente")
-            cmbMarca.Text = ds.Tables(0).Rows(i)("Marca")
+            txtIDVeicoloCliente.Text = ds.Tables(0).Rows(i)("IDVeicoloCliente").ToString
+            cmbMarca.Text = ds.Tables(0).Rows(i)("Marca").ToString
 
-            txtModelloAuto.Text = ds.Tables(0).Rows(i)("ModelloAutomezzo")
-            txtTarga.Text = ds.Tables(0).Rows(i)("Targa")
-            txtTelaio.Text = ds.Tables(0).Rows(i)("Telaio")
-            txtKMPercorsi.Text = ds.Tables(0).Rows(i)("KmPercorsi")
+            txtModelloAuto.Text = ds.Tables(0).Rows(i)("ModelloAutomezzo").ToString
+            txtTarga.Text = ds.Tables(0).Rows(i)("Targa").ToString
+            txtTelaio.Text = ds.Tables(0).Rows(i)("Telaio").ToString
+            txtKMPercorsi.Text = ds.Tables(0).Rows(i)("KmPercorsi").ToString
         Next i
     End Sub
 
@@ -215,6 +215,7 @@ Partial Public Class FormSkIntervento
                 cmbResponsabile.SelectedValue = intElementoSel
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -237,6 +238,7 @@ Partial Public Class FormSkIntervento
                 cmbStatoLavoro.SelectedValue = intElementoSel
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -324,16 +326,20 @@ Partial Public Class FormSkIntervento
             If intCol = IDCol Then
                 Dim intRighe = dgFileAllegati.CurrentRow.Index
 
-                ' The flag is flipped in the grid every time. It is written to TabFileAllegati
-                ' only when Registra is False; otherwise it stays in the grid until
+                ' The flag is flipped in the grid once the write, if any, succeeds. It is written
+                ' to TabFileAllegati only when Registra is False; otherwise it stays in the grid until
                 ' LeggiFileAllegatiInDgERegistra saves it.
-                If blnExpPa = False Then
-                    dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = '" & "True" & "' WHERE IDallegato = '" & intIdall & "'")
-                Else
-                    dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = '" & "False" & "' WHERE IDallegato = '" & intIdall & "'")
-                End If
+                Try
+                    If blnExpPa = False Then
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = '" & "True" & "' WHERE IDallegato = '" & intIdall & "'")
+                        dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
+                    Else
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = '" & "False" & "' WHERE IDallegato = '" & intIdall & "'")
+                        dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
+                    End If
+                Catch exUpd As Exception
+                    MessageBox.Show(exUpd.Message)
+                End Try
             Else
 
                 Dim strPercorso As String
