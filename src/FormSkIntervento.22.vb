@@ -78,6 +78,7 @@ Partial Public Class FormSkIntervento
         ' Selects the Descrizione cell of the moved row as well, so the highlight follows the row
         ' to its new index.
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, (RiGRid - 1)).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, (RiGRid - 1))
         RiGRid = RiGRid - 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -116,6 +117,7 @@ Partial Public Class FormSkIntervento
         dgDettagli.Rows.Item(RiGRid + 1).Selected = True
         ' Keeps the Descrizione cell of the moved row selected at its new position.
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, (RiGRid + 1)).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, (RiGRid + 1))
         RiGRid = RiGRid + 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -529,7 +531,7 @@ Partial Public Class FormSkIntervento
         ' SQL_IvaPredefinitaCliente; otherwise it comes from TabListiniPrezzi for this article and
         ' list, and later from ClassUltimoPrezzo. Prices come from
         ' ClassUltimoPrezzo.ValorizzaPrezzi, fed with the ARTICOLI row. Any exception ends the
-        ' method with no message, and fields written before the failing step keep their new
+        ' method with a message, and fields written before the failing step keep their new
         ' values.
         Dim IntIDMagazzZ As Integer
         Dim IntIDCIvaZ As Integer
@@ -538,7 +540,7 @@ Partial Public Class FormSkIntervento
         Dim intIDListino As Integer       ' Id Colonna
         Dim bitIvaEsclInclusa As Boolean
         Dim StrsqlZ As String
-        Dim myReaderz As SqlDataReader
+        Dim myReaderz As SqlDataReader = Nothing
         ' Intercetta Errore Tabella Aperta in Altra Sessione
         Try
             ' Nothing runs unless bitAvviaFiltro is set.
@@ -622,6 +624,9 @@ Partial Public Class FormSkIntervento
             txtPrezzoIvato.Text = FormatNumber(sngValorePrezzoIvato, SQL_intNumDecPrz)
             Exit Sub
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If myReaderz IsNot Nothing Then myReaderz.Close()
         End Try
     End Sub
 
@@ -752,7 +757,7 @@ Partial Public Class FormSkIntervento
         ' Backspace resets the whole article entry: the ID, a price of 0 and a quantity of 1. Down
         ' arrow opens the lookup. Tab moves to the next control. Enter opens the lookup when no
         ' article ID is set (empty or "0"); otherwise it stores "txtDescrArticolo" in txtFocusSu
-        ' and moves on. Any other key opens the lookup seeded with that key.
+        ' and moves on. Any other letter or digit key opens the lookup seeded with that key.
         Select Case e.KeyCode
             Case Keys.Back
                 txtDescrArticolo.Text = Nothing
@@ -787,7 +792,7 @@ Partial Public Class FormSkIntervento
                 '0..9 = tasti 48..57     A..Z = tasti 65..90     a..z = tasti 97..122    Num0..Num9 = tasti 96..105"
                 If e.KeyCode >= 96 AndAlso e.KeyCode <= 105 Then
                     ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode - 48))
-                Else
+                ElseIf (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) Then
                     ' KeyCode for letters is the upper-case code, so pressing "a" seeds the search
                     ' with "A".
                     ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode))
@@ -830,6 +835,7 @@ Partial Public Class FormSkIntervento
                 If .ColumnIndex <> -1 And .RowIndex <> -1 Then
                     ' .ColumnIndex .RowIndex sono ricavate dal mouse_Down Che identifica le coord X,Y del puntatore
                     sender.Item(.ColumnIndex, .RowIndex).Selected = True
+                    dgDettagli.CurrentCell = dgDettagli.Item(.ColumnIndex, .RowIndex)
                     ' rigaSel holds the row's article ID, not a row index; 0 means the row has no
                     ' article.
                     rigaSel = CInt(dgDettagli.Item("IDarticolo", .RowIndex).Value)
