@@ -239,11 +239,11 @@ Partial Public Class FormSkIntervento
             Else
                 intIDCliente = DSTarga.Tables(0).Rows(i).Item("IDCliente")
             End If
-            strMarca = Trim(DSTarga.Tables(0).Rows(i).Item("Marca")).ToString
-            strModelloAutomezzo = Trim(DSTarga.Tables(0).Rows(i).Item("ModelloAutomezzo")).ToString
-            strTarga = Trim(DSTarga.Tables(0).Rows(i).Item("Targa")).ToString
-            strTelaio = Trim(DSTarga.Tables(0).Rows(i).Item("Telaio")).ToString
-            strKmPercorsi = Trim(DSTarga.Tables(0).Rows(i).Item("KmPercorsi")).ToString
+            strMarca = Trim(DSTarga.Tables(0).Rows(i).Item("Marca").ToString)
+            strModelloAutomezzo = Trim(DSTarga.Tables(0).Rows(i).Item("ModelloAutomezzo").ToString)
+            strTarga = Trim(DSTarga.Tables(0).Rows(i).Item("Targa").ToString)
+            strTelaio = Trim(DSTarga.Tables(0).Rows(i).Item("Telaio").ToString)
+            strKmPercorsi = Trim(DSTarga.Tables(0).Rows(i).Item("KmPercorsi").ToString)
         Next
 
         ' No match: a warning is shown, the make, model and mileage boxes are cleared, and only
@@ -522,7 +522,7 @@ Partial Public Class FormSkIntervento
 
         'ATTENDERE FORM
         Attendere.Show()
-        Me.Cursor = Me.Cursor
+        Me.Cursor = Cursors.WaitCursor
 
         '*****************************
         'salvartaggio dati dal documento origine
