@@ -293,7 +293,7 @@ Partial Public Class FormSkIntervento
         Dim Sconto As Decimal
         ' An empty discount becomes 0. Whatever is left is reformatted with the document-total
         ' decimals when the box loses focus.
-        If VerificaLunghezzaNulla.Len2(txtScontoTot.Text) = 0 Then Sconto = 0.0 Else Sconto = Convert.ToSingle(txtScontoTot.Text)
+        If VerificaLunghezzaNulla.Len2(txtScontoTot.Text) = 0 Then Sconto = 0.0 Else Sconto = Convert.ToDecimal(txtScontoTot.Text)
         txtScontoTot.Text = (FormatNumber(Sconto, SQL_intNumDecTotDoc))
     End Sub
     Private Sub txtImportoSpese_GotFocus(sender As Object, e As EventArgs) Handles txtImportoSpese.GotFocus
@@ -314,7 +314,7 @@ Partial Public Class FormSkIntervento
         Dim Aliq As Decimal
         ' An empty rate becomes 0 before it is formatted.
         If VerificaLunghezzaNulla.Len2(txtAliqIvaSpesa.Text) = 0 Then Aliq = 0.0 Else Aliq = CDec(txtAliqIvaSpesa.Text)
-        txtAliqIvaSpesa.Text = FormatNumber(Aliq, SQL_intNumDecTotDoc)
+        txtAliqIvaSpesa.Text = FormatNumber(Aliq, 2)
         Call WhiteColor(txtAliqIvaSpesa)
     End Sub
     Private Sub txtInsScInRighe_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtInsScInRighe.KeyPress
@@ -425,12 +425,12 @@ Partial Public Class FormSkIntervento
         Dim Iban As String
         With dsBancaAzienda
             For x = 0 To .Tables(0).Rows.Count - 1
-                If .Tables(0).Rows(x).Item("NomeBanca") = "" Or .Tables(0).Rows(x).Item("NomeBanca") Is DBNull.Value Then
+                If .Tables(0).Rows(x).Item("NomeBanca") Is DBNull.Value OrElse .Tables(0).Rows(x).Item("NomeBanca") = "" Then
                     Banca = ""
                 Else
                     Banca = .Tables(0).Rows(x).Item("NomeBanca")
                 End If
-                If .Tables(0).Rows(x).Item("IBAN") = "" Or .Tables(0).Rows(x).Item("IBAN") Is DBNull.Value Then
+                If .Tables(0).Rows(x).Item("IBAN") Is DBNull.Value OrElse .Tables(0).Rows(x).Item("IBAN") = "" Then
                     Iban = "Iban: "
                 Else
                     Iban = "Iban: " & .Tables(0).Rows(x).Item("IBAN")
