@@ -60,6 +60,7 @@ Partial Public Class FormSkIntervento
                 SelezionaBancaAssociataMOdalità(intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -533,8 +534,9 @@ Partial Public Class FormSkIntervento
                         indexrowArtInSottoscorta = dgDettagli("Col_nPos", indexRowFattura).Value
                         If articolo = indexrowArtInSottoscorta Then
                             dgDettagli.Rows.RemoveAt(indexRowFattura)
+                        Else
+                            indexRowFattura += 1
                         End If
-                        indexRowFattura += 1
                     End While
                     ' Resets to row 0, so the next chosen item is searched through the whole grid.
                     indexRowFattura = Nothing
@@ -549,8 +551,6 @@ Partial Public Class FormSkIntervento
                     ' The totals are recalculated before the instalments are rebuilt, and again
                     ' afterwards.
                     If Registra Then InserisciRateInCollection(False, False)
-                Else
-                    Exit Sub
                 End If
 
                 CalcoloTotali()
@@ -558,6 +558,7 @@ Partial Public Class FormSkIntervento
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
