@@ -49,9 +49,9 @@ Partial Class FormSkIntervento
             Dim Head As String = rsReader._HeaderText
             Dim Widt As Integer = rsReader._Width
             Dim Vis As Boolean = rsReader._Visible
-            If IdDoc_Letto = intTipoDocumento Then
-                ' A saved name that matches no column in dgDettagli raises an exception here, so
-                ' the remaining entries are not applied and the flag stays False.
+            If IdDoc_Letto = intTipoDocumento AndAlso dgDettagli.Columns.Contains(Col) Then
+                ' A saved name that matches no column in dgDettagli is skipped, so the remaining
+                ' entries are still applied and the flag is set back to True.
                 dgDettagli.Columns(Col).Width = Widt
                 dgDettagli.Columns(Col).Visible = Vis
                 ' DisplayIndex values are applied in ascending Index order because each assignment
