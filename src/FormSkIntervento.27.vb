@@ -335,6 +335,7 @@ Partial Public Class FormSkIntervento
             TotQtà += Qta1
             i = i + 1
         Loop
+        dbRead.Close()
         ' Extra expenses from the form are added to the sold total once, after the loop, so they
         ' are never multiplied per row.
         Dim SpeseAggiuntive As Decimal
