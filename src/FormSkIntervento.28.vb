@@ -103,6 +103,7 @@ Partial Public Class FormSkIntervento
         ' Because of CloseConnection, closing the reader at the end of the method also closes its
         ' connection.
         dbNumRecord = cl._command_for_SqlDataReader(szQuery).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+        Try
 
         ' The body runs once per returned row, so when no article matches, the grid is left
         ' untouched.
@@ -512,9 +513,11 @@ Partial Public Class FormSkIntervento
                 intRigaCorrente = intRigaCorrente + 1
             End If
         End While
+        Finally
         ' Closing the reader also closes its connection, because it was opened with
         ' CommandBehavior.CloseConnection.
         dbNumRecord.Close()
+        End Try
     End Sub
 
 #End Region
