@@ -25,9 +25,10 @@ Partial Public Class FormSkIntervento
             Dim nCol_ElencoSconti As Integer = FnumCol(dgDettagli, "StoricoSconti")
 
             With dgDettagli
-                ' Row and column come from the grid's current cell, not from the event arguments.
-                ColCliccata = .CurrentCell.ColumnIndex
-                NumRigaCliccata = .CurrentCell.RowIndex
+                ' Row and column come from the event arguments; a header double-click has no row.
+                If e.RowIndex < 0 Then Exit Sub
+                ColCliccata = e.ColumnIndex
+                NumRigaCliccata = e.RowIndex
 
                 'Modifica Articolo
                 If ColCliccata = nCol_ModArticolo Then
