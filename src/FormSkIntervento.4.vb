@@ -268,7 +268,7 @@ Partial Public Class FormSkIntervento
         ImportoIvato.DefaultCellStyle.Format = "N" & Convert.ToString(SQL_intNumDecPrz())
 
         TotaleImponibile.DefaultCellStyle.Format = "N" & Convert.ToString(SQL_intNumDecTotDoc())
-        TotaleImposta.DefaultCellStyle.Format = "N" & Convert.ToString(8)
+        TotaleImposta.DefaultCellStyle.Format = "N" & Convert.ToString(SQL_intNumDecTotDoc())
         ' Importo and ImportoIvato take the document-total decimal count here, replacing the
         ' price-decimal format set just above. The last assignment is the one the grid uses.
         Importo.DefaultCellStyle.Format = "N" & Convert.ToString(SQL_intNumDecTotDoc())
