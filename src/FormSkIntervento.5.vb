@@ -266,7 +266,9 @@ Partial Public Class FormSkIntervento
 
     Private Sub txtPrezzoIvato_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzoIvato.LostFocus
         WhiteColor(txtPrezzoIvato)
-        txtPrezzoIvato.Text.Replace(".", ",")
+        ' A period is read as the decimal comma, unless the text already has a comma or ends in a
+        ' three-digit group, as the box shows 1500 ("1.500,00", or "1.500" with no decimals).
+        If InStr(txtPrezzoIvato.Text, ",") = 0 And Len(txtPrezzoIvato.Text) - InStrRev(txtPrezzoIvato.Text, ".") <> 3 Then txtPrezzoIvato.Text = txtPrezzoIvato.Text.Replace(".", ",")
         Dim valPrezzoIvato As Decimal
         ' A lone "," or "-" left over from typing counts as zero, because neither converts to
         ' Decimal.
@@ -334,7 +336,9 @@ Partial Public Class FormSkIntervento
 
     Private Sub txtPrezzo_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzo.LostFocus
         WhiteColor(txtPrezzo)
-        txtPrezzo.Text.Replace(".", ",")
+        ' A period is read as the decimal comma, unless the text already has a comma or ends in a
+        ' three-digit group, as the box shows 1500 ("1.500,00", or "1.500" with no decimals).
+        If InStr(txtPrezzo.Text, ",") = 0 And Len(txtPrezzo.Text) - InStrRev(txtPrezzo.Text, ".") <> 3 Then txtPrezzo.Text = txtPrezzo.Text.Replace(".", ",")
         Dim valPrezzo As Decimal
         If VerificaLunghezzaNulla.Len2(txtPrezzo.Text) <> 0 Then
             If txtPrezzo.Text = "," Then
@@ -660,7 +664,7 @@ Partial Public Class FormSkIntervento
     End Sub
 
     Public Sub AggiungiArticoloAssociato(intIDArt As Integer, intIDMag As Integer, valQta As Single, _intIDArtAssociato As Integer)
-        ' An exception from VerificaTipologiaArt is swallowed and only resets
+        ' An exception from VerificaTipologiaArt is shown to the user and resets
         ' IntArticoloAssociato; on success the flag stays 1.
         Try
             If VerificaInserimentoNominativo() = False Then Exit Sub
@@ -669,6 +673,7 @@ Partial Public Class FormSkIntervento
             VerificaTipologiaArt(intIDArt, intIDMag, valQta)
         Catch ex As Exception
             IntArticoloAssociato = 0
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Public Sub AggiungiDaPannelloInsRapido()
