@@ -114,11 +114,14 @@ Partial Public Class FormSkIntervento
                 txtProvincia_D.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Sigla").ToString
             Next
 
-            Dim NazioneSE As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = NazioneSE
+            If strNazione = "" Then
+                Dim NazioneSE As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
+                cmbNazione_D.Text = NazioneSE
+            End If
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         End Try
 
@@ -128,11 +131,11 @@ Partial Public Class FormSkIntervento
     ''' <summary>
     ''' Opens a fresh Elenco_ComuniRegistrati2 modally, owned by frm. _bitSkDestinatario tells it
     ''' which address asked: True from the first, False from the second. The search text is passed
-    ''' only when Len2 is true for it. The table name always comes from _ClNomeTabella on
-    ''' cmbNazione_D, even when this is called for the second address.
+    ''' only when Len2 is true for it. The table name comes from _ClNomeTabella on
+    ''' cmbNazione_D for the first address and on cmbNazione_D2 for the second.
     ''' </summary>
     Public Sub FiltraElencoComuni2(frm As Form, strCOmune As String, _bitSkDestinatario As Boolean)
-        Dim strNazione As String = Trim(cmbNazione_D.Text)
+        Dim strNazione As String = Trim(If(_bitSkDestinatario, cmbNazione_D.Text, cmbNazione_D2.Text))
         Dim _NomeTab As String = cl_dbComuni._ClNomeTabella(strNazione)
 
 
@@ -149,6 +152,7 @@ Partial Public Class FormSkIntervento
         _Elenco_ComuniRegistrati.ShowDialog()
 
         _Elenco_ComuniRegistrati.txtCercaComune.Focus()
+        _Elenco_ComuniRegistrati.Dispose()
     End Sub
 
 
@@ -194,9 +198,8 @@ Partial Public Class FormSkIntervento
     End Sub
 
     ''' <summary>
-    ''' Mirror of Procedura_su_dbComuni for the second address. Its lookup table comes from
-    ''' cmbNazione_D2, while the list it opens through FiltraElencoComuni2 is filtered with the
-    ''' first address's nation.
+    ''' Mirror of Procedura_su_dbComuni for the second address. Its lookup table and the list it
+    ''' opens through FiltraElencoComuni2 both use the nation in cmbNazione_D2.
     ''' </summary>
     Public Sub Procedura_su_dbComuni2()
 
@@ -233,8 +236,10 @@ Partial Public Class FormSkIntervento
                 txtProvincia_D2.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Sigla").ToString
             Next
 
-            Dim NazioneSE As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D2.Text = NazioneSE
+            If strNazione = "" Then
+                Dim NazioneSE As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
+                cmbNazione_D2.Text = NazioneSE
+            End If
 
 
         Catch ex As Exception
