@@ -272,7 +272,7 @@ Partial Public Class FormSkIntervento
 
   ''' <summary>
   ''' On leaving the quantity box its text is normalized to a number. Anything that cannot be read
-  ''' as a number ends up as 0 or raises an error.
+  ''' as a number ends up as 0.
   ''' </summary>
   Private Sub txtQta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQta.LostFocus
     WhiteColor(txtQta)
@@ -290,9 +290,9 @@ Partial Public Class FormSkIntervento
       ElseIf txtQta.Text = "-" Then
         Variabile = 0
       Else
-        ' CType to Single parses the remaining text. Text that is not numeric, such as "abc",
-        ' raises an InvalidCastException, and nothing in this handler catches it.
-        Variabile = CType(txtQta.Text, Single)
+        ' Single.TryParse parses the remaining text. Text that is not numeric, such as "abc",
+        ' becomes 0.
+        If Not Single.TryParse(txtQta.Text, Variabile) Then Variabile = 0
       End If
 
     Else
@@ -546,7 +546,7 @@ Partial Public Class FormSkIntervento
       End If
 
     Catch ex As Exception
-
+      MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
     End Sub
@@ -720,8 +720,8 @@ Partial Public Class FormSkIntervento
         cmbNazione_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Nazione").ToString
         txtPIVA_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Piva").ToString
         txtCF_D.Text = tblAnagrafica.Tables(0).Rows(riga)("CodiceFiscale").ToString
-        txtTelefono_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Telefono")
-        txtFax_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Fax")
+        txtTelefono_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Telefono").ToString
+        txtFax_D.Text = tblAnagrafica.Tables(0).Rows(riga)("Fax").ToString
 
         ' A null IDDestinazionePred counts as 0, meaning the customer has no default delivery
         ' destination.
@@ -743,11 +743,18 @@ Partial Public Class FormSkIntervento
         Else
           ' The count checks whether the customer has any destination records at all, not whether
           ' the default id exists. If there are records, the destination with that id is loaded;
-          ' if none has it, the _D2 fields keep their earlier values.
+          ' if none has it, the _D2 fields get the registry address.
           If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDCliente & "'") <> 0 Then
             Dim tblDestinazioneMerce As DataSet
 
             tblDestinazioneMerce = SQL_DSDestinazioneMerce("WHERE IDDestinazione = '" & intIDDestinazione & "'", "Order by SocietàCL2")
+
+            txtRagSociale_D2.Text = strRagSoc
+            txtIndirizzo_D2.Text = strIndirizzo
+            txtCittà_D2.Text = strCittà
+            txtProvincia_D2.Text = strProv
+            txtCap_D2.Text = strCAP
+            cmbNazione_D2.Text = tblAnagrafica.Tables(0).Rows(riga)("Nazione").ToString
 
             ' When the query returns several rows, each one overwrites the fields and the last row
             ' in SocietàCL2 order wins.
@@ -821,13 +828,13 @@ Partial Public Class FormSkIntervento
         End If
       Else
         ' The chosen id is assigned to SelectedValue, so it must match an item of the reloaded
-        ' list for the combo to show it. Any exception in these steps is caught and discarded, and
+        ' list for the combo to show it. Any exception in these steps is caught and shown, and
         ' the combo keeps what was set before the failure.
         cmbAMezzo.SelectedValue = intElementoSel
       End If
 
     Catch ex As Exception
-
+      MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
   End Sub
