@@ -275,6 +275,10 @@ Partial Public Class FormSkIntervento
 
             ' The row index is taken from the current cell before any selection changes, and the
             ' same index is removed later.
+            If dgDettagli.CurrentCell Is Nothing Then
+                MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
+                Exit Sub
+            End If
             Dim index As Integer = dgDettagli.CurrentCell.RowIndex
 
 
@@ -327,7 +331,7 @@ Partial Public Class FormSkIntervento
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -501,9 +505,13 @@ Partial Public Class FormSkIntervento
 
     Public Sub VerificaRitAccontoSelezionata()
 
-        ' txtIDDoc must contain an integer, because it is read even when the box is being
-        ' unchecked and Convert.ToInt32 throws on any other text.
-        intIDDocumento = Convert.ToInt32(txtIDDoc.Text)
+        ' txtIDDoc is read even when the box is being unchecked; an empty id means the
+        ' document is not stored yet and gives 0.
+        If Len2(txtIDDoc.Text) = 0 Then
+            intIDDocumento = 0
+        Else
+            intIDDocumento = Convert.ToInt32(txtIDDoc.Text)
+        End If
 
 
         If opzRitenutaAcconto.Checked = True Then
