@@ -1,3 +1,5 @@
+Imports System.Linq
+
 Partial Public Class FormSkIntervento
     Inherits System.Windows.Forms.Form
 
@@ -222,11 +224,16 @@ Partial Public Class FormSkIntervento
 
         Next
 
-        ' Once all instalments are written, the open summary form is refreshed. This assumes that
-        ' form is this form's Owner, because the cast fails for any other owner type.
+        ' Once all instalments are written, the open summary form is refreshed. The Owner is used
+        ' when it is that form; otherwise the open instance is looked up among the open forms.
         If VerificaFormAperto("Form_RiepilogoSaldo") Then
-            Dim oRiepilogoSaldo As Form_RiepilogoSaldo = Me.Owner
-            oRiepilogoSaldo.filtra()
+            Dim oRiepilogoSaldo As Form_RiepilogoSaldo = TryCast(Me.Owner, Form_RiepilogoSaldo)
+            If oRiepilogoSaldo Is Nothing Then
+                oRiepilogoSaldo = System.Windows.Forms.Application.OpenForms.OfType(Of Form_RiepilogoSaldo)().FirstOrDefault()
+            End If
+            If oRiepilogoSaldo IsNot Nothing Then
+                oRiepilogoSaldo.filtra()
+            End If
         End If
     End Sub
 
