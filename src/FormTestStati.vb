@@ -99,16 +99,17 @@ Public Class FormTestStati
 
             Dim dsDatiComune As DataSet
             ' Passing an empty name with the selected id makes the query go by id within the
-            ' chosen table. The province is read from the column "Sigla" here.
+            ' chosen table. The province is read from the column "SiglaProvincia" here.
+            Dim strCodNazioneDaRicerca As String = Nothing
             dsDatiComune = cl_dbComuni.DSFiltraDatiComune("", intElementoSel, strNomeTab)
             For RowCount As Integer = 0 To dsDatiComune.Tables(0).Rows.Count - 1
                 txtCittà.Text = dsDatiComune.Tables(0).Rows(RowCount).Item("Comune").ToString
                 txtCAPCL.Text = dsDatiComune.Tables(0).Rows(RowCount).Item("CAP").ToString
-                txtPrCL.Text = dsDatiComune.Tables(0).Rows(RowCount).Item("Sigla").ToString
+                txtPrCL.Text = dsDatiComune.Tables(0).Rows(RowCount).Item("SiglaProvincia").ToString
+                strCodNazioneDaRicerca = dsDatiComune.Tables(0).Rows(RowCount).Item("Nazione").ToString
             Next RowCount
-            ' The country box ends up on the 'IT' description even when the city came from another
-            ' country's table.
-            Dim strStato As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
+            ' The country box is set from the record's own Nazione code.
+            Dim strStato As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Replace(strCodNazioneDaRicerca, "'", "''") & "'"))
             txtNazione.Text = strStato
         Catch ex As Exception
         End Try
@@ -270,18 +271,20 @@ Public Class FormTestStati
         Dim mystrAM As New SqlConnectionStringBuilder(strAMdatabaseConnection)
         Dim strDatabase As String = mystrAM("Data Source").ToString
         Dim ConnectionStr As String = "Data Source=" & Trim(strDatabase) & ";Database=Master;integrated security=SSPI;"
-        Dim conn As New SqlConnection(ConnectionStr)
+        Using conn As New SqlConnection(ConnectionStr)
         conn.Open()
 
         ' The combo is cleared first, so calling this again does not add duplicate entries.
         cmbdatabase.Items.Clear()
         Dim cmd As SqlCommand = New SqlCommand("select * from sysdatabases", conn)
-        Dim reader As SqlDataReader = cmd.ExecuteReader()
+        Using reader As SqlDataReader = cmd.ExecuteReader()
         While (reader.Read())
             ' Column 0 of sysdatabases is the database name, so each entry is the plain name.
             cmbdatabase.Items.Add(reader.Item(0))
         End While
         reader.Close()
+        End Using
+        End Using
 
     End Sub
 
@@ -296,7 +299,7 @@ Public Class FormTestStati
     Public Sub CreaNuovoDB(ByVal strNomeArchivio As String)
         Dim strAMdatabaseConnection As String = _connectStringAMDatabase()
 
-        Dim connection As New SqlConnection(strAMdatabaseConnection)
+        Using connection As New SqlConnection(strAMdatabaseConnection)
         connection.Open()
         ' A local named instance such as "Data Source=.\SQLEXPRESS" skips the whole block, so
         ' nothing is created and no message appears. "Data Source=server1;..." goes on to the
@@ -323,6 +326,7 @@ Public Class FormTestStati
                 MessageBox.Show("File database già esistente")
             End If
         End If
+        End Using
     End Sub
 
 
@@ -349,7 +353,7 @@ Public Class FormTestStati
             ConnectionStr = "Data Source=" & Trim(strDatabase) & ";Database=Master;integrated security=SSPI;"
             ' The 300 seconds limit only the wait to open the connection. The command keeps
             ' SqlCommand's default timeout.
-            Dim connection As New SqlConnection(ConnectionStr & "; Connection Timeout=300 ")
+            Using connection As New SqlConnection(ConnectionStr & "; Connection Timeout=300 ")
             connection.Open()
             Me.Cursor = Cursors.WaitCursor
 
@@ -358,7 +362,7 @@ Public Class FormTestStati
             Attendere.Text = "Creazione tabella " & strNomescript.Replace("GEO_", "")
             ' The whole file is sent as one command text, so it must be a single batch that SQL
             ' Server can run as it is.
-            strStrdb = f.OpenText.ReadToEnd
+            strStrdb = IO.File.ReadAllText(f.FullName)
             Dim cmd As SqlCommand = New SqlCommand(strStrdb, connection)
             reader = cmd.ExecuteReader()
             cmd.Dispose()
@@ -372,8 +376,8 @@ Public Class FormTestStati
             End If
 
             connection.Close()
+            End Using
             Me.Cursor = Cursors.Default
-            Me.Cursor = Cursors.WaitCursor
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
