@@ -145,12 +145,12 @@ Partial Public Class Form_Articoli
         If strTipo = "EAN 13" Then
             Dim CodAsc As Short
             CodAsc = Asc(e.KeyChar)
-            If CodAsc < 48 And CodAsc <> 24 And CodAsc <> 8 And CodAsc <> 44 And CodAsc <> 46 And CodAsc <> 3 And CodAsc <> 22 Then
+            If CodAsc < 48 And CodAsc <> 24 And CodAsc <> 8 And CodAsc <> 3 And CodAsc <> 22 Then
                 CodAsc = 0
             ElseIf CodAsc > 57 Then
                 CodAsc = 0
             End If
-            If e.KeyChar = "." Then CodAsc = 44
+            If e.KeyChar = "." Then CodAsc = 0
             If CodAsc = 22 Then  'incolla '
                 If IsNumeric(My.Computer.Clipboard.GetText()) = False Then
                     CodAsc = Nothing
