@@ -105,19 +105,19 @@ Partial Public Class Form_Articoli
     ''' <summary>
     ''' Applies three percentage discounts in sequence, each to the result of the previous one.
     ''' Example: 100 with 10, 5 and 0 gives 90, then 85.5, then 85.5. A 0 leaves the price as it is
-    ''' and 100 takes it to zero. The first step converts the price to Single, and the discount
-    ''' parameters are Single.
+    ''' and 100 takes it to zero. The discount parameters are Single and are converted to Decimal
+    ''' before each step.
     ''' </summary>
     Public Function CalcPrzScontato(przListinoCostruttore As Decimal, valSc1 As Single, valsc2 As Single, valsc3 As Single) As Decimal
         Dim Sconto1 As Decimal
         'calcolo sconto 1
-        Sconto1 = (CSng(przListinoCostruttore) - ((CSng(przListinoCostruttore) * valSc1) / 100))
+        Sconto1 = (przListinoCostruttore - ((przListinoCostruttore * CDec(valSc1)) / 100))
         'calcolo sconto 2
         Dim sconto2 As Decimal
-        sconto2 = Sconto1 - ((Sconto1 * valsc2) / 100)
+        sconto2 = Sconto1 - ((Sconto1 * CDec(valsc2)) / 100)
         'calcolo sconto 3
         Dim sconto3 As Decimal
-        sconto3 = CDec(sconto2 - ((sconto2 * valsc3) / 100))
+        sconto3 = CDec(sconto2 - ((sconto2 * CDec(valsc3)) / 100))
         Return sconto3
     End Function
 
@@ -209,12 +209,14 @@ Partial Public Class Form_Articoli
             SC3 = txtScForn3.Text
         End If
         ' When discount 2 or 3 is filled, the user has to confirm before discount 1 is
-        ' recalculated from the full difference. On Yes only txtScForn1 is rewritten; on No
-        ' nothing changes.
+        ' recalculated from the full difference. On Yes txtScForn1 is rewritten and discounts 2
+        ' and 3 are zeroed; on No nothing changes.
         If SC2 <> 0 Or SC3 <> 0 Then
             If MessageBox.Show("La percentuale di sconto verrà calcolata solo sul primo, " & vbCrLf & "gli sconti successivi verranno azzerati" & vbCrLf & vbCrLf & "Proseguire?", "Attenzione", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = vbYes Then
                 percSc = CDec(((przListinoCostr - przAcq) * 100) / przListinoCostr)
                 txtScForn1.Text = FormatNumber(percSc, 2)
+                txtScForn2.Text = FormatNumber(0, 2)
+                txtScForn3.Text = FormatNumber(0, 2)
             End If
         Else
             percSc = CDec(((przListinoCostr - przAcq) * 100) / przListinoCostr)
