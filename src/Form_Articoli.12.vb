@@ -292,7 +292,7 @@ Partial Public Class Form_Articoli
         ' the run goes to the end.
         If BckWorker_AutoGeneraBarcode.CancellationPending Then
             e.Cancel = True
-            ProgressBar1.Value = 0
+            ProgressBar1.BeginInvoke(New MethodInvoker(Sub() ProgressBar1.Value = 0))
 
             Exit Sub
         End If
@@ -311,6 +311,10 @@ Partial Public Class Form_Articoli
     ''' runs after a cancelled pass, writing whatever _BarcodeGenerato already held.
     ''' </summary>
     Private Sub BckWorker_AutoGeneraBarcode_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BckWorker_AutoGeneraBarcode.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBoxAutoClose.Show(e.Error.Message, "Attenzione")
+            Exit Sub
+        End If
         txtBarcode.Text = _BarcodeGenerato
     End Sub
 
@@ -749,11 +753,13 @@ Partial Public Class Form_Articoli
             blnPrezzoBaseSelezionato = dsDescrizioneListini.Tables(0).Rows(i).Item("PrzBaseSelezionato")
 
             ' When a list has AssociaAliquota set and a non-zero associated VAT code, the row uses
-            ' that code; lists without AssociaAliquota take the item's VAT code from cmbCodiceIVA.
+            ' that code; other lists take the item's VAT code from cmbCodiceIVA.
             If dsDescrizioneListini.Tables(0).Rows(i).Item("AssociaAliquota") Then
 
                 If dsDescrizioneListini.Tables(0).Rows(i).Item("IDCodIvaAssociata") <> 0 Then
                     intIDAliquotaIva = dsDescrizioneListini.Tables(0).Rows(i).Item("IDCodIvaAssociata")
+                Else
+                    intIDAliquotaIva = Convert.ToInt32(cmbCodiceIVA.SelectedValue)
                 End If
 
             Else
