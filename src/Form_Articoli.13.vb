@@ -17,13 +17,13 @@ Partial Public Class Form_Articoli
     Handles dgListiniPrezzi.EditingControlShowing
         ' The handler is attached to the editing TextBox for every column, so typing a period in
         ' any cell enters a comma, the decimal separator the numeric parsing below expects.
-        AddHandler e.Control.KeyPress,
-                    New KeyPressEventHandler(
-                    Sub(ByVal s As Object, ByVal a As KeyPressEventArgs)
-                        If a.KeyChar = "."c Then
-                            a.KeyChar = ","c
-                        End If
-                    End Sub)
+        RemoveHandler e.Control.KeyPress, AddressOf dgListiniPrezzi_EditingControl_KeyPress
+        AddHandler e.Control.KeyPress, AddressOf dgListiniPrezzi_EditingControl_KeyPress
+    End Sub
+    Private Sub dgListiniPrezzi_EditingControl_KeyPress(ByVal s As Object, ByVal a As KeyPressEventArgs)
+        If a.KeyChar = "."c Then
+            a.KeyChar = ","c
+        End If
     End Sub
     Private Sub dgListiniPrezzi_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgListiniPrezzi.CellEndEdit
         ' Cleans the typed value of the seven price, markup and discount columns so that they
@@ -74,12 +74,12 @@ Partial Public Class Form_Articoli
 
             ' Tentativo di conversione della stringa in un formato valido
             Dim valoreNumerico As Decimal
-            ' Periods are turned into commas before parsing with the current culture, so under a
-            ' comma-decimal culture "12.5" is read as 12.5 and, with SQL_intNumDecPrz = 2, is
-            ' shown as "12,50".
-            If Not Decimal.TryParse(valoreCella.Replace(".", ","), valoreNumerico) Then
+            ' When the text holds no comma, periods are turned into commas before parsing with the
+            ' current culture, so under a comma-decimal culture "12.5" is read as 12.5 and, with
+            ' SQL_intNumDecPrz = 2, is shown as "12,50"; otherwise the text is parsed as it is.
+            If Not Decimal.TryParse(If(valoreCella.Contains(","), valoreCella, valoreCella.Replace(".", ",")), valoreNumerico) Then
                 ' A string that passes the character check can still fail here, e.g. "1,000.5"
-                ' becomes "1,000,5" with two separators, or "--1"; both end up as zero.
+                ' with a period after the comma, or "--1"; both end up as zero.
                 valoreNumerico = 0D ' Valore di fallback
             End If
 
@@ -699,10 +699,11 @@ Partial Public Class Form_Articoli
     Sub VerificaAggtxtPrzUnitAggiornato()
         ' The text is compared numerically with the last recomputed price, so "10,00" against 10
         ' counts as unchanged and no recalculation happens.
-        If txtPrzListinoCostr.Text <> txtPrzUnitAggiornato Then
+        Dim prezzo As Decimal = If(txtPrzListinoCostr.Text.Trim() = "", 0D, CDec(txtPrzListinoCostr.Text))
+        If prezzo <> txtPrzUnitAggiornato Then
             Call AggiornaListiniDaModificaPrzBaseInDatagrid()
             ' Records the new price so the grid is recomputed only once per change.
-            txtPrzUnitAggiornato = txtPrzListinoCostr.Text
+            txtPrzUnitAggiornato = prezzo
         End If
     End Sub
 
