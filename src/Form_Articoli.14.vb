@@ -31,7 +31,9 @@ Partial Public Class Form_Articoli
         Dim prezzo As Decimal
         Dim a As String
         a = txtPrzListinoCostr.Text
-        a.Replace(".", ",")
+        ' A period is read as the decimal comma, unless the text already has a comma or ends in a
+        ' three-digit group, as the box shows 1500 ("1.500,00", or "1.500" with no decimals).
+        If InStr(a, ",") = 0 And Len(a) - InStrRev(a, ".") <> 3 Then txtPrzListinoCostr.Text = a.Replace(".", ",")
         ' An empty field or a lone comma cannot be converted by CDec, so both are treated as a
         ' price of zero.
         If Len2(txtPrzListinoCostr.Text) = 0 Then
@@ -48,7 +50,7 @@ Partial Public Class Form_Articoli
         ' When the 4-decimal net already holds a value, the gross is computed from it rather than
         ' from the rounded list price, so precision beyond SQL_intNumDecPrz decimals carries into
         ' the gross.
-        If Len2(txtPrzAcq4Dec.Text) = 0 Then
+        If Len2(txtPrzAcq4Dec.Text) = 0 OrElse Math.Round(CDec(txtPrzAcq4Dec.Text), SQL_intNumDecPrz, MidpointRounding.AwayFromZero) <> prezzo Then
             PrzIvato = CalcoloIVA(prezzo, codiceIVA)
             txtPrzListinoCostruttoreIvato.Text = FormatNumber(PrzIvato, SQL_intNumDecPrz)
 
@@ -77,7 +79,9 @@ Partial Public Class Form_Articoli
         Dim a As String
         Dim prezzo As Decimal
         a = txtPrzListinoCostruttoreIvato.Text
-        a.Replace(".", ",")
+        ' A period is read as the decimal comma, unless the text already has a comma or ends in a
+        ' three-digit group, as the box shows 1500 ("1.500,00", or "1.500" with no decimals).
+        If InStr(a, ",") = 0 And Len(a) - InStrRev(a, ".") <> 3 Then txtPrzListinoCostruttoreIvato.Text = a.Replace(".", ",")
         If Len2(txtPrzListinoCostruttoreIvato.Text) = 0 Then
             prezzo = 0.00
         ElseIf txtPrzListinoCostruttoreIvato.Text = "," Then
@@ -160,7 +164,7 @@ Partial Public Class Form_Articoli
         End If
 
         codiceIVA = Convert.ToInt32(cmbCodiceIVA.SelectedValue)
-        If Len2(txtPrzSc4Dec.Text) = 0 Then
+        If Len2(txtPrzSc4Dec.Text) = 0 OrElse Math.Round(CDec(txtPrzSc4Dec.Text), SQL_intNumDecPrz, MidpointRounding.AwayFromZero) <> prezzo Then
             przivato = CalcoloIVA(prezzo, codiceIVA)
             txtPrzAcqScIvato.Text = FormatNumber((przivato), SQL_intNumDecPrz)
         Else
