@@ -141,7 +141,7 @@ Partial Public Class Form_Articoli
             ChartAndamentoCostoArt.Titles.Add(myTitle)
             ChartAndamentoCostoArt.Invalidate()
         Catch ex As Exception
-
+            MessageBox.Show("Errore durante la visualizzazione dell'andamento costo articolo:" & vbCrLf & ex.Message, "Articoli", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -532,6 +532,7 @@ Partial Public Class Form_Articoli
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show("Errore durante l'impostazione dell'immagine di copertina:" & vbCrLf & ex.Message, "Articoli", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
