@@ -376,7 +376,7 @@ Partial Public Class Form_Articoli
                                             Trim(txtCodFornitore.Text),
                                             strIDCatArticolo,
                                              strDescrizione,
-                                             cmbUM.Text,
+                                             strUm,
                                              Cod_Iva, 0, sngPrezzoAcquisto,
                                              CalcoloIVA(sngPrezzoAcquisto, Cod_Iva),
                                              strBarcode,
@@ -607,10 +607,10 @@ Partial Public Class Form_Articoli
                 End If
 
 
-                ' The COUNT(*) result read as a bit is True when any barcode row exists. In that
+                ' The COUNT(*) result read as a bit is True when an 'Articolo' barcode row exists. In that
                 ' case the 'Articolo' row is overwritten, even with an empty barcode; otherwise a
                 ' row is inserted only when the barcode is non-empty.
-                If cl.sqlScalar_bit(String.Format("SELECT COUNT(*) FROM BARCODE_VARIANTI WHERE IDArticolo = {0}", intIDArticolo)) = True Then
+                If cl.sqlScalar_bit(String.Format("SELECT COUNT(*) FROM BARCODE_VARIANTI WHERE IDArticolo = {0} AND Tipologia = 'Articolo'", intIDArticolo)) = True Then
                     cl._sql_comando(String.Format("UPDATE BARCODE_VARIANTI SET [Barcode] = '{0}' WHERE IDArticolo = {1} AND Tipologia = 'Articolo'", Trim(Apici(strBarcode)), intIDArticolo))
                 Else
                     If Len2(strBarcode) <> 0 Then
@@ -670,9 +670,10 @@ Partial Public Class Form_Articoli
             lblArticolo.Text = strDescrizione
 
         Catch ex As Exception
-            ' Errors are reported with Err.Number and the method name and are not rethrown. A
-            ' failure after the wait cursor was set leaves that cursor and the attendere window
-            ' unchanged by this handler.
+            ' Errors are reported with Err.Number and the method name and are not rethrown. The
+            ' wait cursor is restored and the attendere window is closed first.
+            Me.Cursor = Cursors.Default
+            attendere.Close()
             MessageBoxAutoClose.Show(ex.Message & vbCrLf &
                                      "Codice errore: " & Err.Number & vbCrLf &
                                      "Sub InserisciModificaArticolo", "Attenzione")
