@@ -861,8 +861,13 @@ Partial Public Class Form_Articoli
         If Len2(txtQtaCaricoIniziale.Text) = 0 Then
             fltQtàArtDaCaricare = 0
         Else
-            ' The quantity text is converted implicitly to Single, so non-numeric input throws
-            ' instead of returning False.
+            ' Non-numeric quantity text is rejected before it is converted implicitly to Single.
+            If Not IsNumeric(txtQtaCaricoIniziale.Text) Then
+                MessageBoxAutoClose.Show("Quantità non valida", "errore")
+
+                txtQtaCaricoIniziale.Focus()
+                Return False
+            End If
             fltQtàArtDaCaricare = txtQtaCaricoIniziale.Text
         End If
 
