@@ -144,7 +144,8 @@ Partial Public Class Form_StornaInFatture
         If opzAdOggi.Checked = True Then
             strTippFiltro = Nothing
         End If
-        Dim intAnno1 As Integer = If(Len2(cmbAnno1.Text) <> 0, Convert.ToInt32(cmbAnno1.Text), 0)
+        Dim intAnno1 As Integer = 0
+        If Len2(cmbAnno1.Text) <> 0 Then Integer.TryParse(cmbAnno1.Text, intAnno1)
         Dim intWhereRic As New System.Text.StringBuilder
         Select Case strTippFiltro
             Case "MeseCorr"
