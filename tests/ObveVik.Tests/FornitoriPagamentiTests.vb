@@ -224,7 +224,11 @@ Public Class FornitoriPagamentiTests
         Banco.Esegui("INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, IDAnagrafica, TipoContatto, ImportoDocumento, ImportoRata, ImportoSaldato, ImportoResiduo, Saldato, Entrata, Uscita, DataScadenzaRata) VALUES (1, " & idFatt & ", 3, " & idForn & ", 2, 415, 415, 0, 415, 0, 0, 1, '2026-02-10')")
         Dim idNota As Integer
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ' an open supplier-invoice window does not keep the credit note from opening
+            ObveVik.AperturaForm.NuovaFatturaFornitore(New Form)
+            Dim fattura = Application.OpenForms.OfType(Of ObveVik.Form_RegFatture)().Last()
             ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
+            fattura.Close()
             Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
             Application.DoEvents()
             doc.FiltraDatiFornitore(idForn)
