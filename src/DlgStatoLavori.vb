@@ -43,6 +43,7 @@ Public Class DlgStatoLavori
         ' place after each reload.
         dgGrid.DataSource = ds.Tables("TabVeicoli_StatoLavoro")
         Registra = True
+        Nuovo()
     End Sub
     ''' <summary>
     ''' Reloads the whole table after every insert, update and delete. Rebinding replaces the grid
@@ -193,6 +194,7 @@ Public Class DlgStatoLavori
             txtDescrizione.Clear()
             ' Clears the ID of the deleted row so later Modifica or delete calls cannot target it.
             intIDStatoLavori = 0
+            Nuovo()
         ElseIf Risposta = vbNo Then
             Exit Sub
         End If
