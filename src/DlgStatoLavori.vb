@@ -175,7 +175,7 @@ Public Class DlgStatoLavori
             mySQL = "DELETE FROM TabVeicoli_StatoLavoro  WHERE IDStatoLavoro = '" & intIDStatoLavori & "'"
             numRiga = dgGrid.CurrentRow.Index
             If bitModalitàWeb = False Then
-                Dim sqlConnection1 As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+                Using sqlConnection1 As New SqlClient.SqlConnection(DB_connessione.strConnServer)
 
                 sqlConnection1.Open()
 
@@ -183,6 +183,7 @@ Public Class DlgStatoLavori
                 cmd.ExecuteNonQuery()
 
                 sqlConnection1.Close()
+                End Using
 
             Else
                 cl._sql_comando(mySQL)
