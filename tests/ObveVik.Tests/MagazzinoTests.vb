@@ -221,6 +221,8 @@ Public Class MagazzinoTests
             NuovoArticolo("TMAGBULLONE")
             NuovoArticolo("TMAGDADO")
             Banco.Esegui("UPDATE ARTICOLI SET Descrizione = 'TMAGZ bullone zincato' WHERE CodiceArticolo = 'TMAGBULLONE'")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 2, CodiceArtSostituito = 'TMAGDA1', MarcaArticolo = 'TMAGALTRA' WHERE CodiceArticolo = 'TMAGBULLONE'")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 3, PrezzoFornitore = 20, MarcaArticolo = 'TMAGMARCA' WHERE CodiceArticolo = 'TMAGDADO'")
             ConFinestra(Of Elenco_Articoli)(Sub() AperturaForm.visElencoArticoli(New Form),
                 Sub(f)
                     f.chkFiltraInTempoReale.Checked = True
@@ -228,6 +230,12 @@ Public Class MagazzinoTests
                     f.txtDescrizione.Text = "TMAGZ bull"
                     Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGBULLONE"})), "descrizione: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
                     f.txtDescrizione.Text = ""
+                    ' The stock value is the sum of quantity times price of each row: 2 x 10 + 3 x 20.
+                    f.txtCodArticolo.Text = "TMAG"
+                    Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGDADO", "TMAGBULLONE"})), "codice: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
+                    Assert.Equal(Format(80D, RicavaFormattazioneNumeri(SQL_intNumDecTotDoc(), _TipoValuta())), f.txtTotValoreTotale.Text)
+                    ' With a brand chosen, an article of another brand whose old code matches is not listed.
+                    f.cmbMarcaArticolo.Text = "TMAGMARCA"
                     f.txtCodArticolo.Text = "TMAGDA"
                     Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGDADO"})), "codice: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
                     ' Esportazione in Excel degli articoli filtrati.
