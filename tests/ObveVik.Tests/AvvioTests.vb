@@ -198,6 +198,7 @@ Public Class AvvioTests
         Dim versione = CStr(Banco.Scalare("SELECT NumVersione FROM TAB_PARAMETRI"))
         Try
             Banco.Esegui("UPDATE TAB_PARAMETRI SET NumVersione = '3010'")
+            Banco.Esegui("INSERT INTO Tab_TipologiaSoggetto (IDTipologia, Descrizione, Note) VALUES (15, 'Ente Pubblico', '')")
             Assert.True(ObveVik.Mod_AggiornamentiTabella.AvviaAggiornamentoTabelle(ObveVik.DB_connessione.strConnServer()))
             Using r As New RispostaAiMessaggi(DialogResult.OK)
                 Using f As New ObveVik.FormAggiornamenti
@@ -208,7 +209,10 @@ Public Class AvvioTests
             Dim versioneProgramma = CType(Attribute.GetCustomAttribute(GetType(ObveVik.FormAggiornamenti).Assembly, GetType(Reflection.AssemblyInformationalVersionAttribute)), Reflection.AssemblyInformationalVersionAttribute).InformationalVersion
             Assert.Equal(versioneProgramma, CStr(Banco.Scalare("SELECT NumVersione FROM TAB_PARAMETRI")).Trim())
             Assert.False(ObveVik.Mod_AggiornamentiTabella.AvviaAggiornamentoTabelle(ObveVik.DB_connessione.strConnServer()))
+            ' A subject type added to the table survives the upgrade.
+            Assert.Equal("Ente Pubblico", CStr(Banco.Scalare("SELECT Descrizione FROM Tab_TipologiaSoggetto WHERE IDTipologia = 15")))
         Finally
+            Banco.Esegui("DELETE FROM Tab_TipologiaSoggetto WHERE IDTipologia = 15")
             Banco.Esegui("UPDATE TAB_PARAMETRI SET NumVersione = '" & versione & "'")
         End Try
     End Sub
