@@ -540,7 +540,7 @@ Partial Public Class ElencoDocDaIncludere
             If Len2(cmbAnno1.Text) = 0 Then
                 intAnnoRich = 0
             Else
-                intAnnoRich = Convert.ToInt32(cmbAnno1.Text)
+                If Not Integer.TryParse(cmbAnno1.Text, intAnnoRich) Then intAnnoRich = 0
             End If
             ' The supplier number comes from the invoice box for types 3 and 10 and from the
             ' delivery-note box for type 11. For any other type it stays Nothing.
