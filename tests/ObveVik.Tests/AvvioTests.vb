@@ -196,6 +196,7 @@ Public Class AvvioTests
     <Fact>
     Public Sub AggiornamentoDatabase_PortaLaVersioneAQuellaDelProgramma()
         Dim versione = CStr(Banco.Scalare("SELECT NumVersione FROM TAB_PARAMETRI"))
+        Dim archivioPrima = ObveVik.DB_connessione.strNomeDBCorrente
         Try
             Banco.Esegui("UPDATE TAB_PARAMETRI SET NumVersione = '3010'")
             Banco.Esegui("INSERT INTO Tab_TipologiaSoggetto (IDTipologia, Descrizione, Note) VALUES (15, 'Ente Pubblico', '')")
@@ -211,8 +212,22 @@ Public Class AvvioTests
             Assert.False(ObveVik.Mod_AggiornamentiTabella.AvviaAggiornamentoTabelle(ObveVik.DB_connessione.strConnServer()))
             ' A subject type added to the table survives the upgrade.
             Assert.Equal("Ente Pubblico", CStr(Banco.Scalare("SELECT Descrizione FROM Tab_TipologiaSoggetto WHERE IDTipologia = 15")))
+
+            ' An old journal keeps its amounts when the cash, bank and out-of-cash columns become
+            ' Entrate and Uscite, also where some of them are empty.
+            Banco.Esegui("IF DB_ID('ObveVikTestPrimaNota') IS NOT NULL DROP DATABASE [ObveVikTestPrimaNota]")
+            Banco.Esegui("CREATE DATABASE [ObveVikTestPrimaNota]")
+            ObveVik.DB_connessione.strNomeDBCorrente = "ObveVikTestPrimaNota"
+            Banco.Esegui("CREATE TABLE TabPrimaNotaContabile (IDPrimaNotaContabile int IDENTITY(1,1) NOT NULL PRIMARY KEY, CassaEntrate money NULL, CassaUscite money NULL, BancaEntrate money NULL, BancaUscite money NULL, FuoriCassaBancaE money NULL, FuoriCassaBancaU money NULL)")
+            Banco.Esegui("INSERT INTO TabPrimaNotaContabile (CassaEntrate, BancaUscite) VALUES (100, 40)")
+            Using f As New ObveVik.FormAggiornamenti
+                f.AggiornaTabPrimaNOtaCOntabile()
+            End Using
+            Assert.Equal(1, Banco.Conta("TabPrimaNotaContabile", "Entrate = 100 AND Uscite = 40"))
         Finally
+            ObveVik.DB_connessione.strNomeDBCorrente = archivioPrima
             Banco.Esegui("DELETE FROM Tab_TipologiaSoggetto WHERE IDTipologia = 15")
+            Banco.Esegui("IF DB_ID('ObveVikTestPrimaNota') IS NOT NULL DROP DATABASE [ObveVikTestPrimaNota]")
             Banco.Esegui("UPDATE TAB_PARAMETRI SET NumVersione = '" & versione & "'")
         End Try
     End Sub
