@@ -833,6 +833,7 @@ Public Class ContabilitaUtilitaTests
                 Assert.Equal(1, Banco.Conta("TabPrimaNotaContabile", "Operazione = 'incasso' AND IDTipoConto = " & corrispettivi & " AND CodContropartita = 'CORR'"))
                 Assert.Equal(1, Banco.Conta("TabContiPredefiniti", "OperazioneAssociata = 'Corrispettivi di vendita'"))
                 Assert.Equal(CInt(Banco.Scalare("SELECT IDTipoConto FROM Tab_TipoConto WHERE Descrizione = 'Acquisto Merci'")), CInt(Banco.Scalare("SELECT IDContoAcq FROM TAB_PARAMETRI")))
+                Assert.Equal(2, Banco.Conta("Tab_TipoConto", "Tipologia = 'Attività' AND (Descrizione = 'Debitori diversi' OR Descrizione LIKE 'Erario c_ritenute subite')"))
             Next
         Finally
             DB_connessione.strNomeDBCorrente = archivioPrima
