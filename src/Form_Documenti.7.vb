@@ -486,13 +486,10 @@ Partial Public Class Form_Documenti
             For i = 0 To DS.Tables(0).Rows.Count - 1
                 txtCittà_D.Text = DS.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D.Text = DS.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D.Text = DS.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D.Text = DS.Tables(0).Rows(i).Item("SiglaProvincia").ToString
+                ' The country box gets the description of the town's own Nazione code.
+                cmbNazione_D.Text = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(DS.Tables(0).Rows(i).Item("Nazione").ToString) & "'"))
             Next
-            Dim StrSiglaNazione As String
-            ' Whichever table was used, the country box ends up with the description for ISO code
-            ' IT.
-            StrSiglaNazione = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = StrSiglaNazione
             Exit Sub
         Catch ex As Exception
             Exit Sub
@@ -581,11 +578,9 @@ Partial Public Class Form_Documenti
             For i = 0 To DS.Tables(0).Rows.Count - 1
                 txtCittà_D2.Text = DS.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D2.Text = DS.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D2.Text = DS.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D2.Text = DS.Tables(0).Rows(i).Item("SiglaProvincia").ToString
+                cmbNazione_D2.Text = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(DS.Tables(0).Rows(i).Item("Nazione").ToString) & "'"))
             Next
-            Dim StrSiglaNazione As String
-            StrSiglaNazione = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D2.Text = StrSiglaNazione
             Exit Sub
         Catch ex As Exception
             Exit Sub
