@@ -598,13 +598,10 @@ Partial Public Class Form_DDTFornitori
             For Rig01 As Integer = 0 To (dst_Comune.Tables(0).Rows.Count - 1)
                 txtCittà_D.Text = dst_Comune.Tables(0).Rows(Rig01).Item("Comune").ToString
                 txtCap_D.Text = dst_Comune.Tables(0).Rows(Rig01).Item("CAP").ToString
-                txtProvincia_D.Text = dst_Comune.Tables(0).Rows(Rig01).Item("Sigla").ToString
+                txtProvincia_D.Text = dst_Comune.Tables(0).Rows(Rig01).Item("SiglaProvincia").ToString
+                ' The nation is set from the town's own Nazione code.
+                cmbNazione_D.Text = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(dst_Comune.Tables(0).Rows(Rig01).Item("Nazione").ToString) & "'"))
             Next
-
-            ' As in the other path, the nation is then set to the IT description, whichever table
-            ' was searched.
-            Dim strNazioneInsediamento As String = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = strNazioneInsediamento
         Catch ex As Exception
         End Try
     End Sub
