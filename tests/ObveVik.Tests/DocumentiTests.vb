@@ -382,6 +382,14 @@ Public Class DocumentiTests
             Dim aperto = Application.OpenForms.OfType(Of ObveVik.Form_Documenti)().Last()
             Assert.Equal(CStr(idDdt), aperto.txtIDDoc.Text)
             Assert.Equal(1, q_Righe(aperto, CODART))
+            ' The user moves the date by a day and saves: the archive row shows the new date.
+            Dim nuovaData = aperto.DataDoc.Value.Date.AddDays(If(aperto.DataDoc.Value.Day = 1, 1, -1))
+            aperto.DataDoc.Value = nuovaData
+            Using q As New QuandoSiApre(Of ObveVik.frmMsgListaArticoli)(Sub(f) f.btnOK.PerformClick())
+                Registra(aperto)
+            End Using
+            Assert.Equal(nuovaData, CDate(Banco.Scalare("SELECT DataDocumento FROM TabDocumenti WHERE IDDocumento = " & idDdt)).Date)
+            Assert.Equal(nuovaData, CDate(archivio.dgElenco.Rows(0).Cells("DataDocumento").Value).Date)
             aperto.Close()
 
             Using q As New QuandoSiApre(Of ObveVik.Form_Documenti)(
