@@ -111,7 +111,7 @@ Partial Public Class ArchivioDocumenti
         strData = Convert.ToDateTime(strData)
 
         If Len2(cmbAnno1.Text) <> 0 Then
-            intAnnoSelezionato = Convert.ToInt32(cmbAnno1.Text)
+            If Not Integer.TryParse(cmbAnno1.Text, intAnnoSelezionato) Then intAnnoSelezionato = 0
         Else
             intAnnoSelezionato = 0
         End If
@@ -173,7 +173,7 @@ Partial Public Class ArchivioDocumenti
         End If
 
         If Len2(cmbAnno1.Text) <> 0 Then
-            intAnnoSelezionato = Convert.ToInt32(cmbAnno1.Text)
+            If Not Integer.TryParse(cmbAnno1.Text, intAnnoSelezionato) Then intAnnoSelezionato = 0
         Else
             intAnnoSelezionato = 0
         End If
