@@ -351,8 +351,7 @@ Public Class FormTestStati
             Dim strDatabase As String = mystrAM("Data Source").ToString
             Dim ConnectionStr As String
             ConnectionStr = "Data Source=" & Trim(strDatabase) & ";Database=Master;integrated security=SSPI;"
-            ' The 300 seconds limit only the wait to open the connection. The command keeps
-            ' SqlCommand's default timeout.
+            ' The 300 seconds limit both the wait to open the connection and the command.
             Using connection As New SqlConnection(ConnectionStr & "; Connection Timeout=300 ")
             connection.Open()
             Me.Cursor = Cursors.WaitCursor
@@ -364,6 +363,7 @@ Public Class FormTestStati
             ' Server can run as it is.
             strStrdb = IO.File.ReadAllText(f.FullName)
             Dim cmd As SqlCommand = New SqlCommand(strStrdb, connection)
+            cmd.CommandTimeout = 300
             reader = cmd.ExecuteReader()
             cmd.Dispose()
             reader.Close()
