@@ -16,7 +16,7 @@ Partial Public Class Form_DDTFornitori
     ''' </summary>
     Private Sub txtPrezzoIvato_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzoIvato.LostFocus
         WhiteColor(txtPrezzoIvato)
-        txtPrezzoIvato.Text.Replace(".", ",")
+        If InStr(txtPrezzoIvato.Text, ",") = 0 And Len(txtPrezzoIvato.Text) - InStrRev(txtPrezzoIvato.Text, ".") <> 3 Then txtPrezzoIvato.Text = txtPrezzoIvato.Text.Replace(".", ",")
 
         Dim dblCalcolaImporto As Decimal
         Dim intCodIva As Integer
@@ -83,7 +83,7 @@ Partial Public Class Form_DDTFornitori
     ''' </summary>
     Private Sub txtPrezzo_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzo.LostFocus
         WhiteColor(txtPrezzo)
-        txtPrezzo.Text.Replace(".", ",")
+        If InStr(txtPrezzo.Text, ",") = 0 And Len(txtPrezzo.Text) - InStrRev(txtPrezzo.Text, ".") <> 3 Then txtPrezzo.Text = txtPrezzo.Text.Replace(".", ",")
 
         Dim DblCalcolaImporto As Decimal
 
@@ -437,7 +437,7 @@ Partial Public Class Form_DDTFornitori
     ''' </summary>
     Private Sub txtQta_LostFocus(sender As Object, e As EventArgs) Handles txtQta.LostFocus
         WhiteColor(txtQta)
-        txtQta.Text.Replace(".", ",")
+        If InStr(txtQta.Text, ",") = 0 And Len(txtQta.Text) - InStrRev(txtQta.Text, ".") <> 3 Then txtQta.Text = txtQta.Text.Replace(".", ",")
 
         Dim dblQta As Single
 
