@@ -711,7 +711,7 @@ Partial Public Class Form_Documenti
 
         WhiteColor(txtPrezzoIvato)
 
-        txtPrezzoIvato.Text.Replace(".", ",")
+        If InStr(txtPrezzoIvato.Text, ",") = 0 And Len(txtPrezzoIvato.Text) - InStrRev(txtPrezzoIvato.Text, ".") <> 3 Then txtPrezzoIvato.Text = txtPrezzoIvato.Text.Replace(".", ",")
 
         If Len2(txtPrezzoIvato.Text) <> 0 Then
             ' A lone comma or minus left by the key filter is not a number, so it counts as 0
