@@ -272,7 +272,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' </summary>
     Private Sub txtPrezzoIvato_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzoIvato.LostFocus
         WhiteColor(txtPrezzoIvato)
-        Me.txtPrezzoIvato.Text.Replace(".", ",")       'aggiunta il 4.7.22 per inserimento veloce senza virgola
+        If InStr(Me.txtPrezzoIvato.Text, ",") = 0 And Len(Me.txtPrezzoIvato.Text) - InStrRev(Me.txtPrezzoIvato.Text, ".") <> 3 Then Me.txtPrezzoIvato.Text = Me.txtPrezzoIvato.Text.Replace(".", ",")       'aggiunta il 4.7.22 per inserimento veloce senza virgola
 
         Dim prezzoIvato_textBox As Decimal
         Dim intIDArticolo As Integer
@@ -338,7 +338,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' </summary>
     Private Sub txtPrezzo_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzo.LostFocus
         WhiteColor(txtPrezzo)
-        Me.txtPrezzo.Text.Replace(".", ",")         'aggiunta il 4.7.22 per inserimento veloce senza virgola
+        If InStr(Me.txtPrezzo.Text, ",") = 0 And Len(Me.txtPrezzo.Text) - InStrRev(Me.txtPrezzo.Text, ".") <> 3 Then Me.txtPrezzo.Text = Me.txtPrezzo.Text.Replace(".", ",")         'aggiunta il 4.7.22 per inserimento veloce senza virgola
 
         Dim Prezzo_textBox As Decimal
         Dim intIDArticolo As Integer
