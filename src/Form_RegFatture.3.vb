@@ -629,7 +629,7 @@ Partial Public Class Form_RegFatture
         ' Other text is converted implicitly to Decimal under the current culture and throws if it
         ' is not a number. The result is then shown with SQL_intNumDecPrz decimals.
         WhiteColor(txtImporto)
-        txtImporto.Text.Replace(".", ",")
+        If InStr(txtImporto.Text, ",") = 0 And Len(txtImporto.Text) - InStrRev(txtImporto.Text, ".") <> 3 Then txtImporto.Text = txtImporto.Text.Replace(".", ",")
         Dim TipoNumero As Decimal
         If Len2(txtImporto.Text) <> 0 Then
             If txtImporto.Text = "," Then
