@@ -10,7 +10,7 @@ Partial Public Class Form_RegNCreditoForn
         Dim PrNo As Decimal
 
         WhiteColor(Me.txtImporto)
-        Me.txtImporto.Text.Replace(".", ",")
+        If InStr(Me.txtImporto.Text, ",") = 0 And Len(Me.txtImporto.Text) - InStrRev(Me.txtImporto.Text, ".") <> 3 Then Me.txtImporto.Text = Me.txtImporto.Text.Replace(".", ",")
 
         If Len2(Me.txtImporto.Text) <> 0 Then
             If Me.txtImporto.Text = "," Then
