@@ -53,7 +53,7 @@ Partial Public Class Scarica
     Private Sub txtPrezzoU_LostFocus(sender As System.Object, e As System.EventArgs) Handles txtPrezzoU.LostFocus
         VariabiliGlobali.WhiteColor(txtPrezzoU)
 
-        txtPrezzoU.Text.Replace(".", ",")
+        If InStr(txtPrezzoU.Text, ",") = 0 And Len(txtPrezzoU.Text) - InStrRev(txtPrezzoU.Text, ".") <> 3 Then txtPrezzoU.Text = txtPrezzoU.Text.Replace(".", ",")
 
         Dim PrezzoU As Decimal
 
