@@ -442,7 +442,7 @@ Partial Public Class Scarica
 
         WhiteColor(txtPrezzoUIvato)
 
-        txtPrezzoUIvato.Text.Replace(".", ",")
+        If InStr(txtPrezzoUIvato.Text, ",") = 0 And Len(txtPrezzoUIvato.Text) - InStrRev(txtPrezzoUIvato.Text, ".") <> 3 Then txtPrezzoUIvato.Text = txtPrezzoUIvato.Text.Replace(".", ",")
 
         If Len2(txtPrezzoUIvato.Text) = 0 Then
             decPrezzoUIvato = 0
