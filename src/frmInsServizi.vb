@@ -882,7 +882,7 @@ Public Class frmInsServizi
     ''' </summary>
     Private Sub txtImporto_LostFocus(sender As Object, e As EventArgs) Handles txtImporto.LostFocus
         WhiteColor(txtImporto)
-        Me.txtImporto.Text.Replace(".", ",")
+        If InStr(Me.txtImporto.Text, ",") = 0 And Len(Me.txtImporto.Text) - InStrRev(Me.txtImporto.Text, ".") <> 3 Then Me.txtImporto.Text = Me.txtImporto.Text.Replace(".", ",")
         Dim decPrezzo As Decimal
         If Len2(Me.txtImporto.Text) = 0 Then
             decPrezzo = 0
@@ -919,7 +919,7 @@ Public Class frmInsServizi
     ''' </summary>
     Private Sub txtImportoIvato_LostFocus(sender As Object, e As EventArgs) Handles txtImportoIvato.LostFocus
         WhiteColor(txtImportoIvato)
-        Me.txtImportoIvato.Text.Replace(".", ",")
+        If InStr(Me.txtImportoIvato.Text, ",") = 0 And Len(Me.txtImportoIvato.Text) - InStrRev(Me.txtImportoIvato.Text, ".") <> 3 Then Me.txtImportoIvato.Text = Me.txtImportoIvato.Text.Replace(".", ",")
         Dim decPrezzo As Decimal
         If Len2(Me.txtImportoIvato.Text) = 0 Then
             decPrezzo = 0
