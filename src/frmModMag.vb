@@ -255,7 +255,7 @@ Public Class frmModMag
     ''' </summary>
     Private Sub txtImporto_LostFocus(sender As Object, e As EventArgs) Handles txtImporto.LostFocus
         WhiteColor(txtImporto)
-        txtImporto.Text.Replace(".", ",")
+        If InStr(txtImporto.Text, ",") = 0 And Len(txtImporto.Text) - InStrRev(txtImporto.Text, ".") <> 3 Then txtImporto.Text = txtImporto.Text.Replace(".", ",")
         Dim decImporto As Decimal
         If Len2(txtImporto.Text) = 0 Then
             decImporto = 0
