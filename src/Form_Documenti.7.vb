@@ -496,12 +496,12 @@ Partial Public Class Form_Documenti
         End Try
     End Sub
     ''' <summary>
-    ''' Opens the municipality list modally for the table mapped from the first destination's
-    ''' country, preset with the city text when there is one.
+    ''' Opens the municipality list modally for the table mapped from the country of the
+    ''' destination that asked, preset with the city text when there is one.
     ''' </summary>
     Public Sub FiltraElencoComuni2(frm As System.Windows.Forms.Form, strCOmune As String, _bitSkDestinatario As Boolean)
         Dim strComb As String
-        strComb = Trim(cmbNazione_D.Text)
+        strComb = Trim(If(_bitSkDestinatario, cmbNazione_D.Text, cmbNazione_D2.Text))
         Dim _NomeTab As String
         _NomeTab = cl_dbComuni._ClNomeTabella(strComb)
         Dim FrmComuni As New Elenco_ComuniRegistrati2
@@ -550,8 +550,7 @@ Partial Public Class Form_Documenti
         Procedura_su_dbComuni2()
     End Sub
     ''' <summary>
-    ''' Same behaviour as Procedura_su_dbComuni, for the second destination's fields. Note that
-    ''' FiltraElencoComuni2 still reads its table name from the first destination's country box.
+    ''' Same behaviour as Procedura_su_dbComuni, for the second destination's fields.
     ''' </summary>
     Public Sub Procedura_su_dbComuni2()
         Try
