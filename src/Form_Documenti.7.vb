@@ -352,6 +352,7 @@ Partial Public Class Form_Documenti
         Catch ex As Exception
             IntArticoloAssociato = 0
             intIDArtAssociato = 0
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
