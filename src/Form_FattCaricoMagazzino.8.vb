@@ -402,10 +402,10 @@ Partial Public Class Form_FattCaricoMagazzino
                 txtCap_D.Text = dsComune.Tables(0).Rows(i)("CAP").ToString
                 txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("Sigla").ToString
             Next
-            ' As in btnComuneD1_Click, the nation is then set to the CodISO 'IT' description,
-            ' whatever nation was used to pick the table.
+            ' Only a blank nation, searched in "GEO_ITALIA", is then set to the CodISO 'IT'
+            ' description.
             strNazione = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = strNazione
+            If VerificaLunghezzaNulla.Len2(Trim(cmbNazione_D.Text)) = 0 Then cmbNazione_D.Text = strNazione
         Catch ex As Exception
         End Try
     End Sub
