@@ -222,10 +222,10 @@ Partial Public Class VBTouch_Screen
                     txtProvincia_D.Text = dsComRes.Tables(0).Rows(xx)("Sigla").ToString
                 Next
 
-                ' After any successful pick, the country field is overwritten with the description
-                ' for ISO code IT, whichever table was searched.
+                ' After a pick from GEO_ITALIA for an empty country, the country field gets the
+                ' description for ISO code IT; a country already chosen stays.
                 Dim strNazione As String = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-                cmbNazione_D.Text = strNazione
+                If Len2(Trim(cmbNazione_D.Text)) = 0 Then cmbNazione_D.Text = strNazione
             End If
 
         Catch ex As Exception
