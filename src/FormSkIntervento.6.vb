@@ -111,7 +111,7 @@ Partial Public Class FormSkIntervento
             For i As Integer = 0 To DataSetDestinatario.Tables(0).Rows.Count - 1
                 txtCittà_D.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D.Text = DataSetDestinatario.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D.Text = DataSetDestinatario.Tables(0).Rows(i).Item("SiglaProvincia").ToString
             Next
 
             If strNazione = "" Then
@@ -233,7 +233,7 @@ Partial Public Class FormSkIntervento
             For i As Integer = 0 To DataSetDestinatario.Tables(0).Rows.Count - 1
                 txtCittà_D2.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D2.Text = DataSetDestinatario.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D2.Text = DataSetDestinatario.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D2.Text = DataSetDestinatario.Tables(0).Rows(i).Item("SiglaProvincia").ToString
             Next
 
             If strNazione = "" Then
