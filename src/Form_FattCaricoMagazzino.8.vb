@@ -400,7 +400,7 @@ Partial Public Class Form_FattCaricoMagazzino
             For i As Integer = 0 To dsComune.Tables(0).Rows.Count - 1
                 txtCittà_D.Text = dsComune.Tables(0).Rows(i)("Comune").ToString
                 txtCap_D.Text = dsComune.Tables(0).Rows(i)("CAP").ToString
-                txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("Sigla").ToString
+                txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("SiglaProvincia").ToString
             Next
             ' Only a blank nation, searched in "GEO_ITALIA", is then set to the CodISO 'IT'
             ' description.

@@ -219,7 +219,7 @@ Partial Public Class VBTouch_Screen
                 For xx As Integer = 0 To dsComRes.Tables(0).Rows.Count - 1
                     txtCittà_D.Text = dsComRes.Tables(0).Rows(xx)("Comune").ToString
                     txtCap_D.Text = dsComRes.Tables(0).Rows(xx)("CAP").ToString
-                    txtProvincia_D.Text = dsComRes.Tables(0).Rows(xx)("Sigla").ToString
+                    txtProvincia_D.Text = dsComRes.Tables(0).Rows(xx)("SiglaProvincia").ToString
                 Next
 
                 ' After a pick from GEO_ITALIA for an empty country, the country field gets the
