@@ -106,6 +106,20 @@ Public Class MagazzinoTests
                         f.btnCarica.PerformClick()
                         Assert.Equal(6D, Decimal.Parse(f.txtQtàDisponibile.Text))
                         Assert.Equal(12D, Decimal.Parse(f.txtCostoMedio.Text))
+                        ' A list price pasted with a dot keeps it as the decimal comma; one the window wrote
+                        ' with its group separator is read as it stands.
+                        Dim esci = Sub(c As Control) GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+                        f.txtPrzListinoCostr.Text = "12.5"
+                        esci(f.txtPrzListinoCostr)
+                        Assert.Equal(12.5D, Decimal.Parse(f.txtPrzListinoCostr.Text))
+                        f.txtPrzListinoCostr.Text = "1.234,50"
+                        esci(f.txtPrzListinoCostr)
+                        Assert.Equal(1234.5D, Decimal.Parse(f.txtPrzListinoCostr.Text))
+                        ' Working out discount 1 from the prices clears discounts 2 and 3, as it warns.
+                        f.txtPrzAcqSc.Text = "1000,00"
+                        f.txtScForn2.Text = "5"
+                        f.btnCalcPercSconto.PerformClick()
+                        Assert.Equal("", f.txtScForn2.Text)
                     End Sub)
                 Assert.Equal(6.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
                 ConFinestra(Of Scarica)(Sub() AperturaForm.visSCarica(owner, idArt, 0, idForn, idMag),
