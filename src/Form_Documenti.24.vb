@@ -294,10 +294,11 @@ Partial Public Class Form_Documenti
                                 RegistraNuovoDoc()    ' registra documenti ... Salva documento  & Stampa e nella funz richiama InserisciPagamenti & ColoraDoc
                             End If
                         Else
-                            ' Here e.Cancel is left False, so after this message the form still
-                            ' closes without registering the document.
+                            ' The close is cancelled, so the user can remove the under-stock lines
+                            ' and save.
                             MessageBoxAutoClose.Show("Inserimento annullato." & vbNewLine &
                                                      "Eliminare gli articoli sottoscorta dal documento.", "attenzione")
+                            e.Cancel = True
                         End If
                     Else ' se non devo verificare la qta inferiore
                         If Registra = True Then ' se devo registrare stampo il doc e stacco i pagamenti
