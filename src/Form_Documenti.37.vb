@@ -367,7 +367,7 @@ Partial Public Class Form_Documenti
     ''' <summary>
     ''' Does anything only when bitEliminaArtSottoscortaDalDoc is True: it removes every detail line
     ''' whose Col_nPos equals a value in the collection, then brings instalments and totals back in
-    ''' line. Exceptions end it silently.
+    ''' line. An exception ends it with a message.
     ''' </summary>
     Public Sub ConfermaCreazioneOrdine(bitEliminaArtSottoscortaDalDoc As Boolean, collectionArtInSottoscortaSelezionati As Collection)
         Try
@@ -407,15 +407,13 @@ Partial Public Class Form_Documenti
                     If Registra Then
                         InserisciRateInCollection(False, False)
                     End If
-                Else
-                    Exit Sub
                 End If
 
-                ' Recalculates totals a second time, after the instalments may have been rebuilt.
+                ' Recalculates totals, also after the instalments may have been rebuilt.
                 CalcoloTotali()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
