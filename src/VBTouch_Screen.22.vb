@@ -754,18 +754,14 @@ Partial Public Class VBTouch_Screen
                     nRow = 0
                 Next
 
-                ' When no lines are left, the instalments are cleared. Then, when there are no
-                ' instalments, the method returns at once and skips both CalcoloTotali calls.
+                ' When no lines are left, the instalments are cleared. The totals are computed
+                ' in any case at the end.
                 If dgDettagli.RowCount = 0 Then
                     dgRatePagamenti.Rows.Clear()
                 End If
 
 
-                If dgRatePagamenti.RowCount = 0 Then
-
-                    Exit Sub
-
-                Else
+                If dgRatePagamenti.RowCount <> 0 Then
                     ' With instalments present, totals are computed, InserisciRateInCollection
                     ' runs when Registra is set, and the totals are computed again.
                     CalcoloTotali()
