@@ -548,7 +548,7 @@ Partial Public Class Form_Documenti
     ''' every other row returns True.
     ''' </summary>
     Public Function verificaInsDataScadenzaLottoSuRiga(numRiga As Integer) As Boolean
-        If dgDettagli(ncol_IDTipologiaArt, numRiga).Value = 2 Then ' lotto
+        If Not IsDBNull(dgDettagli(ncol_IDTipologiaArt, numRiga).Value) AndAlso dgDettagli(ncol_IDTipologiaArt, numRiga).Value = 2 Then ' lotto
 
             If Not IsDBNull(dgDettagli(ncol_IDTipologiaArt, numRiga).Value) Then
 
