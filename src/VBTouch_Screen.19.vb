@@ -420,7 +420,7 @@ Partial Public Class VBTouch_Screen
     Function verificaInsDataScadenzaLottoSuRiga(numRiga As Integer) As Boolean
 
         ' Only type 2 (lot) rows are checked; every other type returns True with no check.
-        If dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value = 2 Then
+        If Not IsDBNull(dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value) AndAlso dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value = 2 Then
             If IsDBNull(dgDettagli.Item(ncol_IDTipologiaArt, numRiga).Value) Then
                 Return True
             Else
