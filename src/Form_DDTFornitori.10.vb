@@ -196,7 +196,7 @@ Partial Public Class Form_DDTFornitori
     'verifica se nella lista lotti o scadenze c'è il carattere separatore ed estraggo i valori e lo mette nella tabella dedicata
     Public Function verificaInsDataScadenzaLottoSuRiga(numRiga As Integer) As Boolean
         'verifico il tipo articolo
-        If dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
+        If Not IsDBNull(dgDettagli(nCol_IDTipologiaArt, numRiga).Value) AndAlso dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
             'verifico che sia una data e provo a metterla nella colonna giusta
             If VerificaInserimentoData(dgDettagli(ncol_DataScadLotto, numRiga).Value) = False Then
                 ' non è una data - metto la form in visibile e do l'attributo errato
