@@ -263,7 +263,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' cell.
     ''' </summary>
     Public Function verificaInsDataProduzioneLottoSuRiga(numRiga As Integer) As Boolean
-        If dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
+        If Not IsDBNull(dgDettagli(nCol_IDTipologiaArt, numRiga).Value) AndAlso dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
             ' Validity is decided by ver_InserimentoData.VerificaInserimentoData on the raw cell
             ' value.
             If ver_InserimentoData.VerificaInserimentoData(dgDettagli(nCol_DataProdLotto, numRiga).Value) = True Then
@@ -284,7 +284,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' the cell so the user lands on it.
     ''' </summary>
     Public Function verificaInsDataScadenzaLottoSuRiga(numRiga As Integer) As Boolean
-        If dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
+        If Not IsDBNull(dgDettagli(nCol_IDTipologiaArt, numRiga).Value) AndAlso dgDettagli(nCol_IDTipologiaArt, numRiga).Value = 2 Then
             If ver_InserimentoData.VerificaInserimentoData(dgDettagli(ncol_DataScadLotto, numRiga).Value) = True Then
                 verificaInsDataScadenzaLottoSuRiga = True
             Else
