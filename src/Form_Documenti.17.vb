@@ -282,6 +282,8 @@ Partial Public Class Form_Documenti
             'carica o assegna il num. colli consegnati
             If Not IsDBNull(dgDettagli.Item(ncol_NumColli, nRiga).Value) Then
                 sngColliConsegnati = dgDettagli.Item(ncol_NumColli, nRiga).Value
+            Else
+                sngColliConsegnati = 0
             End If
             'carica l'ID dell'eventuale azienda a cui chiedere riparazione
             If Len2(dgDettagli.Item(ncol_IdFornRif, nRiga).Value) Then
@@ -290,7 +292,11 @@ Partial Public Class Form_Documenti
                 intIDFornitoreRif = 0
             End If
             'carica il nome dell'eventuale azienda a cui chiedere riparazione
-            strNomeFornRif = dgDettagli.Item(ncol_NomeFornRif, nRiga).Value
+            If Not IsDBNull(dgDettagli.Item(ncol_NomeFornRif, nRiga).Value) Then
+                strNomeFornRif = dgDettagli.Item(ncol_NomeFornRif, nRiga).Value
+            Else
+                strNomeFornRif = ""
+            End If
             'carica l'ID del tipo articolo
             If Len2(dgDettagli.Item(ncol_IDTipologiaArt, nRiga).Value) = 0 Then
                 intIDTipoArticolo = 0
