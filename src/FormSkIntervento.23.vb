@@ -90,6 +90,7 @@ Partial Public Class FormSkIntervento
         dgDettagli.Rows.Insert(i - 1, rw)
         dgDettagli.Rows(i - 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, i - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, i - 1)
         i -= 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -111,6 +112,7 @@ Partial Public Class FormSkIntervento
         dgDettagli.Rows.Insert(i + 1, rw)
         dgDettagli.Rows(i + 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, i + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, i + 1)
         i += 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
