@@ -115,6 +115,7 @@ Partial Public Class Form_DDTFornitori
             ' Selecting the Descrizione cell of the row at its new index keeps the highlight on
             ' the moved row.
             dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, intNumRow - 1).Selected = True
+            dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intNumRow - 1)
             intNumRow = intNumRow - 1
             dgDettagli.Refresh()
             dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -143,6 +144,7 @@ Partial Public Class Form_DDTFornitori
             dgDettagli.Rows.Insert(intNumRow + 1, selectedRow)
             dgDettagli.Rows(intNumRow + 1).Selected = True
             dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, intNumRow + 1).Selected = True
+            dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intNumRow + 1)
             intNumRow = intNumRow + 1
             dgDettagli.Refresh()
             dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
