@@ -363,6 +363,7 @@ Partial Public Class Form_DDTFornitori
         dgDettagli.Rows.Insert(idx - 1, selectedRow)
         dgDettagli.Rows(idx - 1).Selected = True
         dgDettagli(dgDettagli.Columns("Descrizione").Index, idx - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, idx - 1)
 
         idx = idx - 1
         dgDettagli.Refresh()
@@ -389,6 +390,7 @@ Partial Public Class Form_DDTFornitori
         dgDettagli.Rows.Insert(idx + 1, selectedRow)
         dgDettagli.Rows(idx + 1).Selected = True
         dgDettagli(dgDettagli.Columns("Descrizione").Index, idx + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, idx + 1)
         idx = idx + 1
         dgDettagli.Refresh()
 
