@@ -277,6 +277,7 @@ Partial Public Class Form_Documenti
         dgDettagli.Rows.Insert(intRigacorrente - 1, rigaCorrente)
         dgDettagli.Rows(intRigacorrente - 1).Selected = True
         dgDettagli(dgDettagli.Columns("Descrizione").Index, intRigacorrente - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRigacorrente - 1)
         intRigacorrente = intRigacorrente - 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -305,6 +306,7 @@ Partial Public Class Form_Documenti
         dgDettagli.Rows.Insert(intRigacorrente + 1, rigaCorrente)
         dgDettagli.Rows(intRigacorrente + 1).Selected = True
         dgDettagli(dgDettagli.Columns("Descrizione").Index, intRigacorrente + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRigacorrente + 1)
         intRigacorrente = intRigacorrente + 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
