@@ -104,6 +104,7 @@ Partial Public Class Form_FattCaricoMagazzino
         ' Selecting the Descrizione cell of the moved row keeps the selection on that row after
         ' the reorder, so repeated clicks keep moving the same line.
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, updCurRigaIndex - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, updCurRigaIndex - 1)
         updCurRigaIndex = updCurRigaIndex - 1
 
         ' Aggiorno e riabilito la selezione pr righe
@@ -154,6 +155,7 @@ Partial Public Class Form_FattCaricoMagazzino
         dgDettagli.Rows.Insert(updCurRigaIndex + 1, row)
         dgDettagli.Rows(updCurRigaIndex + 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, updCurRigaIndex + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, updCurRigaIndex + 1)
         updCurRigaIndex = updCurRigaIndex + 1
 
         ' Aggiorno e riabilito la selezione pr righe
