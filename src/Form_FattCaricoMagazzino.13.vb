@@ -311,6 +311,7 @@ Partial Public Class Form_FattCaricoMagazzino
         dgDettagli.Rows(intRiga - 1).Selected = True
         ' non me la seleziona la cella giusta 
         dgDettagli(dgDettagli.Columns("Descrizione").Index, intRiga - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRiga - 1)
         ' metto qui il cambio di ICurrentROW e poi faccio il refresh 
         intRiga = intRiga - 1
         dgDettagli.Refresh()
@@ -337,6 +338,7 @@ Partial Public Class Form_FattCaricoMagazzino
         dgDettagli.Rows(intRiga + 1).Selected = True
         ' non me la seleziona la cella giusta 
         dgDettagli(dgDettagli.Columns("Descrizione").Index, intRiga + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRiga + 1)
         intRiga = intRiga + 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
