@@ -91,6 +91,7 @@ Partial Public Class Form_RegFatture
             dgDettagli.Rows.Insert(rIndex - 1, row)
             dgDettagli.Rows(rIndex - 1).Selected = True
             dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, rIndex - 1).Selected = True
+            dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, rIndex - 1)
             rIndex -= 1
             dgDettagli.Refresh()
             dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -121,6 +122,7 @@ Partial Public Class Form_RegFatture
             dgDettagli.Rows.Insert(rIndex + 1, row)
             dgDettagli.Rows(rIndex + 1).Selected = True
             dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, rIndex + 1).Selected = True
+            dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, rIndex + 1)
             rIndex += 1
             dgDettagli.Refresh()
             dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
