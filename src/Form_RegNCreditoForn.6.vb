@@ -669,6 +669,7 @@ Partial Public Class Form_RegNCreditoForn
             Me.dgDettagli.Rows.Insert(cellIndex - 1, row)
             Me.dgDettagli.Rows(cellIndex - 1).Selected = True
             Me.dgDettagli.Item(Me.dgDettagli.Columns("Descrizione").Index, cellIndex - 1).Selected = True
+            Me.dgDettagli.CurrentCell = Me.dgDettagli.Item(Me.dgDettagli.CurrentCell.ColumnIndex, cellIndex - 1)
             cellIndex -= 1
             Me.dgDettagli.Refresh()
             Me.dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -697,6 +698,7 @@ Partial Public Class Form_RegNCreditoForn
             Me.dgDettagli.Rows.Insert(cellIndex + 1, row)
             Me.dgDettagli.Rows(cellIndex + 1).Selected = True
             Me.dgDettagli.Item(Me.dgDettagli.Columns("Descrizione").Index, cellIndex + 1).Selected = True
+            Me.dgDettagli.CurrentCell = Me.dgDettagli.Item(Me.dgDettagli.CurrentCell.ColumnIndex, cellIndex + 1)
             cellIndex += 1
             Me.dgDettagli.Refresh()
             Me.dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
