@@ -347,6 +347,7 @@ Partial Public Class VBTouch_Screen
         ' The Descrizione cell of the moved row is also selected, keeping the highlight on that
         ' row at its new index.
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, intRigaCorrente - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRigaCorrente - 1)
         intRigaCorrente = intRigaCorrente - 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.RowHeaderSelect
@@ -367,6 +368,7 @@ Partial Public Class VBTouch_Screen
         dgDettagli.Rows.Insert(intRigaCorrente + 1, r)
         dgDettagli.Rows(intRigaCorrente + 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, intRigaCorrente + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, intRigaCorrente + 1)
         intRigaCorrente = intRigaCorrente + 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.RowHeaderSelect
