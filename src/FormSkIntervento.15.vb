@@ -425,7 +425,7 @@ Partial Public Class FormSkIntervento
             If Len2(txtScontoTot.Text) = 0 Then
                 ScontoTot = 0
             Else
-                ScontoTot = Convert.ToSingle(txtScontoTot.Text)
+                ScontoTot = Convert.ToDecimal(txtScontoTot.Text)
             End If
 
             ' For each row: taxable amount and VAT by the row's rate, gross amount as entered,

@@ -130,7 +130,7 @@ Partial Public Class Form_Documenti
         Else
             ' The text passes through Single before becoming Decimal, so only about seven
             ' significant digits survive before formatting.
-            ValSC = Convert.ToSingle(txtScontoTot.Text)
+            ValSC = Convert.ToDecimal(txtScontoTot.Text)
         End If
         txtScontoTot.Text = FormatNumber(ValSC, SQL_intNumDecTotDoc())
     End Sub
