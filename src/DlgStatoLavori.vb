@@ -43,6 +43,7 @@ Public Class DlgStatoLavori
         ' place after each reload.
         dgGrid.DataSource = ds.Tables("TabVeicoli_StatoLavoro")
         Registra = True
+        Nuovo()
     End Sub
     ''' <summary>
     ''' Reloads the whole table after every insert, update and delete. Rebinding replaces the grid
@@ -174,7 +175,7 @@ Public Class DlgStatoLavori
             mySQL = "DELETE FROM TabVeicoli_StatoLavoro  WHERE IDStatoLavoro = '" & intIDStatoLavori & "'"
             numRiga = dgGrid.CurrentRow.Index
             If bitModalitàWeb = False Then
-                Dim sqlConnection1 As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+                Using sqlConnection1 As New SqlClient.SqlConnection(DB_connessione.strConnServer)
 
                 sqlConnection1.Open()
 
@@ -182,6 +183,7 @@ Public Class DlgStatoLavori
                 cmd.ExecuteNonQuery()
 
                 sqlConnection1.Close()
+                End Using
 
             Else
                 cl._sql_comando(mySQL)
@@ -193,6 +195,7 @@ Public Class DlgStatoLavori
             txtDescrizione.Clear()
             ' Clears the ID of the deleted row so later Modifica or delete calls cannot target it.
             intIDStatoLavori = 0
+            Nuovo()
         ElseIf Risposta = vbNo Then
             Exit Sub
         End If

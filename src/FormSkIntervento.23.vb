@@ -90,6 +90,7 @@ Partial Public Class FormSkIntervento
         dgDettagli.Rows.Insert(i - 1, rw)
         dgDettagli.Rows(i - 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, i - 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, i - 1)
         i -= 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -111,6 +112,7 @@ Partial Public Class FormSkIntervento
         dgDettagli.Rows.Insert(i + 1, rw)
         dgDettagli.Rows(i + 1).Selected = True
         dgDettagli.Item(dgDettagli.Columns("Descrizione").Index, i + 1).Selected = True
+        dgDettagli.CurrentCell = dgDettagli.Item(dgDettagli.CurrentCell.ColumnIndex, i + 1)
         i += 1
         dgDettagli.Refresh()
         dgDettagli.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
@@ -239,11 +241,11 @@ Partial Public Class FormSkIntervento
             Else
                 intIDCliente = DSTarga.Tables(0).Rows(i).Item("IDCliente")
             End If
-            strMarca = Trim(DSTarga.Tables(0).Rows(i).Item("Marca")).ToString
-            strModelloAutomezzo = Trim(DSTarga.Tables(0).Rows(i).Item("ModelloAutomezzo")).ToString
-            strTarga = Trim(DSTarga.Tables(0).Rows(i).Item("Targa")).ToString
-            strTelaio = Trim(DSTarga.Tables(0).Rows(i).Item("Telaio")).ToString
-            strKmPercorsi = Trim(DSTarga.Tables(0).Rows(i).Item("KmPercorsi")).ToString
+            strMarca = Trim(DSTarga.Tables(0).Rows(i).Item("Marca").ToString)
+            strModelloAutomezzo = Trim(DSTarga.Tables(0).Rows(i).Item("ModelloAutomezzo").ToString)
+            strTarga = Trim(DSTarga.Tables(0).Rows(i).Item("Targa").ToString)
+            strTelaio = Trim(DSTarga.Tables(0).Rows(i).Item("Telaio").ToString)
+            strKmPercorsi = Trim(DSTarga.Tables(0).Rows(i).Item("KmPercorsi").ToString)
         Next
 
         ' No match: a warning is shown, the make, model and mileage boxes are cleared, and only
@@ -522,7 +524,7 @@ Partial Public Class FormSkIntervento
 
         'ATTENDERE FORM
         Attendere.Show()
-        Me.Cursor = Me.Cursor
+        Me.Cursor = Cursors.WaitCursor
 
         '*****************************
         'salvartaggio dati dal documento origine

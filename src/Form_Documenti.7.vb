@@ -352,6 +352,7 @@ Partial Public Class Form_Documenti
         Catch ex As Exception
             IntArticoloAssociato = 0
             intIDArtAssociato = 0
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -486,25 +487,22 @@ Partial Public Class Form_Documenti
             For i = 0 To DS.Tables(0).Rows.Count - 1
                 txtCittà_D.Text = DS.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D.Text = DS.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D.Text = DS.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D.Text = DS.Tables(0).Rows(i).Item("SiglaProvincia").ToString
+                ' The country box gets the description of the town's own Nazione code.
+                cmbNazione_D.Text = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(DS.Tables(0).Rows(i).Item("Nazione").ToString) & "'"))
             Next
-            Dim StrSiglaNazione As String
-            ' Whichever table was used, the country box ends up with the description for ISO code
-            ' IT.
-            StrSiglaNazione = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = StrSiglaNazione
             Exit Sub
         Catch ex As Exception
             Exit Sub
         End Try
     End Sub
     ''' <summary>
-    ''' Opens the municipality list modally for the table mapped from the first destination's
-    ''' country, preset with the city text when there is one.
+    ''' Opens the municipality list modally for the table mapped from the country of the
+    ''' destination that asked, preset with the city text when there is one.
     ''' </summary>
     Public Sub FiltraElencoComuni2(frm As System.Windows.Forms.Form, strCOmune As String, _bitSkDestinatario As Boolean)
         Dim strComb As String
-        strComb = Trim(cmbNazione_D.Text)
+        strComb = Trim(If(_bitSkDestinatario, cmbNazione_D.Text, cmbNazione_D2.Text))
         Dim _NomeTab As String
         _NomeTab = cl_dbComuni._ClNomeTabella(strComb)
         Dim FrmComuni As New Elenco_ComuniRegistrati2
@@ -553,8 +551,7 @@ Partial Public Class Form_Documenti
         Procedura_su_dbComuni2()
     End Sub
     ''' <summary>
-    ''' Same behaviour as Procedura_su_dbComuni, for the second destination's fields. Note that
-    ''' FiltraElencoComuni2 still reads its table name from the first destination's country box.
+    ''' Same behaviour as Procedura_su_dbComuni, for the second destination's fields.
     ''' </summary>
     Public Sub Procedura_su_dbComuni2()
         Try
@@ -581,11 +578,9 @@ Partial Public Class Form_Documenti
             For i = 0 To DS.Tables(0).Rows.Count - 1
                 txtCittà_D2.Text = DS.Tables(0).Rows(i).Item("Comune").ToString
                 txtCap_D2.Text = DS.Tables(0).Rows(i).Item("CAP").ToString
-                txtProvincia_D2.Text = DS.Tables(0).Rows(i).Item("Sigla").ToString
+                txtProvincia_D2.Text = DS.Tables(0).Rows(i).Item("SiglaProvincia").ToString
+                cmbNazione_D2.Text = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(DS.Tables(0).Rows(i).Item("Nazione").ToString) & "'"))
             Next
-            Dim StrSiglaNazione As String
-            StrSiglaNazione = Trim(SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D2.Text = StrSiglaNazione
             Exit Sub
         Catch ex As Exception
             Exit Sub

@@ -400,12 +400,12 @@ Partial Public Class Form_FattCaricoMagazzino
             For i As Integer = 0 To dsComune.Tables(0).Rows.Count - 1
                 txtCittà_D.Text = dsComune.Tables(0).Rows(i)("Comune").ToString
                 txtCap_D.Text = dsComune.Tables(0).Rows(i)("CAP").ToString
-                txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("Sigla").ToString
+                txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("SiglaProvincia").ToString
             Next
-            ' As in btnComuneD1_Click, the nation is then set to the CodISO 'IT' description,
-            ' whatever nation was used to pick the table.
+            ' Only a blank nation, searched in "GEO_ITALIA", is then set to the CodISO 'IT'
+            ' description.
             strNazione = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
-            cmbNazione_D.Text = strNazione
+            If VerificaLunghezzaNulla.Len2(Trim(cmbNazione_D.Text)) = 0 Then cmbNazione_D.Text = strNazione
         Catch ex As Exception
         End Try
     End Sub

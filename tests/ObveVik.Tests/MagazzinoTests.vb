@@ -106,6 +106,20 @@ Public Class MagazzinoTests
                         f.btnCarica.PerformClick()
                         Assert.Equal(6D, Decimal.Parse(f.txtQtàDisponibile.Text))
                         Assert.Equal(12D, Decimal.Parse(f.txtCostoMedio.Text))
+                        ' A list price pasted with a dot keeps it as the decimal comma; one the window wrote
+                        ' with its group separator is read as it stands.
+                        Dim esci = Sub(c As Control) GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+                        f.txtPrzListinoCostr.Text = "12.5"
+                        esci(f.txtPrzListinoCostr)
+                        Assert.Equal(12.5D, Decimal.Parse(f.txtPrzListinoCostr.Text))
+                        f.txtPrzListinoCostr.Text = "1.234,50"
+                        esci(f.txtPrzListinoCostr)
+                        Assert.Equal(1234.5D, Decimal.Parse(f.txtPrzListinoCostr.Text))
+                        ' Working out discount 1 from the prices clears discounts 2 and 3, as it warns.
+                        f.txtPrzAcqSc.Text = "1000,00"
+                        f.txtScForn2.Text = "5"
+                        f.btnCalcPercSconto.PerformClick()
+                        Assert.Equal("", f.txtScForn2.Text)
                     End Sub)
                 Assert.Equal(6.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
                 ConFinestra(Of Scarica)(Sub() AperturaForm.visSCarica(owner, idArt, 0, idForn, idMag),
@@ -221,6 +235,8 @@ Public Class MagazzinoTests
             NuovoArticolo("TMAGBULLONE")
             NuovoArticolo("TMAGDADO")
             Banco.Esegui("UPDATE ARTICOLI SET Descrizione = 'TMAGZ bullone zincato' WHERE CodiceArticolo = 'TMAGBULLONE'")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 2, CodiceArtSostituito = 'TMAGDA1', MarcaArticolo = 'TMAGALTRA' WHERE CodiceArticolo = 'TMAGBULLONE'")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 3, PrezzoFornitore = 20, MarcaArticolo = 'TMAGMARCA' WHERE CodiceArticolo = 'TMAGDADO'")
             ConFinestra(Of Elenco_Articoli)(Sub() AperturaForm.visElencoArticoli(New Form),
                 Sub(f)
                     f.chkFiltraInTempoReale.Checked = True
@@ -228,6 +244,12 @@ Public Class MagazzinoTests
                     f.txtDescrizione.Text = "TMAGZ bull"
                     Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGBULLONE"})), "descrizione: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
                     f.txtDescrizione.Text = ""
+                    ' The stock value is the sum of quantity times price of each row: 2 x 10 + 3 x 20.
+                    f.txtCodArticolo.Text = "TMAG"
+                    Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGDADO", "TMAGBULLONE"})), "codice: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
+                    Assert.Equal(Format(80D, RicavaFormattazioneNumeri(SQL_intNumDecTotDoc(), _TipoValuta())), f.txtTotValoreTotale.Text)
+                    ' With a brand chosen, an article of another brand whose old code matches is not listed.
+                    f.cmbMarcaArticolo.Text = "TMAGMARCA"
                     f.txtCodArticolo.Text = "TMAGDA"
                     Assert.True(Attendi(Function() Colonna(f.dgArticolo, "CodiceArticolo").SequenceEqual({"TMAGDADO"})), "codice: " & String.Join(",", Colonna(f.dgArticolo, "CodiceArticolo")))
                     ' Esportazione in Excel degli articoli filtrati.
