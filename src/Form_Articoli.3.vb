@@ -20,6 +20,8 @@ Partial Public Class Form_Articoli
     ''' </summary>
     Dim _intIDMagazzino As Integer                      'magazzino associato all'articolo
 
+    Dim _blnRicaricaMag As Boolean                      'selezione magazzino fatta durante un caricamento in corso
+
 
     '------------------------------------------------------------------------------------------------------------
 
@@ -146,7 +148,7 @@ Partial Public Class Form_Articoli
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
 
     End Sub
@@ -212,7 +214,7 @@ Partial Public Class Form_Articoli
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
 
@@ -312,6 +314,12 @@ Partial Public Class Form_Articoli
 
         If Len2(txtIDArticolo.Text) = 0 Then Exit Sub
 
+        ' A selection made during a running load is loaded again when that load ends.
+        If BackgroundWorker_CaricoMag.IsBusy = True Then
+            _blnRicaricaMag = True
+            Exit Sub
+        End If
+
         intIDArticolo = Convert.ToInt32(txtIDArticolo.Text)
 
         Dim ContaMag As Integer
@@ -329,11 +337,18 @@ Partial Public Class Form_Articoli
         End If
 
         ' RunWorkerAsync throws if the worker is already running, so the IsBusy test guards the
-        ' call. A selection made during a running load does not start a new one.
+        ' call.
         If BackgroundWorker_CaricoMag.IsBusy <> True Then   'chiama procedura altro thread secondario
             BackgroundWorker_CaricoMag.RunWorkerAsync()
         End If
 
+    End Sub
+
+    Private Sub BackgroundWorker_CaricoMag_RicaricaMag(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker_CaricoMag.RunWorkerCompleted
+        If _blnRicaricaMag Then
+            _blnRicaricaMag = False
+            Call SelezionaMagazzinoSKDettagli()
+        End If
     End Sub
 
     ''' <summary>
@@ -341,6 +356,7 @@ Partial Public Class Form_Articoli
     ''' </summary>
     Private Sub Articoli_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         intIDArticolo = 0                                   'azzera variabile se chiude 
+        _blnRicaricaMag = False
     End Sub
 
     Public Sub verificaPrezzoForn()
@@ -405,16 +421,18 @@ Partial Public Class Form_Articoli
                 cmbFornitore.SelectedValue = intElementoSel
             End If
 
-            ' Runs whether or not a supplier was picked, so after a cancel this box reads 0 while
-            ' the combo keeps the earlier name.
-            txtIDFornitore.Text = intElementoSel                                      'riporta valore selezionato in combobox e fornitore caricato
+            ' Runs only when a supplier was picked, so after a cancel this box keeps its earlier
+            ' value, as the combo keeps the earlier name.
+            If intElementoSel <> 0 Then
+                txtIDFornitore.Text = intElementoSel                                  'riporta valore selezionato in combobox e fornitore caricato
+            End If
 
             ' Refreshes the supplier cost grid using the supplier state set just above, so it must
             ' run after the combo and ID box are updated.
             Call FiltraIn_dgCostiFornitori()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
 
