@@ -92,6 +92,9 @@ Partial Public Class Form_Articoli
             cmbTipoDiTaglia.Text = Nothing
             'TAG PANNELLO CARICO INIZIALE
             panCaricoIniziale.Enabled = True
+            txtQtaCaricoIniziale.Enabled = True
+            cmbFornitoreXPrimoCarico.Enabled = True
+            btnSelFornitorePrCarico.Enabled = True
             ' These are the defaults for every type: initial-load panel on and size panel off.
             ' Only the type 4 branch reverses them.
             panTipoTaglie.Enabled = False
@@ -189,10 +192,12 @@ Partial Public Class Form_Articoli
                 panCaricoIniziale.Enabled = False
                 panTipoTaglie.Enabled = True
 
-                intIDTaglia = dbMyDataReader.Item("IDTaglia")
-                ' The combo is positioned by value, so the stored IDTaglia must match one of the
-                ' combo's bound values for a size to appear selected.
-                cmbTipoDiTaglia.SelectedValue = intIDTaglia
+                If dbMyDataReader.Item("IDTaglia") IsNot DBNull.Value Then
+                    intIDTaglia = dbMyDataReader.Item("IDTaglia")
+                    ' The combo is positioned by value, so the stored IDTaglia must match one of the
+                    ' combo's bound values for a size to appear selected.
+                    cmbTipoDiTaglia.SelectedValue = intIDTaglia
+                End If
             Else
                 ' Any other type lands here, including 5, which is checked again below as a
                 ' service. Besides hiding the optional tabs, it disables the initial-load quantity
@@ -457,7 +462,11 @@ Partial Public Class Form_Articoli
             Else
                 txtPrzSc4Dec.Text = FormatNumber(dbMyDataReader.Item("PrzAcqScontato"), 4)
                 txtPrzAcqSc.Text = FormatNumber(dbMyDataReader.Item("PrzAcqScontato"), SQL_intNumDecPrz())
-                txtPrzAcqScIvato.Text = FormatNumber(dbMyDataReader.Item("PrzAcqScontatoIvato"), SQL_intNumDecPrz())
+                If dbMyDataReader.Item("PrzAcqScontatoIvato") Is DBNull.Value Then
+                    txtPrzAcqScIvato.Text = FormatNumber(0, SQL_intNumDecPrz())
+                Else
+                    txtPrzAcqScIvato.Text = FormatNumber(dbMyDataReader.Item("PrzAcqScontatoIvato"), SQL_intNumDecPrz())
+                End If
             End If
 
             ' Note
@@ -608,6 +617,8 @@ Partial Public Class Form_Articoli
             Call filldatasetandview(intIDArticolo)
 
         End While
+
+        dbMyDataReader.Close()
 
         ' These run after the loop whether or not a row was found, so error marks from a previous
         ' article or edit are always hidden.
