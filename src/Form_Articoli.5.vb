@@ -42,6 +42,7 @@ Partial Public Class Form_Articoli
         ' on screen.
         If paramNumRecord = 0 Then
             lblCostoUltimo.Text = FormatNumber(0, ModSQL_TabParametri.SQL_intNumDecPrz)
+            lblInfoUPrezzo.Text = FormatNumber(0, ModSQL_TabParametri.SQL_intNumDecPrz)
             lblInfoUPrezzoF.Text = Nothing
             lblInfoPrezzoPiùBasso.Text = FormatNumber(0, ModSQL_TabParametri.SQL_intNumDecPrz)
             lblInfoPrezzoPiùBassoF.Text = Nothing
@@ -72,6 +73,7 @@ Partial Public Class Form_Articoli
                 Else
                     lblInfoUPrezzoF.Text = objDSCalcolaCostoUltimo.Tables(0).Rows(i).Item("RagSociale_DescNominativo")
                 End If
+                Exit For
             Next
 
             ' The aggregate MAX in ORDER BY means the rows come back grouped; the grouping uses
@@ -91,6 +93,7 @@ Partial Public Class Form_Articoli
                 Else
                     lblInfoPrezzoPiùAltoF.Text = objDSCalcoloPrezzoPiùAlto.Tables(0).Rows(i).Item("RagSociale_DescNominativo")
                 End If
+                Exit For
             Next
 
             ' Same grouping as the highest-price query, but ordered by MIN(PrezzoUnitario) in
@@ -110,6 +113,7 @@ Partial Public Class Form_Articoli
                 Else
                     lblInfoPrezzoPiùBassoF.Text = objDSCalcoloPrezzoPiùBasso.Tables(0).Rows(i).Item("RagSociale_DescNominativo")
                 End If
+                Exit For
             Next
         End If
         ' Runs in both branches, so the trend view is refreshed even when the article has no
@@ -548,9 +552,9 @@ Partial Public Class Form_Articoli
                 cmbFornitoreXPrimoCarico.SelectedValue = intElementoSel
             End If
 
-            ' Written even when nothing was picked, so the ID box then shows 0 instead of the ID
+            ' Written only when a supplier was picked, so otherwise the ID box keeps the ID
             ' of the restored supplier.
-            txtIDFornPrimoCarico.Text = intElementoSel
+            If Not (intElementoSel = 0 Or intElementoSel = vbNullString) Then txtIDFornPrimoCarico.Text = intElementoSel
 
         Catch ex As Exception
         End Try
