@@ -835,7 +835,7 @@ Partial Class Form_Articoli
         '
         'DataGridViewTextBoxColumn54
         '
-        Me.DataGridViewTextBoxColumn54.DataPropertyName = "(Causale"
+        Me.DataGridViewTextBoxColumn54.DataPropertyName = "Causale"
         Me.DataGridViewTextBoxColumn54.HeaderText = "Causale"
         Me.DataGridViewTextBoxColumn54.Name = "DataGridViewTextBoxColumn54"
         Me.DataGridViewTextBoxColumn54.ReadOnly = True
