@@ -402,14 +402,17 @@ Partial Public Class Form_Articoli
         Dim strSql As String
         Dim cn As New SqlConnection(strConnServer)
         cn.Open()
+        Try
 
-        strSql = "UPDATE ARTICOLI  SET [Assemblato] = @Assemblato WHERE IDArticolo = @IDArticolo"
-        Dim myCmd As New SqlCommand(strSql, cn)
-        myCmd.Parameters.AddWithValue("@Assemblato", bitAssemblato)
-        myCmd.Parameters.AddWithValue("@IDArticolo", intIDArt)
-        myCmd.ExecuteNonQuery()
+            strSql = "UPDATE ARTICOLI  SET [Assemblato] = @Assemblato WHERE IDArticolo = @IDArticolo"
+            Dim myCmd As New SqlCommand(strSql, cn)
+            myCmd.Parameters.AddWithValue("@Assemblato", bitAssemblato)
+            myCmd.Parameters.AddWithValue("@IDArticolo", intIDArt)
+            myCmd.ExecuteNonQuery()
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
 #End Region
@@ -455,7 +458,7 @@ Partial Public Class Form_Articoli
     ''' <summary>
     ''' Opens the revenue account picker with visTipoConto and then reads intElementoSel. The test
     ''' passes when intElementoSel differs from its type's default value. Any exception is caught
-    ''' and discarded, leaving whatever fields were already written.
+    ''' and its message shown, leaving whatever fields were already written.
     ''' </summary>
     Private Sub btnContoVendita_Click(sender As Object, e As EventArgs) Handles btnContoVendita.Click
         Try
@@ -465,6 +468,7 @@ Partial Public Class Form_Articoli
                 _TextContoVendita(intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -483,6 +487,7 @@ Partial Public Class Form_Articoli
                 _TextContoAcquisti(intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
