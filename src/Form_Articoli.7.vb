@@ -738,13 +738,13 @@ Partial Public Class Form_Articoli
     ''' <summary>
     ''' Opens the warehouse table and then repopulates the combo. If a warehouse was picked
     ''' (intElementoSel not 0), it is selected; otherwise the combo gets the text saved from
-    ''' cmbMagazzino before the dialog, or nothing. Any exception ends the handler silently.
+    ''' cmbMagArtComposti before the dialog, or nothing. Any exception ends the handler silently.
     ''' </summary>
     Private Sub btnSelMagArtComp_Click(sender As Object, e As EventArgs) Handles btnSelMagArtComp.Click
         Try
             intElementoSel = 0
             Dim strAppoggio As String
-            strAppoggio = cmbMagazzino.Text
+            strAppoggio = cmbMagArtComposti.Text
             AperturaForm.visTabMagazzini()
             PopolaCmbMagArtComposti()
             ' For an Integer, Nothing is 0, so both tests check the same thing.
