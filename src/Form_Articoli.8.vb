@@ -30,7 +30,8 @@ Partial Public Class Form_Articoli
         cmbTipoDiTaglia.Text = Nothing
 
         ' The initial-stock controls start enabled because only type 5 turns them off. The reset
-        ' does not touch panCaricoIniziale, which case 4 disables.
+        ' also re-enables panCaricoIniziale, which case 4 disables.
+        panCaricoIniziale.Enabled = True
         txtQtaCaricoIniziale.Enabled = True
         cmbFornitoreXPrimoCarico.Enabled = True
         btnSelFornitorePrCarico.Enabled = True
@@ -118,6 +119,7 @@ Partial Public Class Form_Articoli
                 txtQtaCaricoIniziale.Enabled = False
                 cmbFornitoreXPrimoCarico.Enabled = False
                 btnSelFornitorePrCarico.Enabled = False
+                btnCaricoRapido.Enabled = False
 
                 txtDataScadenza.Enabled = False
                 dteDataScad.Enabled = False
@@ -407,6 +409,7 @@ Partial Public Class Form_Articoli
                 If Len2(curCella.Value) = 0 Then
                     sngQta = 0
                 Else
+                    curCella.Value = curCella.Value.ToString.Replace(".", ",")
                     If curCella.Value = "," Then
                         sngQta = 0
                     Else
@@ -421,7 +424,7 @@ Partial Public Class Form_Articoli
             ' text and totals are not refreshed.
             CalcolaTotaliDett()
         Catch ex As Exception
-
+            MessageBoxAutoClose.Show("Valore non valido!", "Attenzione")
         End Try
     End Sub
 
@@ -468,6 +471,7 @@ Partial Public Class Form_Articoli
         Dim intColSC2 As Integer = 6
         If intCella = intColSC1 Or intCella = intColSC2 Then
             'Add an event handler to the control's KeyPress event.
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             txtDgModifica.Text = Nothing
         End If
