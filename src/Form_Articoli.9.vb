@@ -287,25 +287,27 @@ Partial Public Class Form_Articoli
                 Else
                     QtaInMag = 0
                 End If
-                ' FnumRiga returns 0 when the colour is not found, so stock for an unknown colour
-                ' is written into the first row.
+                ' FnumRiga returns 0 when the colour is not found, so the row is checked against
+                ' the colour before any cell is written.
                 numRow = FnumRiga(dgTaglieEColori, StrColor)
                 numcol = FnumCol(dgTaglieEColori, StrTaglia)
 
                 ' carica la giacenza:
-                dgTaglieEColori.Item(numcol, numRow).Value = QtaInMag
-                dgTaglieEColori.Item(numcol, numRow).Style.BackColor = Color.LightYellow
+                If numRow < dgTaglieEColori.RowCount AndAlso CStr(dgTaglieEColori.Item(0, numRow).Value) = StrColor Then
+                    dgTaglieEColori.Item(numcol, numRow).Value = QtaInMag
+                    dgTaglieEColori.Item(numcol, numRow).Style.BackColor = Color.LightYellow
+                End If
 
 
-                ' Carico and Scarico are read without a null test, unlike Giacenza.
-                QtaAcq = DsTaglieTE.Tables(0).Rows(index).Item("Carico")
-                QtaVen = DsTaglieTE.Tables(0).Rows(index).Item("Scarico")
+                ' Null Carico and Scarico values count as 0, like Giacenza.
+                QtaAcq = If(IsDBNull(DsTaglieTE.Tables(0).Rows(index).Item("Carico")), 0, CSng(DsTaglieTE.Tables(0).Rows(index).Item("Carico")))
+                QtaVen = If(IsDBNull(DsTaglieTE.Tables(0).Rows(index).Item("Scarico")), 0, CSng(DsTaglieTE.Tables(0).Rows(index).Item("Scarico")))
 
                 TotQtaAcq = TotQtaAcq + QtaAcq
                 TotQtaVen = TotQtaVen + QtaVen
-                ' Totals cover every movement row, including those whose cell went to a fallback
-                ' position.
-                TotQtaInMag = TotQtaInMag + DsTaglieTE.Tables(0).Rows(index).Item("Giacenza")
+                ' Totals cover every movement row, including those whose colour has no grid
+                ' row.
+                TotQtaInMag = TotQtaInMag + QtaInMag
             Next
             ' The totals are shown with no decimal digits.
             lblTotQtaAcq_TC.Text = FormatNumber(TotQtaAcq, 0)
