@@ -371,13 +371,12 @@ Public Class Form_CaricaSerialiLotti
                         txtLottoSeriale.Focus()
                         Exit Sub
                     End If
-                Else
-                    If Qta > 1 Then
-                        MessageBox.Show("Seriali caricati più di una volta " & vbCrLf &
-                            "La qtà non può essere superiore a 1", "Errore di inserimento ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        txtQta.Focus()
-                        Exit Sub
-                    End If
+                End If
+                If Qta > 1 Then
+                    MessageBox.Show("Seriali caricati più di una volta " & vbCrLf &
+                        "La qtà non può essere superiore a 1", "Errore di inserimento ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    txtQta.Focus()
+                    Exit Sub
                 End If
             End If
         End If
