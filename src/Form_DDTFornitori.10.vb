@@ -48,7 +48,7 @@ Partial Public Class Form_DDTFornitori
                 txtNumDoc.Text = SQL_NuovoNumeroDoc(intAnnoDocumento, strNrSecondario, intTipoDocumento) & "/" & Convert.ToString(intAnnoDocumento)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
 
@@ -123,6 +123,7 @@ Partial Public Class Form_DDTFornitori
                 InserisciPagamentiPredefinitiAutom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
 
@@ -619,6 +620,12 @@ Partial Public Class Form_DDTFornitori
         ' helper boxes txtDgModifica and txtDataScadenza are emptied when editing starts.
         Dim intColonnaCorrente As Integer
         intColonnaCorrente = dgDettagli.CurrentCell.ColumnIndex
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_sconti_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf MaskedtxtBox_KeyPress
+        End If
         If intColonnaCorrente = nCol_Quantità Or intColonnaCorrente = ncol_PrzIvaEscl Or intColonnaCorrente = ncol_PrzIvaIncl _
             Then
             Dim tb As TextBox = DirectCast(e.Control, TextBox)
