@@ -272,7 +272,7 @@ Partial Public Class Form_DDTFornitori
 
 
             ' The Using block closes the connection even when Open or ExecuteNonQuery throws.
-            ' The Catch only shows the error, so the code after it still runs.
+            ' The Catch shows the error and leaves the method, so the form is not updated.
             Using conn As New SqlConnection(strConnServer())
                 Dim cmd As New SqlCommand(SQLdoc, conn)
                 cmd.Parameters.AddWithValue("@RagSociale_Nominativo", strNome)
@@ -291,6 +291,7 @@ Partial Public Class Form_DDTFornitori
                     conn.Close()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End Using
             ' The form fields get trimmed values, while the table keeps the values exactly as
@@ -613,10 +614,14 @@ Partial Public Class Form_DDTFornitori
                         End If
                         If Len2(strPercorso) <> 0 Then
                             ' A file with the same name already in the archive folder is left
-                            ' untouched. The new record then points to that existing copy, not
-                            ' to the file just chosen.
+                            ' untouched. The chosen file is then copied under a free name and
+                            ' the new record points to that copy.
                             If IO.File.Exists(strPathFleName & "\" & strNomeFile) = False Then
                                 IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeFile, True)
+                            ElseIf String.Compare(strPercorso, strPathFleName, True) <> 0 Then
+                                Dim strNomeArchivio As String = NomeFileLibero(strPathFleName, strNomeFile)
+                                IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeArchivio, False)
+                                strNomeFile = strNomeArchivio
                             End If
                         End If
                         Sql_RegistraFileAllegato(strPathFleName, strNomeFile, "TabDocumenti", IDdocumento, False)
@@ -632,6 +637,10 @@ Partial Public Class Form_DDTFornitori
                         If Len2(strPercorso) <> 0 Then
                             If IO.File.Exists(strPathFleName & "\" & strNomeFile) = False Then
                                 IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeFile, True)
+                            ElseIf String.Compare(strPercorso, strPathFleName, True) <> 0 Then
+                                Dim strNomeArchivio As String = NomeFileLibero(strPathFleName, strNomeFile)
+                                IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeArchivio, False)
+                                strNomeFile = strNomeArchivio
                             End If
                         End If
                         Sql_RegistraFileAllegato(strPathFleName, strNomeFile, "TabDocumenti", IDdocumento, False)
@@ -659,6 +668,15 @@ Partial Public Class Form_DDTFornitori
             ik = ik + 1
         End If
     End Sub
+    Private Function NomeFileLibero(strCartella As String, strNomeFile As String) As String
+        Dim strNome As String = strNomeFile
+        Dim n As Integer = 1
+        While IO.File.Exists(strCartella & "\" & strNome)
+            strNome = IO.Path.GetFileNameWithoutExtension(strNomeFile) & "_" & n & IO.Path.GetExtension(strNomeFile)
+            n = n + 1
+        End While
+        Return strNome
+    End Function
     Private Sub btnDelAllegato_Click(sender As Object, e As EventArgs) Handles btnDelAllegato.Click
 
         ELiminaAllegatoInTab()
@@ -802,6 +820,10 @@ Partial Public Class Form_DDTFornitori
                     If Len2(strPercorso) <> 0 Then
                         If IO.File.Exists(strPathFleName & "\" & strNomeFile) = False Then
                             IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeFile, True)
+                        ElseIf String.Compare(strPercorso, strPathFleName, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(strPathFleName, strNomeFile)
+                            IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeArchivio, False)
+                            strNomeFile = strNomeArchivio
                         End If
                     End If
                     Sql_RegistraFileAllegato(strPathFleName, strNomeFile, strNomeTabella, IDTabella, bExportaInFattPA)
@@ -817,6 +839,10 @@ Partial Public Class Form_DDTFornitori
 
                         If IO.File.Exists(strPathFleName & "\" & strNomeFile) = False Then
                             IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeFile, True)
+                        ElseIf String.Compare(strPercorso, strPathFleName, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(strPathFleName, strNomeFile)
+                            IO.File.Copy(strPercorso & "\" & strNomeFile, strPathFleName & "\" & strNomeArchivio, False)
+                            strNomeFile = strNomeArchivio
                         End If
 
                     End If
