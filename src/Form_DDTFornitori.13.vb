@@ -341,7 +341,7 @@ Partial Public Class Form_DDTFornitori
                         Dim dsRisorsa As New DataSet
                         dsRisorsa = cl._DataSet(strSQL, "ARTICOLI")
                         For i = 0 To dsRisorsa.Tables(0).Rows.Count - 1   'Rowcount conta anche i datagrid vuoti
-                            strBarcode = dsRisorsa.Tables(0).Rows(i).Item("Barcode")
+                            strBarcode = dsRisorsa.Tables(0).Rows(i).Item("Barcode").ToString
                             If Len2(strBarcode) = 0 Then
                                 Continue For
                             End If
@@ -379,6 +379,7 @@ Partial Public Class Form_DDTFornitori
 
         Catch ex As System.Exception
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -497,7 +498,7 @@ Partial Public Class Form_DDTFornitori
                         Return False
                     End If
                 Else
-                    Return True
+                    Continue For
                 End If  'articolo non serializzato
             End If
         Next
@@ -666,7 +667,7 @@ Partial Public Class Form_DDTFornitori
             Dim sqlRettrice = cl._command_for_SqlDataReader(strSQLPrezzi)
             ' With CommandBehavior.CloseConnection, closing the reader also closes its connection.
             ' When no ARTICOLI row matches, the loop never runs and both prices stay 0.
-            Dim Rs As SqlDataReader = sqlRettrice.ExecuteReader(CommandBehavior.CloseConnection)
+            Using Rs As SqlDataReader = sqlRettrice.ExecuteReader(CommandBehavior.CloseConnection)
 
             While Rs.Read
                 Dim OggInp As New ClassUltimoPrezzo
@@ -689,6 +690,7 @@ Partial Public Class Form_DDTFornitori
                     intIVA = OggInp.IntIDCIva
                 End If
             End While
+            End Using
 
             intMagazzinoAssoc = cl._sqlScalar_int("SELECT IDMagazzinoAssociato FROM ARTICOLI WHERE IDArticolo = '" & intIDArt & "'", Nothing)
 
