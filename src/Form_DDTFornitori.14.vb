@@ -172,16 +172,17 @@ Partial Public Class Form_DDTFornitori
             Case Keys.Back
 
             Case Else
-                ' Any other key opens the search with that key as the first character. NumPad0 to
-                ' NumPad9 have codes 96 to 105. Subtracting 48 gives 48 to 57, the character codes
-                ' of '0' to '9'. Example: NumPad7 is 103, minus 48 gives 55, which is '7'.
+                ' Letter, digit and space keys open the search with that key as the first
+                ' character; other keys open nothing. NumPad0 to NumPad9 have codes 96 to 105.
+                ' Subtracting 48 gives 48 to 57, the character codes of '0' to '9'. Example:
+                ' NumPad7 is 103, minus 48 gives 55, which is '7'.
                 If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then
                     'ricava il valore corrispondente nel range 0-9
                     Dim Number As Integer = e.KeyCode - 48
                     ApriDLgRicercaArticolo(Convert.ToChar(Number))
-                Else
-                    ' Other keys use the key code itself as a character code, so Keys.A (65)
-                    ' always gives uppercase 'A'.
+                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse e.KeyCode = Keys.Space Then
+                    ' Letter, digit and space keys use the key code itself as a character code,
+                    ' so Keys.A (65) always gives uppercase 'A'.
                     ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode))
                 End If
             End Select
@@ -214,6 +215,7 @@ Partial Public Class Form_DDTFornitori
 
             Dim ht As DataGridView.HitTestInfo = sender.HitTest(e.X, e.Y)
             If ht.ColumnIndex <> -1 And ht.RowIndex <> -1 Then
+                sender.CurrentCell = sender.Item(ht.ColumnIndex, ht.RowIndex)
                 sender.Item(ht.ColumnIndex, ht.RowIndex).Selected = True
 
 
@@ -421,7 +423,7 @@ Partial Public Class Form_DDTFornitori
         decPrezzoFornitore = cl._sqlScalar_dec("SELECT PrezzoFornitore FROM ARTICOLI WHERE IDArticolo = '" & _intIDArt & "'")
 
         Dim decPrzAcqScontato As Decimal 'PrzAcqScontato
-        decPrzAcqScontato = cl._sqlScalar_dec("SELECT PrzAcqScontato FROM ARTICOLI WHERE IDArticolo = '" & intIDArticolo & "'")
+        decPrzAcqScontato = cl._sqlScalar_dec("SELECT PrzAcqScontato FROM ARTICOLI WHERE IDArticolo = '" & _intIDArt & "'")
 
         ' Decimal equality ignores scale, so 10.5 and 10.50 count as unchanged.
         If _valprzUnitListinoCostruttore = decPrezzoFornitore And _valPrzScontato = decPrzAcqScontato Then
@@ -438,8 +440,8 @@ Partial Public Class Form_DDTFornitori
         Next
 
 
-        ' Declared outside the loop, so when a list has no row for the article, the values read
-        ' for the previous list stay in force.
+        ' Declared outside the loop; AutoUpd is reset for each list, so a list with no row for
+        ' the article is skipped.
         Dim valFisso As Decimal
         Dim valSconto1 As Decimal
         Dim valPrezzo As Decimal
@@ -450,6 +452,7 @@ Partial Public Class Form_DDTFornitori
 
         ' Lists 1 to 10 are read one at a time, with a separate reader for each.
         For _idListino As Integer = 1 To 10
+            AutoUpd = False
 
             Dim sqlX As String = "SELECT AggAutomDaPrzBase,percRicarico, ImportoFisso," _
                    & " IDCodiceIva, Sconto1, IDPrzBase," _
