@@ -131,7 +131,7 @@ Partial Public Class Form_DDTFornitori
         If VerificaLunghezzaNulla.Len2(txtScontoTot.Text) = 0 Then
             decScontoTot = 0
         Else
-            decScontoTot = CSng(DbDecimal(txtScontoTot.Text))
+            decScontoTot = DbDecimal(txtScontoTot.Text)
         End If
 
         ' Shows the discount with SQL_intNumDecTotDoc decimals; an empty field becomes a formatted
@@ -162,7 +162,7 @@ Partial Public Class Form_DDTFornitori
         If VerificaLunghezzaNulla.Len2(txtAliqIvaSpesa.Text) = 0 Then
             decIva = 0
         Else
-            decIva = CDec(txtAliqIvaSpesa.Text)
+            If Not Decimal.TryParse(txtAliqIvaSpesa.Text, decIva) Then decIva = 0
         End If
 
         ' On leaving the field, the rate is shown with SQL_intNumDecTotDoc decimals, whereas the
@@ -245,6 +245,7 @@ Partial Public Class Form_DDTFornitori
             End If
 
         Loop
+        sqlDRSpese.Close()
 
         ' Tax is worked out once, from the values left by the loop: 150 at 22 gives 33.
         decImposta = DbDecimal((decImporto * decAliquota) / 100)
@@ -461,8 +462,6 @@ Partial Public Class Form_DDTFornitori
                 Exit Sub
             End If
 
-            Dim indice As Integer
-            indice = dgDettagli.CurrentCell.RowIndex
             ' Cancelled before any check, so every exit below leaves the row in place unless
             ' RemoveAt runs.
             e.Cancel = True
@@ -471,6 +470,8 @@ Partial Public Class Form_DDTFornitori
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+            Dim indice As Integer
+            indice = dgDettagli.CurrentCell.RowIndex
             ' The current row must also be selected, not just hold the current cell.
             If dgDettagli.CurrentRow.Selected = False Then
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
