@@ -74,6 +74,7 @@ Partial Public Class Form_DDTFornitori
             ' CommandBehavior.CloseConnection ties the connection to the reader, so closing
             ' the reader also closes the connection.
             objReader = cl._command_for_SqlDataReader(strSelect).ExecuteReader(CommandBehavior.CloseConnection)
+            Try
             Do While objReader.Read
 
                 ' IDRiga has no DBNull check. A NULL here makes the conversion throw, and the
@@ -325,6 +326,9 @@ Partial Public Class Form_DDTFornitori
                 i = i + 1
 
             Loop
+            Finally
+                objReader.Close()
+            End Try
 
             ' Only reached if every row loaded without an exception. With no detail rows, the
             ' label shows a total of 0.
