@@ -79,7 +79,7 @@ Partial Public Class Form_DDTFornitori
             Dim cmdArticolo As SqlCommand = cl._command_for_SqlDataReader(sqlSelect)
             ' CommandBehavior.CloseConnection ties the connection's lifetime to this reader.
             ' ClassUltimoPrezzo.ValorizzaPrezzi also reads its current row.
-            Dim rArticoli As SqlDataReader = cmdArticolo.ExecuteReader(CommandBehavior.CloseConnection)
+            Using rArticoli As SqlDataReader = cmdArticolo.ExecuteReader(CommandBehavior.CloseConnection)
             Dim intIDCodiceIva As Integer
 
             Dim intRiga As Integer
@@ -455,6 +455,7 @@ Partial Public Class Form_DDTFornitori
                     intRiga += 1
                 End If
             End While
+            End Using
 
         Catch ex As System.Exception
             MessageBox.Show("Errore durante l'inserimento dell'articolo in riga." & vbCrLf & ex.Message, "Errore articolo", MessageBoxButtons.OK, MessageBoxIcon.Error)
