@@ -70,14 +70,16 @@ Partial Public Class Form_DDTFornitori
                         Dim sqlStatoDDT As String
                         ' A separate connection is opened and closed for each included document
                         ' that qualifies.
-                        Dim connessione As New SqlConnection(DB_connessione.strConnServer)
+                        Using connessione As New SqlConnection(DB_connessione.strConnServer)
                         connessione.Open()
 
                         sqlStatoDDT = "UPDATE TabDocumenti SET [Evaso] = 1" & " WHERE IDDocumento = " & intIDDocIncluso
-                        Dim cmdStatoDDT As New SqlClient.SqlCommand(sqlStatoDDT, connessione)
+                        Using cmdStatoDDT As New SqlClient.SqlCommand(sqlStatoDDT, connessione)
                         cmdStatoDDT.ExecuteNonQuery()
+                        End Using
 
                         connessione.Close()
+                        End Using
                     End If
                 End If
 
@@ -142,6 +144,7 @@ Partial Public Class Form_DDTFornitori
                     frmAnagraf.FIltraArticolo(intIDArticolo)
                     frmAnagraf.MOdalitaMOdificaInDocumento()
                     frmAnagraf.ShowDialog()
+                    frmAnagraf.Dispose()
                     bitmodificaInRiga = False
 
                     ' The row index was captured before the dialog opened, so the same row is
@@ -170,6 +173,7 @@ Partial Public Class Form_DDTFornitori
                     frmSerialiLotti.InizializzaForm(intIDArticolo, intIDTipologiaArt, intIDTipoDoc, intIDMagazzino, sngQta, Me)
                     frmSerialiLotti.IdentificaRigaDatagrid(riga)
                     frmSerialiLotti.ShowDialog()
+                    frmSerialiLotti.Dispose()
                 End If
             End If
             '********************************************************************************************************************
@@ -190,6 +194,7 @@ Partial Public Class Form_DDTFornitori
                 frmIVA.Inizializza(Me, nIDCodIva, riga)
 
                 frmIVA.ShowDialog()
+                frmIVA.Dispose()
 
             End If
             '**************************************************************************************************************************
@@ -210,6 +215,7 @@ Partial Public Class Form_DDTFornitori
                     frmCentroCosto.Inizializza(Me, nidCentroCosto, riga)
 
                     frmCentroCosto.ShowDialog()
+                    frmCentroCosto.Dispose()
                 Else
                     Exit Sub
                 End If
@@ -239,6 +245,7 @@ Partial Public Class Form_DDTFornitori
                     frmTipoConto.cmbTipologia.Text = "Costo"
 
                     frmTipoConto.ShowDialog()
+                    frmTipoConto.Dispose()
                 Else
                     Exit Sub
                 End If
@@ -260,6 +267,7 @@ Partial Public Class Form_DDTFornitori
                     ' so a value written to it while the dialog was open is the one used for the
                     ' stock lookup.
                     frmMagaz.ShowDialog()
+                    frmMagaz.Dispose()
 
 
                     Dim strTaglia As String = ""
