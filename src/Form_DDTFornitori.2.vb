@@ -96,9 +96,12 @@ Partial Public Class Form_DDTFornitori
 
                         End If
 
-                        ' When VerificaInserimentoFornitore returns False the handler exits before
-                        ' RegistraNuovoDoc, and e.Cancel is left as it is.
-                        If VerificaInserimentoFornitore() = False Then Exit Sub
+                        ' When VerificaInserimentoFornitore returns False the handler cancels closing
+                        ' and exits before RegistraNuovoDoc.
+                        If VerificaInserimentoFornitore() = False Then
+                            e.Cancel = True
+                            Exit Sub
+                        End If
                         RegistraNuovoDoc()
                         Exit Sub
                     Case DialogResult.No ' senza salvare
