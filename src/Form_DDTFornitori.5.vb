@@ -28,6 +28,7 @@ Partial Public Class Form_DDTFornitori
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -331,8 +332,9 @@ Partial Public Class Form_DDTFornitori
 
     Public Sub SelezionaRigaInserita(intIDIndice As Integer)
 
-        ' Selecting the description cell makes that row current, so CurrentRow.Selected then
+        ' Making the description cell current moves to that row, so CurrentRow.Selected then
         ' highlights the whole row.
+        dgDettagli.CurrentCell = dgDettagli.Item(nCol_Descrizione, intIDIndice)
         dgDettagli.Item(nCol_Descrizione, intIDIndice).Selected = True
         dgDettagli.CurrentRow.Selected = True
 
@@ -411,17 +413,17 @@ Partial Public Class Form_DDTFornitori
             ' An empty grid has no current cell, so the method stops before reading RowIndex.
             If dgDettagli.RowCount = 0 Then Exit Sub
 
+            If dgDettagli.CurrentCell Is Nothing Then
+                MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
+                Exit Sub
+            End If
+
             ' The row to delete is the one holding the current cell; its description cell is then
             ' selected to highlight the row before asking.
             Dim Y = dgDettagli.CurrentCell.RowIndex()
 
             dgDettagli.Item(nCol_Descrizione, Y).Selected = True
             dgDettagli.CurrentRow.Selected = True
-
-            If dgDettagli.CurrentCell Is Nothing Then
-                MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
-                Exit Sub
-            End If
 
             If Not dgDettagli.CurrentRow.Selected Then
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
