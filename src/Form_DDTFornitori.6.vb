@@ -483,11 +483,11 @@ Partial Public Class Form_DDTFornitori
                     End If
 
                 Catch ex As Exception
-
+                    If VisMsgBox = True Then MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
-                ' Reached only when the query throws. Nothing converted to Boolean is False, so
-                ' the caller carries on as if no duplicate existed.
-                Return Nothing
+                ' Reached only when the query throws. True stops the caller, because the duplicate
+                ' check could not be completed.
+                Return True
             End Using
         Else
 
@@ -497,16 +497,13 @@ Partial Public Class Form_DDTFornitori
             DataDocumento = dteDataDDT.Value
             Dim DataStringa As String
             DataStringa = DataDocumento.ToShortDateString
-            Dim intAnnoDocumento As Integer
-            ' This local year, taken from the DDT date, shadows the form-level intAnnoDocumento
-            ' inside this branch.
-            intAnnoDocumento = DbInteger(DataDocumento.Year)
 
 
             If intIDDocumento <> 0 Or intIDDocumento <> 0 Then
-                ' In web mode the exclusion uses document number and year instead of the document
-                ' ID.
-                strWhere.Append(" AND NumeroDocumento <> '" & intNumDoc & "'" & "AND AnnoDocumento <> '" & intAnnoDocumento & "'")
+                ' In web mode the exclusion uses the document's number and year (the form-level
+                ' intAnnoDocumento) instead of the document ID.
+                intNumDoc = DbInteger(txtNumDoc.Text)
+                strWhere.Append(" AND NOT (NumeroDocumento = '" & intNumDoc & "' AND AnnoDocumento = '" & intAnnoDocumento & "')")
             End If
 
             ' Here the DDT number is embedded in the SQL text, so its single quotes are doubled to
