@@ -423,9 +423,9 @@ Partial Public Class Form_DDTFornitori
         intIDTipoDocIncluso = dgDocInclusi.Item(2, intcurrentRowIndex).Value
         dgDocInclusi.Rows.RemoveAt(intcurrentRowIndex)
         i = 0
-        ' The Do...Loop While runs its body before testing, so row 0 is always read. With an empty
-        ' dgDettagli, that first access throws ArgumentOutOfRangeException.
-        Do
+        ' The Do While tests before running its body, so an empty dgDettagli is never read and
+        ' no row is touched.
+        Do While i < dgDettagli.RowCount
             intIDDoc = dgDettagli.Item(nCol_IDDocIncluso, i).Value
             intIDTipoDoc = dgDettagli.Item(nCol_IDTipoDocIncluso, i).Value
             If intIDDoc = intIDDocIncluso And intIDTipoDoc = intIDTipoDocIncluso Then
@@ -438,7 +438,7 @@ Partial Public Class Form_DDTFornitori
                 dgDettagli.Rows(intRigaEliminata).Selected = False
             End If
             i = i + 1
-        Loop While i <> dgDettagli.RowCount
+        Loop
         ' Each selected row is removed by its current index, leaving dgDettagli with only rows
         ' from other documents.
         For Each row As DataGridViewRow In dgDettagli.SelectedRows
