@@ -289,8 +289,7 @@ Partial Public Class Form_Documenti
     ''' <summary>
     ''' Rewrites the quantity each time focus leaves. A dot becomes a comma; a lone comma, a lone
     ''' minus sign or an empty field gives 0; anything else goes through CSng. Text CSng cannot
-    ''' parse, such as letters, throws InvalidCastException out of this handler. The field then
-    ''' keeps the comma-substituted text, and the colour has already been reset.
+    ''' parse, such as letters, also gives 0.
     ''' </summary>
     Private Sub txtQta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtQta.LostFocus
         WhiteColor(txtQta)
@@ -312,7 +311,11 @@ Partial Public Class Form_Documenti
             Else
                 ' CSng parses with the current culture's separators, which is why the dot-to-comma
                 ' swap above comes first.
-                fQta = CSng(txtQta.Text)
+                Try
+                    fQta = CSng(txtQta.Text)
+                Catch ex As InvalidCastException
+                    fQta = 0
+                End Try
             End If
         Else
             fQta = 0
@@ -528,8 +531,8 @@ Partial Public Class Form_Documenti
     ''' that customer's data, adds the default payments and enables the customer-related controls.
     ''' </summary>
     Private Sub btnClienti_Click(sender As Object, e As EventArgs) Handles btnClienti.Click
-        ' Any exception from the picker, the data load or the payment step is caught and discarded
-        ' with no message. The form keeps whatever changes were made before the failure.
+        ' Any exception from the picker, the data load or the payment step is caught and its
+        ' message shown. The form keeps whatever changes were made before the failure.
         Try
             ' intElementoSel carries the picker's result. Clearing it first stops a selection left
             ' from an earlier pick being taken as new; after the call, 0 means nothing was chosen.
@@ -565,7 +568,7 @@ Partial Public Class Form_Documenti
                 LinkAltriIndirizzi.Visible = True
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
