@@ -7,8 +7,8 @@ Partial Public Class Form_Documenti
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' It is assigned only in btnInsManuale_Click. btnSpeseC_Click passes whatever value it holds
-    ''' at that moment, which is the default Date if no manual insertion has happened yet.
+    ''' It is assigned from the DataDoc picker in btnInsManuale_Click and in btnSpeseC_Click,
+    ''' right before the expenses form receives it.
     ''' </summary>
     Private DataDocumento As Date
 
@@ -645,6 +645,11 @@ Partial Public Class Form_Documenti
 
             If dgDettagli.RowCount = 0 Then Exit Sub
 
+            If dgDettagli.CurrentCell Is Nothing = True Then
+                MessageBoxAutoClose.Show("Riga non selezionata.", "attenzione")
+                Exit Sub
+            End If
+
             'Seleziona la cella nella colonna con dimensione massima
             Dim count As Integer = dgDettagli.CurrentCell.RowIndex
 
@@ -652,11 +657,6 @@ Partial Public Class Form_Documenti
             ' the row being confirmed is highlighted.
             dgDettagli(nCol_Descrizione, count).Selected = True
             dgDettagli.CurrentRow.Selected = True
-
-            If dgDettagli.CurrentCell Is Nothing = True Then
-                MessageBoxAutoClose.Show("Riga non selezionata.", "attenzione")
-                Exit Sub
-            End If
 
             If dgDettagli.CurrentRow.Selected = False Then
                 MessageBoxAutoClose.Show("Riga non selezionata.", "attenzione")
@@ -817,6 +817,7 @@ Partial Public Class Form_Documenti
         F.Owner = Me
         'Assegna True al pulsante di inserimento dell'articolo in Documento
         F.btnAggiungiInDoc.Visible = True
+        DataDocumento = DataDoc.Text
         F.DocAttivo(IDDocumento, intTipoDocumento, DataDocumento)
         F.ShowDialog()
     End Sub
