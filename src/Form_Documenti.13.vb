@@ -180,9 +180,8 @@ Partial Public Class Form_Documenti
     End Sub
 
     ''' <summary>
-    ''' Picks an agent from a search dialog and recomputes commissions for it. Both Try blocks have
-    ''' an empty Catch, so any exception ends the handler silently, with the fields as they were at
-    ''' that point.
+    ''' Picks an agent from a search dialog and recomputes commissions for it. Any exception ends
+    ''' the handler with a message to the user, with the fields as they were at that point.
     ''' </summary>
     Private Sub btnAgente_Click(sender As Object, e As EventArgs) Handles btnAgente.Click
         Try
@@ -198,6 +197,7 @@ Partial Public Class Form_Documenti
                 Dim frm As New Form_RicercaNominativi()
                 frm.Visualizza(Me, 0, 3)
                 frm.ShowDialog()
+                frm.Dispose()
 
                 If intElementoSel = 0 Or intElementoSel = 0 Then
                     txtAgenteInModifica.Text = strIDBanca
@@ -223,7 +223,7 @@ Partial Public Class Form_Documenti
                 CalcolaProvvigioniinScheda(intElementoSel)
 
             Catch ex As Exception
-
+                MessageBox.Show("Errore durante la selezione dell'agente o il calcolo delle provvigioni." & vbCrLf & "Dettaglio errore: " & ex.Message, "Errore agente", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
 
