@@ -35,7 +35,7 @@ Partial Public Class Form_Documenti
             strTipoPagamento = SafeText(cl.sqlScalar_str("SELECT TipoPagamento FROM TabModalitaPagamento WHERE IDModPagamento = " & intIDmodPagamento)).Trim
 
             ' in questa maniera sto verificando se è una vendita
-            If intTipoDocumento = 2 OrElse intTipoDocumento = 9 OrElse intTipoDocumento = 8 Then
+            If intTipoDocumento = 1 OrElse intTipoDocumento = 2 OrElse intTipoDocumento = 7 OrElse intTipoDocumento = 9 OrElse intTipoDocumento = 8 Then
                 boolEntrata = True
                 boolUscita = False
             ElseIf intTipoDocumento = 12 Then
