@@ -353,7 +353,7 @@ Partial Public Class Form_Documenti
             dblTotDoc = Convert.ToDecimal(txtTotImportoPagamento.Text)
             strCliFor = Trim(txtNomInModifica.Text)
             strAcconto = dgRatePagamenti.Item("dgAcconto", i).Value
-            If dgRatePagamenti.Item("dgNote", i).Value <> Nothing Then
+            If dgRatePagamenti.Item("dgNote", i).Value IsNot Nothing AndAlso Not IsDBNull(dgRatePagamenti.Item("dgNote", i).Value) Then
                 strNoteRataCh = dgRatePagamenti.Item("dgNote", i).Value
             Else
                 strNoteRataCh = ""                                   'note sulla rata
