@@ -475,7 +475,13 @@ Partial Public Class Form_Documenti
             Dim stDataScadenza As Nullable(Of Date) = Nothing
 
             ' AGGIUNTO 28/05/2021 PERCHE' NON LO PRENDEVA BENE
-            If Not AggiornaAnnoNelleRigheDettaglio(intAnnoDocumento) Then Exit Sub
+            If Not AggiornaAnnoNelleRigheDettaglio(intAnnoDocumento) Then
+                Me.Cursor = Cursors.Default
+                If Not Attendere.IsDisposed Then
+                    Attendere.Close()
+                End If
+                Exit Sub
+            End If
 
             ' Never assigned, so the header receives 0.
             Dim intTipoRevisione As Integer
@@ -666,16 +672,15 @@ Partial Public Class Form_Documenti
 
                                 Dim dtmDataDocProvv As Nullable(Of Date)
 
-                                ' Header, rows and payments are already stored when this exit is
-                                ' taken.
+                                ' Header, rows and payments are already stored here, so without a
+                                ' date the commissions are skipped and the save goes on.
                                 dtmDataDocProvv = RicavaDataDocumentoProvvigione()
                                 If dtmDataDocProvv.HasValue = False Then
                                     MessageBox.Show("Data documento non valida. Impossibile registrare le provvigioni.",
                                                     "Provvigioni documento",
                                                     MessageBoxButtons.OK,
                                                     MessageBoxIcon.Error)
-                                    Exit Sub
-                                End If
+                                Else
 
                                 ' Settlement date may be Nothing and is passed through as
                                 ' nullable.
@@ -700,6 +705,7 @@ Partial Public Class Form_Documenti
                                    opzLiquidata.Checked,
                                    dtmDataLiquidazione,
                                    dblTotProvvAgentePerc)
+                                End If
                             End If
                         End If
                     End If
