@@ -332,7 +332,11 @@ Partial Public Class Form_Documenti
                 intIDSpesa = Convert.ToInt32(Convert.ToDecimal(txtIdSpesa.Text))
             End If
             Dim intStatoDocum As Integer
-            If Not AggiornaAnnoNelleRigheDettaglio(intAnnoDocumento) Then Exit Sub
+            If Not AggiornaAnnoNelleRigheDettaglio(intAnnoDocumento) Then
+                Me.Cursor = Cursors.Default
+                If Not Attendere.IsDisposed Then Attendere.Close()
+                Exit Sub
+            End If
             ' Writes the header. txtNumColli has already been refreshed by CalcNumColli. The empty
             ' strings and Nothing values stand for fields this method does not set, and
             ' GeneraProvv is passed as False.
@@ -431,6 +435,8 @@ Partial Public Class Form_Documenti
                 ' Stops only the commission step. By this point the header, details, movements and
                 ' payments have already been saved.
                 If Not dataDocumentoProvvigione.HasValue Then
+                    Me.Cursor = Cursors.Default
+                    If Not Attendere.IsDisposed Then Attendere.Close()
                     MessageBox.Show("Data documento non valida. Impossibile aggiornare le provvigioni.", "Provvigioni documento", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
