@@ -66,7 +66,7 @@ Partial Public Class Form_Documenti
 
             ' Note: Mentre connection implementa IDisposable, const_lettura No!
             '        Il Lettore deve essere esplicitamente chiuso o distrutto.
-            Dim readerValuesInsArt As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Using readerValuesInsArt As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             'estraggo valori inseriti come default nella tabella Articoli
             While readerValuesInsArt.Read
 
@@ -160,6 +160,7 @@ Partial Public Class Form_Documenti
                 dgDettagli(nCol_Sconto2, NumRigaArtPresente).Value = Sc2OrigineInDatagrid
                 dgDettagli(nCol_Sconto3, NumRigaArtPresente).Value = Sc3OrigineInDatagrid
             End While
+            End Using
 
             ' The row is selected and recalculated only after every cell is written, so
             ' CalcoliInDettagli works from the final quantity, prices and discounts.
