@@ -12,9 +12,9 @@ Partial Public Class Form_Documenti
     ''' consistent with each other.
     ''' </summary>
     Private Sub dgDettagli_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDettagli.CellEndEdit
-        ' Any exception in the handler is caught and discarded. A value that cannot be converted
-        ' stops the remaining steps of this edit without a message, and cells written before that
-        ' point keep their new values.
+        ' Any exception in the handler is caught and shown to the user. A value that cannot be
+        ' converted stops the remaining steps of this edit with a message, and cells written before
+        ' that point keep their new values.
         Try
             ' Row and column come from the grid's CurrentCell, not from e. Every later branch
             ' tests nCol against the column index fields.
@@ -216,7 +216,7 @@ Partial Public Class Form_Documenti
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
@@ -585,24 +585,23 @@ Partial Public Class Form_Documenti
             End If
 
             ' Each row of the carrier dataset overwrites all seven fields, so with several rows
-            ' the last one wins, and with none the fields keep their current text. A DBNull in any
-            ' column raises an exception that the empty Catch swallows, leaving the fields partly
-            ' filled.
+            ' the last one wins, and with none the fields keep their current text. A DBNull column
+            ' is written as empty text; any other error is shown to the user.
             Dim DscAna As DataSet = SQL_DSAnagraficaVettore(intElementoSel, enumTipologiaAnagrafica.vettore)
             Dim intRighe As Integer = DscAna.Tables(0).Rows.Count - 1
 
             For k As Integer = 0 To intRighe
-                txtVettore.Text = DscAna.Tables(0).Rows(k).Item("DescrizioneNominativo")
-                txtIndirizzoVettore.Text = DscAna.Tables(0).Rows(k).Item("Indirizzo")
-                txtComuneVettore.Text = DscAna.Tables(0).Rows(k).Item("Città")
-                txtCapVettore.Text = DscAna.Tables(0).Rows(k).Item("Cap")
-                txtProvinciaVettore.Text = DscAna.Tables(0).Rows(k).Item("Provincia")
-                txtTelVettore.Text = DscAna.Tables(0).Rows(k).Item("Telefono")
-                txtPivaVettore.Text = DscAna.Tables(0).Rows(k).Item("Piva")
+                txtVettore.Text = DscAna.Tables(0).Rows(k).Item("DescrizioneNominativo").ToString
+                txtIndirizzoVettore.Text = DscAna.Tables(0).Rows(k).Item("Indirizzo").ToString
+                txtComuneVettore.Text = DscAna.Tables(0).Rows(k).Item("Città").ToString
+                txtCapVettore.Text = DscAna.Tables(0).Rows(k).Item("Cap").ToString
+                txtProvinciaVettore.Text = DscAna.Tables(0).Rows(k).Item("Provincia").ToString
+                txtTelVettore.Text = DscAna.Tables(0).Rows(k).Item("Telefono").ToString
+                txtPivaVettore.Text = DscAna.Tables(0).Rows(k).Item("Piva").ToString
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
