@@ -503,23 +503,21 @@ Partial Public Class Form_Documenti
 
                     ' The address book names its columns DescrizioneNominativo, Indirizzo, Città,
                     ' Cap, Provincia, Telefono and Piva. The company-data handler at the end reads
-                    ' different names. A NULL column makes CStr throw. The Catch below then ends
-                    ' the handler, leaving the boxes already assigned from that row filled and the
-                    ' rest untouched.
-                    txtRagSocCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
-                    txtIndirizzoCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
-                    txtCOmuneCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Città"))
-                    txtCapCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Cap"))
-                    txtProvCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Provincia"))
-                    txtTelCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Telefono"))
-                    txtPivaCommittente.Text = CStr(rsNominativi.Tables(0).Rows(f)("Piva"))
+                    ' different names. A NULL column is written as empty text.
+                    txtRagSocCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
+                    txtIndirizzoCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
+                    txtCOmuneCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Città"))
+                    txtCapCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Cap"))
+                    txtProvCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Provincia"))
+                    txtTelCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Telefono"))
+                    txtPivaCommittente.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Piva"))
 
                 Next f
 
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -563,13 +561,13 @@ Partial Public Class Form_Documenti
                 ' As for the client, the last returned row wins, and an empty result leaves the
                 ' boxes unrestored.
                 For f = 0 To rsNominativi.Tables(0).Rows.Count - 1
-                    txtRagSocCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
-                    txtIndirizzoCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
-                    txtComuneCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Città"))
-                    txtCapCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Cap"))
-                    txtProvCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Provincia"))
-                    txtTelCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Telefono"))
-                    txtPivaCaricatore.Text = CStr(rsNominativi.Tables(0).Rows(f)("Piva"))
+                    txtRagSocCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
+                    txtIndirizzoCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
+                    txtComuneCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Città"))
+                    txtCapCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Cap"))
+                    txtProvCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Provincia"))
+                    txtTelCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Telefono"))
+                    txtPivaCaricatore.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Piva"))
 
 
                 Next f
@@ -577,7 +575,7 @@ Partial Public Class Form_Documenti
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -618,18 +616,18 @@ Partial Public Class Form_Documenti
                 rsNominativi = SQL_DSAnagrafica(" AND IDAnagrafica = '" & intElementoSel & "'")
                 ' If several rows are returned, the owner boxes show the last one.
                 For f = 0 To rsNominativi.Tables(0).Rows.Count - 1
-                    txtRagSocProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
-                    txtIndirizzoProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
-                    txtComuneProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Città"))
-                    txtCapProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Cap"))
-                    txtProvProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Provincia"))
-                    txtTelProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Telefono"))
-                    txtPivaProprietario.Text = CStr(rsNominativi.Tables(0).Rows(f)("Piva"))
+                    txtRagSocProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("DescrizioneNominativo"))
+                    txtIndirizzoProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Indirizzo"))
+                    txtComuneProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Città"))
+                    txtCapProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Cap"))
+                    txtProvProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Provincia"))
+                    txtTelProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Telefono"))
+                    txtPivaProprietario.Text = SafeText(rsNominativi.Tables(0).Rows(f)("Piva"))
                 Next f
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
