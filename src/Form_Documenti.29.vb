@@ -48,9 +48,9 @@ Partial Public Class Form_Documenti
         Me.txtTelCaricatore.Text = strTel
     End Sub
     ''' <summary>
-    ''' Copies the recipient's name, city, postcode, province and VAT number from the document's
-    ''' recipient fields into the owner fields, and takes the phone number from the ANAGRAFICA
-    ''' record linked to the document.
+    ''' Copies the recipient's name, address, city, postcode, province and VAT number from the
+    ''' document's recipient fields into the owner fields, and takes the phone number from the
+    ''' ANAGRAFICA record linked to the document.
     ''' </summary>
     Private Sub lnkcaricaDatiDestinatarioInProprietario_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkcaricaDatiDestinatarioInProprietario.LinkClicked
         Dim strRagSoc As String, strInd As String, strDesCitta As String, strCap As String, strProv As String, strPiva As String, strTel As String
@@ -70,7 +70,7 @@ Partial Public Class Form_Documenti
         strTel = Trim(cl.sqlScalar_str("SELECT Telefono FROM ANAGRAFICA WHERE IDAnagrafica ='" & intIDAnagrafica & "'").ToString)
 
         Me.txtRagSocProprietario.Text = strRagSoc
-
+        Me.txtIndirizzoProprietario.Text = strInd
         Me.txtComuneProprietario.Text = strDesCitta
         Me.txtCapProprietario.Text = strCap
         Me.txtProvProprietario.Text = strProv
