@@ -150,6 +150,7 @@ Partial Public Class Form_Documenti
                 cmbCentriDiCosto.SelectedValue = intElementoSel
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -431,9 +432,8 @@ Partial Public Class Form_Documenti
                 command.Parameters.AddWithValue("@Piva", Piva_anag)
                 command.Parameters.AddWithValue("@CodiceFiscale", CodiceFiscale_anag)
                 command.Parameters.AddWithValue("@IvaSospesa", IvaSospesa_anag)
-                ' A database error is shown in a message box, but execution continues. The form
-                ' fields below are still overwritten with the registry values and the success
-                ' message still appears.
+                ' A database error is shown in a message box and the handler ends, so the form
+                ' fields below are not overwritten and the success message does not appear.
                 Try
                     connection.Open()
                     Dim rowsAffected As Integer = command.ExecuteNonQuery()
@@ -441,6 +441,7 @@ Partial Public Class Form_Documenti
                     connection.Close()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
@@ -499,9 +500,8 @@ Partial Public Class Form_Documenti
             Dim NumColli As Single = 0
             For i As Integer = 0 To dgDettagli.RowCount - 1 Step 1
                 Dim intIDArticolo As Integer = dgDettagli.Item(nCol_IDarticolo, i).Value
-                ' Zero rows are skipped. CSng needs a value it can convert, so an empty or DBNull
-                ' cell here ends the handler with an exception.
-                If CSng(dgDettagli.Item(ncol_NumColli, i).Value) <> 0 Then
+                ' Zero rows are skipped, and so are empty or DBNull cells.
+                If Len2(Convert.ToString(dgDettagli.Item(ncol_NumColli, i).Value)) <> 0 AndAlso CSng(dgDettagli.Item(ncol_NumColli, i).Value) <> 0 Then
                     NumColli = NumColli + dgDettagli.Item(ncol_NumColli, i).Value
                 End If
             Next
@@ -617,11 +617,11 @@ Partial Public Class Form_Documenti
                 ' last one is shown. With none, the fields keep their previous values.
                 Do While y < rowsNumb
                     txtIDVeicoloCliente.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("IDVeicoloCliente")
-                    cmbMarca.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Marca")
-                    txtModelloAuto.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("ModelloAutomezzo")
-                    txtTarga.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Targa")
-                    txtTelaio.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Telaio")
-                    txtKMPercorsi.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("KmPercorsi")
+                    cmbMarca.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Marca").ToString
+                    txtModelloAuto.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("ModelloAutomezzo").ToString
+                    txtTarga.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Targa").ToString
+                    txtTelaio.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("Telaio").ToString
+                    txtKMPercorsi.Text = dsVeicoloCliente.Tables(0).Rows(y).Item("KmPercorsi").ToString
                     y = y + 1
                 Loop
             End If
