@@ -684,11 +684,12 @@ Partial Public Class Form_Documenti
                         strPathLocale = My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\AllegatiDoc"
                         If Not Directory.Exists(strPathLocale) Then Directory.CreateDirectory(strPathLocale)
                         If Not VerificaLunghezzaNulla.Len2(strPercorsoFile) = 0 Then
-                            ' The copy is skipped when the target already holds a file with that
-                            ' name. The new record then points at the existing file, even if the
-                            ' chosen file came from a different folder.
+                            ' When the target already holds a different file with that name, the
+                            ' copy gets a free name, so the record points at the chosen file.
+                            Dim strOrigine As String = strPercorsoFile & "\" & strNomeFile
+                            If File.Exists(strPathLocale & "\" & strNomeFile) AndAlso Not String.Equals(IO.Path.GetFullPath(strOrigine), IO.Path.GetFullPath(strPathLocale & "\" & strNomeFile), StringComparison.OrdinalIgnoreCase) Then strNomeFile = NomeFileLibero(strPathLocale, strNomeFile)
                             If Not File.Exists(strPathLocale & "\" & strNomeFile) Then
-                                File.Copy(strPercorsoFile & "\" & strNomeFile, strPathLocale & "\" & strNomeFile, True)
+                                File.Copy(strOrigine, strPathLocale & "\" & strNomeFile, True)
                             End If
                         End If
                         Sql_RegistraFileAllegato(strPathLocale, strNomeFile, "TabDocumenti", IDdocumento, False)
@@ -725,6 +726,18 @@ Partial Public Class Form_Documenti
             End If
         End If
     End Sub
+
+    Private Function NomeFileLibero(ByVal strCartella As String, ByVal strNome As String) As String
+        Dim strBase As String = IO.Path.GetFileNameWithoutExtension(strNome)
+        Dim strEst As String = IO.Path.GetExtension(strNome)
+        Dim n As Integer = 1
+        Dim strLibero As String = strNome
+        While File.Exists(strCartella & "\" & strLibero)
+            strLibero = strBase & "_" & n.ToString & strEst
+            n += 1
+        End While
+        Return strLibero
+    End Function
 
     ''' <summary>
     ''' After the deletion the preview is reset to an empty browser, the same state a new click
