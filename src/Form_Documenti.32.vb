@@ -62,18 +62,27 @@ Partial Public Class Form_Documenti
             Else
                 If MessageBox.Show("Procedere con l'eliminazione delle " & SelectedCells.Count & " voci selezionate?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) =
                 Windows.Forms.DialogResult.Yes Then
-                    ' The indexes were stored before any removal. For each one, the grid is read
-                    ' again when its delete runs, and in database mode the grid is reloaded after
-                    ' every single DELETE.
+                    ' The indexes were stored before any removal. The IDs are read from the grid
+                    ' before any DELETE runs, grid rows are removed from the highest index down,
+                    ' and in database mode the grid is reloaded once at the end.
+                    Dim righeSel As New System.Collections.Generic.List(Of Integer)
                     For Each i As Object In SelectedCells
+                        righeSel.Add(CInt(i))
+                    Next
+                    righeSel.Sort()
+                    righeSel.Reverse()
+                    Dim idAllegati As New System.Collections.Generic.List(Of Integer)
+                    For Each i As Integer In righeSel
                         If Registra = False Then
-                            intIDFileAlleg = dgFileAllegati.Item("col_IDallegato", i).Value
-                            cl.UpdateQuery("DELETE FROM TabFileAllegati WHERE IDallegato ='" & intIDFileAlleg & "'")
-                            Call Tab_FileAllegati()
+                            idAllegati.Add(CInt(dgFileAllegati.Item("col_IDallegato", i).Value))
                         Else
                             dgFileAllegati.Rows.RemoveAt(i)
                         End If
                     Next
+                    For Each intIDFileAlleg In idAllegati
+                        cl.UpdateQuery("DELETE FROM TabFileAllegati WHERE IDallegato ='" & intIDFileAlleg & "'")
+                    Next
+                    If Registra = False Then Call Tab_FileAllegati()
                 Else
                     SelectedCells.Clear()
                     Exit Sub
@@ -572,6 +581,7 @@ Partial Public Class Form_Documenti
             chkFattEmessa.Checked = False
             BtnFatturaEmessa.BackgroundImage = My.Resources.img_SelectFalse
             If intIDDocumento <> 0 Then
+                If dgRatePagamenti.RowCount <> 0 Then cl.UpdateQuery("DELETE FROM TabPagamentiPrimaRegistrazione WHERE IDDocumento = '" & intIDDocumento & "'")
                 Call ScriviInTabPagamentiPrimaRegistrazione(intIDDocumento)
                 Dim newValue As Boolean = False
                 cl.UpdateSql("UPDATE TabDocumenti SET [DocEmesso] = '" & newValue & "' WHERE IDDocumento ='" & intIDDocumento & "'", strConnServer)
@@ -583,9 +593,9 @@ Partial Public Class Form_Documenti
     End Sub
 
     ''' <summary>
-    ''' Applies the current checkbox state without toggling it. Both branches write False to
-    ''' DocEmesso and show both print options with "updated payments" selected. Only the checked
-    ''' branch writes the instalments first. An ID of 0 skips everything.
+    ''' Applies the current checkbox state without toggling it. Each branch writes the checkbox state
+    ''' to DocEmesso and shows both print options with "updated payments" selected. Only the checked
+    ''' branch replaces the stored instalments first. An ID of 0 skips everything.
     ''' </summary>
     Public Sub FatturaEmessa()
         intIDDocumento = Convert.ToInt32(txtIDDoc.Text)
@@ -601,8 +611,9 @@ Partial Public Class Form_Documenti
             End If
         Else
             If intIDDocumento <> 0 Then
+                If dgRatePagamenti.RowCount <> 0 Then cl.UpdateQuery("DELETE FROM TabPagamentiPrimaRegistrazione WHERE IDDocumento = '" & intIDDocumento & "'")
                 Call ScriviInTabPagamentiPrimaRegistrazione(intIDDocumento)
-                Dim newValue As Boolean = False
+                Dim newValue As Boolean = True
                 cl.UpdateSql("UPDATE TabDocumenti SET [DocEmesso] = '" & newValue & "' WHERE IDDocumento ='" & intIDDocumento & "'", strConnServer)
                 opzStampaPagamentiAggiornati.Visible = True
                 opzStampaPagPrimaRegistrazione.Visible = True
