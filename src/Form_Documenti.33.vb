@@ -211,8 +211,8 @@ Partial Public Class Form_Documenti
     ''' <summary>
     ''' Fills the new-row entry fields for article intIDArt: unit price net and gross of VAT, VAT
     ''' code, warehouse and, on type-4 documents, the reorder quantity. Any exception, such as an
-    ''' empty customer ID or a failed query, ends the method with the remaining fields left as they
-    ''' were.
+    ''' empty customer ID or a failed query, is shown and ends the method with the remaining fields
+    ''' left as they were.
     ''' </summary>
     Public Sub txtInserimentorapido(ByVal intIDArt As Integer)
         Dim PrezzoUnit As Decimal
@@ -288,6 +288,7 @@ Partial Public Class Form_Documenti
                     intIDCodIvaAssoc = db.IntIDCIva
                 End If
             End While
+            dr2.Close()
 
             'assegno il magazzino dell'articolo
             intIDMagAssoc = cl._sqlScalar_int("SELECT IDMagazzinoAssociato FROM ARTICOLI WHERE IDArticolo = '" & intIDArt & "'", Nothing)
@@ -324,6 +325,7 @@ Partial Public Class Form_Documenti
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub txtNomInModifica_GotFocus(sender As Object, e As EventArgs) Handles txtNomInModifica.GotFocus
@@ -451,8 +453,8 @@ Partial Public Class Form_Documenti
     End Sub
     ''' <summary>
     ''' Backspace clears the whole article and resets the price to zero and the quantity to 1. Tab
-    ''' and Enter move to the next control. Any other key opens the article search seeded with that
-    ''' key.
+    ''' and Enter move to the next control. A letter, digit or space key opens the article search
+    ''' seeded with that key.
     ''' </summary>
     Private Sub txtDescrArticolo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDescrArticolo.KeyDown
         Select Case e.KeyCode
@@ -498,11 +500,11 @@ Partial Public Class Form_Documenti
                 End If
             Case Else
                 ' Numeric keypad key codes 96–105 are shifted down by 48 to the matching digit
-                ' character. Other key codes are converted directly, so letter keys seed the
-                ' search with their uppercase letter.
+                ' character. Letter, digit and space key codes are converted directly, so letter keys
+                ' seed the search with their uppercase letter; other keys do not open the search.
                 If e.KeyCode >= 96 AndAlso e.KeyCode <= 105 Then
                     ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode - 48)) ' Calcola il codice del carattere numerico
-                Else
+                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse e.KeyCode = Keys.Space Then
                     ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode))
                 End If
         End Select
