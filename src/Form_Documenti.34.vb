@@ -36,13 +36,13 @@ Partial Public Class Form_Documenti
             Else
                 intIDCliente = ds.Tables(0).Rows(i).Item("IDCliente")
             End If
-            strMarca = Trim(ds.Tables(0).Rows(i).Item("Marca")).ToString
-            strModAuto = Trim(ds.Tables(0).Rows(i).Item("ModelloAutomezzo")).ToString
+            strMarca = Trim(ds.Tables(0).Rows(i).Item("Marca").ToString)
+            strModAuto = Trim(ds.Tables(0).Rows(i).Item("ModelloAutomezzo").ToString)
             ' The parameters are overwritten with the stored values, so the boxes later show the
             ' archived plate and chassis rather than what was typed.
-            strTarga = Trim(ds.Tables(0).Rows(i).Item("Targa")).ToString
-            strTelaio = Trim(ds.Tables(0).Rows(i).Item("Telaio")).ToString
-            strKM = Trim(ds.Tables(0).Rows(i).Item("KmPercorsi")).ToString
+            strTarga = Trim(ds.Tables(0).Rows(i).Item("Targa").ToString)
+            strTelaio = Trim(ds.Tables(0).Rows(i).Item("Telaio").ToString)
+            strKM = Trim(ds.Tables(0).Rows(i).Item("KmPercorsi").ToString)
         Next
 
         ' When nothing matches, the warning names the key that was searched. Only the searched key
@@ -449,7 +449,7 @@ Partial Public Class Form_Documenti
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -480,7 +480,7 @@ Partial Public Class Form_Documenti
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -489,6 +489,7 @@ Partial Public Class Form_Documenti
     ''' cmbCodiceRit; zero keeps the current text.
     ''' </summary>
     Private Sub lblInfoCodici_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblInfoCodici.LinkClicked
+        intElementoSel = 0
         Dim fr As New InfoCodici
         fr.Owner = Me
         fr.ShowDialog()
