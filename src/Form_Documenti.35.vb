@@ -161,7 +161,7 @@ Partial Public Class Form_Documenti
 
         Dim ObjCmd = cl._command_for_SqlDataReader(strCercaInTabInclusi)
 
-        Dim reader6 As SqlDataReader = ObjCmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Using reader6 As SqlDataReader = ObjCmd.ExecuteReader(CommandBehavior.CloseConnection)
         While reader6.Read
 
 
@@ -187,6 +187,7 @@ Partial Public Class Form_Documenti
             ' per row read.
             InsIn_dgDocInclusiFattPA(ID, IDDocIncluso, IDTipoDoc, DescrizioneDoc, NumDoc, DataDoc, NumItem, CodCommessa, CodiceCup, CodiceCig)
         End While
+        End Using
 
         ' Runs last, after both the panel and the included-documents grid have been filled.
         AbilitaDIsabilitaCaselleRIferimento()
