@@ -250,8 +250,9 @@ Partial Public Class Form_Documenti
             frm.ShowDialog()
             ' After the dialog, the open-items total is recalculated, since payments may have
             ' changed it. The credit-limit warning is deliberately suppressed here. The ID is
-            ' taken from the text box and converted to Integer implicitly.
-            FiltraPartiteAperte(txtIDAnagrafica.Text, False)
+            ' taken from the text box and is used only when it parses as an Integer.
+            Dim intIDCliente As Integer
+            If Integer.TryParse(txtIDAnagrafica.Text, intIDCliente) Then FiltraPartiteAperte(intIDCliente, False)
             Me.Cursor = Cursors.Default
         End If
 
@@ -574,6 +575,7 @@ Partial Public Class Form_Documenti
                                  PosizRigaInDettDoc, CodCommessa, codiceCup, codiceCig)
 
         End While
+        sqlDr.Close()
 
         ' The included document itself is added after its nested documents, with the same three
         ' lookups.
@@ -622,6 +624,7 @@ Partial Public Class Form_Documenti
             End If
 
         End While
+        sqlDr.Close()
 
         EliminaInRiga_dgDocInclusiFattPA(intIDDocIncluso)
 
@@ -635,8 +638,8 @@ Partial Public Class Form_Documenti
     Private Sub EliminaInRiga_dgDocInclusiFattPA(intIDDocIncluso As Integer)
 
         Dim i As Integer
-        For Each riga As DataGridViewRow In dgDocInclusiFattPA.Rows
-            i = riga.Index
+        For i = dgDocInclusiFattPA.Rows.Count - 1 To 0 Step -1
+            Dim riga As DataGridViewRow = dgDocInclusiFattPA.Rows(i)
             If riga.Cells("PA_IDDocIncluso").Value = intIDDocIncluso Then
 
                 cl._sql_comando("DELETE FROM TabDocInclusiFatturePA WHERE IDDocIncluso = '" & intIDDocIncluso & "'")
