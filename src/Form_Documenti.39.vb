@@ -221,13 +221,15 @@ Partial Public Class Form_Documenti
             ' CloseConnection ties the connection to the reader, so the dr3.Close call below also
             ' releases the connection.
             Dim dr3 As SqlDataReader = cmd3.ExecuteReader(CommandBehavior.CloseConnection)
-
-            While dr3.Read
-                intIDRiga = dr3("IDRiga")
-                dgDettagli.Item(nCol_IDRiga, i).Value = intIDRiga
-                i += 1
-            End While
-            dr3.Close()
+            Try
+                While dr3.Read
+                    intIDRiga = dr3("IDRiga")
+                    dgDettagli.Item(nCol_IDRiga, i).Value = intIDRiga
+                    i += 1
+                End While
+            Finally
+                dr3.Close()
+            End Try
 
         End If
     End Sub
@@ -361,7 +363,7 @@ Partial Public Class Form_Documenti
             SelezionaBancaAssociataModalità(intElementoSel)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
