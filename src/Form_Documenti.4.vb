@@ -212,9 +212,9 @@ Partial Public Class Form_Documenti
                 cmbNr2.Text = StrNumDocSecondaria
 
                 ' Single quotes are doubled so the description fits inside the SQL literal. The
-                ' UPDATE has no IDAzienda filter, so the value is written to every row of
-                ' TAB_PARAMETRI, including the one the first query reads.
-                cl.UpdateQuery("UPDATE TAB_PARAMETRI SET [NumFattPA] = '" & Replace(Trim(StrNumDocSecondaria), "'", "''") & "'")
+                ' UPDATE is filtered on IDAzienda, so the value is written only to the current
+                ' company's row of TAB_PARAMETRI, the one the first query reads.
+                cl._ExecuteNonQueryParam("UPDATE TAB_PARAMETRI SET [NumFattPA] = '" & Replace(Trim(StrNumDocSecondaria), "'", "''") & "' WHERE (IDAzienda = @IDAzienda)", New Dictionary(Of String, Object) From {{"@IDAzienda", intIDAziendaCorrente}})
 
 
                 txtNumDoc.Text = CStr(SQL_NuovoNumeroDoc(intAnnoDocumento, StrNumDocSecondaria, intTipoDocumento))
