@@ -53,7 +53,7 @@ Partial Public Class Form_Documenti
         ' The query filters on IDDocumento, so the loop body runs once for each matching row. If
         ' nothing matches, no control is touched, and only the customer checks after the loop run,
         ' with whatever intIDCliente already holds.
-        Dim myReader As SqlClient.SqlDataReader = sqlCmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Using myReader As SqlClient.SqlDataReader = sqlCmd.ExecuteReader(CommandBehavior.CloseConnection)
         '_____ inizio ciclo WHILE
         While myReader.Read
             ' intTipoDocumento is a form-level value set before this call, not a column of the
@@ -765,6 +765,7 @@ Partial Public Class Form_Documenti
             '************************************************************  CARICA ALL'AVVIO DOCUMENTI ALLEGATI
             Call Tab_FileAllegati()
         End While
+        End Using
 
         ' Runs after the loop, once the customer ID is final. Changed registry data shows the
         ' warning panel with Timer1 running and hides the update button. Unchanged data hides the
