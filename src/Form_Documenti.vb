@@ -951,7 +951,7 @@ Partial Public Class Form_Documenti
         Me.cmbCodiceValuta.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbCodiceValuta.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbCodiceValuta.FormattingEnabled = True
-        Me.cmbCodiceValuta.Items.AddRange(New Object() {"EUR", "USD", "GBP", "CZK", "CHW", "CNY"})
+        Me.cmbCodiceValuta.Items.AddRange(New Object() {"EUR", "USD", "GBP", "CZK", "CHF", "CNY"})
         Me.cmbCodiceValuta.Location = New System.Drawing.Point(431, 53)
         Me.cmbCodiceValuta.Name = "cmbCodiceValuta"
         Me.cmbCodiceValuta.Size = New System.Drawing.Size(77, 21)
