@@ -161,7 +161,6 @@ Public Class Form_ElencoAutoCLiente
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Try
-            ConfermaOK = True
             Dim irow As Integer = dgElencoAuto.CurrentRow.Index
             If dgElencoAuto.Rows.Count = 0 Then
                 intElementoSel = 0
@@ -169,6 +168,7 @@ Public Class Form_ElencoAutoCLiente
             End If
 
             intElementoSel = dgElencoAuto.Item(0, irow).Value
+            ConfermaOK = True
             Me.Close()
 
 
@@ -274,11 +274,12 @@ Public Class Form_ElencoAutoCLiente
             Dim strSQl As String = "DELETE FROM TabVeicoli_SchedaCliente  "
             strSQl = strSQl & "WHERE IDVeicoloCliente = '" & intIDVeicolo & "'"
             If bitModalitàWeb = False Then
-                Dim cnNew As New SqlClient.SqlConnection(DB_connessione.strConnServer)
-                cnNew.Open()
-                Dim cmdNew As New SqlClient.SqlCommand(strSQl, cnNew)
-                cmdNew.ExecuteNonQuery()
-                cnNew.Close()
+                Using cnNew As New SqlClient.SqlConnection(DB_connessione.strConnServer)
+                    cnNew.Open()
+                    Dim cmdNew As New SqlClient.SqlCommand(strSQl, cnNew)
+                    cmdNew.ExecuteNonQuery()
+                    cnNew.Close()
+                End Using
             Else
                 cl._sql_comando(strSQl)
             End If
