@@ -185,6 +185,7 @@ Public Class Form_ElencoProvvigioni
                 frm = New frmLiquida
                 frm.LiquidaProvv(intElencoProvv)
                 frm.ShowDialog()
+                frm.Dispose()
                 FiltraProvvigioni()
                 If dgElencoProvvigioni.RowCount > 0 Then dgElencoProvvigioni.Rows(0).Selected = False
                 If rw < dgElencoProvvigioni.RowCount Then dgElencoProvvigioni.Rows(rw).Selected = True
@@ -318,11 +319,11 @@ Public Class Form_ElencoProvvigioni
     End Sub
     ''' <summary>
     ''' The parameter shadows the form field of the same name, so the totals are computed from the
-    ''' dataset passed in. TotDocIvato is summed into a Decimal and TotProvvigione into a Single.
+    ''' dataset passed in. TotDocIvato and TotProvvigione are both summed into a Decimal.
     ''' </summary>
     Sub CalcoloTotali(ByVal DSElencoProvviggioni As DataSet)
         Dim cTotImponibili As Decimal
-        Dim fTotProvvigione As Single
+        Dim fTotProvvigione As Decimal
 
         For lLoop = 0 To DSElencoProvviggioni.Tables(0).Rows.Count - 1
             cTotImponibili = cTotImponibili + (DSElencoProvviggioni.Tables(0).Rows(lLoop).Item("TotDocIvato"))
@@ -366,6 +367,7 @@ Public Class Form_ElencoProvvigioni
             ' currently applied. An empty grid opens nothing.
             frmStampa.FiltraStampaProvv(DSElencoProvviggioni)
             frmStampa.ShowDialog()
+            frmStampa.Dispose()
         End If
     End Sub
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
