@@ -55,7 +55,7 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' price-with-VAT and price-without-VAT columns in step, recalculates the row through
     ''' CalcoliInDettagli, and marks the price-list check for real articles. For lot columns it
     ''' opens the date dialog when the row check fails. Any exception stops the remaining steps
-    ''' without a message.
+    ''' and is shown in a message.
     ''' </summary>
     Private Sub dgDettagli_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDettagli.CellEndEdit
         Try
@@ -248,6 +248,7 @@ Partial Public Class Form_FattCaricoMagazzino
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -316,6 +317,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
         FrmM_DtSDoc.Inizializza(Me, ID_Fatt_Vendita, DataDaPassare)
         FrmM_DtSDoc.ShowDialog()
+        FrmM_DtSDoc.Dispose()
     End Sub
 
     Private Sub txtNumDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumDoc.TextChanged
