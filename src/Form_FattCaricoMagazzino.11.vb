@@ -222,14 +222,15 @@ Partial Public Class Form_FattCaricoMagazzino
                 Try
 
                     connection.Open()
-                    ' A database error is shown in a message box. Execution then continues, so the
-                    ' screen is still updated even when the UPDATE failed.
+                    ' A database error is shown in a message box. The sub then exits, so the
+                    ' screen is not updated when the UPDATE failed.
                     Dim rowsAffected As Integer = command.ExecuteNonQuery()
                     Console.WriteLine("RowsAffected: {0}", rowsAffected)
                     connection.Close()
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
@@ -538,14 +539,14 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' Lets the user pick a file and attaches it to the document. When Registra is False, the file
     ''' is stored at once according to the archive mode and the grid is reloaded from the database.
     ''' Otherwise only a grid row is added, to be stored later by LeggiFileAllegatiInDgERegistra.
-    ''' txtIDFattura must hold an integer, because Convert.ToInt32 throws on empty text before the
-    ''' dialog even opens.
+    ''' An empty txtIDFattura is read as ID 0. Any other text must hold an integer, because
+    ''' Convert.ToInt32 throws before the dialog even opens.
     ''' </summary>
     Sub SelezionaEInserisciAllegato()
         Dim strNomeVecchioFileDaCopiare As String
         Dim strNomeNuovoFileACopiare As String
         Dim strPercorso As String
-        Dim intIDDocumento As Integer = Convert.ToInt32(txtIDFattura.Text)
+        Dim intIDDocumento As Integer = If(Len2(txtIDFattura.Text) = 0, 0, Convert.ToInt32(txtIDFattura.Text))
 
         With OpenFileDialog1
             .FileName = ""
@@ -689,9 +690,9 @@ Partial Public Class Form_FattCaricoMagazzino
                 Exit Sub
             End If
 
-            ' txtIDFattura must hold an integer. Otherwise Convert.ToInt32 throws and the catch
-            ' below shows the error.
-            Dim intIDDoc As Integer = Convert.ToInt32(txtIDFattura.Text)
+            ' An empty txtIDFattura is read as 0. Other text must hold an integer, otherwise
+            ' Convert.ToInt32 throws and the catch below shows the error.
+            Dim intIDDoc As Integer = If(Len2(txtIDFattura.Text) = 0, 0, Convert.ToInt32(txtIDFattura.Text))
 
 
             '-----------------------------------------
