@@ -24,7 +24,7 @@ Partial Public Class Form_FattCaricoMagazzino
             If e.KeyChar = Convert.ToChar(Keys.Enter) Then
                 ApriDLgRicerca(Nothing)
                 Exit Sub
-            Else
+            ElseIf Not Char.IsControl(e.KeyChar) Then
                 ApriDLgRicerca(e.KeyChar)
             End If
         End If
@@ -142,8 +142,8 @@ Partial Public Class Form_FattCaricoMagazzino
                 Exit Sub
             ElseIf Chiaveutilizzata >= 96 AndAlso Chiaveutilizzata <= 105 Then
                 ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode - 48))
-            Else
-                ' For letter and top-row digit keys the key code equals the character code, so
+            ElseIf (Chiaveutilizzata >= Keys.A AndAlso Chiaveutilizzata <= Keys.Z) OrElse (Chiaveutilizzata >= Keys.D0 AndAlso Chiaveutilizzata <= Keys.D9) OrElse Chiaveutilizzata = Keys.Space Then
+                ' For letter, top-row digit and space keys the key code equals the character code, so
                 ' Keys.A (65) seeds the search with "A".
                 ApriDLgRicercaArticolo(Convert.ToChar(e.KeyCode))
             End If
@@ -393,6 +393,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 ' used below.
                 Dim strSQLListini As String = "SELECT AggAutomDaPrzBase,percRicarico, ImportoFisso, IDCodiceIva, Sconto1, IDPrzBase, Prezzo FROM TabListiniPrezzi WHERE IDListino = " & i & " AND IDArticolo = " & _intIDArt
                 Dim drListini As SqlDataReader = cl._command_for_SqlDataReader(strSQLListini).ExecuteReader(CommandBehavior.CloseConnection)
+                bitAggPrezzoBase = False
                 While drListini.Read
                     PercRicaricoPerc = drListini("percRicarico")
                     PercRicaricoImp = drListini("ImportoFisso")
@@ -402,6 +403,7 @@ Partial Public Class Form_FattCaricoMagazzino
                     PrezzoLis = drListini("Prezzo")
                     bitAggPrezzoBase = drListini("AggAutomDaPrzBase")
                 End While
+                drListini.Close()
 
 
                 ' Only lists flagged for automatic update from a base price get a new row; the
