@@ -106,8 +106,8 @@ Partial Public Class Form_FattCaricoMagazzino
         YellowColor(txtScontoTot)
     End Sub
     ''' <summary>
-    ''' An empty box is normalised to 0. Otherwise the text is parsed by DbDecimal, passed through
-    ''' Single, and written back with the document's total decimal count.
+    ''' An empty box is normalised to 0. Otherwise the text is parsed by DbDecimal and written back
+    ''' with the document's total decimal count.
     ''' </summary>
     Private Sub txtScontoTot_LostFocus(sender As Object, e As EventArgs) Handles txtScontoTot.LostFocus
         WhiteColor(txtScontoTot)
@@ -115,7 +115,7 @@ Partial Public Class Form_FattCaricoMagazzino
         If VerificaLunghezzaNulla.Len2(txtScontoTot.Text) = 0 Then
             bTmpSconto = 0
         Else
-            bTmpSconto = CSng(Mod_SqlDataHelper.DbDecimal(Me.txtScontoTot.Text))
+            bTmpSconto = Mod_SqlDataHelper.DbDecimal(Me.txtScontoTot.Text)
         End If
         txtScontoTot.Text = FormatNumber(bTmpSconto, SQL_intNumDecTotDoc())
 
@@ -212,12 +212,11 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' cmbSelSconto and the current number of grid rows. An empty box sends 0.
     ''' </summary>
     Private Sub btnSelSconto_Click(sender As Object, e As EventArgs) Handles btnSelSconto.Click
-        Dim intSconto As Integer
+        Dim intSconto As Decimal
         If VerificaLunghezzaNulla.Len2(txtInsScInRighe.Text) = 0 Then
             intSconto = 0
         Else
-            ' Assigning to an Integer rounds away the fraction with banker's rounding, so 12.5
-            ' becomes 12 and 13.5 becomes 14.
+            ' The value is kept as Decimal, so a fraction such as 12.5 is preserved.
             intSconto = Mod_SqlDataHelper.DbDecimal(Me.txtInsScInRighe.Text)
         End If
 
@@ -260,6 +259,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 bTmp = reader("Prezzo")
             End If
         End While
+        reader.Close()
         bImposta = Mod_SqlDataHelper.DbDecimal(bTmp * bAliqIva / 100)
 
         ' The rate is shown with two decimals through N2. The amount and tax follow the document's
@@ -413,7 +413,6 @@ Partial Public Class Form_FattCaricoMagazzino
                 Exit Sub
             End If
             Dim intRigaCorrente As Integer
-            intRigaCorrente = Me.dgDettagli.CurrentCell.RowIndex
             ' Setting Cancel stops the grid's own delete, including when the checks below exit
             ' early. Only RemoveAt below actually removes a row.
             e.Cancel = True
@@ -421,6 +420,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+            intRigaCorrente = Me.dgDettagli.CurrentCell.RowIndex
             ' The delete goes ahead only when the current row is fully selected. A row that merely
             ' has the current cell in it is refused with an auto-closing warning.
             If dgDettagli.CurrentRow.Selected = False Then
