@@ -449,6 +449,7 @@ Partial Public Class Form_FattCaricoMagazzino
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
