@@ -102,7 +102,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
         ' CloseConnection ties the connection to the reader, so closing the reader also closes the
         ' connection.
-        Dim SQLreader As SqlClient.SqlDataReader = VariabiliGlobali.cl._command_for_SqlDataReader(SQLstring).ExecuteReader(CommandBehavior.CloseConnection)
+        Using SQLreader As SqlClient.SqlDataReader = VariabiliGlobali.cl._command_for_SqlDataReader(SQLstring).ExecuteReader(CommandBehavior.CloseConnection)
 
         While SQLreader.Read
 
@@ -307,6 +307,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
             nRiga = nRiga + 1
         End While
+        End Using
 
         'def visual. Quantità:
         lblTotQta.Text = "Tot. Qtà: " & FormatNumber(sngtotQtaRighe, SQL_intNumDecQta)
