@@ -402,6 +402,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 intRiga = intRiga + 1
             End If
         Loop
+        readerArt.Close()
 
     End Sub
 
@@ -518,7 +519,7 @@ skip:
 
     ''' <summary>
     ''' Enter resolves the barcode to an article, provided the supplier check passes and the box is
-    ''' not empty. Backspace or Cancel on an empty box only hides the "not found" message.
+    ''' not empty. Backspace or Delete on an empty box only hides the "not found" message.
     ''' </summary>
     Private Sub txtBarcode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBarcode.KeyDown
         If e.KeyData = Keys.Enter Then
@@ -605,7 +606,7 @@ skip:
             If Len2(txtBarcode.Text) = 0 Then
                 lblMsgBarcode.Visible = False
             End If
-        ElseIf e.KeyData = Keys.Cancel Then
+        ElseIf e.KeyData = Keys.Delete Then
             If Len2(txtBarcode.Text) = 0 Then
                 lblMsgBarcode.Visible = False
             End If
