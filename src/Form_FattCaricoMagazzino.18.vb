@@ -322,7 +322,6 @@ Partial Public Class Form_FattCaricoMagazzino
                     dgRatePagamenti.Rows.Remove(dgRatePagamenti.Rows(i))
                 End If
             Next
-            dgRatePagamenti.Rows.Clear()
             ScadenzePagamenti.Clear()
 
             If Len2(txtAcconto.Text) = 0 Then
@@ -439,6 +438,7 @@ Partial Public Class Form_FattCaricoMagazzino
                     NumRigaDataGrid = NumRigaDataGrid + 1
 
                 End While
+                reader.Close()
 
             End If
         End If
@@ -486,7 +486,7 @@ Partial Public Class Form_FattCaricoMagazzino
         dgRatePagamenti("dgDescrizioneDoc", numRiga).Value = strDescrizioneDocumento
         dgRatePagamenti("dgNumeroDocumento", numRiga).Value = txtNumDoc.Text & Trim(cmbNr2.Text)
         dgRatePagamenti("dgImportoDocumento", numRiga).Value = valTotImportoDoc
-        dgRatePagamenti("dgIDAnagrafica", numRiga).Value = VariabiliGlobali.intIDCliente
+        dgRatePagamenti("dgIDAnagrafica", numRiga).Value = intIDFornitore
         dgRatePagamenti("dgIDFornitore", numRiga).Value = 0
         dgRatePagamenti("dgRagSociale", numRiga).Value = txtNomInModifica.Text
         dgRatePagamenti("dgDataFattura", numRiga).Value = DataDocumento
