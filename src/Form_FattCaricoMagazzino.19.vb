@@ -176,6 +176,7 @@ Partial Public Class Form_FattCaricoMagazzino
         Dlg_Pagamento.btnConfermaPagato.Text = "Inserisci"
         Dlg_Pagamento.CalcolaRataInizialePerInserimento()
         Dlg_Pagamento.ShowDialog()
+        Dlg_Pagamento.Dispose()
     End Sub
 
     ''' <summary>
