@@ -228,6 +228,7 @@ Partial Public Class Form_FattCaricoMagazzino
         ' closed at the end of the method, so the connection stays open while every helper call
         ' below runs.
         Dim reader As SqlDataReader = cl._command_for_SqlDataReader(strSQLDoc).ExecuteReader(CommandBehavior.CloseConnection)
+        Try
 
         Dim intNumDoc As Integer
         Dim decSpesa As Decimal
@@ -313,7 +314,7 @@ Partial Public Class Form_FattCaricoMagazzino
             '26/03/2018
             '*****************************************************************
             '*****************************************************************
-            If reader("IDUtente") = 0 Or reader("IDUtente") Is DBNull.Value Then
+            If reader("IDUtente") Is DBNull.Value OrElse reader("IDUtente") = 0 Then
                 intIDUtente = 0
 
             Else
@@ -348,7 +349,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 decAliqIVASpesa = reader("AliqIVASpesa")
             End If
 
-            If reader("IDSpesaDoc") = 0 Or reader("IDSpesaDoc") Is DBNull.Value Then
+            If reader("IDSpesaDoc") Is DBNull.Value OrElse reader("IDSpesaDoc") = 0 Then
                 txtIdSpesa.Text = 0
             Else
                 txtIdSpesa.Text = reader("IDSpesaDoc")
@@ -383,10 +384,10 @@ Partial Public Class Form_FattCaricoMagazzino
             bitAvviaFiltro = True
 
 
-            ' The two note fields are assigned straight from the reader, with no DBNull test like
-            ' the fields above have.
-            txtNoteGeneriche.Text = reader("NoteGeneriche")
-            cmbNotePieDiPagina.Text = reader("NotePieDiPagina")
+            ' The two note fields are converted with ToString, so a null value shows as empty
+            ' text.
+            txtNoteGeneriche.Text = reader("NoteGeneriche").ToString
+            cmbNotePieDiPagina.Text = reader("NotePieDiPagina").ToString
 
             'Pagamenti
             If reader("IDModPagamento") Is DBNull.Value OrElse reader("IDModPagamento") = 0 Then
@@ -608,8 +609,10 @@ Partial Public Class Form_FattCaricoMagazzino
         lblUtente.Text = RecuperaNomeUtenteDoc(intIDFattura)
 
 
+        Finally
         ' Closing the reader also closes its connection, because of CloseConnection.
         reader.Close()
+        End Try
 
 
     End Sub
