@@ -372,7 +372,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
     ''' <summary>
     ''' Opens the picker for the current document type and reads the choice from intElementoSel.
-    ''' Type 21 passes 1 to the picker, every other type passes 2. Errors are swallowed.
+    ''' Type 21 passes 1 to the picker, every other type passes 2. Errors are shown in a message box.
     ''' </summary>
     Private Sub btnVisFornitori_Click(sender As Object, e As EventArgs) Handles btnVisFornitori.Click
 
@@ -400,7 +400,10 @@ Partial Public Class Form_FattCaricoMagazzino
                 InserisciPagamentiPredefinitiAutom()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Errore durante il caricamento dei dati del nominativo." & vbCrLf & "Dettaglio errore: " & ex.Message,
+                            My.Application.Info.Title,
+                            MessageBoxButtons.OK,
+                            MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -445,8 +448,8 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim strProv_D = Ds.Tables(0).Rows(intNum).Item("Provincia").ToString
             Dim strCap_D = Ds.Tables(0).Rows(intNum).Item("Cap").ToString
 
-            ' Unlike the other fields, this value is read without ToString.
-            txtIDTipologiaSoggetto.Text = Ds.Tables(0).Rows(intNum).Item("IDTipologia")
+            ' Like the other fields, this value is read with ToString, so a null gives an empty box.
+            txtIDTipologiaSoggetto.Text = Ds.Tables(0).Rows(intNum).Item("IDTipologia").ToString
             txtTipoContatto.Text = Ds.Tables(0).Rows(intNum).Item("TipoContatto").ToString
 
             txtRagSoc_D.Text = strRagSoc
