@@ -67,6 +67,10 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim index As Integer
             ' The row index is taken from the current cell before the selection changes, and it is
             ' the row that RemoveAt deletes.
+            If dgDettagli.CurrentCell Is Nothing Then
+                MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
+                Exit Sub
+            End If
             index = dgDettagli.CurrentCell.RowIndex
             dgDettagli(nCol_Descrizione, index).Selected = True
             dgDettagli.CurrentRow.Selected = True
@@ -477,6 +481,7 @@ Partial Public Class Form_FattCaricoMagazzino
                                                  IDContoPagamento)
                 n += 1
             Loop
+            dbRec.Close()
         End If
 
     End Sub
