@@ -589,9 +589,10 @@ Partial Public Class Form_FattCaricoMagazzino
 
             Dim str_DataDocumentoFatt = strDataDoc.ToShortDateString
             AnnoDocumento = Convert.ToInt32(strDataDoc.Year)
+            NumeroDocumento = DbInteger(txtNumDoc.Text)
 
             If IDFatturaMod <> 0 Or IDFatturaMod <> 0 Then
-                builder.Append(" AND NumeroDocumento" & " <> '" & NumeroDocumento & "'AND AnnoDocumento" & " <> '" & AnnoDocumento & "'")
+                builder.Append(" AND NOT (NumeroDocumento" & " = '" & NumeroDocumento & "' AND AnnoDocumento" & " = '" & AnnoDocumento & "')")
             End If
 
             sqlquery = " SELECT COUNT(*) " & "FROM TabNumerazioneDoc " &
@@ -633,7 +634,8 @@ Partial Public Class Form_FattCaricoMagazzino
                         Return False
                     End If
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return True
                 End Try
             End Using
         Else
