@@ -224,7 +224,11 @@ Partial Public Class Form_FattCaricoMagazzino
             ' runs on the finished row at the end of the loop.
             mImponibile = DSDettagli.Tables(0).Rows(i).Item("TotaleImponibile")
             mImposta = DSDettagli.Tables(0).Rows(i).Item("TotaleImposta")
-            sngPrzunitAcquisto = DSDettagli.Tables(0).Rows(i).Item("PrezzoAcquisto")
+            If DSDettagli.Tables(0).Rows(i).Item("PrezzoAcquisto") Is System.DBNull.Value Then
+                sngPrzunitAcquisto = 0
+            Else
+                sngPrzunitAcquisto = DSDettagli.Tables(0).Rows(i).Item("PrezzoAcquisto")
+            End If
             sngProvvigione = DSDettagli.Tables(0).Rows(i).Item("Provvigione")
 
             If DSDettagli.Tables(0).Rows(i).Item("CalcRitAcconto") IsNot System.DBNull.Value Then
