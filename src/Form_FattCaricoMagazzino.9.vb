@@ -129,9 +129,10 @@ Partial Public Class Form_FattCaricoMagazzino
                     e.Cancel = True
                     Exit Sub
                 Else
-                    ' When this check returns False the handler returns without setting e.Cancel,
-                    ' so the closing goes ahead unsaved.
+                    ' When this check returns False the close is cancelled, so the form stays
+                    ' open with the document unsaved.
                     If VerificaInserimentoFornitore() = False Then
+                        e.Cancel = True
                         Exit Sub
                     End If
                     ' A True result means the internal document number already exists, so the
@@ -696,6 +697,13 @@ Partial Public Class Form_FattCaricoMagazzino
         Dim colIndex As Integer
 
         colIndex = dgDettagli.CurrentCell.ColumnIndex
+
+        Dim editBox As TextBox = TryCast(e.Control, TextBox)
+        If editBox IsNot Nothing Then
+            RemoveHandler editBox.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler editBox.KeyPress, AddressOf TextBox_sconti_KeyPress
+            RemoveHandler editBox.KeyPress, AddressOf MaskedtxtBox_KeyPress
+        End If
 
         If colIndex = nCol_Quantità Or colIndex = ncol_PrzIvaEscl Or colIndex = ncol_PrzIvaIncl Then
 
