@@ -538,11 +538,12 @@ Partial Public Class Form_Impostazioni
         fsdScontrino.Description = "Salva il file dello scontrino in: "
 
         If fsdScontrino.ShowDialog = DialogResult.OK Then
-            ' The selected path then has doubled backslashes collapsed, so a\\b is shown as a\b.
+            ' The selected path then has doubled backslashes collapsed after any leading network
+            ' prefix, so a\\b is shown as a\b while \\server\share keeps its prefix.
             myStream = fsdScontrino.SelectedPath()
 
             'Restituisce il pathname che risulta selezionato nella directory di file management.
-            txtPercorsoECR.Text = myStream.ToString.Replace("\\", "\")
+            txtPercorsoECR.Text = If(myStream.StartsWith("\\"), "\\" & myStream.Substring(2).Replace("\\", "\"), myStream.ToString.Replace("\\", "\"))
 
         End If
 
