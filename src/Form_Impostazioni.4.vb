@@ -253,6 +253,8 @@ Partial Public Class Form_Impostazioni
         txtCittà.Text = Nothing
         txtPr.Text = Nothing
         txtCAP.Text = Nothing
+        txtNazione.Text = Nothing
+        txtCodNazione.Text = Nothing
 
         'Sede Operativa 1
         txtIndirizzo_Sede1.Text = Nothing
@@ -623,7 +625,7 @@ Partial Public Class Form_Impostazioni
 
         ' Once the text holds a comma, a further comma or point is rejected. For example, "10,5"
         ' followed by "." stays "10,5".
-        If AsciiCode = 44 And (txtRitAcconto.Text.IndexOf(",") > 0) Then AsciiCode = 0
+        If AsciiCode = 44 And (txtRitAcconto.Text.IndexOf(",") >= 0) Then AsciiCode = 0
         e.KeyChar = Chr(AsciiCode)
 
 
@@ -644,9 +646,9 @@ Partial Public Class Form_Impostazioni
 
         If folder.ShowDialog() = DialogResult.OK Then
             Dim selPath As String = folder.SelectedPath
-            ' Any doubled backslashes in the chosen path are collapsed to single ones before the
-            ' path is shown.
-            txtPercorsoECR.Text = selPath.ToString.Replace("\\", "\")
+            ' Any doubled backslashes in the chosen path, apart from a leading network-share
+            ' prefix, are collapsed to single ones before the path is shown.
+            txtPercorsoECR.Text = If(selPath.StartsWith("\\"), "\\" & selPath.Substring(2).Replace("\\", "\"), selPath.ToString.Replace("\\", "\"))
         End If
 
     End Sub
