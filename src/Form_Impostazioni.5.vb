@@ -26,7 +26,7 @@ Partial Public Class Form_Impostazioni
         Dim intRiga As Integer
         Try
             Dim intColonnaSelez As Integer = dgListiniPrezzi.CurrentCell.ColumnIndex
-            Dim rowDG As DataGridViewRow = dgListiniPrezzi.Rows(intRiga)
+            Dim rowDG As DataGridViewRow = dgListiniPrezzi.CurrentRow
 
             ' FnumCol is given the grid and the column name. Its result is compared with the
             ' clicked column index below, so the VAT checkbox is found by name rather than by
@@ -109,7 +109,7 @@ Partial Public Class Form_Impostazioni
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -350,7 +350,7 @@ Partial Public Class Form_Impostazioni
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
