@@ -81,8 +81,8 @@ Partial Public Class Form_Impostazioni
             ' One row is expected per ID. If several come back the last one wins, and if none come
             ' back both boxes keep their previous text.
             For k = 0 To dsTab_EsitoQuest.Tables(0).Rows.Count - 1
-                Me.txtIDCodIva.Text = dsTab_EsitoQuest.Tables(0).Rows(k).Item("IDCodiceIva")
                 Me.txtAliqIvaPredef.Text = dsTab_EsitoQuest.Tables(0).Rows(k).Item("Descrizione")
+                Me.txtIDCodIva.Text = dsTab_EsitoQuest.Tables(0).Rows(k).Item("IDCodiceIva")
 
             Next k
 
@@ -292,6 +292,7 @@ Partial Public Class Form_Impostazioni
         Dim c As New ImpBarcodeArtSeriali
         c.Owner = Me
         c.ShowDialog()
+        c.Dispose()
     End Sub
 
     ''' <summary>
@@ -379,6 +380,7 @@ Partial Public Class Form_Impostazioni
         Try
             Dim strRisp As String
             Dim strInfo1 As String
+            intElementoSel = 0
 
             AperturaForm.visTipoConto("", Me)
 
@@ -414,6 +416,7 @@ Partial Public Class Form_Impostazioni
         Try
             Dim strRisp As String
             Dim strInfo1 As String
+            intElementoSel = 0
 
             AperturaForm.visTipoConto("", Me)
 
@@ -443,6 +446,7 @@ Partial Public Class Form_Impostazioni
         Try
             Dim strRisp As String
             Dim strInfo1 As String
+            intElementoSel = 0
 
             AperturaForm.visTipoConto("", Me)
 
@@ -472,6 +476,7 @@ Partial Public Class Form_Impostazioni
         Try
             Dim strRisp As String
             Dim strInfo1 As String
+            intElementoSel = 0
 
             AperturaForm.visTipoConto("", Me)
 
