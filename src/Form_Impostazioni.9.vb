@@ -114,7 +114,7 @@ Partial Public Class Form_Impostazioni
                 Call AggiornaImpostazioniDoc()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ATTENZIONE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class Form_Impostazioni
                 Call AggiornaImpostazioniDoc()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ATTENZIONE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -188,13 +188,13 @@ Partial Public Class Form_Impostazioni
     Private Sub btnPagPredefVb_Click(sender As Object, e As EventArgs) Handles btnPagPredefVB.Click
         intElementoSel = 0
         Dim currentNum As String
+        ' Read before the dialog and the rebinding, so the earlier choice can be put back if the
+        ' dialog returns nothing.
+        currentNum = cmbPagPredefVB.Text
         visModPagamento(Me)
         PopolaPagPredefVb()
-        ' Read after the data source is rebound, so this is the text shown after the refill, not
-        ' the text before the dialog opened.
-        currentNum = cmbPagPredefVB.Text
         If intElementoSel = 0 Or intElementoSel = Nothing Then
-            If Len2(cmbPagPredefVB.Text) = 0 Then
+            If Len2(currentNum) = 0 Then
                 cmbPagPredefVB.Text = Nothing
             Else
                 cmbPagPredefVB.Text = currentNum
@@ -260,6 +260,7 @@ Partial Public Class Form_Impostazioni
                 Call AggiornaImpostazioniDoc()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATTENZIONE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -287,7 +288,7 @@ Partial Public Class Form_Impostazioni
                 Call AggiornaImpostazioniDoc()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "ATTENZIONE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
