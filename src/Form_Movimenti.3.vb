@@ -574,7 +574,7 @@ Partial Public Class Form_Movimenti
             Dim sqlDC As SqlClient.SqlCommand
 
             'apro una connessione 
-            Dim sqlDbConn As New SqlClient.SqlConnection(strConnServer)
+            Using sqlDbConn As New SqlClient.SqlConnection(strConnServer)
             sqlDbConn.Open()
 
             ' The ID is an Integer formatted into the statement, so the text always holds a plain
@@ -586,6 +586,7 @@ Partial Public Class Form_Movimenti
 
             'chiudo la connessione
             sqlDbConn.Close()
+            End Using
         Catch ex As Exception
             ' The message names the routine that failed and appends the exception text.
             MessageBox.Show("Errore nelle sub : SQL_EliminaMovimento(" & vbCrLf &
@@ -620,6 +621,7 @@ Partial Public Class Form_Movimenti
             If intIDDocumento <> 0 Then
                 If SQL_verificaEsistenzaDoc(intIDDocumento, intIDTipoDoc) = True Then
                     bitConsenti = False
+                    Exit For
                 Else
                     bitConsenti = True
                 End If
