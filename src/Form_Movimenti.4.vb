@@ -78,16 +78,16 @@ Partial Public Class Form_Movimenti
 
             If Trim(txtLottoSeriale.Text) <> String.Empty Then
                 If opzCheiniziaPer_SerialeLotto.Checked = True Then
-                    builder.Append(" AND M.SerialeLotto LIKE '" & Trim(Apici(txtLottoSeriale.Text)) & "%'")
+                    builder.Append(" AND (M.SerialeLotto LIKE '" & Trim(Apici(txtLottoSeriale.Text)) & "%'" & If(opzMostraComponProdottoFinito.Checked, "", ")"))
                 ElseIf opzUgualeA_SerialeLotto.Checked = True Then
-                    builder.Append(" AND M.SerialeLotto = " & "'" & Trim(Apici(txtLottoSeriale.Text)) & "'")
+                    builder.Append(" AND (M.SerialeLotto = " & "'" & Trim(Apici(txtLottoSeriale.Text)) & "'" & If(opzMostraComponProdottoFinito.Checked, "", ")"))
                 End If
 
                 If opzMostraComponProdottoFinito.Checked = True Then
                     If opzCheiniziaPer_SerialeLotto.Checked = True Then
-                        builder.Append(" OR M.SerialeLottoPadre LIKE '" & Trim(Apici(txtLottoSeriale.Text)) & "%'")
+                        builder.Append(" OR M.SerialeLottoPadre LIKE '" & Trim(Apici(txtLottoSeriale.Text)) & "%')")
                     ElseIf opzUgualeA_SerialeLotto.Checked = True Then
-                        builder.Append(" OR M.SerialeLottoPadre = " & "'" & Trim(Apici(txtLottoSeriale.Text)) & "'")
+                        builder.Append(" OR M.SerialeLottoPadre = " & "'" & Trim(Apici(txtLottoSeriale.Text)) & "')")
                     End If
 
                 End If
@@ -178,7 +178,7 @@ Partial Public Class Form_Movimenti
                 Case 4
                     varSortBy = " ORDER BY M.RagSociale_DescNominativo"
                 Case Else
-                    varSortBy = vbNullString
+                    varSortBy = " ORDER BY M.DataOperazione"
             End Select
             '*******************************************************************************************
 
@@ -201,7 +201,7 @@ Partial Public Class Form_Movimenti
             Else
                 TotalCountSQL = " SELECT  M.IDMovArticoli, M.DataOperazione, M.IDArticolo, M.CodiceArticolo, M.Descrizione, M.RagSociale_DescNominativo, M.Caricato, M.Scaricato, M.PrezzoUnitario, M.PrzUnitarioIvato, M.Sconto1, M.Sconto2, M.Sconto3, M.PrzAcqScontato, M.PrzAcqScontatoIvato, M.Causale, M.ImportoTotale, M.ImportoTotIvato, M.IDDocumento, M.IDTipoDoc, M.IDDettDoc, M.IDMagazzino, M.Magazzino, M.IDArtAssemblato,  M.IDUtente, M.IDAliqIva, M.AliqIva, M.IDTipoConto, M.TipoMovimento, M.SerialeLotto, M.Scadenza, M.IDTipologiaArticolo, M.TipologiaConto, M.DataFattFornitore, M.NumFattFornitore, M.Note, M.IDCassa, A.CodiceMultiplo AS CodMultiplo_Articolo, A.Peso AS Peso_Articolo " &
                       " FROM  MovimentazioneArticoli AS M INNER JOIN ARTICOLI AS A ON M.IDArticolo = A.IDArticolo " &
-                      " WHERE M.IDMovArticoli > 0 " & builder.ToString().Substring(0) & " ORDER BY M.DataOperazione"
+                      " WHERE M.IDMovArticoli > 0 " & builder.ToString().Substring(0) & varSortBy
             End If
 
             '******************************************************************************************
@@ -221,6 +221,9 @@ Partial Public Class Form_Movimenti
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             If VerificaFormAperto("Attendere") = True Then
                 Me.Cursor = Cursors.Default
