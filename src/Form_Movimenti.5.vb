@@ -95,7 +95,7 @@ Partial Public Class Form_Movimenti
                 ds = Nothing
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -196,7 +196,7 @@ Partial Public Class Form_Movimenti
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
