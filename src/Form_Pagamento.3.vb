@@ -230,6 +230,8 @@ Partial Public Class Form_Pagamento
                 ' Supplier credit notes use a Form_RegNCreditoForn owner. This branch fills the
                 ' payment, settlement and bank columns, but sets no entry, exit, deposit,
                 ' document-type or document-description columns.
+                RigaDG = CType(Me.Owner, Form_RegNCreditoForn).dgRatePagamenti.RowCount
+                CType(Me.Owner, Form_RegNCreditoForn).dgRatePagamenti.Rows.Add()
                 CType(Me.Owner, Form_RegNCreditoForn).dgRatePagamenti.Item("dgIDModPagamento", RigaDG).Value = intIDmodPagamento
                 CType(Me.Owner, Form_RegNCreditoForn).dgRatePagamenti.Item("dgDataRata", RigaDG).Value = DataRata
                 CType(Me.Owner, Form_RegNCreditoForn).dgRatePagamenti.Item("dgImportoRata", RigaDG).Value = ImportoRata
