@@ -327,12 +327,12 @@ Partial Public Class Form_Pagamento
             txtIDBancaNs.Text = CStr(cl._sqlScalar_int("SELECT IDBanca FROM TabBanche WHERE IDConto = " & intConto, Nothing))
 
             txtBancaAzienda.Text = Trim(cl.sqlScalar_str("SELECT NomeBanca FROM TabBanche WHERE IDConto = " & intConto))
-            lblIban.Text = Trim(cl.sqlScalar_str("SELECT IBAN FROM TabBanche WHERE IDConto = " & intConto))
+            lblValIban.Text = Trim(cl.sqlScalar_str("SELECT IBAN FROM TabBanche WHERE IDConto = " & intConto))
 
         Else
             txtIDBancaNs.Text = Nothing
             txtBancaAzienda.Text = Nothing
-            lblIban.Text = Nothing
+            lblValIban.Text = Nothing
 
         End If
     End Sub
@@ -377,6 +377,7 @@ Partial Public Class Form_Pagamento
 
             'SOLO SE UNA BANCA ESISTENTE, CARICO I DATI SULLA BANCA NOMINATIVO
             txtBancaRif.Text = NomeBanca & iban
+            intIDBancaNominativo = intElementoSel
             txtIDBancaNominativo.Text = CStr(intIDBancaNominativo)
         End If
     End Sub
