@@ -142,8 +142,8 @@ Partial Public Class Form_RegFatture
             '******************** DOC in modalità WEB ********************
             Dim strAnd3 As String = ""
             If idDoc <> 0 Then
-                strAnd3 = $" AND NumeroDocumento <> {DbInteger(txtNumDoc.Text)} " &
-                          $"AND AnnoDocumento <> {intAnno}"
+                strAnd3 = $" AND NOT (NumeroDocumento = {DbInteger(txtNumDoc.Text)} " &
+                          $"AND AnnoDocumento = {intAnno})"
             End If
 
             Dim strData As String = dataFattFornitore.Value.ToString("dd/MM/yyyy")
