@@ -247,7 +247,7 @@ Partial Public Class Form_RegFatture
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
