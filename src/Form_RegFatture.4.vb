@@ -172,6 +172,10 @@ Partial Public Class Form_RegFatture
     Private Sub dgDettagli_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgDettagli.EditingControlShowing
         ' Only the amount column's editing TextBox gets the numeric key filter; txtDgModifica is
         ' cleared each time that editor opens.
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+        End If
         If dgDettagli.CurrentCell.ColumnIndex = ncol_Importo Then
             Dim tb As TextBox = CType(e.Control, TextBox)
             AddHandler tb.KeyPress, AddressOf TextBox_KeyPress
