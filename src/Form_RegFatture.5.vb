@@ -378,9 +378,9 @@ Partial Public Class Form_RegFatture
                     ' recomputed imponibile.
                     SQL_AggiornaDataSaldoTotNeiDoc(intIDFattura, imponibile, dteDataSaldoDoc)
 
-                    ' The cast assumes this form's Owner is the open settlement summary, so its
-                    ' list shows the new invoice.
-                    If VerificaFormAperto("Form_RiepilogoSaldo") = True Then
+                    ' When this form's Owner is the open settlement summary, its list is
+                    ' refreshed so it shows the new invoice.
+                    If VerificaFormAperto("Form_RiepilogoSaldo") = True AndAlso TypeOf Owner Is Form_RiepilogoSaldo Then
                         CType(Owner, Form_RiepilogoSaldo).filtra()
                     End If
 
