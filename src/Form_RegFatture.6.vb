@@ -653,6 +653,8 @@ Partial Public Class Form_RegFatture
                     pathD = My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\AllegatiDoc"
                 Case "Personalizzato"
                     pathD = cl.sqlScalar_str("SELECT PathCartellaAllegatiDoc FROM TAB_PARAMETRI").ToString
+                Case "NoCopia"
+                    Exit Sub
             End Select
 
             If Not System.IO.Directory.Exists(pathD) Then
