@@ -770,7 +770,7 @@ Partial Public Class Form_RegFatture
     ''' Resets the shared selection and then opens the free-text dialog modally for field 1. If the
     ''' selection is still 0 afterwards, the earlier trimmed text is kept, or the field is emptied
     ''' if that text was blank. Otherwise the description is loaded by id. Any exception is
-    ''' swallowed, which leaves the field as it was.
+    ''' shown in a message box, and the field stays as it was.
     ''' </summary>
     Private Sub btnLibero1_Click(sender As Object, e As EventArgs) Handles btnLibero1.Click
         Try
@@ -791,6 +791,8 @@ Partial Public Class Form_RegFatture
                 Me.txtLibero1.Text = Trim(DescrNew)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -839,6 +841,8 @@ Partial Public Class Form_RegFatture
                 Me.txtLibero3.Text = Trim(DescrNew)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
