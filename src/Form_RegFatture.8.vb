@@ -19,10 +19,6 @@ Partial Public Class Form_RegFatture
                 Exit Sub
             End If
 
-            ' The row removed later is the one holding the current cell, captured here before the
-            ' event is cancelled.
-            Dim idx As Integer = Me.dgDettagli.CurrentCell.RowIndex
-
             ' Evita eliminazione “automatica” del DataGridView
             e.Cancel = True
 
@@ -33,6 +29,10 @@ Partial Public Class Form_RegFatture
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+
+            ' The row removed later is the one holding the current cell, captured here after the
+            ' event is cancelled.
+            Dim idx As Integer = Me.dgDettagli.CurrentCell.RowIndex
 
             ' Verifica se la riga è selezionata (equivalente a Row.Selected)
             If Not Me.dgDettagli.CurrentRow.Selected Then
@@ -128,6 +128,7 @@ Partial Public Class Form_RegFatture
         Dim frmStampaDoc As New StampaDoc
         frmStampaDoc.StampaDocumento(intIDDoc, "", opzInsPrzIvato.Checked, intIDCliente, intTipoDocumento, Nothing, True, 0)
         frmStampaDoc.ShowDialog()
+        frmStampaDoc.Dispose()
     End Sub
 
     ''' <summary>
