@@ -269,6 +269,7 @@ Partial Public Class Form_RegFatture
             objISert.CalcolaRataInizialePerInserimento()
 
             objISert.ShowDialog()
+            objISert.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(
@@ -393,6 +394,7 @@ Partial Public Class Form_RegFatture
             ' insert dialog, which keeps the default look.
             ObjFPag.BackColor = Color.LightYellow
             ObjFPag.ShowDialog()
+            ObjFPag.Dispose()
 
             ' This runs once the modal dialog closes, whichever way it was closed and whether or
             ' not anything was changed.
