@@ -226,10 +226,10 @@ Partial Public Class Form_RegNCreditoForn
             End If
 
             ' Example: net 1000 with 300 already settled and scelta False leaves 700 to spread
-            ' over new rates. A negative result is not caught here and is scheduled like any other
-            ' amount.
+            ' over new rates. A zero or negative result schedules nothing and only refreshes the
+            ' balances.
             DBImportoDaComputare = DBImportoDaComputare - DBTotSaldato
-            If DBImportoDaComputare = 0 Then
+            If DBImportoDaComputare <= 0 Then
                 ' Ricalcola saldi ed esce se non c'è più nulla da pagare in caso di accrediti superiori al computato
                 ' rispetto al Totale del Documento, oppure quando saldano del tutto la fattura prima della scadenza delle rate.
                 Call RicalcolaSaldoPagamenti()
