@@ -264,7 +264,7 @@ Partial Public Class Form_RegNCreditoForn
     Private Sub btnRegistra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegistra.Click
 
         'verifica che sia immesso un Fornitore (in caso è un conto)
-        If Len2(txtIDFornitore.Text) = 0 Then
+        If Len2(txtIDFornitore.Text) = 0 OrElse Trim(txtIDFornitore.Text) = "0" Then
             MessageBox.Show("Inserire un Fornitore dall'elenco!", "Campo Obbligatorio",
                             MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtNomInModifica.Focus()
