@@ -38,17 +38,17 @@ Partial Public Class Form_RegNCreditoForn
         TipoRecDaEsc = dgDocInclusi.Item(2, rowIndex).Value
         dgDocInclusi.Rows.RemoveAt(rowIndex)
 
-        ' The Do...Loop While form runs the body before testing, so row 0 is always read. X then
+        ' The Do While...Loop form tests before the body, so an empty grid is not read. X then
         ' advances until it equals RowCount. For example, with 3 detail rows it checks rows 0, 1
         ' and 2.
         X = 0
-        Do
+        Do While X <> dgDettagli.RowCount
             If dgDettagli.Item("col_IDDocIncluso", X).Value = IDRecDaEsc And dgDettagli.Item("col_IDTipoDocIncluso", X).Value = TipoRecDaEsc Then
                 dgDettagli.Rows.Item(X).Selected = True
             End If
 
             X += 1
-        Loop While X <> dgDettagli.RowCount
+        Loop
 
         ' Deletes each row marked in the scan above, by its current index.
         For Each riga As DataGridViewRow In dgDettagli.SelectedRows
