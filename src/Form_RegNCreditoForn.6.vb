@@ -223,13 +223,17 @@ Partial Public Class Form_RegNCreditoForn
             ' when Registra is False, since pending rows have no IDallegato yet.
             If col_Index = colExpFattPA Then
                 deleteRow = Me.dgFileAllegati.CurrentRow.Index
-                If bitEsportaFatturaPA = False Then
-                    Me.dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'True' WHERE IDallegato = '" & intIDimmagine & "'")
-                Else
-                    Me.dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'False' WHERE IDallegato = '" & intIDimmagine & "'")
-                End If
+                Try
+                    If bitEsportaFatturaPA = False Then
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'True' WHERE IDallegato = '" & intIDimmagine & "'")
+                        Me.dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
+                    Else
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'False' WHERE IDallegato = '" & intIDimmagine & "'")
+                        Me.dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
+                    End If
+                Catch exUpd As Exception
+                    MessageBox.Show(exUpd.Message)
+                End Try
             Else
                 Dim pathFile As String = Me.dgFileAllegati.Item("col_Percorso", e.RowIndex).Value
                 strNomeFile = Me.dgFileAllegati.Item("col_NomeFile", e.RowIndex).Value
@@ -467,15 +471,19 @@ Partial Public Class Form_RegNCreditoForn
                 Else
                     ' Each confirmed index is handled in turn, either by a table delete plus
                     ' reload or by removal from the grid.
+                    Dim righeSel As New System.Collections.Generic.List(Of DataGridViewRow)
                     For Each itm As Object In ElencoSelRow
+                        righeSel.Add(Me.dgFileAllegati.Rows(CInt(itm)))
+                    Next
+                    For Each riga As DataGridViewRow In righeSel
                         If Registra = False Then
-                            intIDimmagine = Me.dgFileAllegati.Item("col_IDallegato", CInt(itm)).Value
+                            intIDimmagine = riga.Cells("col_IDallegato").Value
                             cl.UpdateQuery("DELETE FROM TabFileAllegati WHERE IDallegato ='" & intIDimmagine & "'")
-                            Call Tab_FileAllegati(intIDDoc)
                         Else
-                            Me.dgFileAllegati.Rows.RemoveAt(CInt(itm))
+                            Me.dgFileAllegati.Rows.Remove(riga)
                         End If
                     Next
+                    If Registra = False Then Call Tab_FileAllegati(intIDDoc)
                 End If
             End If
             ElencoSelRow.Clear()
