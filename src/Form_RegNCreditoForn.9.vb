@@ -214,6 +214,7 @@ Partial Public Class Form_RegNCreditoForn
             ' ShowDialog blocks until the payment form closes. RicalcolaSaldoPagamenti then
             ' recomputes the totals whether the edit was confirmed or abandoned.
             FPagamento.ShowDialog()
+            FPagamento.Dispose()
 
             RicalcolaSaldoPagamenti()
 
