@@ -11,13 +11,13 @@ Partial Public Class Form_Scadenzario
         dgScadenzeEntrata.Columns("col_immagineE").Visible = False
         dgScadenzeEntrata.RowTemplate.Height = dgScadenzeEntrata.Height
         dgScadenzeEntrata.Rows.Add()
-        ' This cell is addressed by the ncol_Descrizione index, while the other three grids
-        ' address their description column by name.
-        dgScadenzeEntrata(ncol_Descrizione, 0).Value = "...nessun pagamento in entrata"
+        ' This cell is addressed by column name, like the description column of the other three
+        ' grids.
+        dgScadenzeEntrata("DescrizioneE", 0).Value = "...nessun pagamento in entrata"
         dgScadenzeEntrata.Refresh()
 
         dgScadenzeUscite.Columns("col_immagineU").Visible = False
-        dgScadenzeUscite.RowTemplate.Height = dgScadenzeEntrata.Height
+        dgScadenzeUscite.RowTemplate.Height = dgScadenzeUscite.Height
         dgScadenzeUscite.Rows.Add()
         dgScadenzeUscite("DescrizioneU", 0).Value = "...nessun pagamento in uscita"
         dgScadenzeUscite.Refresh()
@@ -162,8 +162,9 @@ Partial Public Class Form_Scadenzario
                 End Select
             End If
         Catch ex As Exception
-            ' On any error the cursor is restored and the exception is dropped without a message.
+            ' On any error the cursor is restored and the error message is shown.
             Cursor = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -391,8 +392,8 @@ Partial Public Class Form_Scadenzario
         Dim thisColumnIndex As Integer = thisCell.ColumnIndex     'OTTIENE L'INDICE DI COLONNA
         Dim thisRowIndex As Integer = thisCell.RowIndex           'OTTIENE L'INDICE DI RIGA
 
-        intIDDoc = dgScadenzeEntrata.Item("IDDocumento", thisRowIndex).Value
-        intTipoDoc = dgScadenzeEntrata.Item("IDTipoDoc", thisRowIndex).Value
+        intIDDoc = dgScadenzeEntrata.Item("IDDocumentoE", thisRowIndex).Value
+        intTipoDoc = dgScadenzeEntrata.Item("IDTipoDocE", thisRowIndex).Value
         Dim intRigaSelezionata As Integer
         intRigaSelezionata = dgScadenzeEntrata.CurrentRow.Index
         Select Case intTipoDoc
