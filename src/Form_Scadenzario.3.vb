@@ -525,9 +525,10 @@ Partial Public Class Form_Scadenzario
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
-            ' Any exception ends the handler with no message; only the cursor is restored, which
-            ' the success path does above.
+            ' Any exception ends the handler with a message; the cursor is restored, which the
+            ' success path does above.
             Me.Cursor = Cursors.Default
+            MessageBox.Show("Errore in TreeView2_NodeMouseDoubleClick:" & vbCrLf & ex.Message)
         End Try
     End Sub
 
