@@ -290,7 +290,7 @@ Partial Public Class Form_Scadenzario
             ' suffix, while the incoming grid uses the ncol_ variables.
             dgScadenzeUscite.Item("DescrizioneU", intRiga).Value = strMsg
             dgScadenzeUscite.Item("NGiorniScadU", intRiga).Value = NumGGAllaScad
-            dgScadenzeUscite.Item(ncol_TipoScadenza, intRiga).Value = strTipoScadenza
+            dgScadenzeUscite.Item("TipoScadenzaU", intRiga).Value = strTipoScadenza
             dgScadenzeUscite.Refresh()
 
         ElseIf strTipoScadenza = "AssegniU" Then
