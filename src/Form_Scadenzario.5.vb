@@ -6,7 +6,7 @@ Partial Public Class Form_Scadenzario
     ''' Opens the vehicle sheet for a customer, optionally on one vehicle. Only one sheet may be
     ''' open, so an open one makes it return after a message. The combos are filled before any
     ''' filter runs. The vehicle-specific loads and the tab switch happen only when intIDVeicolo is
-    ''' not 0. Any exception is swallowed, so a failure leaves no sheet shown and no message.
+    ''' not 0. Any exception is reported in a message box.
     ''' </summary>
     Public Sub _ApriSkVeicoliCliente(ByVal frm As Form, ByVal intIDCliente As Integer, ByVal intIDVeicolo As Integer)
         Try
@@ -40,6 +40,7 @@ Partial Public Class Form_Scadenzario
             ' Called after Show, so the colouring is applied to the sheet once it is displayed.
             _NuovaSkVeicoliCliente.ColoraDateScadenzeAuto()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -104,10 +105,11 @@ Partial Public Class Form_Scadenzario
 
         ' Empty grid: nothing to toggle.
         If dgPromemoria.Rows.Count = 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
         Dim cell = dgPromemoria.CurrentCell
-        Dim intRiga = cell.RowIndex
+        Dim intRiga = e.RowIndex
         Dim intIDConto As Integer
-        Dim intColonna = cell.ColumnIndex
+        Dim intColonna = e.ColumnIndex
         ' The id is read before the column test, so it is converted on every click in any column
         ' of the row.
         intIDConto = dgPromemoria.Rows(intRiga).Cells("IDAppuntamento_PR").Value
@@ -179,10 +181,11 @@ Partial Public Class Form_Scadenzario
         Threading.Thread.Sleep(1500)
         If Me.InvokeRequired Then
             Try
-                ' Invoke blocks this worker until _FiltraScadenze ends; any exception, from Invoke
-                ' or from the refresh itself, is discarded here.
+                ' Invoke blocks this worker until _FiltraScadenze ends; an exception from the
+                ' refresh is shown in a message box here, one from a form already closed is not.
                 Me.Invoke(_delBtn)
             Catch ex As Exception
+                If IsHandleCreated Then MessageBox.Show(ex.GetBaseException().Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -469,7 +472,7 @@ Partial Public Class Form_Scadenzario
         End If
         If dgScadenzeUscite.RowCount = 0 Then
             dgScadenzeUscite.Columns("col_immagineU").Visible = False
-            dgScadenzeUscite.RowTemplate.Height = dgScadenzeEntrata.Height
+            dgScadenzeUscite.RowTemplate.Height = dgScadenzeUscite.Height
             Dim nRow As Integer
             nRow = 0
             nRow = dgScadenzeUscite.RowCount
@@ -481,6 +484,7 @@ Partial Public Class Form_Scadenzario
 
     End Sub
 
+    Private _nRichiestePagRaggruppati As Integer
     Delegate Sub _DelFiltraScadenzeRaggruppate()
     ''' <summary>
     ''' Returns at once. The worker waits 500 ms, then Invoke queues _Scad_PagRaggruppati on the UI
@@ -488,21 +492,30 @@ Partial Public Class Form_Scadenzario
     ''' of _FiltraScadenze.
     ''' </summary>
     Public Sub Scad_PagRaggruppati()
+        Interlocked.Increment(_nRichiestePagRaggruppati)
         thFiltraScadenzeRaggruppate = New Thread(AddressOf WorkPagRaggruppati)
         thFiltraScadenzeRaggruppate.Start()
     End Sub
     ''' <summary>
     ''' Same pattern as Work: nothing runs when InvokeRequired is False, and exceptions raised
-    ''' through Invoke are dropped.
+    ''' through Invoke are shown in a message box while the form is open.
     ''' </summary>
     Public Sub WorkPagRaggruppati()
-        Dim _delBtn As New _DelFiltraScadenzeRaggruppate(AddressOf _Scad_PagRaggruppati)
+        Dim _delBtn As New _DelFiltraScadenzeRaggruppate(AddressOf EseguiUltimaPagRaggruppati)
         Threading.Thread.Sleep(500)
         If Me.InvokeRequired Then
             Try
                 Me.Invoke(_delBtn)
             Catch ex As Exception
+                If IsHandleCreated Then MessageBox.Show(ex.GetBaseException().Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+        Else
+            Interlocked.Decrement(_nRichiestePagRaggruppati)
         End If
+    End Sub
+    ' Only the last pending request rebuilds, so earlier ones do not add their entries again.
+    Private Sub EseguiUltimaPagRaggruppati()
+        If Interlocked.Decrement(_nRichiestePagRaggruppati) > 0 Then Exit Sub
+        _Scad_PagRaggruppati()
     End Sub
 End Class
