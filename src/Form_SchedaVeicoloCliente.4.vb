@@ -230,7 +230,14 @@ Partial Public Class Form_SchedaVeicoloCliente
             ' adding rows. The Integer is converted implicitly to text.
             txtNumInterventi.Text = dgInterventi.RowCount
         Catch ex As Exception
-
+            dgInterventi.DataSource = Nothing
+            txtNumInterventi.Clear()
+            MessageBox.Show(
+                "Errore durante il caricamento degli interventi." & vbCrLf & "Dettaglio errore: " & ex.Message,
+                "Errore interventi veicolo",
+                MessageBoxButtons.OK,
+                MessageBoxIcon.Error
+            )
         End Try
     End Sub
 
@@ -292,7 +299,14 @@ Partial Public Class Form_SchedaVeicoloCliente
             txtNumDoc.Text = dgElencoDoc_PerAuto.RowCount
 
         Catch ex As Exception
-
+            dgElencoDoc_PerAuto.DataSource = Nothing
+            txtNumDoc.Clear()
+            MessageBox.Show(
+                "Errore durante il caricamento dei documenti veicolo." & vbCrLf & "Dettaglio errore: " & ex.Message,
+                "Errore documenti veicolo",
+                MessageBoxButtons.OK,
+                MessageBoxIcon.Error
+            )
         End Try
     End Sub
 
@@ -531,10 +545,16 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtPrezzoAcquisto.Text) = 0 Then
             dblPrezzo = 0
         Else
-            ' Text that is not a number makes CSng throw, and this handler does not catch it.
+            ' Text that is not a number makes CSng throw; the text is then left as typed.
             ' Single holds about seven significant digits, so 12345678,9 comes back as
             ' 12.345.679,00.
-            dblPrezzo = CSng(txtPrezzoAcquisto.Text)
+            Try
+                dblPrezzo = CSng(txtPrezzoAcquisto.Text)
+            Catch ex As Exception
+                MessageBox.Show("Prezzo di acquisto non valido." & vbCrLf & "Dettaglio errore: " & ex.Message,
+                                "Errore scheda veicolo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End Try
         End If
         ' Leaving the field always gives two decimals, whatever precision SQL_intNumDecPrz used
         ' when the record was loaded.
