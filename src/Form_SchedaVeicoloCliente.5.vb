@@ -37,7 +37,9 @@ Partial Public Class Form_SchedaVeicoloCliente
                                 ' reports.
                                 Dim imgBytes() As Byte = CType(reader("Foto"), Byte())
                                 Using ms As New MemoryStream(imgBytes)
-                                    pbFotoAuto.Image = Image.FromStream(ms)
+                                    Using img As Image = Image.FromStream(ms)
+                                        pbFotoAuto.Image = New Bitmap(img)
+                                    End Using
                                 End Using
                             End If
                         Else
@@ -112,7 +114,7 @@ Partial Public Class Form_SchedaVeicoloCliente
 
     ''' <summary>
     ''' Saves a new vehicle along one of two paths chosen by bitModalitàWeb. With it False, a
-    ''' parameterised INSERT runs on the local server and the new id is read back with a MAX query.
+    ''' parameterised INSERT runs on the local server and the new id is read back with @@IDENTITY.
     ''' Otherwise the web service performs the insert and returns the id. Both paths then store the
     ''' id, switch the form to update mode and refresh the owner list.
     ''' </summary>
@@ -244,23 +246,22 @@ Partial Public Class Form_SchedaVeicoloCliente
                 cmd.Parameters.AddWithValue("@Anno", Anno)
                 cmd.Parameters.AddWithValue("@ColoreTetto", ColoreTetto)
 
-                ' An error while opening or executing is only shown. Execution then continues to
-                ' the id lookup and the success message below.
+                ' An error while opening or executing is shown and the method then returns without
+                ' marking the record as saved.
                 Try
                     conn.Open()
                     Dim rowsAffected As Integer = cmd.ExecuteNonQuery()
+                    IDVeicoloCliente = CInt(New SqlClient.SqlCommand("SELECT CAST(@@IDENTITY AS int)", conn).ExecuteScalar())
                     ' The affected row count goes to the console only and does not influence the
                     ' flow.
                     Console.WriteLine("RowsAffected: {0}", rowsAffected)
                     conn.Close()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End Using
 
-            ' Takes the highest IDVeicoloCliente in the table and uses it as the id of the record
-            ' just written.
-            IDVeicoloCliente = cl._sqlScalar_int("SELECT MAX(IDVeicoloCliente) AS UltimoID FROM TabVeicoli_SchedaCliente ", Nothing)
             ' Reads Owner.Name without a null check, so the form must be shown with an owner. When
             ' the owner is the customer's vehicle list, that list is filtered again by this
             ' customer.
