@@ -203,9 +203,8 @@ Partial Public Class Form_SchedaVeicoloCliente
                     cmd.Parameters.AddWithValue("@CodTrasmissione", cod_trasm)
                     cmd.Parameters.AddWithValue("@Anno", anno)
                     cmd.Parameters.AddWithValue("@ColoreTetto", colore_tetto)
-                    ' Database errors here are shown with their own message and not rethrown, so
-                    ' the code after End Using still refreshes the owner form and shows the
-                    ' confirmation.
+                    ' Database errors here are shown with their own message and end the method, so
+                    ' the owner form is not refreshed and no confirmation is shown.
                     Try
                         cn.Open()
                         ' Execute the UPDATE SQL command
@@ -216,6 +215,7 @@ Partial Public Class Form_SchedaVeicoloCliente
                         cn.Close()
                     Catch e As Exception
                         MessageBox.Show(e.Message)
+                        Exit Sub
                     End Try
                 End Using
 
@@ -620,6 +620,8 @@ Partial Public Class Form_SchedaVeicoloCliente
         AperturaForm.NuovoSkInterventoXCliente(Me, intIDCliente, intIDVeicoloCliente)
         ' The plate for the job filter is read from the grid's current row, not from txtTarga, so
         ' the grid selection must be on the same vehicle as the sheet for the filter to match.
+        ' With no current row the job list is not refreshed.
+        If dgElencoVeicoli.CurrentRow Is Nothing Then Exit Sub
         Dim curr_index As Integer = dgElencoVeicoli.CurrentRow.Index
         Dim txt_targa As String = dgElencoVeicoli.Item("col_Targa", curr_index).Value.ToString
         FiltraIntervento(intIDCliente, intIDVeicoloCliente, txt_targa, Nothing, Nothing)
