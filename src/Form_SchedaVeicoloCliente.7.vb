@@ -57,10 +57,13 @@ Partial Public Class Form_SchedaVeicoloCliente
                 dgInterventi.Rows(0).Selected = False 'deseleziono la riga 0
                 dgInterventi.Rows(intIndex).Selected = True 'riseleziono la riga 
 
-                ' The plate is taken from the vehicle list at the saved index. The vehicle list is
+                ' The plate is taken from the vehicle list row of the job's vehicle. The vehicle list is
                 ' then refreshed, and the job grid is reloaded for the same customer, vehicle and
                 ' plate, with the last two filters left empty.
-                Dim strtarga = dgElencoVeicoli.Item("col_Targa", intIndex).Value.ToString
+                Dim strtarga As String = Nothing
+                For Each rigaVeicolo As DataGridViewRow In dgElencoVeicoli.Rows
+                    If Convert.ToString(rigaVeicolo.Cells("col_IDVeicoloCliente").Value) = intIDVeicoloCliente.ToString Then strtarga = Convert.ToString(rigaVeicolo.Cells("col_Targa").Value) : Exit For
+                Next
                 FiltraRecord()
                 FiltraIntervento(intIDCliente, intIDVeicoloCliente, strtarga, Nothing, Nothing)
             End If
@@ -210,7 +213,7 @@ Partial Public Class Form_SchedaVeicoloCliente
             dgInterventi.Rows(intIndex).Selected = True 'riseleziono la riga
             FiltraRecord()
         Catch ex As Exception
-
+            MessageBoxAutoClose.Show("Errore in: Sub VisualizzaSkIntervento" & vbCrLf & ex.Message, "Attenzione")
         End Try
     End Sub
 
@@ -281,7 +284,7 @@ Partial Public Class Form_SchedaVeicoloCliente
             dgElencoDoc_PerAuto.Rows(intIndex).Selected = True 'riseleziono la riga
             FiltraRecord()
         Catch ex As Exception
-
+            MessageBoxAutoClose.Show("Errore in: Sub VisualizzaDoc" & vbCrLf & ex.Message, "Attenzione")
         End Try
     End Sub
 
@@ -535,11 +538,12 @@ Partial Public Class Form_SchedaVeicoloCliente
         If bitAvviaFiltro = True Then FiltraRecord()
     End Sub
     Private Sub btnAllegati_Click(sender As Object, e As EventArgs) Handles btnAllegati.Click
+        Try
         ' Attachments are keyed by vehicle id, so a vehicle that has not been registered is
         ' refused.
         If intIDVeicoloCliente = 0 Then MessageBoxAutoClose.Show("E' necessario registrare prima il veicolo", "Attenzione") : Exit Sub
         ' The customer's name is read by id because it becomes part of the attachment folder name.
-        Dim Nominativo As String = Trim(cl.sqlScalar_str("SELECT DescrizioneNominativo FROM  ANAGRAFICA WHERE IDAnagrafica ='" & intIDCliente & "'").ToString)
+        Dim Nominativo As String = Trim(Convert.ToString(cl.sqlScalar_str("SELECT DescrizioneNominativo FROM  ANAGRAFICA WHERE IDAnagrafica ='" & intIDCliente & "'")))
         Dim Codice As String = Convert.ToString(intIDCliente)
         ' Folder layout: application folder, archive folder, Allegati, then Cod plus customer id,
         ' an underscore and the name, then AllegatiVeicoli. Example: customer 42 named "Nome"
@@ -561,6 +565,9 @@ Partial Public Class Form_SchedaVeicoloCliente
         ' The col_ExpInFattPA column is hidden for vehicle attachments.
         frm.dgFileAllegati.Columns("col_ExpInFattPA").Visible = False
         frm.ShowDialog()
+        Catch ex As Exception
+            MessageBoxAutoClose.Show("Errore in: Sub btnAllegati_Click" & vbCrLf & ex.Message, "Attenzione")
+        End Try
     End Sub
     Private Sub btnAddScadenzaAuto_Click(sender As Object, e As EventArgs) Handles btnAddScadenzaAuto.Click
         Try
