@@ -78,7 +78,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtMassaRimorchiabile.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtMassaRimorchiabile.Text)
+            If Not Decimal.TryParse(txtMassaRimorchiabile.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtMassaRimorchiabile.Text = String.Format("{0:N2}", decQuantit)
     End Sub
@@ -354,6 +354,9 @@ Partial Public Class Form_SchedaVeicoloCliente
             NuovoVeicolo()
             FiltraRecord()
         Catch ex As Exception
+            MessageBox.Show("Errore durante il filtro per anagrafica." & vbCrLf &
+                            "Dettaglio errore: " & ex.Message, "Errore filtro anagrafica",
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
@@ -438,6 +441,9 @@ Partial Public Class Form_SchedaVeicoloCliente
                 txtCodTipoVeicolo.Text = cl.sqlScalar_str("SELECT CodTipo FROM TabVeicolo_Tipo WHERE IDTipoVeicolo = " & intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show("Errore durante l'aggiornamento del tipo veicolo." & vbCrLf &
+                            "Dettaglio errore: " & ex.Message, "Errore tipo veicolo",
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
