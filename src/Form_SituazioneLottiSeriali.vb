@@ -217,12 +217,12 @@ Public Class Form_SituazioneLottiSeriali
                 ordinePer = ""
             End If
 
-            query = "SELECT ARTICOLI.IDArticolo, ARTICOLI.UM, ARTICOLI.CodiceArticolo, ARTICOLI.Descrizione, ARTICOLI.UltimoFornitore, MovimentazioneArticoli.categoria, MovimentazioneArticoli.SerialeLotto, SUM(MovimentazioneArticoli.Caricato - MovimentazioneArticoli.Scaricato) AS Giacenza, MIN(MovimentazioneArticoli.Scadenza) AS Scadenza, MIN(MovimentazioneArticoli.IDMovArticoli) AS IDMovArticoli, MovimentazioneArticoli.SerialeLottoPadre, MovimentazioneArticoli.DataProduzioneLotto, MovimentazioneArticoli.IDAzienda, MovimentazioneArticoli.Caricato, MovimentazioneArticoli.Scaricato FROM MovimentazioneArticoli INNER JOIN  " &
+            query = "SELECT ARTICOLI.IDArticolo, ARTICOLI.UM, ARTICOLI.CodiceArticolo, ARTICOLI.Descrizione, ARTICOLI.UltimoFornitore, MovimentazioneArticoli.categoria, MovimentazioneArticoli.SerialeLotto, SUM(MovimentazioneArticoli.Caricato - MovimentazioneArticoli.Scaricato) AS Giacenza, MIN(MovimentazioneArticoli.Scadenza) AS Scadenza, MIN(MovimentazioneArticoli.IDMovArticoli) AS IDMovArticoli, MovimentazioneArticoli.SerialeLottoPadre, MovimentazioneArticoli.DataProduzioneLotto, MovimentazioneArticoli.IDAzienda, SUM(MovimentazioneArticoli.Caricato) AS Caricato, SUM(MovimentazioneArticoli.Scaricato) AS Scaricato FROM MovimentazioneArticoli INNER JOIN  " &
                 " ARTICOLI ON MovimentazioneArticoli.IDArticolo = ARTICOLI.IDArticolo " & _
                 " GROUP BY ARTICOLI.CodiceArticolo, ARTICOLI.UM, ARTICOLI.Descrizione, MovimentazioneArticoli.SerialeLotto, MovimentazioneArticoli.categoria, ARTICOLI.IDArticolo, ARTICOLI.UltimoFornitore, " &
-                " MovimentazioneArticoli.SerialeLottoPadre, MovimentazioneArticoli.Caricato - MovimentazioneArticoli.Scaricato, ARTICOLI.IDTipologiaArticolo, MovimentazioneArticoli.Scadenza, MovimentazioneArticoli.DataProduzioneLotto, MovimentazioneArticoli.IDAzienda, " &
-                " MovimentazioneArticoli.Caricato, MovimentazioneArticoli.Scaricato" &
-                " HAVING (MovimentazioneArticoli.SerialeLotto IS NOT NULL) AND (MovimentazioneArticoli.Caricato - MovimentazioneArticoli.Scaricato <> 0) AND " &
+                " MovimentazioneArticoli.SerialeLottoPadre, ARTICOLI.IDTipologiaArticolo, MovimentazioneArticoli.Scadenza, MovimentazioneArticoli.DataProduzioneLotto, " &
+                " MovimentazioneArticoli.IDAzienda" &
+                " HAVING (MovimentazioneArticoli.SerialeLotto IS NOT NULL) AND (SUM(MovimentazioneArticoli.Caricato - MovimentazioneArticoli.Scaricato) <> 0) AND " &
                 "(ARTICOLI.IDTipologiaArticolo = " & tipoArticolo.ToString & ") AND (MovimentazioneArticoli.IDAzienda = " & intIDAziendaCorrente.ToString & ") " & sbFiltri.ToString & ordinePer
 
             Dim DS As DataSet = cl._DataSet(query, "ARTICOLI")
