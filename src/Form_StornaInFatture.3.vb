@@ -362,6 +362,7 @@ Partial Public Class Form_StornaInFatture
                         form_doc.FiltraPagamentiCliente(intIDNotaAcc, 12)
                         form_doc.RicalcolaSaldoPagamenti()
                     Else
+                        Call RicalcolaResiduoDaStornare(intIDNotaAcc)
                         Exit Sub
                     End If
                 End If
@@ -516,7 +517,7 @@ Partial Public Class Form_StornaInFatture
             txtSaldoResiduo.Text = FormatNumber(decSaldoResiduo, SQL_intNumDecTotDoc)
         End If
 
-        Call SQL_AggiornaTotaleSaldatoNeiDoc(intTipoDoc, intIDDOc, strRateImportoDoc)
+        Call SQL_AggiornaTotaleSaldatoNeiDoc(intTipoDoc, intIDDOc, If(intTipoDoc = 12, Convert.ToDecimal(txtTotImpNC.Text), strRateImportoDoc))
     End Sub
 
     ''' <summary>
