@@ -70,7 +70,7 @@ Partial Public Class Form_StornaInFatture
         Dim dtsDatiBanca As DataSet = SQL_DSTabBanche("WHERE IDBanca = '" & intElementoSel & "'", "Order by NomeBanca")
         For RwCont As Integer = 0 To dtsDatiBanca.Tables(0).Rows.Count - 1
             strNomeBanca = dtsDatiBanca.Tables(0).Rows(RwCont)("NomeBanca")
-            If dtsDatiBanca.Tables(0).Rows(RwCont)("IBAN") = "" Or dtsDatiBanca.Tables(0).Rows(RwCont)("IBAN") Is DBNull.Value Then
+            If dtsDatiBanca.Tables(0).Rows(RwCont)("IBAN") Is DBNull.Value OrElse dtsDatiBanca.Tables(0).Rows(RwCont)("IBAN") = "" Then
                 strIban = ""
             Else
                 strIban = " iban : " & dtsDatiBanca.Tables(0).Rows(RwCont)("IBAN")
