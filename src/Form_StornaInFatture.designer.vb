@@ -510,7 +510,7 @@ Partial Class Form_StornaInFatture
         '
         Me.ImportoRata.DataPropertyName = "ImportoRata"
         DataGridViewCellStyle3.Format = "N2"
-        DataGridViewCellStyle3.NullValue = "3"
+        DataGridViewCellStyle3.NullValue = "0"
         Me.ImportoRata.DefaultCellStyle = DataGridViewCellStyle3
         Me.ImportoRata.HeaderText = "Importo Rata"
         Me.ImportoRata.Name = "ImportoRata"
