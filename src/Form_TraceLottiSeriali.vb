@@ -17,9 +17,8 @@ Public Class Form_TraceLottiSeriali
     Private DSSituazLottiSeriali As New DataSet
     Private bitVisLottiEScadenze As Boolean
     ''' <summary>
-    ''' Caption passed to the print preview. It is set only when a description is found for the
-    ''' typed lot and is never reset, so after an unknown or cleared lot it still holds the last
-    ''' caption found.
+    ''' Caption passed to the print preview. It is set when a description is found for the
+    ''' typed lot and reset to Nothing otherwise, so an unknown or cleared lot has no caption.
     ''' </summary>
     Private NomeLotto As String
     ''' <summary>
@@ -79,6 +78,7 @@ Public Class Form_TraceLottiSeriali
 
         Dim desco As String = Nothing
         lblDescrLottoPadre.Text = Nothing
+        NomeLotto = Nothing
 
         desco = RecuperaDescrizioneLottoPadre(txtLottoSeriale.Text)
         ' In a VB string comparison Nothing equals "", so an empty description is treated the same
@@ -234,12 +234,12 @@ Public Class Form_TraceLottiSeriali
                 Dim dr As Integer
                 Dim serialePadre As String
                 listaSerialeLottoPadre.Clear()
-                ' Each matching movement adds its parent, so duplicates are kept. If lot M5 went
-                ' twice into parent P1, the list is {P1, P1} and P1's rows are added twice. With
+                ' Each parent is added once, even when several movements point to it. If lot M5
+                ' went twice into parent P1, the list is {P1} and P1's rows are added once. With
                 ' no matches the list is empty and the grid shows an empty table.
                 For dr = 0 To ds.Tables(0).Rows.Count - 1
                     serialePadre = ds.Tables(0).Rows(dr)("SerialeLottoPadre")
-                    listaSerialeLottoPadre.Add(serialePadre)
+                    If Not listaSerialeLottoPadre.Contains(serialePadre) Then listaSerialeLottoPadre.Add(serialePadre)
 
 
                 Next
@@ -279,7 +279,7 @@ Public Class Form_TraceLottiSeriali
                     Dim IDArticolo As Integer
                     Dim MoraCod As String
                     Dim MoraUM As String
-                    Dim MoraGiacenza As Integer
+                    Dim MoraGiacenza As Single
                     Dim MoraNomeFornitoreRiferimento As String
                     Dim MoraDataProduzioneLotto As String
                     Dim Moracausale As String
@@ -428,8 +428,9 @@ Public Class Form_TraceLottiSeriali
         Try
             strconnessione.Open()
             descrizione = cmd.ExecuteScalar
-            strconnessione.Close()
         Catch ex As Exception
+        Finally
+            strconnessione.Close()
         End Try
         Return descrizione
     End Function
