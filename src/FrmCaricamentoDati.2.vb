@@ -59,7 +59,7 @@ Partial Public Class FrmCaricamentoDati
 
         Dim contaws As Integer = 0
 
-        Dim sqlConn_ As SqlDataReader = cl._command_for_SqlDataReader(StrSqlArt).ExecuteReader(CommandBehavior.CloseConnection)
+        Using sqlConn_ As SqlDataReader = cl._command_for_SqlDataReader(StrSqlArt).ExecuteReader(CommandBehavior.CloseConnection)
         While sqlConn_.Read = True
 
             IDArticolo = CInt(sqlConn_.Item("IDArticolo"))
@@ -162,6 +162,7 @@ Partial Public Class FrmCaricamentoDati
             Thread_SincINvioDatiArticoli.ReportProgress(contaws)
 
         End While
+        End Using
 
 
     End Sub
@@ -176,6 +177,12 @@ Partial Public Class FrmCaricamentoDati
     End Sub
 
     Private Sub Thread_SincINvioDatiArticoli_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincINvioDatiArticoli.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
         lblTotRecordArtInv.Text = "N°Record:" & contaArtLocale
 
         lblINvioArtCompletata.Visible = True
@@ -287,6 +294,12 @@ Partial Public Class FrmCaricamentoDati
     End Sub
 
     Private Sub Thread_SincRicezDatiListini_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincRicezDatiListini.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
         lblTotRecordListiniRic.Text = "N°Record:" & COntaListiniTAbWeb
         lblRicezListiniCompletata.Visible = True
 
@@ -338,7 +351,7 @@ Partial Public Class FrmCaricamentoDati
 
         Dim contaListiniSINCRONIZZAZIONEINVIATI As Integer = 0
 
-        Dim sqlConnlistini As SqlDataReader = cl._command_for_SqlDataReader(StrSqlListini).ExecuteReader(CommandBehavior.CloseConnection)
+        Using sqlConnlistini As SqlDataReader = cl._command_for_SqlDataReader(StrSqlListini).ExecuteReader(CommandBehavior.CloseConnection)
         While sqlConnlistini.Read = True
             IDListino = CInt(sqlConnlistini.Item("IDListino"))
             IDArticolo = CInt(sqlConnlistini.Item("IDArticolo"))
@@ -389,6 +402,7 @@ Partial Public Class FrmCaricamentoDati
             contaListiniSINCRONIZZAZIONEINVIATI = contaListiniSINCRONIZZAZIONEINVIATI + 1
             Thread_SincINvioDatiListini.ReportProgress(contaListiniSINCRONIZZAZIONEINVIATI)
         End While
+        End Using
 
 
     End Sub
