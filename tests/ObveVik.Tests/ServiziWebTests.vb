@@ -243,11 +243,25 @@ Public Class ServiziWebTests
             Assert.Equal(1, Banco.Conta("TabDocumenti_Dettaglio", "CodiceArticolo = 'ART-SEDI18' AND IDDocumento = " & idRicevuto))
             Assert.Equal(cassa, CStr(Archivio("WSSincr", "SELECT LastSincr FROM TabDocumenti WHERE IDDocumento = " & idWeb)))
             Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM TabStatoSincr WHERE SincrInCorso = 1")))
+
+            ' A price list another site left without its mark-up stops the price-list stage: the
+            ' error is told instead of a sync that closes as done, and the window can still be closed.
+            Archivio("WSSincr", "INSERT INTO TabListiniPrezzi (IDListino, CodiceArticolo, Prezzo, percRicarico, sconto1, sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIva, EffettuatoDa, LastSincr) VALUES (1, 'ART-SEDI18', 10, NULL, 0, 0, 0, 0, 12.2, 1, 0, 0, 1, 0, 22, 'SEDE2', '')")
+            Using r As New RispostaAiMessaggi()
+                f = New ObveVik.FrmCaricamentoDati()
+                f.Show()
+                Assert.True(Attendi(Function() f.IsDisposed OrElse f.btnCompletato.Visible, 60), String.Join(" | ", Etichette(f)))
+                Assert.Single(r.Messaggi)
+                Assert.False(f.IsDisposed)
+                f.btnCompletato.PerformClick()
+            End Using
+            Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM TabStatoSincr WHERE SincrInCorso = 1")))
         Finally
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
             ObveVik.VariabiliGlobali.bitModalitàWeb = False
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-SEDI18'",
                            "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
                 Archivio("WSSincr", s)
             Next
