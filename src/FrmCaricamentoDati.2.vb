@@ -416,6 +416,12 @@ Partial Public Class FrmCaricamentoDati
     End Sub
 
     Private Sub Thread_SincINvioDatiListini_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincINvioDatiListini.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
         lblTotRecordListiniInv.Text = "N°Record:" & contaListiniLocale
         lblInvioListiniCompletata.Visible = True
 
