@@ -352,6 +352,12 @@ Partial Public Class FrmCaricamentoDati
     End Sub
 
     Private Sub Thread_SincRicezMovNonFiscali_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Thread_SincRicezMovNonFiscali.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
         lblTotRecordRicMovimNonFiscali.Text = "N°Record:" & contaMovNonFiscTabWeb
         Dim Query_Elimina = "DELETE FROM MovimentazioneArticoli WHERE EffettuatoDa <> '" & Apici(strEffettuatoDaIDCassaLocale) & "' AND LastSincr = '" & Apici(strEffettuatoDaIDCassaLocale) & "'"
         myServiceEvraLix._sql_comando(Query_Elimina)
