@@ -243,6 +243,12 @@ Partial Public Class FrmCaricamentoDati
     ''' the order: send, then refresh IDs, then update prices and clean up.
     ''' </summary>
     Private Sub Thread_SincInvioMovNonFiscali_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincInvioMovNonFiscali.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
         lblTotRecordInvioMovimNonFiscali.Text = "N°Record:" & contaMovNonFiscTabLocale
         lblInvioMovimNonFiscaliCompletata.Visible = True
         lblInvioMovimNonFiscali.Text = "Sincronizzazione Movim. non fiscali Inviati Completata"
@@ -294,6 +300,12 @@ Partial Public Class FrmCaricamentoDati
     ''' keeps the form open, or links documents to their customer records and closes the form.
     ''' </summary>
     Private Sub Thread_AggIDArticoloLocale_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_AggIDArticoloLocale.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
 
         ' The stored NumVersione is read from the server connection and compared with 2922 through
         ' implicit conversion. The purchase-price refresh runs only when the value is at or below
