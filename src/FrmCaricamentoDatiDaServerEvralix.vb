@@ -105,8 +105,8 @@ Partial Public Class FrmCaricamentoDati
 #Region "Ricezione Dati dal WEB"
     ''' <summary>
     ''' Syncs eight reference tables in a fixed order and reports the step after each one; there is
-    ''' no Try, so an exception ends DoWork, and RunWorkerCompleted still runs and starts article
-    ''' reception, because it does not look at e.Error.
+    ''' no Try, so an exception ends DoWork, and RunWorkerCompleted shows it and does not start
+    ''' article reception.
     ''' </summary>
     Private Sub Thread_SincRicezTAbelleSistema_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Thread_SincRicezTAbelleSistema.DoWork
 
@@ -165,6 +165,12 @@ Partial Public Class FrmCaricamentoDati
     ''' handler is what makes articles wait for the reference tables.
     ''' </summary>
     Private Sub Thread_SincRicezTAbelleSistema_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincRicezTAbelleSistema.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
 
         lblTotRecordTabSistema.Text = "N°Tab:" & intNumTabSistema
         lblCompletatoTabelleSistema.Visible = True
@@ -436,6 +442,12 @@ Partial Public Class FrmCaricamentoDati
     ''' sending stage.
     ''' </summary>
     Private Sub Thread_SincRicezDatiArticoli_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Thread_SincRicezDatiArticoli.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            bitSincrInvio_RicezioneDatiOK = False
+            MessageBox.Show(e.Error.Message)
+            btnCompletato.Visible = True
+            Exit Sub
+        End If
 
         lblTotRecordArtRic.Text = "N°Record:" & COntaArtTAbWeb
         lblRicezArtCompletata.Visible = True
