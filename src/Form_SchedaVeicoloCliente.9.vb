@@ -92,7 +92,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtTara.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtTara.Text)
+            If Not Decimal.TryParse(txtTara.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtTara.Text = String.Format("{0:N2}", decQuantit)
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtMassaComplessiva.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtMassaComplessiva.Text)
+            If Not Decimal.TryParse(txtMassaComplessiva.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtMassaComplessiva.Text = String.Format("{0:N2}", decQuantit)
     End Sub
