@@ -630,12 +630,12 @@ Partial Public Class Form_SchedaVeicoloCliente
         Dim sngValuta As Single
 
         ' An empty box becomes 0. Otherwise the text is converted to Single using the current
-        ' culture.
+        ' culture; text that is not a number also becomes 0.
         If Len2(txtPrezzoVendita.Text) = 0 Then
 
             sngValuta = 0
 
-        Else : sngValuta = txtPrezzoVendita.Text
+        Else : sngValuta = DbDecimal(txtPrezzoVendita.Text)
 
         End If
 
