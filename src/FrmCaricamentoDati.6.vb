@@ -24,7 +24,7 @@ Partial Public Class FrmCaricamentoDati
             Dim cmd As SqlClient.SqlCommand = cl._command_for_SqlDataReader(sql)
             ' CloseConnection makes closing rd also close its connection. The reader stays open
             ' while every web call and local update for the current row runs.
-            Dim rd As SqlClient.SqlDataReader = cmd.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+            Using rd As SqlClient.SqlDataReader = cmd.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
 
             While rd.Read
                 ' ToString turns a DBNull into an empty string, so these text fields are never
@@ -552,6 +552,7 @@ Partial Public Class FrmCaricamentoDati
                 Contatore += 1
                 Thread_SincInvioDatiDocumenti.ReportProgress(Contatore)
             End While
+            End Using
         Catch ex As Exception
             ' Any exception stops the remaining rows. Documents and child tables flagged earlier
             ' in the run stay flagged.
