@@ -23,9 +23,9 @@ Partial Public Class FrmCaricamentoDati
             ' Every column is read because nearly all of them are forwarded to the web call. The
             ' local and online IDs differ, so this query filters on the local ID only.
             Dim strSelMovArticoli As String = "SELECT * FROM MovimentazioneArticoli WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
-            ' CloseConnection ties the connection's lifetime to this reader. The connection is
-            ' released only when the reader is closed or collected.
-            Dim rst_MovArticoliLocale As SqlDataReader = cl._command_for_SqlDataReader(strSelMovArticoli).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+            ' CloseConnection ties the connection's lifetime to this reader, which is closed at
+            ' End Using, also when a row fails.
+            Using rst_MovArticoliLocale As SqlDataReader = cl._command_for_SqlDataReader(strSelMovArticoli).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
 
             ' One web call per local row. If a call throws partway through, the rows already sent
             ' remain online and execution jumps to the Catch.
@@ -97,6 +97,7 @@ Partial Public Class FrmCaricamentoDati
                                                             rst_MovArticoliLocale("TipoOperazione").ToString,
                                                             strEffettuatoDaIDCassaLocale)
             End While
+            End Using
             ' The online count is filtered by the web document ID, so it also includes rows that
             ' were already there before this call. For example, if the online table ends up with 5
             ' rows for the web ID while the local table has 3, the method returns False.
@@ -147,7 +148,7 @@ Partial Public Class FrmCaricamentoDati
         Dim strSelTabDocumenti_Dettaglio As String = "SELECT * FROM TabDocumenti_Dettaglio WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
         ' The reader's connection closes only when the reader is closed, because of
         ' CloseConnection.
-        Dim rst_TabDocumenti_Dettaglio_Locale As SqlDataReader = cl._command_for_SqlDataReader(strSelTabDocumenti_Dettaglio).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+        Using rst_TabDocumenti_Dettaglio_Locale As SqlDataReader = cl._command_for_SqlDataReader(strSelTabDocumenti_Dettaglio).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
 
         ' One SQL_RegistraDettagliDoc call per local line item. Rows already sent stay online if a
         ' later row fails.
@@ -209,6 +210,7 @@ Partial Public Class FrmCaricamentoDati
                                     strEffettuatoDaIDCassaLocale, If(rst_TabDocumenti_Dettaglio_Locale("TotImponibileRicavo") Is DBNull.Value, 0.0, rst_TabDocumenti_Dettaglio_Locale("TotImponibileRicavo")))
 
         End While
+        End Using
 
         ' The count is taken by web document ID, so it covers every online line for that document,
         ' including any that were uploaded before this call.
@@ -240,7 +242,7 @@ Partial Public Class FrmCaricamentoDati
         ' Selects all local instalments for the local document ID.
         Dim strSelTabPagamenti As String = "SELECT * FROM TabPagamenti WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
         ' The connection stays open until this reader is closed, because of CloseConnection.
-        Dim rst_TabPagamenti_Locale As SqlDataReader = cl._command_for_SqlDataReader(strSelTabPagamenti).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
+        Using rst_TabPagamenti_Locale As SqlDataReader = cl._command_for_SqlDataReader(strSelTabPagamenti).ExecuteReader(System.Data.CommandBehavior.CloseConnection)
 
         ' One SQL_RegistraPagamenti call per instalment. Instalments sent before a failing row are
         ' not removed by anything here.
@@ -289,6 +291,7 @@ Partial Public Class FrmCaricamentoDati
                                                     If(rst_TabPagamenti_Locale("AssegnoIncassato") Is DBNull.Value, False, rst_TabPagamenti_Locale("AssegnoIncassato")),
                                                     If(rst_TabPagamenti_Locale("RibaEmessa") Is DBNull.Value, False, rst_TabPagamenti_Locale("RibaEmessa")))
         End While
+        End Using
 
         ' The online count is taken by web document ID and the local count by local ID, so the
         ' comparison links the two IDs of the same document.
