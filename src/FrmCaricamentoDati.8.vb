@@ -11,10 +11,9 @@ Partial Public Class FrmCaricamentoDati
 
         Dim Query_TabDoc_LocRicerca = "SELECT * FROM TabPrimaNotaContabile WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
         cmd = cl._command_for_SqlDataReader(Query_TabDoc_LocRicerca)
-        Dim dtrListino As SqlDataReader
 
 
-        dtrListino = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Using dtrListino As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         While dtrListino.Read
 
             Dim strTipoOperazione = dtrListino.Item("TipoOperazione").ToString
@@ -75,7 +74,7 @@ Partial Public Class FrmCaricamentoDati
 
 
         End While
-        dtrListino.Close()
+        End Using
 
 
         Dim contaRigheDocumentoWeb = myServiceEvraLix._sqlScalar_int("SELECT COUNT (IDPrimaNotaContabile) FROM TabPrimaNotaContabile WHERE IDDocumento ='" & intIDDocumentoTabWeb & "'")
@@ -99,10 +98,9 @@ Partial Public Class FrmCaricamentoDati
 
         Dim Query_TabDoc_LocRicerca = "SELECT * FROM Tab_SkTrasporto WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
         cmd = cl._command_for_SqlDataReader(Query_TabDoc_LocRicerca)
-        Dim dtrListino As SqlDataReader
 
 
-        dtrListino = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Using dtrListino As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         While dtrListino.Read
 
             Dim strTipoOperazione = dtrListino.Item("TipoOperazione").ToString
@@ -152,7 +150,7 @@ Partial Public Class FrmCaricamentoDati
 
 
         End While
-        dtrListino.Close()
+        End Using
 
 
         Dim contaRigheDocumentoWeb = myServiceEvraLix._sqlScalar_int("SELECT COUNT (IDSkTrasporto) FROM Tab_SkTrasporto WHERE IDDocumento ='" & intIDDocumentoTabWeb & "'")
@@ -176,9 +174,8 @@ Partial Public Class FrmCaricamentoDati
         Dim Query_TabDoc_LocRicerca = "SELECT * FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento = '" & intIDDocumentoTabLocale & "'"
 
         cmd = cl._command_for_SqlDataReader(Query_TabDoc_LocRicerca)
-        Dim dtrListino As SqlDataReader
 
-        dtrListino = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Using dtrListino As SqlDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         While dtrListino.Read
 
 
@@ -202,7 +199,7 @@ Partial Public Class FrmCaricamentoDati
             myServiceEvraLix.SQl_InsertInTabRegFatturaPagamenti_Dettaglio(intIDDocumentoTabWeb, Importo, IDCodiceIva, AliquotaIva, Descrizione, TotaleImponibile, TotaleImposta, IDTipoCOnto, CalcRitAcconto, IDDocIncluso, IDTipoDocIncluso, IDCentroDicosto, TipoOperazione, strEffettuatoDaIDCassaLocale)
 
         End While
-        dtrListino.Close()
+        End Using
 
 
         Dim contaRigheDocumentoWeb = myServiceEvraLix._sqlScalar_int("SELECT COUNT (IDRiga) FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento ='" & intIDDocumentoTabWeb & "'")
