@@ -97,7 +97,7 @@ Partial Public Class FrmCaricamentoDati
         contaMovNonFiscTabLocale = cl._sqlScalar_int("SELECT COUNT(*) AS cnt FROM MovimentazioneArticoli WHERE IDDocumento = '0' AND StatoInvioSuWeb = 'False' AND LEN(CodiceArticolo) <> '0'", Nothing)
         ' CommandBehavior.CloseConnection ties the connection's lifetime to this reader, so the
         ' connection closes when the reader is closed.
-        Dim dataReaderInvioMovimenti As SqlDataReader = cl._command_for_SqlDataReader(strSQL_SelectMovimenti).ExecuteReader(CommandBehavior.CloseConnection)
+        Using dataReaderInvioMovimenti As SqlDataReader = cl._command_for_SqlDataReader(strSQL_SelectMovimenti).ExecuteReader(CommandBehavior.CloseConnection)
         '-----------------------
         While dataReaderInvioMovimenti.Read
             '------------------
@@ -223,6 +223,7 @@ Partial Public Class FrmCaricamentoDati
             Thread_SincInvioMovNonFiscali.ReportProgress(contaRecInsert)
             '---------------------------------
         End While
+        End Using
         '-----------------------------------
     End Sub
 
