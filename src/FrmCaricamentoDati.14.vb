@@ -22,6 +22,7 @@ Partial Public Class FrmCaricamentoDati
             bitSincrInvio_RicezioneDatiOK = False
             lblRicezDoc.Text = "Sincronizzazione Documenti: errore in ricezione"
             lblRicezDocumentiCompletata.Visible = False
+            btnCompletato.Visible = True
             MessageBox.Show(e.Error.Message, "Sincronizzazione documenti", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
