@@ -228,6 +228,7 @@ Partial Public Class FrmCaricamentoDati
             bitSincrInvio_RicezioneDatiOK = False
             lblInvioDoc.Text = "Sincronizzazione Documenti: errore in invio"
             lblInvioDocumentiCompletata.Visible = False
+            btnCompletato.Visible = True
             MessageBox.Show(e.Error.Message, "Sincronizzazione documenti", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
