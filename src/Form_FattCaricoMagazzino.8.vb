@@ -162,6 +162,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 dgDettagli(nCol_Sconto2, intRowIndex).Value = sngSc2Presente
                 dgDettagli(nCol_Sconto3, intRowIndex).Value = sngSc3Presente
             Loop
+            rd_sql.Close()
 
 
             '' ripetiamo la chiamata alla procedura di inserimento delle quantità e prezzi 
@@ -356,11 +357,11 @@ Partial Public Class Form_FattCaricoMagazzino
                     txtProvincia_D.Text = dsComune.Tables(0).Rows(i)("Sigla")
                 Next
                 ' After any successful pick, the nation is set to the description stored for
-                ' CodISO 'IT'. Any exception in the lookup is swallowed and the fields stay as
-                ' they were left.
+                ' CodISO 'IT'. Any exception in the lookup is reported in a message.
                 strNazione = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
                 cmbNazione_D.Text = strNazione
             Catch ex As Exception
+                MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
             Procedura_su_dbComuni()
