@@ -289,12 +289,13 @@ Partial Public Class Form_FattCaricoMagazzino
             Next
 
             ' The cursor is reset before ShowDialog, because the modal dialog blocks until it
-            ' closes. Any exception also resets the cursor and is otherwise ignored.
+            ' closes. Any exception also resets the cursor and is shown as a message.
             Me.Cursor = Cursors.Default
             frmStampaEtichette.ShowDialog()
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -930,6 +931,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
             Dim dsUltPrz As SqlClient.SqlDataReader
             dsUltPrz = cl._command_for_SqlDataReader(StrSql6).ExecuteReader(CommandBehavior.CloseConnection)
+            Try
 
 
             ' ClassUltimoPrezzo computes the prices from each row the reader returns. If several
@@ -960,6 +962,9 @@ Partial Public Class Form_FattCaricoMagazzino
                 End If
 
             End While
+            Finally
+                dsUltPrz.Close()
+            End Try
 
             ' RACCOLGO L'ID DEL MAGAZZINO ASSOCIATO A QUELL'ARTICOLO
             intIDMagazzino = cl._sqlScalar_int("Select IDMagazzinoAssociato FROM ARTICOLI WHERE IDArticolo = " & intIDArt, Nothing)
