@@ -538,8 +538,8 @@ Partial Public Class Form_FattCaricoMagazzino
             For i = 0 To dsDatiAnagraficiFornitori.Tables(0).Rows.Count - 1
 
 
-                txtIDTipologiaSoggetto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("IDTipologia")
-                txtTipoContatto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("TipoContatto")
+                txtIDTipologiaSoggetto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("IDTipologia").ToString
+                txtTipoContatto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("TipoContatto").ToString
 
                 txtRagSoc_D.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("DescrizioneNominativo").ToString
                 txtIndirizzo_D.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("Indirizzo").ToString
