@@ -434,7 +434,7 @@ Partial Public Class Form_FattCaricoMagazzino
             'Vado ad estrarre la data di saldo del documento
             If reader("DataSaldoDoc") Is DBNull.Value Then
 
-                strDataSaldoDoc = Nothing
+                strDataSaldoDoc = ""
 
             Else
 
