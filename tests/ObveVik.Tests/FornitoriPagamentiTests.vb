@@ -112,6 +112,50 @@ Public Class FornitoriPagamentiTests
         Assert.All(rate.Rows.Cast(Of DataRow), Sub(x) Assert.True(CBool(x("Uscita"))))
     End Sub
 
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_AccontoRestaQuandoLaRigaCambia()
+        Dim idForn = NuovoFornitore(30, 60)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "FA-13"
+            For Each qta In {"4", "1"}
+                doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+                Application.DoEvents()
+                doc.txtDescrArticolo.Text = "Articolo prova fornitori"
+                doc.txtInserimentorapido(idArt)
+                doc.txtQta.Text = qta
+                ScriviPrezzo(doc.opzInsPrzIvato, doc.txtPrezzo, doc.txtPrezzoIvato)
+                doc.btnAggiungiAlDoc.PerformClick()
+                If qta = "1" Then Exit For
+                ' a deposit of 20 paid on the first line; the second one adds to the same row
+                doc.TabControl1.SelectedTab = doc.TabPageScadenzePag
+                Application.DoEvents()
+                Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
+                                                                          f.txtImportoRataPagato.Text = "20"
+                                                                          f.opzRataSaldata.Checked = True
+                                                                          f.btnConfermaPagato.PerformClick()
+                                                                      End Sub)
+                    doc.btnAcconto.PerformClick()
+                End Using
+            Next
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            doc.Close()
+        End Using
+        Dim idDoc = CInt(Banco.Scalare("SELECT IDDocumento FROM TabDocumenti WHERE TipoDocumento = 10 AND IDAnagrafica = " & idForn))
+        Assert.Equal(76.25D, CDec(Banco.Scalare("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = " & idDoc)))
+        Dim rate = Tabella("SELECT ImportoRata, Acconto FROM TabPagamenti WHERE IDDocumento = " & idDoc & " ORDER BY DataScadenzaRata")
+        Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Acconto"))).ToArray())
+        Assert.Equal(20D, CDec(rate.Rows(0)("ImportoRata")))
+        Assert.Equal(76.25D, rate.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x("ImportoRata"))))
+    End Sub
+
     ' ------------------------------------------------------------------ G3, G7 order and return
 
     <Fact>
