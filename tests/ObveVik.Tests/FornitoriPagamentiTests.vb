@@ -156,6 +156,43 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(76.25D, rate.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x("ImportoRata"))))
     End Sub
 
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_FornitoreSenzaTipologiaEDocumentoSenzaNote()
+        Dim idForn = NuovoFornitore(30)
+        Banco.Esegui("UPDATE ANAGRAFICA SET IDTipologia = NULL WHERE IDAnagrafica = " & idForn)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            Assert.Equal("Via Fornitori 2", doc.txtIndirizzo_D.Text)
+            doc.txtNumFatt.Text = "FA-14"
+            doc.txtDescrArticolo.Text = "Articolo prova fornitori"
+            doc.txtInserimentorapido(idArt)
+            doc.txtQta.Text = "2"
+            ScriviPrezzo(doc.opzInsPrzIvato, doc.txtPrezzo, doc.txtPrezzoIvato)
+            doc.btnAggiungiAlDoc.PerformClick()
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            doc.Close()
+        End Using
+        Dim idDoc = CInt(Banco.Scalare("SELECT IDDocumento FROM TabDocumenti WHERE TipoDocumento = 10 AND IDAnagrafica = " & idForn))
+        ' a document written by another program, without notes, user or extra charge
+        Banco.Esegui("UPDATE TabDocumenti SET NoteGeneriche = NULL, NotePieDiPagina = NULL, IDUtente = NULL, IDSpesaDoc = NULL WHERE IDDocumento = " & idDoc)
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.ApriRegFattCarico(New Form, idDoc, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            Assert.Equal(1, doc.dgDettagli.RowCount)
+            Assert.Equal("", doc.txtNoteGeneriche.Text)
+            Assert.Equal("Via Fornitori 2", doc.txtIndirizzo_D.Text)
+            doc.Close()
+        End Using
+    End Sub
+
     ' ------------------------------------------------------------------ G3, G7 order and return
 
     <Fact>
