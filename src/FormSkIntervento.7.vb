@@ -707,7 +707,7 @@ Partial Public Class FormSkIntervento
         Dim strProv As String = tblAnagrafica.Tables(0).Rows(riga)("Provincia").ToString
         Dim strCAP As String = tblAnagrafica.Tables(0).Rows(riga)("Cap").ToString
 
-        txtIDTipologiaSoggetto.Text = tblAnagrafica.Tables(0).Rows(riga)("IDTipologia")
+        txtIDTipologiaSoggetto.Text = tblAnagrafica.Tables(0).Rows(riga)("IDTipologia").ToString
         txtTipoContatto.Text = tblAnagrafica.Tables(0).Rows(riga)("TipoContatto").ToString
 
         ' The holder fields are always overwritten with the registry data, whatever the delivery
