@@ -341,9 +341,9 @@ Partial Public Class VBTouch_Screen
             ' The discount is stored as formatted text, which CalcoloTotali later converts back to
             ' a number.
             Me.lblScontoTot.Text = FormatNumber(riga("Sconto"), SQL_intNumDecTotDoc())
-            Me.txtIDTipologiaSoggetto.Text = riga("IDTipologia")
+            Me.txtIDTipologiaSoggetto.Text = riga("IDTipologia").ToString
 
-            Me.txtTipoContatto.Text = riga("TipoContatto")
+            Me.txtTipoContatto.Text = riga("TipoContatto").ToString
             Me.txtRagSoc_D.Text = strDescrizione
             Me.txtIndirizzo_D.Text = riga("Indirizzo")
             Me.txtCittà_D.Text = riga("Città")
