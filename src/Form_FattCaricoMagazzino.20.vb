@@ -330,20 +330,20 @@ Partial Public Class Form_FattCaricoMagazzino
             ' 20/08/2025
             ' Spesa accessoria
             '***********************************************************************
-            If Len2(reader("DescrizioneSpesa")) = 0 Or reader("DescrizioneSpesa") Is DBNull.Value Then
+            If reader("DescrizioneSpesa") Is DBNull.Value OrElse Len2(reader("DescrizioneSpesa")) = 0 Then
                 txtSpesa.Text = Nothing
             Else
                 txtSpesa.Text = reader("DescrizioneSpesa")
             End If
 
-            If Len2(reader("PrezzoSpesa")) = 0 Or reader("PrezzoSpesa") Is DBNull.Value Then
+            If reader("PrezzoSpesa") Is DBNull.Value OrElse Len2(reader("PrezzoSpesa")) = 0 Then
                 decSpesa = 0
             Else
                 decSpesa = reader("PrezzoSpesa")
             End If
 
 
-            If Len2(reader("AliqIVASpesa")) = 0 Or reader("AliqIVASpesa") Is DBNull.Value Then
+            If reader("AliqIVASpesa") Is DBNull.Value OrElse Len2(reader("AliqIVASpesa")) = 0 Then
                 decAliqIVASpesa = 0
             Else
                 decAliqIVASpesa = reader("AliqIVASpesa")
@@ -374,7 +374,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
             'TOTALE SCONTO
             '*********************************************************
-            If Len2(reader("Sconto")) = 0 Or reader("Sconto") Is DBNull.Value Then
+            If reader("Sconto") Is DBNull.Value OrElse Len2(reader("Sconto")) = 0 Then
 
                 txtScontoTot.Text = FormatNumber(0, SQL_intNumDecTotDoc)
             Else
@@ -406,7 +406,7 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim decAcconto As Decimal
 
             '11/06/2024
-            If Len2(reader("Acconto")) = 0 Or reader("Acconto") Is DBNull.Value Then
+            If reader("Acconto") Is DBNull.Value OrElse Len2(reader("Acconto")) = 0 Then
                 decAcconto = 0
             Else
                 decAcconto = reader("Acconto")
