@@ -181,7 +181,7 @@ Public Class FornitoriPagamentiTests
         End Using
         Dim idDoc = CInt(Banco.Scalare("SELECT IDDocumento FROM TabDocumenti WHERE TipoDocumento = 10 AND IDAnagrafica = " & idForn))
         ' a document written by another program, without notes, user or extra charge
-        Banco.Esegui("UPDATE TabDocumenti SET NoteGeneriche = NULL, NotePieDiPagina = NULL, IDUtente = NULL, IDSpesaDoc = NULL WHERE IDDocumento = " & idDoc)
+        Banco.Esegui("UPDATE TabDocumenti SET NoteGeneriche = NULL, NotePieDiPagina = NULL, IDUtente = NULL, IDSpesaDoc = NULL, DescrizioneSpesa = NULL, PrezzoSpesa = NULL, AliqIVASpesa = NULL, Sconto = NULL, Acconto = NULL WHERE IDDocumento = " & idDoc)
         Using r As New RispostaAiMessaggi(DialogResult.No)
             ObveVik.AperturaForm.ApriRegFattCarico(New Form, idDoc, 10)
             Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
