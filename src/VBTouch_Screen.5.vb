@@ -124,7 +124,7 @@ Partial Public Class VBTouch_Screen
             dtDataDocumento = CDate(rst("DataDocumento"))
 
             'Utente
-            If rst("IDUtente") = 0 Or rst("IDUtente") Is System.DBNull.Value Then
+            If rst("IDUtente") Is System.DBNull.Value OrElse rst("IDUtente") = 0 Then
                 ' A missing or zero user id is stored as 0.
                 intIDUtente = 0
             Else
@@ -143,18 +143,18 @@ Partial Public Class VBTouch_Screen
             txtResto.Text = FormatNumber(rst("Resto"), ModSQL_TabParametri.SQL_intNumDecTotDoc)
 
             'totale netto spesa
-            If (VerificaLunghezzaNulla.Len2(rst("PrezzoSpesa")) = 0 Or rst("PrezzoSpesa") Is System.DBNull.Value) = False Then
+            If (rst("PrezzoSpesa") Is System.DBNull.Value OrElse VerificaLunghezzaNulla.Len2(rst("PrezzoSpesa")) = 0) = False Then
                 ' Spending, VAT rate, discount and advance all use the same guard. The condition
                 ' is False only when Len2 reports a nonzero length and the value is not DBNull, so
                 ' a blank or missing amount leaves the local at its default of 0.
                 decTotaleSpeseVive = rst("PrezzoSpesa")
             End If
             'importo iva spesa
-            If (VerificaLunghezzaNulla.Len2(rst("AliqIVASpesa")) = 0 Or rst("AliqIVASpesa") Is System.DBNull.Value) = False Then
+            If (rst("AliqIVASpesa") Is System.DBNull.Value OrElse VerificaLunghezzaNulla.Len2(rst("AliqIVASpesa")) = 0) = False Then
                 decAliqIVASpesa = rst("AliqIVASpesa")
             End If
             'sconto
-            If (VerificaLunghezzaNulla.Len2(rst("Sconto")) = 0 Or rst("Sconto") Is System.DBNull.Value) = True Then
+            If (rst("Sconto") Is System.DBNull.Value OrElse VerificaLunghezzaNulla.Len2(rst("Sconto")) = 0) = True Then
                 ' A blank or null discount still shows a formatted zero, such as "0.00" with 2
                 ' decimals.
                 lblScontoTot.Text = FormatNumber(0, ModSQL_TabParametri.SQL_intNumDecTotDoc)
@@ -190,7 +190,7 @@ Partial Public Class VBTouch_Screen
             FiltraPagamentiCliente(intIDFattura, intTipoDocumento)
 
             'acconto 
-            If (VerificaLunghezzaNulla.Len2(rst("Acconto")) = 0 Or rst("Acconto") Is System.DBNull.Value) = False Then
+            If (rst("Acconto") Is System.DBNull.Value OrElse VerificaLunghezzaNulla.Len2(rst("Acconto")) = 0) = False Then
                 ' Read with the same guard as the spending and discount values, so a blank advance
                 ' stays 0.
                 decAcconto = rst("Acconto")
