@@ -614,6 +614,7 @@ End Sub
         ' ShowDialog.
         FrmAggDataSaldo.Inizializza(Me, intIDDoc, data)
         FrmAggDataSaldo.ShowDialog()
+        FrmAggDataSaldo.Dispose()
 
 
     End Sub
