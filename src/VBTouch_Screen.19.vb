@@ -142,6 +142,7 @@ Partial Public Class VBTouch_Screen
 
         frmFinestraImmagine.Inizializza(Me, intIDFattura, dteDataSaldoDoc)
         frmFinestraImmagine.ShowDialog()
+        frmFinestraImmagine.Dispose()
 
     End Sub
 
