@@ -27,6 +27,7 @@ Public Class frmDettRate
         frm.Owner = Me
         frm.Inizializza(Me, intIDDocumento, If(Len2(txtDataSaldoDoc.Text) = 0, DataNow.ToShortDateString, txtDataSaldoDoc.Text))
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class
