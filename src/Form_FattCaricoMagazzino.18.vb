@@ -286,6 +286,7 @@ Partial Public Class Form_FattCaricoMagazzino
         frmpagamento.btnConfermaPagato.Text = "Modifica"
         frmpagamento.BackColor = Color.LightYellow
         frmpagamento.ShowDialog()
+        frmpagamento.Dispose()
         RicalcolaSaldoPagamenti()
     End Sub
     ''' <summary>
