@@ -107,6 +107,7 @@ Partial Public Class FormSkIntervento
             ' ShowDialog blocks until the dialog closes, so the recalculation below runs only
             ' afterwards, whether the user confirmed or cancelled.
             frmGen.ShowDialog()
+            frmGen.Dispose()
 
             RicalcolaSaldoPagamenti()
         Catch ex As Exception
@@ -590,6 +591,7 @@ Partial Public Class FormSkIntervento
 
             frmGen.CalcolaRataInizialePerInserimento()
             frmGen.ShowDialog()
+            frmGen.Dispose()
 
 
         Catch ex As Exception
