@@ -513,6 +513,7 @@ Partial Public Class VBTouch_Screen
             frmPagamenti.CalcolaRataInizialePerInserimento()
             ' Execution waits here until the modal dialog closes.
             frmPagamenti.ShowDialog()
+            frmPagamenti.Dispose()
 
         Catch ex As Exception
             MessageBox.Show("Errore durante l'aggiunta di acconto/scadenza." & vbCrLf & "Dettaglio errore: " & ex.Message, "Errore pagamento", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -609,6 +610,7 @@ Partial Public Class VBTouch_Screen
             ' The edit dialog gets a light yellow background and a "Modifica" button.
             frmPagamenti.BackColor = Color.LightYellow
             frmPagamenti.ShowDialog()
+            frmPagamenti.Dispose()
             ' Totals are recalculated after every close, whether or not anything was changed.
             RicalcolaSaldoPagamenti()
         Catch ex As Exception
