@@ -753,6 +753,9 @@ Public Class MagazzinoTests
             Movimento(idArt, 1, 10, 0, lotto:="TMAGL-OK", scadenza:=Date.Today.AddDays(5).ToString("yyyyMMdd"))
             Movimento(idArt, 1, 3, 0, lotto:="TMAGL-SCAD", scadenza:=Date.Today.AddDays(-1).ToString("yyyyMMdd"))
             Movimento(idArt, 1, 4, 0, lotto:="TMAGL-LONT", scadenza:=Date.Today.AddDays(60).ToString("yyyyMMdd"))
+            ' Un lotto caricato e poi scaricato del tutto non compare più.
+            Movimento(idArt, 1, 2, 0, lotto:="TMAGL-FINITO", scadenza:=Date.Today.AddDays(20).ToString("yyyyMMdd"))
+            Movimento(idArt, 1, 0, 2, lotto:="TMAGL-FINITO", scadenza:=Date.Today.AddDays(20).ToString("yyyyMMdd"))
             ConFinestra(Of Form_SituazioneLottiSeriali)(Sub() Call (New Form_SituazioneLottiSeriali With {.Owner = New Form}).Show(),
                 Sub(f)
                     Dim lotti = Function() CType(f.dgSerialiLotti.DataSource, DataSet).Tables("ARTICOLI").Rows.Cast(Of DataRow).Select(Function(x) CStr(x("SerialeLotto")).Trim).OrderBy(Function(c) c).ToList()
@@ -784,6 +787,8 @@ Public Class MagazzinoTests
             Dim idComp = NuovoArticolo("TMAGCOMP", tipologia:=2)
             Movimento(idProd, 1, 5, 0, lotto:="TMAGP1", scadenza:=Date.Today.AddDays(30).ToString("yyyyMMdd"))
             Movimento(idComp, 1, 10, 0, lotto:="TMAGC1", scadenza:=Date.Today.AddDays(90).ToString("yyyyMMdd"))
+            Movimento(idComp, 1, 0, 2, lotto:="TMAGC1", scadenza:=Date.Today.AddDays(90).ToString("yyyyMMdd"))
+            ' Il lotto del componente entra due volte nello stesso lotto del prodotto.
             Movimento(idComp, 1, 0, 2, lotto:="TMAGC1", scadenza:=Date.Today.AddDays(90).ToString("yyyyMMdd"))
             Banco.Esegui("UPDATE MovimentazioneArticoli SET SerialeLottoPadre = 'TMAGP1' WHERE IDArticolo = " & idComp & " AND Scaricato > 0")
             Using r As New RispostaAiMessaggi()
@@ -1074,6 +1079,10 @@ Public Class MagazzinoTests
                             Assert.Equal({40D, 50D}, {valore("par_TotImportoVenduto"), valore("par_TotImportoAcquistato")})
                         End Sub)
                 End Sub)
+            ' Un articolo a taglie senza tipo di taglia si apre con i suoi dati.
+            Dim idTaglie = NuovoArticolo("TMAGSTTAGLIE", tipologia:=4)
+            ConFinestra(Of Form_Articoli)(Sub() AperturaForm.ApriArticoloInAnagarafica(New Form, idTaglie),
+                Sub(f) Assert.Equal("TMAGSTTAGLIE", f.txtCodArticolo.Text.Trim))
         Finally
             Pulisci()
         End Try
