@@ -683,6 +683,7 @@ Partial Public Class Form_Articoli
                 cmbUmPeso.SelectedValue = intElementoSel
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "errore")
         End Try
 
     End Sub
