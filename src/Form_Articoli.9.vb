@@ -320,13 +320,15 @@ Partial Public Class Form_Articoli
             ' Colours are read again to fill the last column with each colour's overall stock.
             For index As Integer = 0 To DsColori.Tables(0).Rows.Count - 1
                 StrColor = DsColori.Tables(0).Rows(index).Item("Colore").ToString
-                Dim valNumQtaColore As Single = DsColori.Tables(0).Rows(index).Item("Giacenza")
+                Dim valNumQtaColore As Single = If(IsDBNull(DsColori.Tables(0).Rows(index).Item("Giacenza")), 0, CSng(DsColori.Tables(0).Rows(index).Item("Giacenza")))
 
                 numRow = FnumRiga(dgTaglieEColori, StrColor)
                 numcol = FnumCol(dgTaglieEColori, "Giacenza")
 
                 ' carica la giacenza nella colonna totale
-                dgTaglieEColori.Item(numcol, numRow).Value = valNumQtaColore
+                If numRow < dgTaglieEColori.RowCount AndAlso CStr(dgTaglieEColori.Item(0, numRow).Value) = StrColor Then
+                    dgTaglieEColori.Item(numcol, numRow).Value = valNumQtaColore
+                End If
             Next
 
         End If
