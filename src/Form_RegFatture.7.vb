@@ -817,6 +817,8 @@ Partial Public Class Form_RegFatture
                 Me.txtLibero2.Text = Trim(DescrNew)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
