@@ -773,8 +773,8 @@ Partial Public Class Form_RegNCreditoForn
     ''' <summary>
     ''' The three btnLibero handlers share one flow. Each resets intElementoSel and opens the modal
     ''' voice list for field 1, 2 or 3. If nothing was picked, the previous trimmed text is kept;
-    ''' otherwise the picked item's Descrizione is loaded from TabVociLibere. Exceptions are caught
-    ''' and discarded without a message.
+    ''' otherwise the picked item's Descrizione is loaded from TabVociLibere. Exceptions are shown
+    ''' in a message box.
     ''' </summary>
     Private Sub btnLibero1_Click(sender As Object, e As EventArgs) Handles btnLibero1.Click
         Try
@@ -797,8 +797,8 @@ Partial Public Class Form_RegNCreditoForn
                 txtLibero1.Text = Trim(strModalita)
             End If
         Catch ex As Exception
-
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
@@ -824,7 +824,8 @@ Partial Public Class Form_RegNCreditoForn
                 txtLibero2.Text = Trim(strModalita)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
@@ -850,7 +851,8 @@ Partial Public Class Form_RegNCreditoForn
                 txtLibero3.Text = Trim(strModalita)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
