@@ -64,7 +64,7 @@ Partial Public Class Form_RegFatture
 
             ' The delivery address defaults to the supplier's own address. It does so when no
             ' preferred destination ID is set (null becomes 0). It also does so when one is set
-            ' but the supplier has no rows in the goods-destination table.
+            ' but the supplier has no matching row in the goods-destination table.
             If intIDDestPredefinita = 0 Then
                 strRagSoc2 = strRagSoc
                 strIndirizzo2 = dsPag_Ana.Tables(0).Rows(i).Item("Indirizzo").ToString
@@ -73,7 +73,7 @@ Partial Public Class Form_RegFatture
                 strCAP2 = dsPag_Ana.Tables(0).Rows(i).Item("Cap").ToString
                 strNazione2 = dsPag_Ana.Tables(0).Rows(i).Item("Nazione").ToString
             Else
-                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "'") <> 0 Then
+                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "' AND IDDestinazione = '" & intIDDestPredefinita & "'") <> 0 Then
                     Dim dsDest As DataSet = SQL_DSDestinazioneMerce("WHERE IDDestinazione = '" & intIDDestPredefinita & "'", "Order by SocietàCL2")
                     ' If the destination query returns several rows, each overwrites the previous
                     ' one, so the last row in SocietàCL2 order wins.
