@@ -78,10 +78,9 @@ Partial Public Class Form_RegNCreditoForn
 
             Else
                 'controlla che ci siano destinazioni definite e se lo sono (>0) le mette
-                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "'") <> 0 Then
-                    ' The default destination is read by its own ID only when the supplier has at
-                    ' least one destination row. If this read returns no rows, the second-address
-                    ' fields keep whatever values they held before this call.
+                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "' AND IDDestinazione = '" & intIDDestPredefinita & "'") <> 0 Then
+                    ' The default destination is read by its own ID only when the supplier has
+                    ' that destination row.
                     Dim dsDestFatt As DataSet = SQL_DSDestinazioneMerce("WHERE IDDestinazione = '" & intIDDestPredefinita & "'", "Order by SocietàCL2")
                     Dim ii As Integer
 
@@ -100,7 +99,7 @@ Partial Public Class Form_RegNCreditoForn
                     'mette i dati dell'anagrafica principale
                     strRagSoc2 = strRagSoc
                     ' Same fallback as the no-default branch: the supplier has a default ID but no
-                    ' destination rows, so the billing address is used.
+                    ' matching destination row, so the billing address is used.
                     strIndirizzo2 = dsCFornitore.Tables(0).Rows(i)("Indirizzo").ToString
                     strCitta2 = dsCFornitore.Tables(0).Rows(i)("Città").ToString
                     strProvincia2 = dsCFornitore.Tables(0).Rows(i)("Provincia").ToString
