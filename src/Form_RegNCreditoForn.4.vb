@@ -3,8 +3,9 @@ Partial Public Class Form_RegNCreditoForn
 
     ''' <summary>
     ''' Normalises the amount box when it loses focus: empty text, a lone comma or a lone minus all
-    ''' become 0, and any other text is converted to Decimal and redisplayed with SQL_intNumDecPrz
-    ''' decimals; e.g. with two decimals "12,5" is shown as "12,50" under a comma-decimal culture.
+    ''' become 0, and any other text is converted to Decimal (0 if it does not parse) and
+    ''' redisplayed with SQL_intNumDecPrz decimals; e.g. with two decimals "12,5" is shown as
+    ''' "12,50" under a comma-decimal culture.
     ''' </summary>
     Private Sub txtImporto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImporto.LostFocus
         Dim PrNo As Decimal
@@ -18,9 +19,9 @@ Partial Public Class Form_RegNCreditoForn
             ElseIf Me.txtImporto.Text = "-" Then
                 PrNo = 0
             Else
-                ' Implicit String-to-Decimal conversion; the KeyPress filter limits what reaches
-                ' here to digits, one comma and minus signs.
-                PrNo = Me.txtImporto.Text
+                ' String-to-Decimal conversion, 0 when the text does not parse; the KeyPress filter
+                ' limits what reaches here to digits, one comma and minus signs.
+                If Not Decimal.TryParse(Me.txtImporto.Text, PrNo) Then PrNo = 0
             End If
         Else
             PrNo = 0
@@ -42,7 +43,7 @@ Partial Public Class Form_RegNCreditoForn
     ''' the number box.
     ''' </summary>
     Function VerificaInserimentoFornitore() As Boolean
-        If Len2(Me.txtIDFornitore.Text) = 0 Or Me.txtIDFornitore.Text = 0 Then
+        If Len2(Me.txtIDFornitore.Text) = 0 OrElse Me.txtIDFornitore.Text = 0 Then
             MessageBox.Show("Selezionare un  Fornitore dall'Archivio!", "Nessun Nominativo selezionato", MessageBoxButtons.OK, _
                             MessageBoxIcon.Information)
             Return False
@@ -256,6 +257,7 @@ Partial Public Class Form_RegNCreditoForn
             If Registra Then InserisciRateInCollection()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -268,6 +270,7 @@ Partial Public Class Form_RegNCreditoForn
     ''' </summary>
     Private Sub dgDettagli_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgDettagli.EditingControlShowing
         'Aggancio la funzione per la verifica inserimento importi alla textbox generata dalla cella
+        If TypeOf e.Control Is TextBox Then RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
         If Me.dgDettagli.CurrentCell.ColumnIndex = ncol_Importo Then 'se è la cella "Prezzo ivato" la textbox visualizzata è quella che voglio gestire
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
             Me.txtDgModifica.Text = Nothing
@@ -550,6 +553,7 @@ Partial Public Class Form_RegNCreditoForn
         formNewPagamento.CalcolaRataInizialePerInserimento()
 
         formNewPagamento.ShowDialog()
+        formNewPagamento.Dispose()
 
         RicalcolaSaldoPagamenti()
     End Sub
@@ -679,8 +683,8 @@ Partial Public Class Form_RegNCreditoForn
     ''' <summary>
     ''' Handles clicks on dgDocInclusi; a click in column 12, the delete button, removes the
     ''' reference row and every detail row carrying the same document ID and type. The instalments
-    ''' are then cleared if no details remain, or totals and instalments are refreshed if any
-    ''' instalments exist. Errors are shown in a message box.
+    ''' are then cleared if no details remain, totals are refreshed, and instalments are refreshed
+    ''' if any exist. Errors are shown in a message box.
     ''' </summary>
     Private Sub dgDocInclusi_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDocInclusi.CellClick
 
@@ -741,8 +745,8 @@ Partial Public Class Form_RegNCreditoForn
                 dgRatePagamenti.Rows.Clear()
             End If
 
+            CalcoloTotali()
             If Me.dgRatePagamenti.RowCount <> 0 Then
-                CalcoloTotali()
                 If Registra Then InserisciRateInCollection()
             End If
 
