@@ -721,7 +721,7 @@ Partial Public Class Form_RegNCreditoForn
                     Me.dgDocInclusi.Rows.RemoveAt(Riga)
 
                     i = 0
-                    Do
+                    Do Until i = Me.dgDettagli.RowCount
                         ' Matches col_IDDocIncluso and col_IDTipoDocIncluso, the same pair that
                         ' InsIntestazInDettagli and InsDettagliDocIncluso write, so header and
                         ' detail rows of the document are removed together.
@@ -729,7 +729,7 @@ Partial Public Class Form_RegNCreditoForn
                             Me.dgDettagli.Rows(i).Selected = True
                         End If
                         i = i + 1
-                    Loop Until i = Me.dgDettagli.RowCount
+                    Loop
 
                     For Each rigaSel As DataGridViewRow In Me.dgDettagli.SelectedRows()
                         Me.dgDettagli.Rows.RemoveAt(rigaSel.Index)
