@@ -626,8 +626,8 @@ Partial Public Class Form_RegFatture
 
     Private Sub txtImporto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImporto.LostFocus
         ' Normalises the amount after editing. Empty text, a lone "," or a lone "-" become 0.
-        ' Other text is converted implicitly to Decimal under the current culture and throws if it
-        ' is not a number. The result is then shown with SQL_intNumDecPrz decimals.
+        ' Other text is converted to Decimal under the current culture, 0 if it is not a number.
+        ' The result is then shown with SQL_intNumDecPrz decimals.
         WhiteColor(txtImporto)
         If InStr(txtImporto.Text, ",") = 0 And Len(txtImporto.Text) - InStrRev(txtImporto.Text, ".") <> 3 Then txtImporto.Text = txtImporto.Text.Replace(".", ",")
         Dim TipoNumero As Decimal
@@ -637,7 +637,7 @@ Partial Public Class Form_RegFatture
             ElseIf txtImporto.Text = "-" Then
                 TipoNumero = 0
             Else
-                TipoNumero = txtImporto.Text
+                If Not Decimal.TryParse(txtImporto.Text, TipoNumero) Then TipoNumero = 0
             End If
         Else
             TipoNumero = 0
