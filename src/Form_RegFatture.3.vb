@@ -656,7 +656,7 @@ Partial Public Class Form_RegFatture
     Public Function VerificaInserimentoFornitore() As Boolean
         ' The supplier is checked before the invoice number, so only the first missing item is
         ' reported. Only a missing invoice number moves focus to its field.
-        If Len2(txtIDFornitore.Text) = 0 Or txtIDFornitore.Text = 0 Then
+        If Len2(txtIDFornitore.Text) = 0 OrElse txtIDFornitore.Text = 0 Then
             MessageBox.Show("Selezionare un  Fornitore dall'Archivio!", "Nessun Nominativo selezionato", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         End If
