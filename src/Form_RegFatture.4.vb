@@ -113,7 +113,8 @@ Partial Public Class Form_RegFatture
     ''' <summary>
     ''' Runs after any cell edit. It normalises the VAT-code and account-type cells to Integer,
     ''' recomputes the line when the amount column (index 3) was edited, then refreshes totals and,
-    ''' for a new invoice, the instalments. Any exception skips all of this without a message.
+    ''' for a new invoice, the instalments. Any exception skips the rest and is shown in a message
+    ''' box.
     ''' </summary>
     Private Sub dgDettagli_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagli.CellEndEdit
         Try
@@ -165,6 +166,7 @@ Partial Public Class Form_RegFatture
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
