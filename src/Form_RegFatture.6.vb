@@ -234,13 +234,17 @@ Partial Public Class Form_RegFatture
             ' LeggiFileAllegatiInDgERegistra, which reads col_ExpInFattPA.
             If nColCorr = nCol Then
                 RigaSel = dgFileAllegati.CurrentRow.Index
-                If fnAllegato = False Then
-                    dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'True' WHERE IDallegato = '" & IDallegato & "'")
-                Else
-                    dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
-                    If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'False' WHERE IDallegato = '" & IDallegato & "'")
-                End If
+                Try
+                    If fnAllegato = False Then
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'True' WHERE IDallegato = '" & IDallegato & "'")
+                        dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = True
+                    Else
+                        If Registra = False Then cl.UpdateQuery("UPDATE TabFileAllegati SET [EsportaInFattPA] = 'False' WHERE IDallegato = '" & IDallegato & "'")
+                        dgFileAllegati.Item("col_ExpInFattPA", e.RowIndex).Value = False
+                    End If
+                Catch exUpd As Exception
+                    MessageBox.Show(exUpd.Message)
+                End Try
             Else
                 'seleziono riga del dg
                 strPath = dgFileAllegati.Item("col_Percorso", e.RowIndex).Value
