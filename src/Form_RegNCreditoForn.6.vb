@@ -632,8 +632,7 @@ Partial Public Class Form_RegNCreditoForn
     Private Sub lnk_ApriCartellaPredef_Click(sender As Object, e As EventArgs) Handles lnk_ApriCartellaPredef.Click
         Dim strPath As String
         Try
-            ' Only "Locale" and "Personalizzato" produce a path. For other types strPath stays
-            ' Nothing, CreateDirectory throws, and the message box shows the error.
+            ' Only "Locale" and "Personalizzato" produce a path; "NoCopia" has no folder to open.
             Select Case _tipologiaPathDocumenti()
                 Case "Locale"
                     strPath = My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\AllegatiDoc"
@@ -641,6 +640,8 @@ Partial Public Class Form_RegNCreditoForn
                     ' Read from TAB_PARAMETRI here, whereas copies use the folder from
                     ' _pathAllegatoDocumenti.
                     strPath = cl.sqlScalar_str("SELECT PathCartellaAllegatiDoc FROM TAB_PARAMETRI").ToString()
+                Case "NoCopia"
+                    Exit Sub
             End Select
             ' A missing folder is created, so it can be opened before any attachment exists.
             If Not System.IO.Directory.Exists(strPath) Then
