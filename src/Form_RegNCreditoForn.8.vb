@@ -22,7 +22,6 @@ Partial Public Class Form_RegNCreditoForn
         '-------------------------------------------------------------------------------------------
         Try
             If dgDettagli.RowCount = 0 Then Exit Sub
-            Dim intRiga As Integer = dgDettagli.CurrentCell.RowIndex
             ' Cancelling first means the grid never removes the row by itself. The row goes only
             ' through RemoveAt below, after the user confirms.
             e.Cancel = True
@@ -30,6 +29,7 @@ Partial Public Class Form_RegNCreditoForn
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+            Dim intRiga As Integer = dgDettagli.CurrentCell.RowIndex
             ' Having a current cell is not enough; the whole row must be selected, which blocks
             ' deletions started from a single cell.
             If Not dgDettagli.CurrentRow.Selected Then
