@@ -110,6 +110,7 @@ Partial Public Class Form_RegNCreditoForn
         Dim frmStampa As New StampaDoc
         frmStampa.StampaDocumento(intIDDoc, "", bitStampaPrzConIva, intIDPreventivo, intTipoDocumento, Nothing, True, 0)
         frmStampa.ShowDialog()
+        frmStampa.Dispose()
 
     End Sub
 
