@@ -253,6 +253,32 @@ Public Class FornitoriPagamentiTests
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Saldato"))).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' A supplier cleared with Backspace leaves the supplier invoice or credit note without one: a
+    ''' new line is refused with a message.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaENotaCreditoFornitore_FornitoreTolto_NonPrendeRighe()
+        Dim idForn = NuovoFornitore(30)
+        For Each apri As Action In {Sub() ObveVik.AperturaForm.NuovaFatturaFornitore(New Form), Sub() ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)}
+            Using r As New RispostaAiMessaggi()
+                apri()
+                Dim doc As Form = Application.OpenForms.Cast(Of Form)().Last()
+                Dim c = Function(nome As String) doc.Controls.Find(nome, True)(0)
+                Application.DoEvents()
+                CObj(doc).FiltraDatiFornitore(idForn)
+                c("txtNumFatt").Text = "RF-34"
+                Premi(c("txtNomInModifica"), Keys.Back)
+                c("txtDescrizione").Text = "Consulenza"
+                c("txtImporto").Text = "100"
+                CType(c("btnAggiungiAlDoc"), Button).PerformClick()
+                Assert.Equal({"Selezionare un  Fornitore dall'Archivio!"}, r.Messaggi)
+                Assert.Equal(0, CType(c("dgDettagli"), DataGridView).RowCount)
+                doc.Close()
+            End Using
+        Next
+    End Sub
+
     ' ------------------------------------------------------------------ G5 imported e-invoice
 
     <Fact>
