@@ -16,11 +16,11 @@ Partial Public Class Form_RegFatture
             ks = Asc(",")
         End If
         'controllo inserimento virgola iniziale
-        If txtImporto.TextLength = 0 And ks = 44 Then
+        If txtImporto.SelectionStart = 0 And ks = 44 Then
             ks = 0
         End If
         'controllo inserimento virgola successiva
-        If ks = 44 And txtImporto.Text.IndexOf(",") > 0 Then
+        If ks = 44 And txtImporto.Text.IndexOf(",") >= 0 Then
             ks = 0
         End If
         e.KeyChar = Chr(ks)
@@ -309,12 +309,12 @@ Partial Public Class Form_RegFatture
         End If
 
         'controllo inserimento virgola iniziale
-        If txtPercRitAcconto.TextLength = 0 And ks = 44 Then
+        If txtPercRitAcconto.SelectionStart = 0 And ks = 44 Then
             ks = 0
         End If
 
         'controllo inserimento virgola successiva
-        If ks = 44 And txtPercRitAcconto.Text.IndexOf(",") > 0 Then
+        If ks = 44 And txtPercRitAcconto.Text.IndexOf(",") >= 0 Then
             ks = 0
         End If
 
