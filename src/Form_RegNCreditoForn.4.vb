@@ -81,11 +81,11 @@ Partial Public Class Form_RegNCreditoForn
             CarDbc = 44
         End If
         ' A comma cannot be the first character, and a second comma is refused once one is already
-        ' present after position 0.
-        If Me.txtImporto.TextLength = 0 And CarDbc = 44 Then
+        ' present.
+        If Me.txtImporto.SelectionStart = 0 And CarDbc = 44 Then
             CarDbc = 0
         End If
-        If CarDbc = 44 And Me.txtImporto.Text.IndexOf(",") > 0 Then
+        If CarDbc = 44 And Me.txtImporto.Text.IndexOf(",") >= 0 Then
             CarDbc = 0
         End If
         e.KeyChar = Chr(CarDbc)
@@ -605,10 +605,10 @@ Partial Public Class Form_RegNCreditoForn
         If e.KeyChar = "." Then
             CarDbc = 44
         End If
-        If Me.txtPercRitAcconto.TextLength = 0 And CarDbc = 44 Then
+        If Me.txtPercRitAcconto.SelectionStart = 0 And CarDbc = 44 Then
             CarDbc = 0
         End If
-        If CarDbc = 44 And Me.txtPercRitAcconto.Text.IndexOf(",") > 0 Then
+        If CarDbc = 44 And Me.txtPercRitAcconto.Text.IndexOf(",") >= 0 Then
             CarDbc = 0
         End If
         e.KeyChar = Chr(CarDbc)
