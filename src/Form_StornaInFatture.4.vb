@@ -310,13 +310,13 @@ Partial Public Class Form_StornaInFatture
         End If
 
         ' A separator cannot be the first character.
-        If txtImportoOperazione.TextLength = 0 And intChar = 44 Then
+        If txtImportoOperazione.SelectionStart = 0 And intChar = 44 Then
             intChar = 0
         End If
 
         ' Only one comma is allowed. For example, typing "." into "12" gives "12,", and a second
         ' "." is then rejected because IndexOf(",") returns 2.
-        If intChar = 44 And txtImportoOperazione.Text.IndexOf(",") > 0 Then
+        If intChar = 44 And txtImportoOperazione.Text.IndexOf(",") >= 0 Then
             intChar = 0
         End If
 
