@@ -31,6 +31,8 @@ Partial Public Class FormSkIntervento
                     ' The query has no WHERE clause, so the path comes from the parameters table
                     ' as a whole rather than from a per-document or per-customer row.
                     PathDefault = cl.sqlScalar_str("SELECT PathCartellaAllegatiDoc FROM TAB_PARAMETRI").ToString
+                Case "NoCopia"
+                    Exit Sub
             End Select
             ' Crea la cartella se non esiste
             If Not Directory.Exists(PathDefault) Then
