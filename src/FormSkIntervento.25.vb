@@ -147,7 +147,8 @@ Partial Public Class FormSkIntervento
                 txtLibero1.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -176,7 +177,8 @@ Partial Public Class FormSkIntervento
                 txtLibero2.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
@@ -207,7 +209,8 @@ Partial Public Class FormSkIntervento
                 txtLibero3.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
