@@ -268,8 +268,6 @@ Partial Public Class FormSkIntervento
 
             If dgDettagli.RowCount = 0 Then Exit Sub
 
-            Dim IndexRowCorrente = dgDettagli.CurrentCell.RowIndex
-
             ' Because of this cancel, answering No, or failing either selection check, leaves the
             ' row in the grid.
             e.Cancel = True
@@ -278,6 +276,8 @@ Partial Public Class FormSkIntervento
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+
+            Dim IndexRowCorrente = dgDettagli.CurrentCell.RowIndex
 
             ' A focused cell is not enough; the whole current row must be selected before deletion
             ' is offered.
