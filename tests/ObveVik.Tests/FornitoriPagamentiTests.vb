@@ -77,6 +77,23 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DDTFornitore_ChiusoConSiSenzaFornitore_RestaAperto()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes), m As New MessaggiBrevi
+            ObveVik.AperturaForm.NuovoDDTDaFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_DDTFornitori)().Last()
+            Application.DoEvents()
+            doc.txtNumDDT.Text = "F-80"
+            doc.dgDettagli.Rows.Add()
+            doc.Close()
+            Application.DoEvents()
+            Assert.Contains("Selezionare un Fornitore dall'Archivio!", m.Testi)
+            Assert.False(doc.IsDisposed)
+            doc.dgDettagli.Rows.Clear()
+            doc.Close()
+        End Using
+    End Sub
+
     ' ------------------------------------------------------------------ G2 invoice with stock load
 
     <Fact>
