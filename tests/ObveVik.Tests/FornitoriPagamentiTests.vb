@@ -94,6 +94,29 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DDTFornitore_EtichetteDiUnArticoloSenzaBarcode_SoloLAvviso()
+        Dim idForn = NuovoFornitore(30, 60)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoDDTDaFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_DDTFornitori)().Last()
+            RigaDDT(doc, idForn, idArt, "F-81", "1")
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            r.Messaggi.Clear()
+            doc.btnEtichette.PerformClick()
+            doc.MnuStampPerEtichette.PerformClick()
+            Application.DoEvents()
+            ' only the self-closing "no barcode" notice (which has no caption), no error box
+            Assert.Equal({""}, r.Messaggi)
+            doc.dgDettagli.Rows.Clear()
+            doc.Close()
+        End Using
+    End Sub
+
     ' ------------------------------------------------------------------ G2 invoice with stock load
 
     <Fact>
