@@ -147,7 +147,7 @@ Partial Public Class Form_DDTFornitori
         If VerificaLunghezzaNulla.Len2(txtImportoSpese.Text) = 0 Then
             decImporto = 0
         Else
-            decImporto = CDec(txtImportoSpese.Text)
+            decImporto = DbDecimal(txtImportoSpese.Text)
         End If
 
         ' Shows the amount with SQL_intNumDecTotDoc decimals; an empty field becomes a formatted
