@@ -27,9 +27,9 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtPrezzoIvato.Text = "-" Then
                 dblCalcolaImporto = 0
             Else
-                ' The text becomes a Decimal through Visual Basic's implicit conversion, which
-                ' follows the current culture; with a comma separator, "12,5" becomes 12.5.
-                dblCalcolaImporto = txtPrezzoIvato.Text
+                ' The text is read as a Decimal in the current culture; with a comma separator,
+                ' "12,5" becomes 12.5. Text that is no number, such as "-,", counts as zero.
+                dblCalcolaImporto = DbDecimal(txtPrezzoIvato.Text)
             End If
         Else
             dblCalcolaImporto = 0
@@ -173,6 +173,7 @@ Partial Public Class Form_DDTFornitori
         ' With CommandBehavior.CloseConnection, the underlying connection closes when the reader
         ' is closed.
         drDataReader = cl._command_for_SqlDataReader(strSQL).ExecuteReader(CommandBehavior.CloseConnection)
+        Try
         While drDataReader.Read
             With drDataReader
                 ' OrElse checks for DBNull before comparing with 0. A missing or zero supplier
@@ -216,7 +217,7 @@ Partial Public Class Form_DDTFornitori
                     ImpostaDateTimePickerSicura(dteDataDDT, ReaderValue(drDataReader, "DataDDT"))
                 End If
 
-                If drDataReader("IDUtente") = 0 Or drDataReader("IDUtente") Is DBNull.Value Then
+                If drDataReader("IDUtente") Is DBNull.Value OrElse drDataReader("IDUtente") = 0 Then
                     intIDUtente = 0
                 Else
                     intIDUtente = drDataReader("IDUtente")
@@ -253,7 +254,7 @@ Partial Public Class Form_DDTFornitori
                     dblAliqIVASpesa = .Item("AliqIVASpesa")
                 End If
 
-                If .Item("IDSpesaDoc") = 0 Or .Item("IDSpesaDoc") Is DBNull.Value Then
+                If .Item("IDSpesaDoc") Is DBNull.Value OrElse .Item("IDSpesaDoc") = 0 Then
                     txtIdSpesa.Text = 0
                 Else
                     txtIdSpesa.Text = .Item("IDSpesaDoc")
@@ -373,6 +374,9 @@ Partial Public Class Form_DDTFornitori
             End With
 
         End While
+        Finally
+            drDataReader.Close()
+        End Try
 
         ' After all rows are read, DatiAnagraficaModificati decides whether to show the panel for
         ' updating the supplier data; if it does, Timer1 is started as well.
