@@ -93,7 +93,7 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtPrezzo.Text = "-" Then
                 DblCalcolaImporto = 0
             Else
-                DblCalcolaImporto = txtPrezzo.Text
+                DblCalcolaImporto = DbDecimal(txtPrezzo.Text)
             End If
         Else
             DblCalcolaImporto = 0
@@ -451,7 +451,7 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtQta.Text = "-" Then
                 dblQta = 0
             Else
-                dblQta = txtQta.Text
+                dblQta = DbDecimal(txtQta.Text)
             End If
         Else
             dblQta = 0
