@@ -302,6 +302,7 @@ Partial Public Class Form_DDTFornitori
                 dgDettagli(nCol_Sconto2, intNumRiga).Value = sc2Art
                 dgDettagli(nCol_Sconto3, intNumRiga).Value = sc3Art
             End While
+            dtrArticolo.Close()
 
             ' CalcoliInDettagli recomputes the row from the updated cells before the row is
             ' selected.
@@ -533,7 +534,7 @@ Partial Public Class Form_DDTFornitori
     ''' Picks a city for the destination. When verEsistenzaDB("dbComuni") returns 0, the
     ''' Elenco_ComuniRegistrati dialog is used; otherwise Procedura_su_dbComuni runs. intElementoSel
     ''' is reset to 0 first so that a cancelled dialog can be detected, and the typed text is then
-    ''' restored. Exceptions are swallowed, so fields may be left partly filled.
+    ''' restored. Errors are reported in a message.
     ''' </summary>
     Private Sub btnComuneD1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComuneD1.Click
         If verEsistenzaDB("dbComuni") = 0 Then
@@ -561,6 +562,7 @@ Partial Public Class Form_DDTFornitori
                 Dim strNazioneInsediamento As String = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = 'IT'"))
                 cmbNazione_D.Text = strNazioneInsediamento
             Catch ex As Exception
+                MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
             Call Procedura_su_dbComuni()
@@ -603,6 +605,7 @@ Partial Public Class Form_DDTFornitori
                 cmbNazione_D.Text = Trim(ModSQL_Tab_CodiciISOStati.SQL_DescrizioneInTab_CodiciISOStati("WHERE CodISO = '" & Apici(dst_Comune.Tables(0).Rows(Rig01).Item("Nazione").ToString) & "'"))
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
@@ -625,6 +628,7 @@ Partial Public Class Form_DDTFornitori
         frmRicerca._NomeTab = cmbNomeTab
         frmRicerca.ShowDialog()
         frmRicerca.txtCercaComune.Focus()
+        frmRicerca.Dispose()
     End Sub
 
     ''' <summary>
