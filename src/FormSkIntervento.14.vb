@@ -571,7 +571,7 @@ Partial Public Class FormSkIntervento
 
         dgDocInclusi.Rows.RemoveAt(intRowSel)
 
-        Do
+        Do While i < dgDettagli.RowCount
             ' Despite its prefix, strIDDocIncl is an Integer and is compared numerically with the
             ' included-document ID.
             strIDDocIncl = dgDettagli.Item(nCol_IDDocIncluso, i).Value
@@ -585,7 +585,7 @@ Partial Public Class FormSkIntervento
             End If
 
             i = i + 1
-        Loop Until i = dgDettagli.RowCount
+        Loop
 
         For Each row As DataGridViewRow In dgDettagli.SelectedRows
             intRow2 = row.Index
