@@ -33,6 +33,11 @@ Partial Public Class FormSkIntervento
 
 
         numcol = dgDettagli.CurrentCell.ColumnIndex
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_sconti_KeyPress
+        End If
 
         If numcol = nCol_Quantità Or numcol = ncol_NumColli Or numcol = nCol_PrzIvaEscl Or numcol = ncol_PrzIvaIncl Then
             Dim tb As TextBox = CType(e.Control, TextBox)
