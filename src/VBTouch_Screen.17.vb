@@ -503,6 +503,11 @@ Partial Public Class VBTouch_Screen
     Private Sub dgDettagli_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgDettagli.EditingControlShowing
         'cella attualmente in modifica
         Dim nColAtt As Integer = dgDettagli.CurrentCell.ColumnIndex
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_sconti_KeyPress
+        End If
 
         If nColAtt = nCol_Quantità Or nColAtt = nCol_PrzIvaEscl Or nColAtt = ncol_PrzIvaIncl Then
             'riferimento al controllo di modifica
