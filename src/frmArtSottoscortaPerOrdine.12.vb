@@ -166,6 +166,11 @@ Partial Public Class frmArtSottoscortaPerOrdine
         Dim y As Integer = cellaAttiva.RowIndex
 
         Dim tipoart As Integer = dgDettagli("IDTipologiaArt", y).Value
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_sconti_KeyPress
+        End If
 
         If x = FnumCol(dgDettagli, "Quantità") Or x = FnumCol(dgDettagli, "NumColli") Or x = FnumCol(dgDettagli, "PrzIvaEscl") Or x = FnumCol(dgDettagli, "PrzIvaIncl") Then
 
