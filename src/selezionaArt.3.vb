@@ -410,6 +410,8 @@ Partial Public Class selezionaArt
     ''' </summary>
     Private Sub dgArticolo_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgArticolo.EditingControlShowing
         Dim intColonna As Integer = dgArticolo.CurrentCell.ColumnIndex '------ colonna corrente
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
 
         If intColonna = dgArticolo.Rows(numriga).Cells("_Qtà").ColumnIndex Or
             intColonna = dgArticolo.Rows(numriga).Cells("_PrzImp").ColumnIndex Or
