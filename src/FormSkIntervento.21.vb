@@ -499,12 +499,16 @@ Partial Public Class FormSkIntervento
                 Case "Locale"
                     Dim fPath As String = My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\" & "AllegatiDoc"
                     ' The target folder is created when missing. A file of the same name that
-                    ' already exists there is not overwritten, and the new record points at that
-                    ' existing file.
+                    ' already exists there is not overwritten: the chosen file is copied under a
+                    ' free name, and the new record points at that copy.
                     If Not System.IO.Directory.Exists(fPath) Then System.IO.Directory.CreateDirectory(fPath)
                     If VerificaLunghezzaNulla.Len2(stringapercorso) <> 0 Then
                         If Not System.IO.File.Exists(fPath & "\" & stringanomefileCompleto) Then
                             System.IO.File.Copy(stringapercorso & "\" & stringanomefileCompleto, fPath & "\" & stringanomefileCompleto, True) 'copio il file fisico
+                        ElseIf String.Compare(stringapercorso, fPath, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(fPath, stringanomefileCompleto)
+                            System.IO.File.Copy(stringapercorso & "\" & stringanomefileCompleto, fPath & "\" & strNomeArchivio, False)
+                            stringanomefileCompleto = strNomeArchivio
                         End If
                     End If
 
@@ -515,6 +519,10 @@ Partial Public Class FormSkIntervento
                     If VerificaLunghezzaNulla.Len2(stringapercorso) <> 0 Then
                         If Not System.IO.File.Exists(strPathDest & "\" & stringanomefileCompleto) Then
                             System.IO.File.Copy(stringapercorso & "\" & stringanomefileCompleto, strPathDest & "\" & stringanomefileCompleto, True) 'copio il file fisico
+                        ElseIf String.Compare(stringapercorso, strPathDest, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(strPathDest, stringanomefileCompleto)
+                            System.IO.File.Copy(stringapercorso & "\" & stringanomefileCompleto, strPathDest & "\" & strNomeArchivio, False)
+                            stringanomefileCompleto = strNomeArchivio
                         End If
                     End If
                     Sql_RegistraFileAllegato(strPathDest, stringanomefileCompleto, "TabDocumenti", intIDDoc, False)
@@ -661,6 +669,10 @@ Partial Public Class FormSkIntervento
                     If VerificaLunghezzaNulla.Len2(strPercorso) <> 0 Then
                         If Not System.IO.File.Exists(fPath & "\" & strNomeFile) Then
                             System.IO.File.Copy(strPercorso & "\" & strNomeFile, fPath & "\" & strNomeFile, True) 'copio il file fisico
+                        ElseIf String.Compare(strPercorso, fPath, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(fPath, strNomeFile)
+                            System.IO.File.Copy(strPercorso & "\" & strNomeFile, fPath & "\" & strNomeArchivio, False)
+                            strNomeFile = strNomeArchivio
                         End If
                     End If
 
@@ -671,6 +683,10 @@ Partial Public Class FormSkIntervento
                     If VerificaLunghezzaNulla.Len2(strPercorso) <> 0 Then
                         If Not System.IO.File.Exists(strPathDest & "\" & strNomeFile) Then
                             System.IO.File.Copy(strPercorso & "\" & strNomeFile, strPathDest & "\" & strNomeFile, True) 'copio il file fisico
+                        ElseIf String.Compare(strPercorso, strPathDest, True) <> 0 Then
+                            Dim strNomeArchivio As String = NomeFileLibero(strPathDest, strNomeFile)
+                            System.IO.File.Copy(strPercorso & "\" & strNomeFile, strPathDest & "\" & strNomeArchivio, False)
+                            strNomeFile = strNomeArchivio
                         End If
                     End If
                     Sql_RegistraFileAllegato(strPathDest, strNomeFile, strNomeTabella, IDDoc, bitExpInFatt)
@@ -680,6 +696,15 @@ Partial Public Class FormSkIntervento
         End While
         Tab_FileAllegati()
     End Sub
+    Private Function NomeFileLibero(strCartella As String, strNomeFile As String) As String
+        Dim strNome As String = strNomeFile
+        Dim n As Integer = 1
+        While System.IO.File.Exists(strCartella & "\" & strNome)
+            strNome = System.IO.Path.GetFileNameWithoutExtension(strNomeFile) & "_" & n & System.IO.Path.GetExtension(strNomeFile)
+            n = n + 1
+        End While
+        Return strNome
+    End Function
     ''' <summary>
     ''' Inserts one attachment record through a parameterised command on its own connection to
     ''' strConnServer. The Using block disposes the connection even if ExecuteNonQuery throws, and
