@@ -487,8 +487,8 @@ Partial Public Class Form_DDTFornitori
     ''' <summary>
     ''' Opens the supplier list for this document type with mode 2. The choice comes back through
     ''' the shared intElementoSel, which is reset to 0 first so that closing the list without a pick
-    ''' reads as 0. Any exception is swallowed, leaving the form as it stood when the error
-    ''' occurred.
+    ''' reads as 0. Any exception is shown in a message, leaving the form as it stood when the
+    ''' error occurred.
     ''' </summary>
     Private Sub btnVisFornitori_Click(sender As Object, e As EventArgs) Handles btnVisFornitori.Click
         Try
@@ -514,7 +514,7 @@ Partial Public Class Form_DDTFornitori
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
     ''' <summary>
