@@ -236,19 +236,19 @@ Partial Public Class Form_DDTFornitori
 
                 'Recupera Spese Doc
 
-                If Len2(.Item("DescrizioneSpesa")) = 0 Or .Item("DescrizioneSpesa") Is DBNull.Value Then
+                If .Item("DescrizioneSpesa") Is DBNull.Value OrElse Len2(.Item("DescrizioneSpesa")) = 0 Then
                     txtSpesa.Text = Nothing
                 Else
                     txtSpesa.Text = .Item("DescrizioneSpesa")
                 End If
 
-                If Len2(.Item("PrezzoSpesa")) = 0 Or .Item("PrezzoSpesa") Is DBNull.Value Then
+                If .Item("PrezzoSpesa") Is DBNull.Value OrElse Len2(.Item("PrezzoSpesa")) = 0 Then
                     dblPrezzoSpesa = 0
                 Else
                     dblPrezzoSpesa = .Item("PrezzoSpesa")
                 End If
 
-                If Len2(.Item("AliqIVASpesa")) = 0 Or .Item("AliqIVASpesa") Is DBNull.Value Then
+                If .Item("AliqIVASpesa") Is DBNull.Value OrElse Len2(.Item("AliqIVASpesa")) = 0 Then
                     dblAliqIVASpesa = 0
                 Else
                     dblAliqIVASpesa = .Item("AliqIVASpesa")
@@ -266,7 +266,7 @@ Partial Public Class Form_DDTFornitori
                 bitAvviaFiltro = False
                 txtAliqIvaSpesa.Text = FormatNumber(dblAliqIVASpesa, 2)
                 txtImportoSpese.Text = FormatNumber(dblPrezzoSpesa, 2)
-                If Len2(.Item("Sconto")) = 0 Or .Item("Sconto") Is DBNull.Value Then
+                If .Item("Sconto") Is DBNull.Value OrElse Len2(.Item("Sconto")) = 0 Then
                     txtScontoTot.Text = FormatNumber(0, 1)
                 Else
                     txtScontoTot.Text = FormatNumber(.Item("Sconto"), 1)
@@ -310,7 +310,7 @@ Partial Public Class Form_DDTFornitori
                 ' intTipoDocumento.
                 FiltraPagamentiAlFornitore(intIDBollaAcq, intTipoDocumento)
 
-                If Len2(.Item("Acconto")) = 0 Or .Item("Acconto") Is DBNull.Value Then
+                If .Item("Acconto") Is DBNull.Value OrElse Len2(.Item("Acconto")) = 0 Then
                 Else
                     Dim staccSEPA As Decimal = .Item("Acconto")
                 End If
