@@ -304,7 +304,7 @@ Partial Public Class FormSkIntervento
         Dim Importo As Decimal
         ' An empty amount becomes 0 before formatting, so the box never stays blank after leaving
         ' it.
-        If VerificaLunghezzaNulla.Len2(txtImportoSpese.Text) = 0 Then Importo = 0.0 Else Importo = CDec(txtImportoSpese.Text)
+        If VerificaLunghezzaNulla.Len2(txtImportoSpese.Text) = 0 Then Importo = 0.0 Else Importo = DbDecimal(txtImportoSpese.Text)
         txtImportoSpese.Text = FormatNumber(Importo, SQL_intNumDecTotDoc)
     End Sub
     Private Sub txtAliqIvaSpesa_GotFocus(sender As Object, e As EventArgs) Handles txtAliqIvaSpesa.GotFocus
@@ -313,7 +313,7 @@ Partial Public Class FormSkIntervento
     Private Sub txtAliqIvaSpesa_LostFocus(sender As Object, e As EventArgs) Handles txtAliqIvaSpesa.LostFocus
         Dim Aliq As Decimal
         ' An empty rate becomes 0 before it is formatted.
-        If VerificaLunghezzaNulla.Len2(txtAliqIvaSpesa.Text) = 0 Then Aliq = 0.0 Else Aliq = CDec(txtAliqIvaSpesa.Text)
+        If VerificaLunghezzaNulla.Len2(txtAliqIvaSpesa.Text) = 0 Then Aliq = 0.0 Else Aliq = DbDecimal(txtAliqIvaSpesa.Text)
         txtAliqIvaSpesa.Text = FormatNumber(Aliq, 2)
         Call WhiteColor(txtAliqIvaSpesa)
     End Sub
