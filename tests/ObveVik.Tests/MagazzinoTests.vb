@@ -288,6 +288,23 @@ Public Class MagazzinoTests
                     f.opzDate.PerformClick()
                     f.txtCodArticolo.Text = "TMAGMOV"
                     Assert.True(Attendi(Function() f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 2), "righe: " & f.dgMovimenti.RowCount)
+                    ' Cercando un lotto anche tra i componenti, il filtro per data resta.
+                    Movimento(idArt, idMag, 3, 0, lotto:="TMAGL1", data:=giorno)
+                    Movimento(idArt, idMag, 4, 0, lotto:="TMAGL1", data:=giorno.AddMonths(1))
+                    f.opzUgualeA_SerialeLotto.Checked = True
+                    f.opzMostraComponProdottoFinito.Checked = True
+                    f.txtLottoSeriale.Text = "TMAGL1"
+                    Assert.True(Attendi(Function() f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 1), "righe: " & f.dgMovimenti.RowCount)
+                    ' Eliminando insieme a movimenti liberi uno legato a un documento, il programma lo dice.
+                    f.txtLottoSeriale.Text = ""
+                    Assert.True(Attendi(Function() f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 3), "righe: " & f.dgMovimenti.RowCount)
+                    Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, RagSociale_Nominativo, DataDocumento, AnnoDocumento) VALUES (" & VariabiliGlobali.intIDAziendaCorrente & ", 1, 'Da " & MARCA & "', '20010203', 2001)")
+                    Banco.Esegui("UPDATE MovimentazioneArticoli SET IDDocumento = (SELECT MAX(IDDocumento) FROM TabDocumenti), IDTipoDoc = 1 WHERE IDMovArticoli = " & CInt(f.dgMovimenti.Rows(1).Cells(0).Value))
+                    f.dgMovimenti.SelectAll()
+                    Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                        f.btnElimina.PerformClick()
+                        Assert.Contains(r.Messaggi, Function(t) t.StartsWith("Esistono dei Documenti associati"))
+                    End Using
                 End Sub)
         Finally
             Pulisci()
