@@ -583,6 +583,17 @@ Public Class FornitoriPagamentiTests
             Dim nodo = sc.TreeViewFatture.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text.StartsWith(CLIENTE))
             Assert.Contains("Totale: € 122,00", nodo.Text)
             Assert.Contains(sc.dgScadenzeEntrata.Rows.Cast(Of DataGridViewRow)(), Function(x) Convert.ToString(x.Cells("DescrizioneE").Value).Contains("giorni alla scadenza: 0"))
+            ' two refreshes close together list each entry once
+            Dim voci = Function() sc.dgScadenzeEntrata.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Convert.ToString(x.Cells("DescrizioneE").Value).StartsWith("Incasso scadenze"))
+            Dim prima = voci()
+            sc.FiltraScadenze()
+            sc.FiltraScadenze()
+            fine = Now.AddSeconds(4)
+            Do
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            Loop Until Now > fine
+            Assert.Equal(prima, voci())
             sc.Close()
         End Using
     End Sub
