@@ -261,6 +261,8 @@ Public Class FornitoriPagamentiTests
     <Fact>
     Public Sub FatturaFornitore_AccontoERateSommanoAlTotale()
         Dim idForn = NuovoFornitore(30, 60)
+        Banco.Esegui("INSERT INTO TabBanche (NomeBanca, IDAzienda, IDAnagrafica, Predefinito) VALUES ('" & BANCA & "', 1, " & idForn & ", 0)")
+        Dim idBanca = CInt(Banco.Scalare("SELECT IDBanca FROM TabBanche WHERE NomeBanca = '" & BANCA & "'"))
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
             ObveVik.AperturaForm.NuovaFatturaFornitore(New Form)
             Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegFatture)().Last()
@@ -277,6 +279,9 @@ Public Class FornitoriPagamentiTests
             Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
                                                                       f.txtImportoRataPagato.Text = "40"
                                                                       f.opzRataSaldata.Checked = True
+                                                                      Using b As New QuandoSiApre(Of ObveVik.DlgBanche)(Sub(d) d.SelezionaVoce())
+                                                                          f.btnbancaRifInformazioni.PerformClick()
+                                                                      End Using
                                                                       f.btnConfermaPagato.PerformClick()
                                                                   End Sub)
                 doc.btnAcconto.PerformClick()
@@ -291,6 +296,8 @@ Public Class FornitoriPagamentiTests
         Dim rate = Tabella("SELECT ImportoRata, Saldato FROM TabPagamenti WHERE IDDocumento = " & idDoc & " ORDER BY DataScadenzaRata")
         Assert.Equal({40D, 30D, 30D}, rate.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("ImportoRata"))).ToArray())
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Saldato"))).ToArray())
+        ' the supplier's bank chosen on the deposit is stored with it
+        Assert.Equal(idBanca, CInt(Banco.Scalare("SELECT IDBancaNominativo FROM TabPagamenti WHERE Saldato = 1 AND IDDocumento = " & idDoc)))
     End Sub
 
     ''' <summary>
@@ -408,6 +415,30 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(332D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
         ' the offset replaces the open instalments of both documents
         Assert.Equal(0, Banco.Conta("TabPagamenti", "IDDocumento IN (" & idFatt & ", " & idNota & ") AND Saldato = 0"))
+        ' an instalment added by hand to a credit note gets a row of its own
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "NC-9"
+            doc.opzInsPrzIvato.Checked = True
+            doc.txtDescrizione.Text = "Reso merce"
+            doc.cmbIVA.SelectedValue = idIva
+            doc.txtImporto.Text = "50"
+            doc.btnAggiungiAlDoc.PerformClick()
+            doc.TabSchede.SelectedTab = doc.TabScadenze
+            Application.DoEvents()
+            Dim righe = doc.dgRatePagamenti.RowCount
+            Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
+                                                                      f.txtImportoRataPagato.Text = "20"
+                                                                      f.btnConfermaPagato.PerformClick()
+                                                                  End Sub)
+                doc.btnAggiungiPagamento.PerformClick()
+            End Using
+            Assert.Equal(righe + 1, doc.dgRatePagamenti.RowCount)
+            doc.Close()
+        End Using
     End Sub
 
     ' ------------------------------------------------------------------ H1, S5 due dates
