@@ -310,7 +310,7 @@ Partial Public Class Carico
             AscKey = 0
         End If
 
-        If AscKey = 44 And txtPrzListinoCostr.Text.IndexOf(",") > 0 Then '44
+        If AscKey = 44 And txtPrzListinoCostr.Text.IndexOf(",") >= 0 Then '44
             AscKey = 0
         End If
 
