@@ -364,8 +364,8 @@ dteDataOperaz,
             intChar = 0
         End If
 
-        ' Any existing comma found after the first character blocks a second one.
-        If intChar = 44 And txtQtà.Text.IndexOf(",") > 0 Then
+        ' Any existing comma blocks a second one.
+        If intChar = 44 And txtQtà.Text.IndexOf(",") >= 0 Then
             intChar = 0
         End If
 
@@ -677,7 +677,7 @@ dteDataOperaz,
             intChar = 0
         End If
 
-        If intChar = 44 And txtPrzAcqSc.Text.IndexOf(",") > 0 Then
+        If intChar = 44 And txtPrzAcqSc.Text.IndexOf(",") >= 0 Then
             intChar = 0
         End If
 
@@ -709,7 +709,7 @@ dteDataOperaz,
             intChar = 0
         End If
 
-        If intChar = 44 And txtPrzAcqScIvato.Text.IndexOf(",") > 0 Then
+        If intChar = 44 And txtPrzAcqScIvato.Text.IndexOf(",") >= 0 Then
             intChar = 0
         End If
 
