@@ -39,10 +39,9 @@ Partial Public Class Carico
 
         '*****
         'Scarto il caso in cui venga digitata più di una volta la virgola
-        If lKey = 44 And txtScForn1.Text.IndexOf(",") > 0 Then
-            ' The first comma can never be at position 0 (see the check above), so IndexOf > 0 is
-            ' enough to detect an existing separator. A second comma is therefore dropped: typing
-            ' "1,2," keeps "1,2".
+        If lKey = 44 And txtScForn1.Text.IndexOf(",") >= 0 Then
+            ' Any existing separator, wherever it sits, drops a second comma: typing "1,2," keeps
+            ' "1,2".
             lKey = 0
         End If
         '*****
@@ -78,7 +77,7 @@ Partial Public Class Carico
 
         '*****
         'Scarto il caso in cui venga digitata più di una volta la virgola
-        If lKey = 44 And txtScForn2.Text.IndexOf(",") > 0 Then
+        If lKey = 44 And txtScForn2.Text.IndexOf(",") >= 0 Then
             lKey = 0
         End If
         '*****
@@ -114,7 +113,7 @@ Partial Public Class Carico
 
         '*****
         'Scarto il caso in cui venga digitata più di una volta la virgola
-        If lKey = 44 And txtScForn3.Text.IndexOf(",") > 0 Then
+        If lKey = 44 And txtScForn3.Text.IndexOf(",") >= 0 Then
             lKey = 0
         End If
         '*****
