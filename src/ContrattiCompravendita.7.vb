@@ -87,7 +87,7 @@ Partial Public Class ContrattiCompravendita
         If e.KeyChar = "." Then cs = 44
         'virgola iniziale o successiva
         If txt.TextLength = 0 And cs = 44 Then cs = 0
-        If cs = 44 And txt.Text.IndexOf(",") > 0 Then cs = 0
+        If cs = 44 And txt.Text.IndexOf(",") >= 0 Then cs = 0
 
         e.KeyChar = Chr(cs)
         e.Handled = (cs = 0)
