@@ -183,7 +183,7 @@ Public Class ElencoArtPerCLiente
             valore = 0
         End If
         ' se non è stata già usata
-        If valore = 44 And txtQta.Text.IndexOf(",") > 0 Then
+        If valore = 44 And txtQta.Text.IndexOf(",") >= 0 Then
             valore = 0
         End If
         e.KeyChar = Chr(valore)
