@@ -280,7 +280,7 @@ Partial Public Class FormSkIntervento
             strAsc = 0
         End If
         ' A second comma is refused. For example, typing "." into "12,5" leaves "12,5" unchanged.
-        If strAsc = 44 And txtTotImponibile.Text.IndexOf(",") > 0 Then
+        If strAsc = 44 And txtTotImponibile.Text.IndexOf(",") >= 0 Then
             strAsc = 0
         End If
         e.KeyChar = Chr(strAsc)
@@ -303,7 +303,7 @@ Partial Public Class FormSkIntervento
         If txtTotIVA.TextLength = 0 And strAsc = 44 Then
             strAsc = 0
         End If
-        If strAsc = 44 And txtTotIVA.Text.IndexOf(",") > 0 Then
+        If strAsc = 44 And txtTotIVA.Text.IndexOf(",") >= 0 Then
             strAsc = 0
         End If
         e.KeyChar = Chr(strAsc)
@@ -325,7 +325,7 @@ Partial Public Class FormSkIntervento
         If txtTotIvato.TextLength = 0 And strAsc = 44 Then
             strAsc = 0
         End If
-        If strAsc = 44 And txtTotIvato.Text.IndexOf(",") > 0 Then
+        If strAsc = 44 And txtTotIvato.Text.IndexOf(",") >= 0 Then
             strAsc = 0
         End If
         e.KeyChar = Chr(strAsc)
@@ -350,7 +350,7 @@ Partial Public Class FormSkIntervento
         If txtRitAccontoSuImp.TextLength = 0 And strAsc = 44 Then
             strAsc = 0
         End If
-        If strAsc = 44 And txtRitAccontoSuImp.Text.IndexOf(",") > 0 Then
+        If strAsc = 44 And txtRitAccontoSuImp.Text.IndexOf(",") >= 0 Then
             strAsc = 0
         End If
         e.KeyChar = Chr(strAsc)
@@ -372,7 +372,7 @@ Partial Public Class FormSkIntervento
         If txtNettoAPagare.TextLength = 0 And strAsc = 44 Then
             strAsc = 0
         End If
-        If strAsc = 44 And txtNettoAPagare.Text.IndexOf(",") > 0 Then
+        If strAsc = 44 And txtNettoAPagare.Text.IndexOf(",") >= 0 Then
             strAsc = 0
         End If
         e.KeyChar = Chr(strAsc)
