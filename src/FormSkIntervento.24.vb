@@ -224,7 +224,7 @@ Partial Public Class FormSkIntervento
         ' For example, "12" then "." gives "12,".
         If e.KeyChar = "." Then keyAscii = 44
         If txtImportoSpese.TextLength = 0 And keyAscii = 44 Then keyAscii = 0    'blocca l'inserimento della virgola se è la prima
-        If keyAscii = 44 And txtImportoSpese.Text.IndexOf(",") > 0 Then keyAscii = 0
+        If keyAscii = 44 And txtImportoSpese.Text.IndexOf(",") >= 0 Then keyAscii = 0
         e.KeyChar = Chr(keyAscii)
     End Sub
     Private Sub txtImportoSpese_Validated(sender As Object, e As EventArgs) Handles txtImportoSpese.Validated
@@ -251,7 +251,7 @@ Partial Public Class FormSkIntervento
         If keyAscii > 57 Then keyAscii = 0
         If e.KeyChar = "." Then keyAscii = 44
         If txtAliqIvaSpesa.TextLength = 0 And keyAscii = 44 Then keyAscii = 0    'blocca l'inserimento della virgola se è la prima
-        If keyAscii = 44 And txtAliqIvaSpesa.Text.IndexOf(",") > 0 Then keyAscii = 0
+        If keyAscii = 44 And txtAliqIvaSpesa.Text.IndexOf(",") >= 0 Then keyAscii = 0
         e.KeyChar = Chr(keyAscii)
     End Sub
     ''' <summary>
@@ -278,7 +278,7 @@ Partial Public Class FormSkIntervento
         If keyAscii > 57 Then keyAscii = 0
         If e.KeyChar = "." Then keyAscii = 44
         If txtScontoTot.TextLength = 0 And keyAscii = 44 Then keyAscii = 0    'blocca l'inserimento della virgola se è la prima
-        If keyAscii = 44 And txtScontoTot.Text.IndexOf(",") > 0 Then keyAscii = 0
+        If keyAscii = 44 And txtScontoTot.Text.IndexOf(",") >= 0 Then keyAscii = 0
         e.KeyChar = Chr(keyAscii)
     End Sub
     Private Sub txtScontoTot_Validated(sender As Object, e As EventArgs) Handles txtScontoTot.Validated
@@ -325,7 +325,7 @@ Partial Public Class FormSkIntervento
         If keyAscii > 57 Then keyAscii = 0
         If e.KeyChar = "." Then keyAscii = 44
         If txtInsScInRighe.TextLength = 0 And keyAscii = 44 Then keyAscii = 0    'blocca l'inserimento della virgola se è la prima
-        If keyAscii = 44 And txtInsScInRighe.Text.IndexOf(",") > 0 Then keyAscii = 0
+        If keyAscii = 44 And txtInsScInRighe.Text.IndexOf(",") >= 0 Then keyAscii = 0
         e.KeyChar = Chr(keyAscii)
     End Sub
     Private Sub btnSelSconto_Click(sender As Object, e As EventArgs) Handles btnSelSconto.Click
