@@ -705,7 +705,7 @@ Partial Public Class FormSkIntervento
 
         ' A second comma is rejected. In "12,5" the comma sits at index 2, so another '.' or ','
         ' becomes Chr(0).
-        If nAscii = 44 And txtPercRitAcconto.Text.IndexOf(",") > 0 Then
+        If nAscii = 44 And txtPercRitAcconto.Text.IndexOf(",") >= 0 Then
             nAscii = 0
         End If
 
@@ -816,7 +816,7 @@ Partial Public Class FormSkIntervento
             nAscii = 0
         End If
 
-        If nAscii = 44 And txtAcconto.Text.IndexOf(",") > 0 Then
+        If nAscii = 44 And txtAcconto.Text.IndexOf(",") >= 0 Then
             nAscii = 0
         End If
 
