@@ -340,7 +340,7 @@ Partial Public Class Form_Articoli
         End If
         ' A second comma is dropped when one is already in the text, so "1,5" cannot become
         ' "1,5,".
-        If Codice = 44 And txtSc3.Text.IndexOf(",") > 0 Then
+        If Codice = 44 And txtSc3.Text.IndexOf(",") >= 0 Then
             Codice = 0
         End If
         e.KeyChar = Chr(Codice)
@@ -364,7 +364,7 @@ Partial Public Class Form_Articoli
         If txtSc1.TextLength = 0 And Codice = 44 Then
             Codice = 0
         End If
-        If Codice = 44 And txtSc1.Text.IndexOf(",") > 0 Then
+        If Codice = 44 And txtSc1.Text.IndexOf(",") >= 0 Then
             Codice = 0
         End If
         e.KeyChar = Chr(Codice)
@@ -388,7 +388,7 @@ Partial Public Class Form_Articoli
         If txtSc2.TextLength = 0 And Codice = 44 Then
             Codice = 0
         End If
-        If Codice = 44 And txtSc2.Text.IndexOf(",") > 0 Then
+        If Codice = 44 And txtSc2.Text.IndexOf(",") >= 0 Then
             Codice = 0
         End If
         e.KeyChar = Chr(Codice)
