@@ -409,10 +409,9 @@ Partial Public Class Form_Impostazioni
             ChrCode = 0
         End If
 
-        ' A second comma is dropped only when an existing comma sits after position 0. Since the
-        ' rule above stops a leading comma, in typed input this blocks any second comma: 3 then
-        ' "." gives 3,, and a further "," is dropped.
-        If ChrCode = 44 And txtNumGGPreavvScad.Text.IndexOf(",") > 0 Then
+        ' A second comma is dropped whenever the text already holds one: 3 then "." gives 3,, and
+        ' a further "," is dropped.
+        If ChrCode = 44 And txtNumGGPreavvScad.Text.IndexOf(",") >= 0 Then
             ChrCode = 0
         End If
         e.KeyChar = Chr(ChrCode)
@@ -449,7 +448,7 @@ Partial Public Class Form_Impostazioni
             ChrCode = 0
         End If
 
-        If ChrCode = 44 And txtNumGGPreavvVeicoli.Text.IndexOf(",") > 0 Then
+        If ChrCode = 44 And txtNumGGPreavvVeicoli.Text.IndexOf(",") >= 0 Then
             ChrCode = 0
         End If
         e.KeyChar = Chr(ChrCode)
