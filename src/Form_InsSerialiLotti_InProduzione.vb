@@ -154,7 +154,7 @@ Public Class Form_InsSerialiLotti_InProduzione
             NumericCheck = 0
         End If
         '
-        If NumericCheck = 44 And txtQta.Text.IndexOf(",") > 0 Then
+        If NumericCheck = 44 And txtQta.Text.IndexOf(",") >= 0 Then
             NumericCheck = 0
         End If
         e.KeyChar = Chr(NumericCheck)
