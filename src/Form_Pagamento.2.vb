@@ -270,10 +270,9 @@ Partial Public Class Form_Pagamento
 
         ' A typed "." is turned into ",", so both keys enter the comma separator.
         If e.KeyChar = "." Then aC = 44
-        ' A comma cannot be the first character, and a second comma is refused once one appears
-        ' after position 0.
+        ' A comma cannot be the first character, and a second comma is refused once one appears.
         If txtImportoRata.TextLength = 0 And aC = 44 Then aC = 0
-        If aC = 44 And txtImportoRata.Text.IndexOf(",") > 0 Then aC = 0
+        If aC = 44 And txtImportoRata.Text.IndexOf(",") >= 0 Then aC = 0
 
         e.KeyChar = Chr(aC)
     End Sub
