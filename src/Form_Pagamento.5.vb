@@ -44,9 +44,8 @@ Partial Public Class Form_Pagamento
 
         'SE IN TXTIMPRATA è GIA PRESENTE UN "." DO ERRORE
         If bytKeyAscii = 44 Then
-            ' A second separator is refused; because the first character can never be a comma, any
-            ' comma already present sits at an index above 0.
-            If txtImportoRataPagato.Text.IndexOf(",") > 0 Then
+            ' A second separator is refused wherever the comma already present sits.
+            If txtImportoRataPagato.Text.IndexOf(",") >= 0 Then
                 bytKeyAscii = 0
             End If
         End If
