@@ -669,9 +669,9 @@ Partial Public Class Form_SchedaVeicoloCliente
         If txtPrezzoVendita.TextLength = 0 And Valore = 44 Then
             Valore = 0
         End If
-        ' A second comma is blocked: with "12,5" in the box, IndexOf(",") returns 2, which is
-        ' greater than 0, so the new comma is dropped.
-        If Valore = 44 And txtPrezzoVendita.Text.IndexOf(",") > 0 Then
+        ' A second comma is blocked: with "12,5" in the box, IndexOf(",") returns 2, not -1, so
+        ' the new comma is dropped.
+        If Valore = 44 And txtPrezzoVendita.Text.IndexOf(",") >= 0 Then
             Valore = 0
         End If
 
