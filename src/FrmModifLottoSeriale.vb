@@ -147,7 +147,7 @@ Public Class FrmModifLottoSeriale
     ''' <summary>
     ''' Lets through digits, backspace, code 24, comma and period. Every other key is replaced by
     ''' character 0. A period is turned into a comma (44). A comma is refused as the first
-    ''' character, or when a comma already sits after position 0. For example, typing a period after
+    ''' character, or when the text already holds a comma. For example, typing a period after
     ''' 12 gives 12, but typing it after 12,5 gives nothing.
     ''' </summary>
     Private Sub txtQta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQtaDaRettificare.KeyPress
@@ -162,7 +162,7 @@ Public Class FrmModifLottoSeriale
             chiave = 44
         End If
         If txtQtaDaRettificare.TextLength = 0 And chiave = 44 Then chiave = 0
-        If chiave = 44 And txtQtaDaRettificare.Text.IndexOf(",") > 0 Then chiave = 0
+        If chiave = 44 And txtQtaDaRettificare.Text.IndexOf(",") >= 0 Then chiave = 0
         e.KeyChar = Chr(chiave)
     End Sub
 
