@@ -221,9 +221,9 @@ Partial Public Class Scarica
         If txtPrezzoU.TextLength = 0 And KeyAscii = 44 Then
             KeyAscii = 0
         End If
-        ' Once a comma exists after the first character, further commas are dropped. For example,
+        ' Once a comma exists, further commas are dropped. For example,
         ' with "12,5" IndexOf returns 2, so another "." is ignored.
-        If KeyAscii = 44 And Me.txtPrezzoU.Text.IndexOf(",") > 0 Then
+        If KeyAscii = 44 And Me.txtPrezzoU.Text.IndexOf(",") >= 0 Then
             KeyAscii = 0
         End If
         e.KeyChar = Chr(KeyAscii)
