@@ -353,7 +353,7 @@ Partial Public Class Scarica
             tastopremuto = 0
         End If
         ' impedisce tasti . o , in presente dopo altra 
-        If tastopremuto = 44 And txtQtà.Text.IndexOf(",") > 0 Then
+        If tastopremuto = 44 And txtQtà.Text.IndexOf(",") >= 0 Then
             ' se dopo un un carattere .o.,., e' un . o una . viene azzerato 
             tastopremuto = 0
         End If
@@ -486,7 +486,7 @@ Partial Public Class Scarica
             tastopremuto = 0
         End If
         ' impedisce tasti . o , in presente dopo altra 
-        If tastopremuto = 44 And txtPrezzoUIvato.Text.IndexOf(",") > 0 Then
+        If tastopremuto = 44 And txtPrezzoUIvato.Text.IndexOf(",") >= 0 Then
             ' se dopo un un carattere .o.,., e' un . o una . viene azzerato 
             tastopremuto = 0
         End If
