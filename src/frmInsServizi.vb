@@ -794,7 +794,7 @@ Public Class frmInsServizi
         'se il campo è vuoto non mette la virgola
         If txtImporto.TextLength = 0 And tasto = 44 Then tasto = 0
         'non consente l'immissione di due virgole 
-        If tasto = 44 And txtImporto.Text.IndexOf(",") > 0 Then tasto = 0
+        If tasto = 44 And txtImporto.Text.IndexOf(",") >= 0 Then tasto = 0
         e.KeyChar = Chr(tasto)
         ' Any keystroke clears the 4-decimal value, so the next LostFocus computes the gross price
         ' from the typed net price and not from the stored one.
@@ -952,7 +952,7 @@ Public Class frmInsServizi
         'se il campo è vuoto non mette la virgola
         If txtImportoIvato.TextLength = 0 And tasto = 44 Then tasto = 0
         'non consente l'immissione di due virgole 
-        If tasto = 44 And txtImportoIvato.Text.IndexOf(",") > 0 Then tasto = 0
+        If tasto = 44 And txtImportoIvato.Text.IndexOf(",") >= 0 Then tasto = 0
         e.KeyChar = Chr(tasto)
 
     End Sub
