@@ -311,7 +311,7 @@ Public Class frmModMag
         End If
         'impede di inserire piu una virgola
         'consente il reinserimento
-        If iKeyAscii = 44 And (txtImporto.Text.IndexOf(",") > 0) Then
+        If iKeyAscii = 44 And (txtImporto.Text.IndexOf(",") >= 0) Then
             iKeyAscii = 0
         End If
         ' A zeroed character is handed back, so a rejected keystroke has no visible effect.
@@ -356,7 +356,7 @@ Public Class frmModMag
         End If
         'impede di inserire piu una virgola
         'consente il reinserimento
-        If iKeyAscii = 44 And (txtImportoIvato.Text.IndexOf(",") > 0) Then
+        If iKeyAscii = 44 And (txtImportoIvato.Text.IndexOf(",") >= 0) Then
             iKeyAscii = 0
         End If
         e.KeyChar = Chr(iKeyAscii)
@@ -500,7 +500,7 @@ Public Class frmModMag
         End If
         'impede di inserire piu una virgola
         'consente il reinserimento
-        If iKeyAscii = 44 And (txtQtà.Text.IndexOf(",") > 0) Then
+        If iKeyAscii = 44 And (txtQtà.Text.IndexOf(",") >= 0) Then
             iKeyAscii = 0
         End If
         e.KeyChar = Chr(iKeyAscii)
