@@ -216,11 +216,11 @@ Partial Public Class selezionaArt
         End If
         ' A dot is turned into a comma (code 44), so both keys produce the same separator.
         If e.KeyChar = "." Then : KeyCode = 44 : End If
-        ' A separator cannot be the first character, so the text never starts with a comma.
+        ' A separator cannot be the first character typed into an empty box.
         If txtQtaDaCar.TextLength = 0 And KeyCode = 44 Then : KeyCode = 0 : End If
-        ' A second comma is refused. IndexOf > 0 is enough because the previous rule keeps a comma
-        ' out of position 0; for example, "2,5" already holds a comma at index 1.
-        If KeyCode = 44 And txtQtaDaCar.Text.IndexOf(",") > 0 Then : KeyCode = 0 : End If
+        ' A second comma is refused wherever the first one sits; for example, "2,5" already holds
+        ' a comma at index 1.
+        If KeyCode = 44 And txtQtaDaCar.Text.IndexOf(",") >= 0 Then : KeyCode = 0 : End If
         e.KeyChar = Chr(KeyCode)
     End Sub
 
