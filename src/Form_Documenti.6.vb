@@ -721,8 +721,11 @@ Partial Public Class Form_Documenti
             ElseIf txtPrezzoIvato.Text = "-" Then
                 PRZIVA = 0
             Else
-                ' Any other text is converted implicitly using the current regional settings.
-                PRZIVA = txtPrezzoIvato.Text
+                ' Any other text is converted using the current regional settings. Text that is
+                ' not a number, such as "-,", counts as 0.
+                If Not Decimal.TryParse(txtPrezzoIvato.Text, System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.CurrentCulture, PRZIVA) Then
+                    PRZIVA = 0
+                End If
             End If
         Else
             PRZIVA = 0
