@@ -24,10 +24,10 @@ Partial Public Class Form_Documenti
     ''' </summary>
     Private Sub txtPrezzo_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzo.LostFocus
         WhiteColor(txtPrezzo)
-        ' Dots become commas, so a dot typed or pasted is read as the decimal comma that CDec
-        ' (current culture) and the KeyPress filter expect. For example, "12.5" becomes "12,5"
-        ' before parsing.
-        txtPrezzo.Text = txtPrezzo.Text.Replace(".", ",")
+        ' A dot pasted as a decimal point becomes the comma that CDec (current culture) and the
+        ' KeyPress filter expect, so "12.5" becomes "12,5" before parsing. Dots of a formatted
+        ' price, such as "1.000,00" or "1.000", are thousand separators and are left for CDec.
+        If InStr(txtPrezzo.Text, ",") = 0 And Len(txtPrezzo.Text) - InStrRev(txtPrezzo.Text, ".") <> 3 Then txtPrezzo.Text = txtPrezzo.Text.Replace(".", ",")
         Dim curPrezzo As Decimal
         If VerificaLunghezzaNulla.Len2(txtPrezzo.Text) <> 0 Then
             ' A lone comma or minus sign cannot be parsed by CDec, so it counts as zero instead of
@@ -94,6 +94,7 @@ Partial Public Class Form_Documenti
                             frmSel.txtCodArticolo.Focus()
                         End If
                         frmSel.ShowDialog()
+                        frmSel.Dispose()
                         txtCodArticolo.Focus()
                         Exit Sub
                     End If
@@ -118,6 +119,7 @@ Partial Public Class Form_Documenti
                             frmSel.txtCodArticolo.Focus()
                         End If
                         frmSel.ShowDialog()
+                        frmSel.Dispose()
                         Exit Sub
                     End If
                     ' Exactly one match: its ID fills the form field, its description is shown,
@@ -519,6 +521,7 @@ Partial Public Class Form_Documenti
         FrmComuni.ShowDialog()
         ' This runs only after the modal dialog has closed.
         FrmComuni.txtCercaComune.Focus()
+        FrmComuni.Dispose()
     End Sub
     ''' <summary>
     ''' Same behaviour as btnComuneD1_Click, for the second destination's fields.
