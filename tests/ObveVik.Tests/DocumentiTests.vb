@@ -127,6 +127,20 @@ Public Class DocumentiTests
         End Using
     End Sub
 
+    ''' <summary>A price of 1000 or more left twice, and a VAT-inclusive price of "-," left once.</summary>
+    <Fact>
+    Public Sub FatturaImmediata_PrezziDellaRigaRiletti()
+        Dim doc = NuovoDocumento(2, "FIMM")
+        ScegliCliente(doc)
+        doc.txtPrezzo.Text = "1500"
+        Lascia(doc.txtPrezzo)
+        Lascia(doc.txtPrezzo)
+        Assert.Equal(1500D, CDec(doc.txtPrezzo.Text))
+        doc.txtPrezzoIvato.Text = "-,"
+        Lascia(doc.txtPrezzoIvato)
+        Assert.Equal(0D, CDec(doc.txtPrezzoIvato.Text))
+    End Sub
+
     ''' <summary>
     ''' F2 (accompanying), F3, F4, F5, F6, F8: each type keeps its code; accompanying invoices and
     ''' debit notes share the invoices' numbering; invoices and debit notes unload the stock and
@@ -242,6 +256,35 @@ Public Class DocumentiTests
             Assert.Equal("2.00", v("ImportoBollo"))
             Assert.Equal(1, Banco.Conta("TabElencoFatturePA", "XMLGenerato = 1 AND IDDocumento = " & id))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' S4: the e-invoice numbering picked when none is set is stored for the current company only,
+    ''' not over another company's.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaElettronica_NumerazioneSceltaSoloPerLAzienda()
+        Dim numPrima = Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 1")
+        Dim sceltaPrima = ObveVik.Mod_CreaFileConfig._VisStatoCheckBox("NumSecPA_NOIMPOSTATA", "")
+        Banco.Esegui("UPDATE TAB_PARAMETRI SET NumFattPA = NULL WHERE IDAzienda = 1")
+        Banco.Esegui("INSERT INTO TAB_PARAMETRI (IDAzienda, NumFattPA) VALUES (99, '/TESTPA')")
+        Try
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("NumSecPA_NOIMPOSTATA", "", False)
+            Dim doc = NuovoDocumento(2, "FIMM")
+            ' "Go on without one?" No, then the first numbering of the list.
+            Using r As New RispostaAiMessaggi(DialogResult.No)
+                Using q As New QuandoSiApre(Of ObveVik.dlsNumFatture)(Sub(f) f.btnOK.PerformClick())
+                    doc.VerificaNumerazPerFattPA()
+                End Using
+            End Using
+            Dim scelta = CStr(Banco.Scalare("SELECT Descrizione FROM TabNumerazioneSec WHERE IDNumSec = " & ObveVik.VariabiliGlobali.intElementoSel)).Trim()
+            Assert.Equal(scelta, CStr(Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 1")).Trim())
+            Assert.Equal("/TESTPA", CStr(Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 99")).Trim())
+        Finally
+            Banco.Esegui("DELETE FROM TAB_PARAMETRI WHERE IDAzienda = 99")
+            Banco.Esegui("UPDATE TAB_PARAMETRI SET NumFattPA = " & If(IsDBNull(numPrima), "NULL", "'" & CStr(numPrima).Replace("'", "''") & "'") & " WHERE IDAzienda = 1")
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("NumSecPA_NOIMPOSTATA", "", sceltaPrima)
+        End Try
     End Sub
 
     ''' <summary>S4: a supplier's FatturaPA file imported as a registered supplier invoice (type 3).</summary>
@@ -604,6 +647,12 @@ Public Class DocumentiTests
         Return DocumentiDelCliente(1).Last()
     End Function
 
+
+    ''' <summary>Moves the focus out of a box, as Tab does (LostFocus).</summary>
+    Private Shared Sub Lascia(c As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
 
     Private Shared Sub ScegliCliente(doc As ObveVik.Form_Documenti)
         Using p = ScegliNellElenco(CLIENTE)
