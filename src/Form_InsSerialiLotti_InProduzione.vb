@@ -114,12 +114,17 @@ Public Class Form_InsSerialiLotti_InProduzione
     End Sub
     Private Sub txtQta_LostFocus(sender As Object, e As EventArgs) Handles txtQta.LostFocus
         Call VariabiliGlobali.WhiteColor(txtQta)
-        ' Leaving the box empty restores 1. Otherwise the text is parsed and given one decimal, so
-        ' 2 becomes 2.0 (or 2,0).
+        ' Leaving the box empty, or with text that is not a number, restores 1. Otherwise the
+        ' text is parsed and given one decimal, so 2 becomes 2.0 (or 2,0).
         If VerificaLunghezzaNulla.Len2(txtQta.Text) = 0 Then
             txtQta.Text = FormatNumber(1, 1)
         Else
-            Dim qtaSngl As Single = CSng(txtQta.Text)
+            Dim qtaSngl As Single
+            Try
+                qtaSngl = CSng(txtQta.Text)
+            Catch ex As InvalidCastException
+                qtaSngl = 1
+            End Try
             txtQta.Text = FormatNumber(qtaSngl, 1)
         End If
     End Sub
