@@ -24,20 +24,20 @@ Partial Public Class Form_Documenti
     ''' </summary>
     Private Sub txtPrezzo_LostFocus(sender As Object, e As EventArgs) Handles txtPrezzo.LostFocus
         WhiteColor(txtPrezzo)
-        ' A dot pasted as a decimal point becomes the comma that CDec (current culture) and the
-        ' KeyPress filter expect, so "12.5" becomes "12,5" before parsing. Dots of a formatted
-        ' price, such as "1.000,00" or "1.000", are thousand separators and are left for CDec.
+        ' A dot pasted as a decimal point becomes the comma that the parsing (current culture)
+        ' and the KeyPress filter expect, so "12.5" becomes "12,5" before parsing. Dots of a
+        ' formatted price, such as "1.000,00" or "1.000", are thousand separators and are kept.
         If InStr(txtPrezzo.Text, ",") = 0 And Len(txtPrezzo.Text) - InStrRev(txtPrezzo.Text, ".") <> 3 Then txtPrezzo.Text = txtPrezzo.Text.Replace(".", ",")
         Dim curPrezzo As Decimal
         If VerificaLunghezzaNulla.Len2(txtPrezzo.Text) <> 0 Then
-            ' A lone comma or minus sign cannot be parsed by CDec, so it counts as zero instead of
-            ' throwing.
+            ' A lone comma or minus sign, or any other text that is not a number such as "-,",
+            ' counts as zero instead of throwing.
             If txtPrezzo.Text = "," Then
                 curPrezzo = 0
             ElseIf txtPrezzo.Text = "-" Then
                 curPrezzo = 0
-            Else
-                curPrezzo = CDec(txtPrezzo.Text)
+            ElseIf Not Decimal.TryParse(txtPrezzo.Text, System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.CurrentCulture, curPrezzo) Then
+                curPrezzo = 0
             End If
         Else
             curPrezzo = 0
