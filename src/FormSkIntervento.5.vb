@@ -271,15 +271,15 @@ Partial Public Class FormSkIntervento
         If InStr(txtPrezzoIvato.Text, ",") = 0 And Len(txtPrezzoIvato.Text) - InStrRev(txtPrezzoIvato.Text, ".") <> 3 Then txtPrezzoIvato.Text = txtPrezzoIvato.Text.Replace(".", ",")
         Dim valPrezzoIvato As Decimal
         ' A lone "," or "-" left over from typing counts as zero, because neither converts to
-        ' Decimal.
+        ' Decimal; so does any other text that does not convert, such as "-,".
         If VerificaLunghezzaNulla.Len2(txtPrezzoIvato.Text) <> 0 Then
             If txtPrezzoIvato.Text = "," Then
                 valPrezzoIvato = 0
             Else
                 If txtPrezzoIvato.Text = "-" Then
                     valPrezzoIvato = 0
-                Else
-                    valPrezzoIvato = txtPrezzoIvato.Text
+                ElseIf Not Decimal.TryParse(txtPrezzoIvato.Text, System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.CurrentCulture, valPrezzoIvato) Then
+                    valPrezzoIvato = 0
                 End If
             End If
         Else
@@ -346,11 +346,10 @@ Partial Public Class FormSkIntervento
             Else
                 If txtPrezzo.Text = "-" Then
                     valPrezzo = 0
-                Else
-                    ' Implicit String-to-Decimal conversion under the current culture; the lone
-                    ' "," and "-" cases above are turned into 0 first, because they would not
-                    ' convert.
-                    valPrezzo = txtPrezzo.Text
+                ElseIf Not Decimal.TryParse(txtPrezzo.Text, System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.CurrentCulture, valPrezzo) Then
+                    ' Conversion under the current culture; the lone "," and "-" cases above, and
+                    ' any other text that does not convert such as "-,", give 0.
+                    valPrezzo = 0
                 End If
             End If
         Else
