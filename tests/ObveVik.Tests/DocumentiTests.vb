@@ -127,7 +127,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>A price of 1000 or more left twice, and a VAT-inclusive price of "-," left once.</summary>
+    ''' <summary>A price of 1000 or more left twice, and prices of "-," left once.</summary>
     <Fact>
     Public Sub FatturaImmediata_PrezziDellaRigaRiletti()
         Dim doc = NuovoDocumento(2, "FIMM")
@@ -139,6 +139,9 @@ Public Class DocumentiTests
         doc.txtPrezzoIvato.Text = "-,"
         Lascia(doc.txtPrezzoIvato)
         Assert.Equal(0D, CDec(doc.txtPrezzoIvato.Text))
+        doc.txtPrezzo.Text = "-,"
+        Lascia(doc.txtPrezzo)
+        Assert.Equal(0D, CDec(doc.txtPrezzo.Text))
     End Sub
 
     ''' <summary>
