@@ -608,8 +608,8 @@ Partial Public Class Form_Documenti
 
     ''' <summary>
     ''' Same copy as in btnVettore_Click, but for a carrier id already known and without the picker.
-    ''' There is no Try here, so a missing table or a DBNull value raises an exception to the
-    ''' caller.
+    ''' A DBNull column is written as empty text. There is no Try here, so a missing table raises
+    ''' an exception to the caller.
     ''' </summary>
     Public Sub CaricaDatiVettore(ByVal intIDVettore As Integer)
 
@@ -618,13 +618,13 @@ Partial Public Class Form_Documenti
 
 
         For k As Integer = 0 To intRighe
-            txtVettore.Text = DscAna.Tables(0).Rows(k).Item("DescrizioneNominativo")
-            txtIndirizzoVettore.Text = DscAna.Tables(0).Rows(k).Item("Indirizzo")
-            txtComuneVettore.Text = DscAna.Tables(0).Rows(k).Item("Città")
-            txtCapVettore.Text = DscAna.Tables(0).Rows(k).Item("Cap")
-            txtProvinciaVettore.Text = DscAna.Tables(0).Rows(k).Item("Provincia")
-            txtTelVettore.Text = DscAna.Tables(0).Rows(k).Item("Telefono")
-            txtPivaVettore.Text = DscAna.Tables(0).Rows(k).Item("Piva")
+            txtVettore.Text = DscAna.Tables(0).Rows(k).Item("DescrizioneNominativo").ToString
+            txtIndirizzoVettore.Text = DscAna.Tables(0).Rows(k).Item("Indirizzo").ToString
+            txtComuneVettore.Text = DscAna.Tables(0).Rows(k).Item("Città").ToString
+            txtCapVettore.Text = DscAna.Tables(0).Rows(k).Item("Cap").ToString
+            txtProvinciaVettore.Text = DscAna.Tables(0).Rows(k).Item("Provincia").ToString
+            txtTelVettore.Text = DscAna.Tables(0).Rows(k).Item("Telefono").ToString
+            txtPivaVettore.Text = DscAna.Tables(0).Rows(k).Item("Piva").ToString
         Next
 
     End Sub
