@@ -50,18 +50,17 @@ Partial Class FormSkIntervento
             ' Each row overwrites all seven fields, so the last row wins; with zero rows the
             ' fields keep whatever they held before.
             For x As Integer = 0 To dsAnag.Tables(0).Rows.Count - 1
-                ' Row values go into Text through implicit conversion; a DBNull column throws, and
-                ' the empty Catch then leaves this section partly updated.
-                txtRagSocCommittente.Text = dsAnag.Tables(0).Rows(x)("DescrizioneNominativo")
-                txtIndirizzoCommittente.Text = dsAnag.Tables(0).Rows(x)("Indirizzo")
-                txtCOmuneCommittente.Text = dsAnag.Tables(0).Rows(x)("Città")
-                txtCapCommittente.Text = dsAnag.Tables(0).Rows(x)("Cap")
-                txtProvCommittente.Text = dsAnag.Tables(0).Rows(x)("Provincia")
-                txtTelCommittente.Text = dsAnag.Tables(0).Rows(x)("Telefono")
-                txtPivaCommittente.Text = dsAnag.Tables(0).Rows(x)("Piva")
+                ' Row values go into Text as text; a DBNull column is written as empty text.
+                txtRagSocCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("DescrizioneNominativo"))
+                txtIndirizzoCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Indirizzo"))
+                txtCOmuneCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Città"))
+                txtCapCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Cap"))
+                txtProvCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Provincia"))
+                txtTelCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Telefono"))
+                txtPivaCommittente.Text = SafeText(dsAnag.Tables(0).Rows(x)("Piva"))
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -95,16 +94,16 @@ Partial Class FormSkIntervento
             ' Last matching registry row wins; no rows leaves the loader fields unchanged.
             Dim dsAnag As DataSet = SQL_DSAnagrafica(" AND IDAnagrafica = '" & intElementoSel & "'")
             For x As Integer = 0 To dsAnag.Tables(0).Rows.Count - 1
-                txtRagSocCaricatore.Text = dsAnag.Tables(0).Rows(x)("DescrizioneNominativo")
-                txtIndirizzoCaricatore.Text = dsAnag.Tables(0).Rows(x)("Indirizzo")
-                txtComuneCaricatore.Text = dsAnag.Tables(0).Rows(x)("Città")
-                txtCapCaricatore.Text = dsAnag.Tables(0).Rows(x)("Cap")
-                txtProvCaricatore.Text = dsAnag.Tables(0).Rows(x)("Provincia")
-                txtTelCaricatore.Text = dsAnag.Tables(0).Rows(x)("Telefono")
-                txtPivaCaricatore.Text = dsAnag.Tables(0).Rows(x)("Piva")
+                txtRagSocCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("DescrizioneNominativo"))
+                txtIndirizzoCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Indirizzo"))
+                txtComuneCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Città"))
+                txtCapCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Cap"))
+                txtProvCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Provincia"))
+                txtTelCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Telefono"))
+                txtPivaCaricatore.Text = SafeText(dsAnag.Tables(0).Rows(x)("Piva"))
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -136,16 +135,16 @@ Partial Class FormSkIntervento
             ' Last matching row wins; an empty result leaves the owner fields untouched.
             Dim dsAnag As DataSet = SQL_DSAnagrafica(" AND IDAnagrafica = '" & intElementoSel & "'")
             For x As Integer = 0 To dsAnag.Tables(0).Rows.Count - 1
-                txtRagSocProprietario.Text = dsAnag.Tables(0).Rows(x)("DescrizioneNominativo")
-                txtIndirizzoProprietario.Text = dsAnag.Tables(0).Rows(x)("Indirizzo")
-                txtComuneProprietario.Text = dsAnag.Tables(0).Rows(x)("Città")
-                txtCapProprietario.Text = dsAnag.Tables(0).Rows(x)("Cap")
-                txtProvProprietario.Text = dsAnag.Tables(0).Rows(x)("Provincia")
-                txtTelProprietario.Text = dsAnag.Tables(0).Rows(x)("Telefono")
-                txtPivaProprietario.Text = dsAnag.Tables(0).Rows(x)("Piva")
+                txtRagSocProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("DescrizioneNominativo"))
+                txtIndirizzoProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Indirizzo"))
+                txtComuneProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Città"))
+                txtCapProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Cap"))
+                txtProvProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Provincia"))
+                txtTelProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Telefono"))
+                txtPivaProprietario.Text = SafeText(dsAnag.Tables(0).Rows(x)("Piva"))
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
