@@ -519,7 +519,7 @@ Partial Public Class Form_Documenti
             If opzCalcolaColliAut.Checked = True Then
                 For i As Integer = 0 To dgDettagli.RowCount - 1 Step 1
                     Dim intIDArticolo As Integer = dgDettagli.Item(nCol_IDarticolo, i).Value
-                    If CSng(dgDettagli.Item(ncol_NumColli, i).Value) <> 0 Then
+                    If Len2(Convert.ToString(dgDettagli.Item(ncol_NumColli, i).Value)) <> 0 AndAlso CSng(dgDettagli.Item(ncol_NumColli, i).Value) <> 0 Then
                         NumColli = NumColli + dgDettagli.Item(ncol_NumColli, i).Value
                     End If
                 Next
