@@ -701,7 +701,7 @@ Partial Public Class FormSkIntervento
 
         Do Until rCount = dgDettagli.RowCount
             IDart = dgDettagli.Item(nCol_IDarticolo, rCount).Value
-            ncolli = dgDettagli.Item(ncol_NumColli, rCount).Value
+            ncolli = DbDecimal(dgDettagli.Item(ncol_NumColli, rCount).Value)
 
             If IDart <> 0 And ncolli <> 0 Then
 
