@@ -697,8 +697,10 @@ Partial Public Class Form_Documenti
                         strPathPersonalizzato = _pathAllegatoDocumenti()
                         If Not Directory.Exists(strPathPersonalizzato) Then Directory.CreateDirectory(strPathPersonalizzato)
                         If Not VerificaLunghezzaNulla.Len2(strPercorsoFile) = 0 Then
+                            Dim strOrigine As String = strPercorsoFile & "\" & strNomeFile
+                            If File.Exists(strPathPersonalizzato & "\" & strNomeFile) AndAlso Not String.Equals(IO.Path.GetFullPath(strOrigine), IO.Path.GetFullPath(strPathPersonalizzato & "\" & strNomeFile), StringComparison.OrdinalIgnoreCase) Then strNomeFile = NomeFileLibero(strPathPersonalizzato, strNomeFile)
                             If Not File.Exists(strPathPersonalizzato & "\" & strNomeFile) Then
-                                File.Copy(strPercorsoFile & "\" & strNomeFile, strPathPersonalizzato & "\" & strNomeFile, True)
+                                File.Copy(strOrigine, strPathPersonalizzato & "\" & strNomeFile, True)
                             End If
                         End If
                         Sql_RegistraFileAllegato(strPathPersonalizzato, strNomeFile, "TabDocumenti", IDdocumento, False)
