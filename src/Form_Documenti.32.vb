@@ -148,18 +148,22 @@ Partial Public Class Form_Documenti
                         psthFileCompl = My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\AllegatiDoc"
                         If Not Directory.Exists(psthFileCompl) Then Directory.CreateDirectory(psthFileCompl)
                         ' With an empty source path no copy is made, yet the record is still saved
-                        ' with the destination folder. The overwrite flag only applies when no
-                        ' file of that name exists, so a file already in the destination is kept
-                        ' and the new record points to it.
+                        ' with the destination folder. When the destination already holds a
+                        ' different file with that name, the copy gets a free name, so the record
+                        ' points at the chosen file.
                         If Len2(strPercorso) <> 0 Then
-                            If File.Exists(psthFileCompl & "\" & strNomeFile) = False Then File.Copy(strPercorso & "\" & strNomeFile, psthFileCompl & "\" & strNomeFile, True)
+                            Dim strOrigine As String = strPercorso & "\" & strNomeFile
+                            If File.Exists(psthFileCompl & "\" & strNomeFile) AndAlso Not String.Equals(IO.Path.GetFullPath(strOrigine), IO.Path.GetFullPath(psthFileCompl & "\" & strNomeFile), StringComparison.OrdinalIgnoreCase) Then strNomeFile = NomeFileLibero(psthFileCompl, strNomeFile)
+                            If File.Exists(psthFileCompl & "\" & strNomeFile) = False Then File.Copy(strOrigine, psthFileCompl & "\" & strNomeFile, True)
                         End If
                         Call Sql_RegistraFileAllegato(psthFileCompl, strNomeFile, NomeTabella, intIDDoc, bitExpInFattPA)
                     Case "Personalizzato"
                         psthFileCompl = Mod_CreaFileConfig._pathAllegatoDocumenti
                         If Not Directory.Exists(psthFileCompl) Then Directory.CreateDirectory(psthFileCompl)
                         If Len2(strPercorso) <> 0 Then
-                            If File.Exists(psthFileCompl & "\" & strNomeFile) = False Then File.Copy(strPercorso & "\" & strNomeFile, psthFileCompl & "\" & strNomeFile, True)
+                            Dim strOrigine As String = strPercorso & "\" & strNomeFile
+                            If File.Exists(psthFileCompl & "\" & strNomeFile) AndAlso Not String.Equals(IO.Path.GetFullPath(strOrigine), IO.Path.GetFullPath(psthFileCompl & "\" & strNomeFile), StringComparison.OrdinalIgnoreCase) Then strNomeFile = NomeFileLibero(psthFileCompl, strNomeFile)
+                            If File.Exists(psthFileCompl & "\" & strNomeFile) = False Then File.Copy(strOrigine, psthFileCompl & "\" & strNomeFile, True)
                         End If
                         Call Sql_RegistraFileAllegato(psthFileCompl, strNomeFile, NomeTabella, intIDDoc, bitExpInFattPA)
                 End Select
