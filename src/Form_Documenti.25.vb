@@ -487,6 +487,14 @@ Partial Public Class Form_Documenti
 
         col = Me.dgDettagli.CurrentCell.ColumnIndex
 
+        ' The grid reuses one editing TextBox, so the filters attached for an earlier cell are
+        ' removed first and at most one stays attached.
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_sconti_KeyPress
+        End If
+
         If col = Me.nCol_Quantità Or col = Me.ncol_NumColli Or col = Me.nCol_PrzIvaEscl Or col = Me.ncol_PrzIvaIncl Then
             AddHandler DirectCast(e.Control, TextBox).KeyPress, AddressOf TextBox_KeyPress
 
@@ -612,8 +620,8 @@ Partial Public Class Form_Documenti
                col = Me.ncol_NumColli Then
 
                 Dim qta As Single
-                ' A null cell fails the Single conversion, and the Catch then leaves
-                ' txtValoreCella unchanged.
+                ' A null cell fails the Single conversion, and the Catch then clears
+                ' txtValoreCella.
                 qta = dgDettagli(col, row).Value
                 Me.txtValoreCella.Text = qta
 
@@ -630,7 +638,7 @@ Partial Public Class Form_Documenti
             End If
 
         Catch ex As Exception
-
+            Me.txtValoreCella.Text = ""
         End Try
 
     End Sub
