@@ -128,8 +128,8 @@ Partial Public Class Form_Documenti
         If Len2(txtScontoTot.Text) = 0 Then
             ValSC = 0
         Else
-            ' The text passes through Single before becoming Decimal, so only about seven
-            ' significant digits survive before formatting.
+            ' The text is converted straight to Decimal, so every typed significant digit
+            ' survives before formatting.
             ValSC = Convert.ToDecimal(txtScontoTot.Text)
         End If
         txtScontoTot.Text = FormatNumber(ValSC, SQL_intNumDecTotDoc())
@@ -234,7 +234,7 @@ Partial Public Class Form_Documenti
         Dim cmdCodIVA As SqlCommand = cl._command_for_SqlDataReader(SQLSpeseDoc)
         cmdCodIVA.Parameters.AddWithValue("@IDSpesaDoc", intIDSpeseDoc)
         ' CloseConnection ties the connection to this reader, so the connection closes when the
-        ' reader is closed.
+        ' reader is closed after the loop.
         Dim myReaderCodIva As SqlDataReader = cmdCodIVA.ExecuteReader(CommandBehavior.CloseConnection)
         Dim impostaSpesa As Decimal
         Dim ivaSpesa As Decimal
@@ -255,6 +255,7 @@ Partial Public Class Form_Documenti
                 prezzoSpesa = myReaderCodIva("Prezzo")
             End If
         End While
+        myReaderCodIva.Close()
 
         ' Tax = price × rate / 100: price 50 at rate 22 gives 11, shown with the document-total
         ' decimals.
@@ -289,6 +290,7 @@ Partial Public Class Form_Documenti
                 txtLibero1.Text = Trim(ElencoVoceLibera1)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
     End Sub
@@ -416,6 +418,7 @@ Partial Public Class Form_Documenti
                 TipoDocFattElettronica(intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
     End Sub
