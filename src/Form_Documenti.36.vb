@@ -315,6 +315,7 @@ Partial Public Class Form_Documenti
                 txtLibero2.Text = Trim(ElencoVoceLibera2)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
     End Sub
@@ -339,6 +340,7 @@ Partial Public Class Form_Documenti
                 txtLibero3.Text = Trim(ElencoVoceLibera3)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             Exit Sub
         End Try
     End Sub
