@@ -296,7 +296,7 @@ Partial Public Class Form_Documenti
     ''' <summary>
     ''' The grid's own deletion is cancelled so that a row is removed only after the user confirms,
     ''' and only when the current row is actually selected; totals and instalments are then
-    ''' recalculated. Any exception ends the handler without a message.
+    ''' recalculated. Any exception ends the handler with a message.
     ''' </summary>
     Private Sub dgDettagli_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgDettagli.UserDeletingRow
         Try
@@ -304,7 +304,6 @@ Partial Public Class Form_Documenti
                 Return
             End If
 
-            Dim intRigaCorrente As Integer = dgDettagli.CurrentCell.RowIndex
             '------------------------------------------------------
             'elimino riga dal dgDettagli e ricalcolo le rate
             '------------------------------------------------------
@@ -318,6 +317,8 @@ Partial Public Class Form_Documenti
                     Exit Sub
                 End If
             End If
+
+            Dim intRigaCorrente As Integer = dgDettagli.CurrentCell.RowIndex
 
             If MessageBox.Show("Vuoi eliminare la riga selezionata?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 
