@@ -274,13 +274,12 @@ Partial Module ModuloFunzioniStampe
             modrep.Add(New ReportParameter("par_PrezzoSpesa", strPrezzoSpesa))
             modrep.Add(New ReportParameter("par_AliqIvaSpesa", strAliqIVASpesa))
 
-            ' Trim is applied straight to the column value, so the vehicle columns must also be
-            ' non-null for the conversion to String to succeed.
-            Dim par_Marca As String = Trim(ds.Tables(0).Rows(i).Item("Marca")).ToString()
-            Dim par_ModelloVeicolo As String = Trim(ds.Tables(0).Rows(i).Item("ModelloAutomezzo")).ToString()
-            Dim par_Targa As String = Trim(ds.Tables(0).Rows(i).Item("Targa")).ToString()
-            Dim par_Telaio As String = Trim(ds.Tables(0).Rows(i).Item("Telaio")).ToString()
-            Dim par_KmPercorsi As String = Trim(ds.Tables(0).Rows(i).Item("KmPercorsi")).ToString()
+            ' The vehicle columns are turned into text before Trim, so a null column gives "".
+            Dim par_Marca As String = Trim(ds.Tables(0).Rows(i).Item("Marca").ToString())
+            Dim par_ModelloVeicolo As String = Trim(ds.Tables(0).Rows(i).Item("ModelloAutomezzo").ToString())
+            Dim par_Targa As String = Trim(ds.Tables(0).Rows(i).Item("Targa").ToString())
+            Dim par_Telaio As String = Trim(ds.Tables(0).Rows(i).Item("Telaio").ToString())
+            Dim par_KmPercorsi As String = Trim(ds.Tables(0).Rows(i).Item("KmPercorsi").ToString())
             modrep.Add(New ReportParameter("par_Marca", par_Marca))
             modrep.Add(New ReportParameter("par_ModelloVeicolo", par_ModelloVeicolo))
             modrep.Add(New ReportParameter("par_Targa", par_Targa))
