@@ -474,14 +474,17 @@ Partial Public Class FormSkIntervento
         ' CloseConnection ties the connection's lifetime to the reader, so closing the reader also
         ' closes the connection.
         dttDett = cl._command_for_SqlDataReader(strSQL).ExecuteReader(CommandBehavior.CloseConnection)
-        While dttDett.Read
-            intIDRiga = dttDett("IDRiga")
-            ' Example: lines with IDs 51, 52 and 53 in npos order fill the IDRiga cells of grid
-            ' rows 0, 1 and 2.
-            dgDettagli(nCol_IDRiga, intRiga).Value = intIDRiga
-            intRiga += 1
-        End While
-        dttDett.Close()
+        Try
+            While dttDett.Read
+                intIDRiga = dttDett("IDRiga")
+                ' Example: lines with IDs 51, 52 and 53 in npos order fill the IDRiga cells of grid
+                ' rows 0, 1 and 2.
+                dgDettagli(nCol_IDRiga, intRiga).Value = intIDRiga
+                intRiga += 1
+            End While
+        Finally
+            dttDett.Close()
+        End Try
     End Sub
 
 #End Region
