@@ -59,6 +59,7 @@ Public Class DocumentiTests
     Private Shared Sub Pulisci()
         Dim docs As String = "(SELECT IDDocumento FROM TabDocumenti WHERE " & DOCUMENTI_DI_PROVA & ")"
         Banco.Esegui("DELETE FROM TabPagamenti WHERE IDDocumento IN " & docs)
+        Banco.Esegui("DELETE FROM TabPagamentiPrimaRegistrazione WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabDocInclusiFatturePA WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabElencoFatturePA WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento IN " & docs)
@@ -142,6 +143,72 @@ Public Class DocumentiTests
         doc.txtPrezzo.Text = "-,"
         Lascia(doc.txtPrezzo)
         Assert.Equal(0D, CDec(doc.txtPrezzo.Text))
+    End Sub
+
+    ''' <summary>F2: an invoice marked issued and then not issued keeps one copy of its first instalments.</summary>
+    <Fact>
+    Public Sub FatturaEmessa_IPagamentiDellaPrimaRegistrazioneNonRaddoppiano()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "3")
+            Registra(doc)
+            Dim id = DocumentiDelCliente(2).Single()
+            Dim emessa = doc.Controls.Find("BtnFatturaEmessa", True).Single()
+            Clicca(emessa)      ' issued
+            Clicca(emessa)      ' not issued again
+            Assert.Equal(2, Banco.Conta("TabPagamentiPrimaRegistrazione", "IDDocumento = " & id))
+            Assert.False(CBool(Banco.Scalare("SELECT DocEmesso FROM TabDocumenti WHERE IDDocumento = " & id)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' F1: the transport sheet filled from address-book records that have no phone: the carrier, the
+    ''' client and the goods owner get every field there is, and so does a customer whose usual
+    ''' carrier has no phone.
+    ''' </summary>
+    <Fact>
+    Public Sub DDT_SchedaTrasportoDaNominativiSenzaTelefono()
+        Banco.Esegui("INSERT INTO ANAGRAFICA (IDAzienda, TipoContatto, IDTipologia, DescrizioneNominativo, RagSociale, Indirizzo, Città, Cap, Provincia, Piva, bitDisabilita) VALUES (1, 4, 1, 'TEST DOC VETTORE', 'TEST DOC VETTORE', 'Via Vettore 2', 'Milano', '20100', 'MI', '07731905299', 0)")
+        Dim idVett = CInt(Banco.Scalare("SELECT MAX(IDAnagrafica) FROM ANAGRAFICA WHERE DescrizioneNominativo = 'TEST DOC VETTORE'"))
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim ddt = Compila(1, Nothing, "1")
+            Using q As New QuandoSiApre(Of ObveVik.frmVettore)(
+                Sub(f)
+                    Dim riga = f.dgGrid.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(CType(x.DataBoundItem, DataRowView)("IDAnagrafica")) = idVett)
+                    f.dgGrid.CurrentCell = riga.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    f.SelezionaVoce()
+                End Sub)
+                Clicca(ddt.btnVettore)
+            End Using
+            Assert.Equal("07731905299", ddt.txtPivaVettore.Text)
+            Using p = ScegliNellElenco(CLIENTE)
+                Clicca(ddt.btnCommittente)
+            End Using
+            Assert.Equal("07731905061", ddt.txtPivaCommittente.Text)
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ddt.lnkcaricaDatiDestinatarioInProprietario, {New LinkLabelLinkClickedEventArgs(Nothing)})
+            Assert.Equal("Via Prova 1", ddt.txtIndirizzoProprietario.Text)
+
+            Banco.Esegui("UPDATE ANAGRAFICA SET IDVettore = " & idVett & " WHERE IDAnagrafica = " & idCli)
+            Dim altro = NuovoDocumento(1, Nothing)
+            ScegliCliente(altro)
+            Assert.Equal("TEST DOC VETTORE", altro.txtVettore.Text)
+            Assert.Equal("Via Prova 1", altro.txtIndirizzo_D.Text)
+            NessunAvviso(r)
+        End Using
+    End Sub
+
+    ''' <summary>F1: with the package count worked out automatically, a line whose count is cleared counts none.</summary>
+    <Fact>
+    Public Sub DDT_ColliAutomaticiConRigaSenzaColli()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim ddt = Compila(1, Nothing, "2")
+            ddt.TabControl1.SelectedTab = ddt.TabDettagliDocumento
+            ddt.opzCalcolaColliAut.Checked = True
+            Scrivi(ddt.dgDettagli.Rows(0).Cells("NumColli"), "3")
+            Assert.Equal("3", ddt.txtNumColli.Text)
+            Scrivi(ddt.dgDettagli.Rows(0).Cells("NumColli"), "")
+            Assert.Equal("0", ddt.txtNumColli.Text)
+            NessunAvviso(r)
+        End Using
     End Sub
 
     ''' <summary>
@@ -654,6 +721,14 @@ Public Class DocumentiTests
     ''' <summary>Moves the focus out of a box, as Tab does (LostFocus).</summary>
     Private Shared Sub Lascia(c As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types a value into a grid cell and leaves it, as the user does.</summary>
+    Private Shared Sub Scrivi(cella As DataGridViewCell, testo As String)
+        cella.DataGridView.CurrentCell = cella
+        cella.DataGridView.BeginEdit(True)
+        cella.DataGridView.EditingControl.Text = testo
+        cella.DataGridView.EndEdit()
         Application.DoEvents()
     End Sub
 
