@@ -147,7 +147,8 @@ Partial Public Class FormSkIntervento
                 txtLibero1.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -176,7 +177,8 @@ Partial Public Class FormSkIntervento
                 txtLibero2.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
@@ -207,7 +209,8 @@ Partial Public Class FormSkIntervento
                 txtLibero3.Text = Trim(strVociLibere)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione",
+                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -265,8 +268,6 @@ Partial Public Class FormSkIntervento
 
             If dgDettagli.RowCount = 0 Then Exit Sub
 
-            Dim IndexRowCorrente = dgDettagli.CurrentCell.RowIndex
-
             ' Because of this cancel, answering No, or failing either selection check, leaves the
             ' row in the grid.
             e.Cancel = True
@@ -275,6 +276,8 @@ Partial Public Class FormSkIntervento
                 MessageBoxAutoClose.Show("Riga non selezionata", "Attenzione")
                 Exit Sub
             End If
+
+            Dim IndexRowCorrente = dgDettagli.CurrentCell.RowIndex
 
             ' A focused cell is not enough; the whole current row must be selected before deletion
             ' is offered.

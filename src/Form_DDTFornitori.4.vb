@@ -27,9 +27,9 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtPrezzoIvato.Text = "-" Then
                 dblCalcolaImporto = 0
             Else
-                ' The text becomes a Decimal through Visual Basic's implicit conversion, which
-                ' follows the current culture; with a comma separator, "12,5" becomes 12.5.
-                dblCalcolaImporto = txtPrezzoIvato.Text
+                ' The text is read as a Decimal in the current culture; with a comma separator,
+                ' "12,5" becomes 12.5. Text that is no number, such as "-,", counts as zero.
+                dblCalcolaImporto = DbDecimal(txtPrezzoIvato.Text)
             End If
         Else
             dblCalcolaImporto = 0
@@ -93,7 +93,7 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtPrezzo.Text = "-" Then
                 DblCalcolaImporto = 0
             Else
-                DblCalcolaImporto = txtPrezzo.Text
+                DblCalcolaImporto = DbDecimal(txtPrezzo.Text)
             End If
         Else
             DblCalcolaImporto = 0
@@ -173,6 +173,7 @@ Partial Public Class Form_DDTFornitori
         ' With CommandBehavior.CloseConnection, the underlying connection closes when the reader
         ' is closed.
         drDataReader = cl._command_for_SqlDataReader(strSQL).ExecuteReader(CommandBehavior.CloseConnection)
+        Try
         While drDataReader.Read
             With drDataReader
                 ' OrElse checks for DBNull before comparing with 0. A missing or zero supplier
@@ -216,7 +217,7 @@ Partial Public Class Form_DDTFornitori
                     ImpostaDateTimePickerSicura(dteDataDDT, ReaderValue(drDataReader, "DataDDT"))
                 End If
 
-                If drDataReader("IDUtente") = 0 Or drDataReader("IDUtente") Is DBNull.Value Then
+                If drDataReader("IDUtente") Is DBNull.Value OrElse drDataReader("IDUtente") = 0 Then
                     intIDUtente = 0
                 Else
                     intIDUtente = drDataReader("IDUtente")
@@ -235,25 +236,25 @@ Partial Public Class Form_DDTFornitori
 
                 'Recupera Spese Doc
 
-                If Len2(.Item("DescrizioneSpesa")) = 0 Or .Item("DescrizioneSpesa") Is DBNull.Value Then
+                If .Item("DescrizioneSpesa") Is DBNull.Value OrElse Len2(.Item("DescrizioneSpesa")) = 0 Then
                     txtSpesa.Text = Nothing
                 Else
                     txtSpesa.Text = .Item("DescrizioneSpesa")
                 End If
 
-                If Len2(.Item("PrezzoSpesa")) = 0 Or .Item("PrezzoSpesa") Is DBNull.Value Then
+                If .Item("PrezzoSpesa") Is DBNull.Value OrElse Len2(.Item("PrezzoSpesa")) = 0 Then
                     dblPrezzoSpesa = 0
                 Else
                     dblPrezzoSpesa = .Item("PrezzoSpesa")
                 End If
 
-                If Len2(.Item("AliqIVASpesa")) = 0 Or .Item("AliqIVASpesa") Is DBNull.Value Then
+                If .Item("AliqIVASpesa") Is DBNull.Value OrElse Len2(.Item("AliqIVASpesa")) = 0 Then
                     dblAliqIVASpesa = 0
                 Else
                     dblAliqIVASpesa = .Item("AliqIVASpesa")
                 End If
 
-                If .Item("IDSpesaDoc") = 0 Or .Item("IDSpesaDoc") Is DBNull.Value Then
+                If .Item("IDSpesaDoc") Is DBNull.Value OrElse .Item("IDSpesaDoc") = 0 Then
                     txtIdSpesa.Text = 0
                 Else
                     txtIdSpesa.Text = .Item("IDSpesaDoc")
@@ -265,7 +266,7 @@ Partial Public Class Form_DDTFornitori
                 bitAvviaFiltro = False
                 txtAliqIvaSpesa.Text = FormatNumber(dblAliqIVASpesa, 2)
                 txtImportoSpese.Text = FormatNumber(dblPrezzoSpesa, 2)
-                If Len2(.Item("Sconto")) = 0 Or .Item("Sconto") Is DBNull.Value Then
+                If .Item("Sconto") Is DBNull.Value OrElse Len2(.Item("Sconto")) = 0 Then
                     txtScontoTot.Text = FormatNumber(0, 1)
                 Else
                     txtScontoTot.Text = FormatNumber(.Item("Sconto"), 1)
@@ -309,7 +310,7 @@ Partial Public Class Form_DDTFornitori
                 ' intTipoDocumento.
                 FiltraPagamentiAlFornitore(intIDBollaAcq, intTipoDocumento)
 
-                If Len2(.Item("Acconto")) = 0 Or .Item("Acconto") Is DBNull.Value Then
+                If .Item("Acconto") Is DBNull.Value OrElse Len2(.Item("Acconto")) = 0 Then
                 Else
                     Dim staccSEPA As Decimal = .Item("Acconto")
                 End If
@@ -373,6 +374,9 @@ Partial Public Class Form_DDTFornitori
             End With
 
         End While
+        Finally
+            drDataReader.Close()
+        End Try
 
         ' After all rows are read, DatiAnagraficaModificati decides whether to show the panel for
         ' updating the supplier data; if it does, Timer1 is started as well.
@@ -447,7 +451,7 @@ Partial Public Class Form_DDTFornitori
             ElseIf txtQta.Text = "-" Then
                 dblQta = 0
             Else
-                dblQta = txtQta.Text
+                dblQta = DbDecimal(txtQta.Text)
             End If
         Else
             dblQta = 0
@@ -483,8 +487,8 @@ Partial Public Class Form_DDTFornitori
     ''' <summary>
     ''' Opens the supplier list for this document type with mode 2. The choice comes back through
     ''' the shared intElementoSel, which is reset to 0 first so that closing the list without a pick
-    ''' reads as 0. Any exception is swallowed, leaving the form as it stood when the error
-    ''' occurred.
+    ''' reads as 0. Any exception is shown in a message, leaving the form as it stood when the
+    ''' error occurred.
     ''' </summary>
     Private Sub btnVisFornitori_Click(sender As Object, e As EventArgs) Handles btnVisFornitori.Click
         Try
@@ -510,7 +514,7 @@ Partial Public Class Form_DDTFornitori
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "errore")
         End Try
     End Sub
     ''' <summary>

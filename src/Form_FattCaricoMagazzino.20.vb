@@ -228,6 +228,7 @@ Partial Public Class Form_FattCaricoMagazzino
         ' closed at the end of the method, so the connection stays open while every helper call
         ' below runs.
         Dim reader As SqlDataReader = cl._command_for_SqlDataReader(strSQLDoc).ExecuteReader(CommandBehavior.CloseConnection)
+        Try
 
         Dim intNumDoc As Integer
         Dim decSpesa As Decimal
@@ -313,7 +314,7 @@ Partial Public Class Form_FattCaricoMagazzino
             '26/03/2018
             '*****************************************************************
             '*****************************************************************
-            If reader("IDUtente") = 0 Or reader("IDUtente") Is DBNull.Value Then
+            If reader("IDUtente") Is DBNull.Value OrElse reader("IDUtente") = 0 Then
                 intIDUtente = 0
 
             Else
@@ -329,26 +330,26 @@ Partial Public Class Form_FattCaricoMagazzino
             ' 20/08/2025
             ' Spesa accessoria
             '***********************************************************************
-            If Len2(reader("DescrizioneSpesa")) = 0 Or reader("DescrizioneSpesa") Is DBNull.Value Then
+            If reader("DescrizioneSpesa") Is DBNull.Value OrElse Len2(reader("DescrizioneSpesa")) = 0 Then
                 txtSpesa.Text = Nothing
             Else
                 txtSpesa.Text = reader("DescrizioneSpesa")
             End If
 
-            If Len2(reader("PrezzoSpesa")) = 0 Or reader("PrezzoSpesa") Is DBNull.Value Then
+            If reader("PrezzoSpesa") Is DBNull.Value OrElse Len2(reader("PrezzoSpesa")) = 0 Then
                 decSpesa = 0
             Else
                 decSpesa = reader("PrezzoSpesa")
             End If
 
 
-            If Len2(reader("AliqIVASpesa")) = 0 Or reader("AliqIVASpesa") Is DBNull.Value Then
+            If reader("AliqIVASpesa") Is DBNull.Value OrElse Len2(reader("AliqIVASpesa")) = 0 Then
                 decAliqIVASpesa = 0
             Else
                 decAliqIVASpesa = reader("AliqIVASpesa")
             End If
 
-            If reader("IDSpesaDoc") = 0 Or reader("IDSpesaDoc") Is DBNull.Value Then
+            If reader("IDSpesaDoc") Is DBNull.Value OrElse reader("IDSpesaDoc") = 0 Then
                 txtIdSpesa.Text = 0
             Else
                 txtIdSpesa.Text = reader("IDSpesaDoc")
@@ -373,7 +374,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
             'TOTALE SCONTO
             '*********************************************************
-            If Len2(reader("Sconto")) = 0 Or reader("Sconto") Is DBNull.Value Then
+            If reader("Sconto") Is DBNull.Value OrElse Len2(reader("Sconto")) = 0 Then
 
                 txtScontoTot.Text = FormatNumber(0, SQL_intNumDecTotDoc)
             Else
@@ -383,10 +384,10 @@ Partial Public Class Form_FattCaricoMagazzino
             bitAvviaFiltro = True
 
 
-            ' The two note fields are assigned straight from the reader, with no DBNull test like
-            ' the fields above have.
-            txtNoteGeneriche.Text = reader("NoteGeneriche")
-            cmbNotePieDiPagina.Text = reader("NotePieDiPagina")
+            ' The two note fields are converted with ToString, so a null value shows as empty
+            ' text.
+            txtNoteGeneriche.Text = reader("NoteGeneriche").ToString
+            cmbNotePieDiPagina.Text = reader("NotePieDiPagina").ToString
 
             'Pagamenti
             If reader("IDModPagamento") Is DBNull.Value OrElse reader("IDModPagamento") = 0 Then
@@ -405,7 +406,7 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim decAcconto As Decimal
 
             '11/06/2024
-            If Len2(reader("Acconto")) = 0 Or reader("Acconto") Is DBNull.Value Then
+            If reader("Acconto") Is DBNull.Value OrElse Len2(reader("Acconto")) = 0 Then
                 decAcconto = 0
             Else
                 decAcconto = reader("Acconto")
@@ -433,7 +434,7 @@ Partial Public Class Form_FattCaricoMagazzino
             'Vado ad estrarre la data di saldo del documento
             If reader("DataSaldoDoc") Is DBNull.Value Then
 
-                strDataSaldoDoc = Nothing
+                strDataSaldoDoc = ""
 
             Else
 
@@ -537,8 +538,8 @@ Partial Public Class Form_FattCaricoMagazzino
             For i = 0 To dsDatiAnagraficiFornitori.Tables(0).Rows.Count - 1
 
 
-                txtIDTipologiaSoggetto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("IDTipologia")
-                txtTipoContatto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("TipoContatto")
+                txtIDTipologiaSoggetto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("IDTipologia").ToString
+                txtTipoContatto.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("TipoContatto").ToString
 
                 txtRagSoc_D.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("DescrizioneNominativo").ToString
                 txtIndirizzo_D.Text = dsDatiAnagraficiFornitori.Tables(0).Rows(i)("Indirizzo").ToString
@@ -608,8 +609,10 @@ Partial Public Class Form_FattCaricoMagazzino
         lblUtente.Text = RecuperaNomeUtenteDoc(intIDFattura)
 
 
+        Finally
         ' Closing the reader also closes its connection, because of CloseConnection.
         reader.Close()
+        End Try
 
 
     End Sub

@@ -44,9 +44,8 @@ Partial Public Class Form_Pagamento
 
         'SE IN TXTIMPRATA è GIA PRESENTE UN "." DO ERRORE
         If bytKeyAscii = 44 Then
-            ' A second separator is refused; because the first character can never be a comma, any
-            ' comma already present sits at an index above 0.
-            If txtImportoRataPagato.Text.IndexOf(",") > 0 Then
+            ' A second separator is refused wherever the comma already present sits.
+            If txtImportoRataPagato.Text.IndexOf(",") >= 0 Then
                 bytKeyAscii = 0
             End If
         End If
@@ -327,12 +326,12 @@ Partial Public Class Form_Pagamento
             txtIDBancaNs.Text = CStr(cl._sqlScalar_int("SELECT IDBanca FROM TabBanche WHERE IDConto = " & intConto, Nothing))
 
             txtBancaAzienda.Text = Trim(cl.sqlScalar_str("SELECT NomeBanca FROM TabBanche WHERE IDConto = " & intConto))
-            lblIban.Text = Trim(cl.sqlScalar_str("SELECT IBAN FROM TabBanche WHERE IDConto = " & intConto))
+            lblValIban.Text = Trim(cl.sqlScalar_str("SELECT IBAN FROM TabBanche WHERE IDConto = " & intConto))
 
         Else
             txtIDBancaNs.Text = Nothing
             txtBancaAzienda.Text = Nothing
-            lblIban.Text = Nothing
+            lblValIban.Text = Nothing
 
         End If
     End Sub
@@ -377,6 +376,7 @@ Partial Public Class Form_Pagamento
 
             'SOLO SE UNA BANCA ESISTENTE, CARICO I DATI SULLA BANCA NOMINATIVO
             txtBancaRif.Text = NomeBanca & iban
+            intIDBancaNominativo = intElementoSel
             txtIDBancaNominativo.Text = CStr(intIDBancaNominativo)
         End If
     End Sub

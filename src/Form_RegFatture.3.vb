@@ -64,7 +64,7 @@ Partial Public Class Form_RegFatture
 
             ' The delivery address defaults to the supplier's own address. It does so when no
             ' preferred destination ID is set (null becomes 0). It also does so when one is set
-            ' but the supplier has no rows in the goods-destination table.
+            ' but the supplier has no matching row in the goods-destination table.
             If intIDDestPredefinita = 0 Then
                 strRagSoc2 = strRagSoc
                 strIndirizzo2 = dsPag_Ana.Tables(0).Rows(i).Item("Indirizzo").ToString
@@ -73,7 +73,7 @@ Partial Public Class Form_RegFatture
                 strCAP2 = dsPag_Ana.Tables(0).Rows(i).Item("Cap").ToString
                 strNazione2 = dsPag_Ana.Tables(0).Rows(i).Item("Nazione").ToString
             Else
-                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "'") <> 0 Then
+                If SQL_ContRecInDestinazioneMerce("WHERE IDAnagrafica = '" & intIDFornitore & "' AND IDDestinazione = '" & intIDDestPredefinita & "'") <> 0 Then
                     Dim dsDest As DataSet = SQL_DSDestinazioneMerce("WHERE IDDestinazione = '" & intIDDestPredefinita & "'", "Order by SocietàCL2")
                     ' If the destination query returns several rows, each overwrites the previous
                     ' one, so the last row in SocietàCL2 order wins.
@@ -626,8 +626,8 @@ Partial Public Class Form_RegFatture
 
     Private Sub txtImporto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImporto.LostFocus
         ' Normalises the amount after editing. Empty text, a lone "," or a lone "-" become 0.
-        ' Other text is converted implicitly to Decimal under the current culture and throws if it
-        ' is not a number. The result is then shown with SQL_intNumDecPrz decimals.
+        ' Other text is converted to Decimal under the current culture, 0 if it is not a number.
+        ' The result is then shown with SQL_intNumDecPrz decimals.
         WhiteColor(txtImporto)
         If InStr(txtImporto.Text, ",") = 0 And Len(txtImporto.Text) - InStrRev(txtImporto.Text, ".") <> 3 Then txtImporto.Text = txtImporto.Text.Replace(".", ",")
         Dim TipoNumero As Decimal
@@ -637,7 +637,7 @@ Partial Public Class Form_RegFatture
             ElseIf txtImporto.Text = "-" Then
                 TipoNumero = 0
             Else
-                TipoNumero = txtImporto.Text
+                If Not Decimal.TryParse(txtImporto.Text, TipoNumero) Then TipoNumero = 0
             End If
         Else
             TipoNumero = 0
@@ -656,7 +656,7 @@ Partial Public Class Form_RegFatture
     Public Function VerificaInserimentoFornitore() As Boolean
         ' The supplier is checked before the invoice number, so only the first missing item is
         ' reported. Only a missing invoice number moves focus to its field.
-        If Len2(txtIDFornitore.Text) = 0 Or txtIDFornitore.Text = 0 Then
+        If Len2(txtIDFornitore.Text) = 0 OrElse txtIDFornitore.Text = 0 Then
             MessageBox.Show("Selezionare un  Fornitore dall'Archivio!", "Nessun Nominativo selezionato", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         End If

@@ -16,11 +16,11 @@ Partial Public Class Form_RegFatture
             ks = Asc(",")
         End If
         'controllo inserimento virgola iniziale
-        If txtImporto.TextLength = 0 And ks = 44 Then
+        If txtImporto.SelectionStart = 0 And ks = 44 Then
             ks = 0
         End If
         'controllo inserimento virgola successiva
-        If ks = 44 And txtImporto.Text.IndexOf(",") > 0 Then
+        If ks = 44 And txtImporto.Text.IndexOf(",") >= 0 Then
             ks = 0
         End If
         e.KeyChar = Chr(ks)
@@ -113,7 +113,8 @@ Partial Public Class Form_RegFatture
     ''' <summary>
     ''' Runs after any cell edit. It normalises the VAT-code and account-type cells to Integer,
     ''' recomputes the line when the amount column (index 3) was edited, then refreshes totals and,
-    ''' for a new invoice, the instalments. Any exception skips all of this without a message.
+    ''' for a new invoice, the instalments. Any exception skips the rest and is shown in a message
+    ''' box.
     ''' </summary>
     Private Sub dgDettagli_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagli.CellEndEdit
         Try
@@ -165,6 +166,7 @@ Partial Public Class Form_RegFatture
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -172,6 +174,10 @@ Partial Public Class Form_RegFatture
     Private Sub dgDettagli_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgDettagli.EditingControlShowing
         ' Only the amount column's editing TextBox gets the numeric key filter; txtDgModifica is
         ' cleared each time that editor opens.
+        Dim tbEdit As TextBox = TryCast(e.Control, TextBox)
+        If tbEdit IsNot Nothing Then
+            RemoveHandler tbEdit.KeyPress, AddressOf TextBox_KeyPress
+        End If
         If dgDettagli.CurrentCell.ColumnIndex = ncol_Importo Then
             Dim tb As TextBox = CType(e.Control, TextBox)
             AddHandler tb.KeyPress, AddressOf TextBox_KeyPress
@@ -303,12 +309,12 @@ Partial Public Class Form_RegFatture
         End If
 
         'controllo inserimento virgola iniziale
-        If txtPercRitAcconto.TextLength = 0 And ks = 44 Then
+        If txtPercRitAcconto.SelectionStart = 0 And ks = 44 Then
             ks = 0
         End If
 
         'controllo inserimento virgola successiva
-        If ks = 44 And txtPercRitAcconto.Text.IndexOf(",") > 0 Then
+        If ks = 44 And txtPercRitAcconto.Text.IndexOf(",") >= 0 Then
             ks = 0
         End If
 

@@ -78,7 +78,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtMassaRimorchiabile.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtMassaRimorchiabile.Text)
+            If Not Decimal.TryParse(txtMassaRimorchiabile.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtMassaRimorchiabile.Text = String.Format("{0:N2}", decQuantit)
     End Sub
@@ -92,7 +92,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtTara.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtTara.Text)
+            If Not Decimal.TryParse(txtTara.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtTara.Text = String.Format("{0:N2}", decQuantit)
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If Len2(txtMassaComplessiva.Text) = 0 Then
             decQuantit = 0
         Else
-            decQuantit = CDec(txtMassaComplessiva.Text)
+            If Not Decimal.TryParse(txtMassaComplessiva.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, decQuantit) Then decQuantit = 0
         End If
         txtMassaComplessiva.Text = String.Format("{0:N2}", decQuantit)
     End Sub
@@ -354,6 +354,9 @@ Partial Public Class Form_SchedaVeicoloCliente
             NuovoVeicolo()
             FiltraRecord()
         Catch ex As Exception
+            MessageBox.Show("Errore durante il filtro per anagrafica." & vbCrLf &
+                            "Dettaglio errore: " & ex.Message, "Errore filtro anagrafica",
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
@@ -438,6 +441,9 @@ Partial Public Class Form_SchedaVeicoloCliente
                 txtCodTipoVeicolo.Text = cl.sqlScalar_str("SELECT CodTipo FROM TabVeicolo_Tipo WHERE IDTipoVeicolo = " & intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show("Errore durante l'aggiornamento del tipo veicolo." & vbCrLf &
+                            "Dettaglio errore: " & ex.Message, "Errore tipo veicolo",
+                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub

@@ -59,6 +59,7 @@ Public Class DocumentiTests
     Private Shared Sub Pulisci()
         Dim docs As String = "(SELECT IDDocumento FROM TabDocumenti WHERE " & DOCUMENTI_DI_PROVA & ")"
         Banco.Esegui("DELETE FROM TabPagamenti WHERE IDDocumento IN " & docs)
+        Banco.Esegui("DELETE FROM TabPagamentiPrimaRegistrazione WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabDocInclusiFatturePA WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabElencoFatturePA WHERE IDDocumento IN " & docs)
         Banco.Esegui("DELETE FROM TabRegFatturaPagamenti_Dettaglio WHERE IDDocumento IN " & docs)
@@ -123,6 +124,89 @@ Public Class DocumentiTests
             Assert.Equal(Date.Today.AddMonths(1), CDate(rate.Rows(0)("DataScadenzaRata")).Date)
             Assert.Equal(Date.Today.AddMonths(2), CDate(rate.Rows(1)("DataScadenzaRata")).Date)
             Assert.Equal(7D, Giacenza())
+            NessunAvviso(r)
+        End Using
+    End Sub
+
+    ''' <summary>A price of 1000 or more left twice, and prices of "-," left once.</summary>
+    <Fact>
+    Public Sub FatturaImmediata_PrezziDellaRigaRiletti()
+        Dim doc = NuovoDocumento(2, "FIMM")
+        ScegliCliente(doc)
+        doc.txtPrezzo.Text = "1500"
+        Lascia(doc.txtPrezzo)
+        Lascia(doc.txtPrezzo)
+        Assert.Equal(1500D, CDec(doc.txtPrezzo.Text))
+        doc.txtPrezzoIvato.Text = "-,"
+        Lascia(doc.txtPrezzoIvato)
+        Assert.Equal(0D, CDec(doc.txtPrezzoIvato.Text))
+        doc.txtPrezzo.Text = "-,"
+        Lascia(doc.txtPrezzo)
+        Assert.Equal(0D, CDec(doc.txtPrezzo.Text))
+    End Sub
+
+    ''' <summary>F2: an invoice marked issued and then not issued keeps one copy of its first instalments.</summary>
+    <Fact>
+    Public Sub FatturaEmessa_IPagamentiDellaPrimaRegistrazioneNonRaddoppiano()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "3")
+            Registra(doc)
+            Dim id = DocumentiDelCliente(2).Single()
+            Dim emessa = doc.Controls.Find("BtnFatturaEmessa", True).Single()
+            Clicca(emessa)      ' issued
+            Clicca(emessa)      ' not issued again
+            Assert.Equal(2, Banco.Conta("TabPagamentiPrimaRegistrazione", "IDDocumento = " & id))
+            Assert.False(CBool(Banco.Scalare("SELECT DocEmesso FROM TabDocumenti WHERE IDDocumento = " & id)))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' F1: the transport sheet filled from address-book records that have no phone: the carrier, the
+    ''' client and the goods owner get every field there is, and so does a customer whose usual
+    ''' carrier has no phone.
+    ''' </summary>
+    <Fact>
+    Public Sub DDT_SchedaTrasportoDaNominativiSenzaTelefono()
+        Banco.Esegui("INSERT INTO ANAGRAFICA (IDAzienda, TipoContatto, IDTipologia, DescrizioneNominativo, RagSociale, Indirizzo, Città, Cap, Provincia, Piva, bitDisabilita) VALUES (1, 4, 1, 'TEST DOC VETTORE', 'TEST DOC VETTORE', 'Via Vettore 2', 'Milano', '20100', 'MI', '07731905299', 0)")
+        Dim idVett = CInt(Banco.Scalare("SELECT MAX(IDAnagrafica) FROM ANAGRAFICA WHERE DescrizioneNominativo = 'TEST DOC VETTORE'"))
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim ddt = Compila(1, Nothing, "1")
+            Using q As New QuandoSiApre(Of ObveVik.frmVettore)(
+                Sub(f)
+                    Dim riga = f.dgGrid.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(CType(x.DataBoundItem, DataRowView)("IDAnagrafica")) = idVett)
+                    f.dgGrid.CurrentCell = riga.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    f.SelezionaVoce()
+                End Sub)
+                Clicca(ddt.btnVettore)
+            End Using
+            Assert.Equal("07731905299", ddt.txtPivaVettore.Text)
+            Using p = ScegliNellElenco(CLIENTE)
+                Clicca(ddt.btnCommittente)
+            End Using
+            Assert.Equal("07731905061", ddt.txtPivaCommittente.Text)
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ddt.lnkcaricaDatiDestinatarioInProprietario, {New LinkLabelLinkClickedEventArgs(Nothing)})
+            Assert.Equal("Via Prova 1", ddt.txtIndirizzoProprietario.Text)
+
+            Banco.Esegui("UPDATE ANAGRAFICA SET IDVettore = " & idVett & " WHERE IDAnagrafica = " & idCli)
+            Dim altro = NuovoDocumento(1, Nothing)
+            ScegliCliente(altro)
+            Assert.Equal("TEST DOC VETTORE", altro.txtVettore.Text)
+            Assert.Equal("Via Prova 1", altro.txtIndirizzo_D.Text)
+            NessunAvviso(r)
+        End Using
+    End Sub
+
+    ''' <summary>F1: with the package count worked out automatically, a line whose count is cleared counts none.</summary>
+    <Fact>
+    Public Sub DDT_ColliAutomaticiConRigaSenzaColli()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim ddt = Compila(1, Nothing, "2")
+            ddt.TabControl1.SelectedTab = ddt.TabDettagliDocumento
+            ddt.opzCalcolaColliAut.Checked = True
+            Scrivi(ddt.dgDettagli.Rows(0).Cells("NumColli"), "3")
+            Assert.Equal("3", ddt.txtNumColli.Text)
+            Scrivi(ddt.dgDettagli.Rows(0).Cells("NumColli"), "")
+            Assert.Equal("0", ddt.txtNumColli.Text)
             NessunAvviso(r)
         End Using
     End Sub
@@ -242,6 +326,35 @@ Public Class DocumentiTests
             Assert.Equal("2.00", v("ImportoBollo"))
             Assert.Equal(1, Banco.Conta("TabElencoFatturePA", "XMLGenerato = 1 AND IDDocumento = " & id))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' S4: the e-invoice numbering picked when none is set is stored for the current company only,
+    ''' not over another company's.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaElettronica_NumerazioneSceltaSoloPerLAzienda()
+        Dim numPrima = Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 1")
+        Dim sceltaPrima = ObveVik.Mod_CreaFileConfig._VisStatoCheckBox("NumSecPA_NOIMPOSTATA", "")
+        Banco.Esegui("UPDATE TAB_PARAMETRI SET NumFattPA = NULL WHERE IDAzienda = 1")
+        Banco.Esegui("INSERT INTO TAB_PARAMETRI (IDAzienda, NumFattPA) VALUES (99, '/TESTPA')")
+        Try
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("NumSecPA_NOIMPOSTATA", "", False)
+            Dim doc = NuovoDocumento(2, "FIMM")
+            ' "Go on without one?" No, then the first numbering of the list.
+            Using r As New RispostaAiMessaggi(DialogResult.No)
+                Using q As New QuandoSiApre(Of ObveVik.dlsNumFatture)(Sub(f) f.btnOK.PerformClick())
+                    doc.VerificaNumerazPerFattPA()
+                End Using
+            End Using
+            Dim scelta = CStr(Banco.Scalare("SELECT Descrizione FROM TabNumerazioneSec WHERE IDNumSec = " & ObveVik.VariabiliGlobali.intElementoSel)).Trim()
+            Assert.Equal(scelta, CStr(Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 1")).Trim())
+            Assert.Equal("/TESTPA", CStr(Banco.Scalare("SELECT NumFattPA FROM TAB_PARAMETRI WHERE IDAzienda = 99")).Trim())
+        Finally
+            Banco.Esegui("DELETE FROM TAB_PARAMETRI WHERE IDAzienda = 99")
+            Banco.Esegui("UPDATE TAB_PARAMETRI SET NumFattPA = " & If(IsDBNull(numPrima), "NULL", "'" & CStr(numPrima).Replace("'", "''") & "'") & " WHERE IDAzienda = 1")
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("NumSecPA_NOIMPOSTATA", "", sceltaPrima)
+        End Try
     End Sub
 
     ''' <summary>S4: a supplier's FatturaPA file imported as a registered supplier invoice (type 3).</summary>
@@ -604,6 +717,20 @@ Public Class DocumentiTests
         Return DocumentiDelCliente(1).Last()
     End Function
 
+
+    ''' <summary>Moves the focus out of a box, as Tab does (LostFocus).</summary>
+    Private Shared Sub Lascia(c As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types a value into a grid cell and leaves it, as the user does.</summary>
+    Private Shared Sub Scrivi(cella As DataGridViewCell, testo As String)
+        cella.DataGridView.CurrentCell = cella
+        cella.DataGridView.BeginEdit(True)
+        cella.DataGridView.EditingControl.Text = testo
+        cella.DataGridView.EndEdit()
+        Application.DoEvents()
+    End Sub
 
     Private Shared Sub ScegliCliente(doc As ObveVik.Form_Documenti)
         Using p = ScegliNellElenco(CLIENTE)

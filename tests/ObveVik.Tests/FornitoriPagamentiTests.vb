@@ -77,6 +77,46 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DDTFornitore_ChiusoConSiSenzaFornitore_RestaAperto()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes), m As New MessaggiBrevi
+            ObveVik.AperturaForm.NuovoDDTDaFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_DDTFornitori)().Last()
+            Application.DoEvents()
+            doc.txtNumDDT.Text = "F-80"
+            doc.dgDettagli.Rows.Add()
+            doc.Close()
+            Application.DoEvents()
+            Assert.Contains("Selezionare un Fornitore dall'Archivio!", m.Testi)
+            Assert.False(doc.IsDisposed)
+            doc.dgDettagli.Rows.Clear()
+            doc.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DDTFornitore_EtichetteDiUnArticoloSenzaBarcode_SoloLAvviso()
+        Dim idForn = NuovoFornitore(30, 60)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoDDTDaFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_DDTFornitori)().Last()
+            RigaDDT(doc, idForn, idArt, "F-81", "1")
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            r.Messaggi.Clear()
+            doc.btnEtichette.PerformClick()
+            doc.MnuStampPerEtichette.PerformClick()
+            Application.DoEvents()
+            ' only the self-closing "no barcode" notice (which has no caption), no error box
+            Assert.Equal({""}, r.Messaggi)
+            doc.dgDettagli.Rows.Clear()
+            doc.Close()
+        End Using
+    End Sub
+
     ' ------------------------------------------------------------------ G2 invoice with stock load
 
     <Fact>
@@ -112,6 +152,87 @@ Public Class FornitoriPagamentiTests
         Assert.All(rate.Rows.Cast(Of DataRow), Sub(x) Assert.True(CBool(x("Uscita"))))
     End Sub
 
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_AccontoRestaQuandoLaRigaCambia()
+        Dim idForn = NuovoFornitore(30, 60)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "FA-13"
+            For Each qta In {"4", "1"}
+                doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+                Application.DoEvents()
+                doc.txtDescrArticolo.Text = "Articolo prova fornitori"
+                doc.txtInserimentorapido(idArt)
+                doc.txtQta.Text = qta
+                ScriviPrezzo(doc.opzInsPrzIvato, doc.txtPrezzo, doc.txtPrezzoIvato)
+                doc.btnAggiungiAlDoc.PerformClick()
+                If qta = "1" Then Exit For
+                ' a deposit of 20 paid on the first line; the second one adds to the same row
+                doc.TabControl1.SelectedTab = doc.TabPageScadenzePag
+                Application.DoEvents()
+                Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
+                                                                          f.txtImportoRataPagato.Text = "20"
+                                                                          f.opzRataSaldata.Checked = True
+                                                                          f.btnConfermaPagato.PerformClick()
+                                                                      End Sub)
+                    doc.btnAcconto.PerformClick()
+                End Using
+            Next
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            doc.Close()
+        End Using
+        Dim idDoc = CInt(Banco.Scalare("SELECT IDDocumento FROM TabDocumenti WHERE TipoDocumento = 10 AND IDAnagrafica = " & idForn))
+        Assert.Equal(76.25D, CDec(Banco.Scalare("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = " & idDoc)))
+        Dim rate = Tabella("SELECT ImportoRata, Acconto FROM TabPagamenti WHERE IDDocumento = " & idDoc & " ORDER BY DataScadenzaRata")
+        Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Acconto"))).ToArray())
+        Assert.Equal(20D, CDec(rate.Rows(0)("ImportoRata")))
+        Assert.Equal(76.25D, rate.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x("ImportoRata"))))
+    End Sub
+
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_FornitoreSenzaTipologiaEDocumentoSenzaNote()
+        Dim idForn = NuovoFornitore(30)
+        Banco.Esegui("UPDATE ANAGRAFICA SET IDTipologia = NULL WHERE IDAnagrafica = " & idForn)
+        Dim idArt = NuovoArticolo()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            Assert.Equal("Via Fornitori 2", doc.txtIndirizzo_D.Text)
+            doc.txtNumFatt.Text = "FA-14"
+            doc.txtDescrArticolo.Text = "Articolo prova fornitori"
+            doc.txtInserimentorapido(idArt)
+            doc.txtQta.Text = "2"
+            ScriviPrezzo(doc.opzInsPrzIvato, doc.txtPrezzo, doc.txtPrezzoIvato)
+            doc.btnAggiungiAlDoc.PerformClick()
+            Using l As New QuandoSiApre(Of ObveVik.frmProcessListini)(Sub(f) f.Close())
+                doc.btnRegistra.PerformClick()
+            End Using
+            Application.DoEvents()
+            doc.Close()
+        End Using
+        Dim idDoc = CInt(Banco.Scalare("SELECT IDDocumento FROM TabDocumenti WHERE TipoDocumento = 10 AND IDAnagrafica = " & idForn))
+        ' a document written by another program, without notes, user or extra charge
+        Banco.Esegui("UPDATE TabDocumenti SET NoteGeneriche = NULL, NotePieDiPagina = NULL, IDUtente = NULL, IDSpesaDoc = NULL, DescrizioneSpesa = NULL, PrezzoSpesa = NULL, AliqIVASpesa = NULL, Sconto = NULL, Acconto = NULL WHERE IDDocumento = " & idDoc)
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.ApriRegFattCarico(New Form, idDoc, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            Assert.Equal(1, doc.dgDettagli.RowCount)
+            Assert.Equal("", doc.txtNoteGeneriche.Text)
+            Assert.Equal("Via Fornitori 2", doc.txtIndirizzo_D.Text)
+            doc.Close()
+        End Using
+    End Sub
+
     ' ------------------------------------------------------------------ G3, G7 order and return
 
     <Fact>
@@ -140,6 +261,8 @@ Public Class FornitoriPagamentiTests
     <Fact>
     Public Sub FatturaFornitore_AccontoERateSommanoAlTotale()
         Dim idForn = NuovoFornitore(30, 60)
+        Banco.Esegui("INSERT INTO TabBanche (NomeBanca, IDAzienda, IDAnagrafica, Predefinito) VALUES ('" & BANCA & "', 1, " & idForn & ", 0)")
+        Dim idBanca = CInt(Banco.Scalare("SELECT IDBanca FROM TabBanche WHERE NomeBanca = '" & BANCA & "'"))
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
             ObveVik.AperturaForm.NuovaFatturaFornitore(New Form)
             Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegFatture)().Last()
@@ -156,6 +279,9 @@ Public Class FornitoriPagamentiTests
             Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
                                                                       f.txtImportoRataPagato.Text = "40"
                                                                       f.opzRataSaldata.Checked = True
+                                                                      Using b As New QuandoSiApre(Of ObveVik.DlgBanche)(Sub(d) d.SelezionaVoce())
+                                                                          f.btnbancaRifInformazioni.PerformClick()
+                                                                      End Using
                                                                       f.btnConfermaPagato.PerformClick()
                                                                   End Sub)
                 doc.btnAcconto.PerformClick()
@@ -170,6 +296,34 @@ Public Class FornitoriPagamentiTests
         Dim rate = Tabella("SELECT ImportoRata, Saldato FROM TabPagamenti WHERE IDDocumento = " & idDoc & " ORDER BY DataScadenzaRata")
         Assert.Equal({40D, 30D, 30D}, rate.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("ImportoRata"))).ToArray())
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Saldato"))).ToArray())
+        ' the supplier's bank chosen on the deposit is stored with it
+        Assert.Equal(idBanca, CInt(Banco.Scalare("SELECT IDBancaNominativo FROM TabPagamenti WHERE Saldato = 1 AND IDDocumento = " & idDoc)))
+    End Sub
+
+    ''' <summary>
+    ''' A supplier cleared with Backspace leaves the supplier invoice or credit note without one: a
+    ''' new line is refused with a message.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaENotaCreditoFornitore_FornitoreTolto_NonPrendeRighe()
+        Dim idForn = NuovoFornitore(30)
+        For Each apri As Action In {Sub() ObveVik.AperturaForm.NuovaFatturaFornitore(New Form), Sub() ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)}
+            Using r As New RispostaAiMessaggi()
+                apri()
+                Dim doc As Form = Application.OpenForms.Cast(Of Form)().Last()
+                Dim c = Function(nome As String) doc.Controls.Find(nome, True)(0)
+                Application.DoEvents()
+                CObj(doc).FiltraDatiFornitore(idForn)
+                c("txtNumFatt").Text = "RF-34"
+                Premi(c("txtNomInModifica"), Keys.Back)
+                c("txtDescrizione").Text = "Consulenza"
+                c("txtImporto").Text = "100"
+                CType(c("btnAggiungiAlDoc"), Button).PerformClick()
+                Assert.Equal({"Selezionare un  Fornitore dall'Archivio!"}, r.Messaggi)
+                Assert.Equal(0, CType(c("dgDettagli"), DataGridView).RowCount)
+                doc.Close()
+            End Using
+        Next
     End Sub
 
     ' ------------------------------------------------------------------ G5 imported e-invoice
@@ -261,6 +415,30 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(332D, CDec(Banco.Scalare("SELECT TotaleSaldoResiduo FROM TabDocumenti WHERE IDDocumento = " & idFatt)))
         ' the offset replaces the open instalments of both documents
         Assert.Equal(0, Banco.Conta("TabPagamenti", "IDDocumento IN (" & idFatt & ", " & idNota & ") AND Saldato = 0"))
+        ' an instalment added by hand to a credit note gets a row of its own
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovaRegNotaAccFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegNCreditoForn)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "NC-9"
+            doc.opzInsPrzIvato.Checked = True
+            doc.txtDescrizione.Text = "Reso merce"
+            doc.cmbIVA.SelectedValue = idIva
+            doc.txtImporto.Text = "50"
+            doc.btnAggiungiAlDoc.PerformClick()
+            doc.TabSchede.SelectedTab = doc.TabScadenze
+            Application.DoEvents()
+            Dim righe = doc.dgRatePagamenti.RowCount
+            Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
+                                                                      f.txtImportoRataPagato.Text = "20"
+                                                                      f.btnConfermaPagato.PerformClick()
+                                                                  End Sub)
+                doc.btnAggiungiPagamento.PerformClick()
+            End Using
+            Assert.Equal(righe + 1, doc.dgRatePagamenti.RowCount)
+            doc.Close()
+        End Using
     End Sub
 
     ' ------------------------------------------------------------------ H1, S5 due dates
@@ -436,6 +614,17 @@ Public Class FornitoriPagamentiTests
             Dim nodo = sc.TreeViewFatture.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text.StartsWith(CLIENTE))
             Assert.Contains("Totale: € 122,00", nodo.Text)
             Assert.Contains(sc.dgScadenzeEntrata.Rows.Cast(Of DataGridViewRow)(), Function(x) Convert.ToString(x.Cells("DescrizioneE").Value).Contains("giorni alla scadenza: 0"))
+            ' two refreshes close together list each entry once
+            Dim voci = Function() sc.dgScadenzeEntrata.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Convert.ToString(x.Cells("DescrizioneE").Value).StartsWith("Incasso scadenze"))
+            Dim prima = voci()
+            sc.FiltraScadenze()
+            sc.FiltraScadenze()
+            fine = Now.AddSeconds(4)
+            Do
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            Loop Until Now > fine
+            Assert.Equal(prima, voci())
             sc.Close()
         End Using
     End Sub
