@@ -298,7 +298,7 @@ Partial Public Class FrmCaricamentoDati
                 value_Vettore = DS.Tables(0).Rows(e2).Item("Vettore").ToString
                 value_Colli_aspetto = DS.Tables(0).Rows(e2).Item("ColliAspetto").ToString
                 value_Colli_num = DS.Tables(0).Rows(e2).Item("ColliNum").ToString
-                value_Peso = DS.Tables(0).Rows(e2).Item("Peso")
+                value_Peso = DS.Tables(0).Rows(e2).Item("Peso").ToString
 
                 ' A value is treated as zero when it is DBNull or when Len2 of it is 0. OrElse
                 ' keeps Len2 from running on DBNull. The same two-part rule is used for
@@ -698,7 +698,7 @@ Partial Public Class FrmCaricamentoDati
                                                      value_Colli_num, value_Sconto, value_TotaleImponibile,
                                                      value_TotaleIVA, value_TotaleIvato, value_NettoAPagare,
                                                      value_Peso, value_NoteGeneriche, value_DataTrasporto,
-                                                     value_Ora, value_IDModPagamento,
+                                                     value_OraTrasporto, value_IDModPagamento,
                                                      intIDUtenteConnesso, value_IDAgente, value_DescrizioneSpesa,
                                                      value_AliqIVASpesa, value_PrezzoSpesa, value_NotePieDiPagina,
                                                      value_TotaleCosto, value_TotaleRicavo, value_percRitAcconto,
@@ -735,14 +735,14 @@ Partial Public Class FrmCaricamentoDati
                                 ' check, except the document number. A result of 0 means the
                                 ' header just written was not found. The row is then marked failed
                                 ' and a message is queued, and the section writers that follow are
-                                ' called with this value.
+                                ' skipped.
                                 bitSincrInvio_RicezioneDatiOK = False
                                 bitRigeDatiDocumenti = False
                                 ' Each message is the document description, a CRLF and a dashed
                                 ' separator line, so that entries stay apart when the list is
                                 ' shown as one text.
                                 arrDocNonSincronizzati.Add("Documento non sincronizzati - non ricevuto : " & value_DescrizioneDoc & vbCrLf & "----------------------------------------------------------------------------------------------------")
-                            End If
+                            Else
 
                             'DETTAGLIO
                             'Dettagli/Movimentazione Articoli
@@ -850,6 +850,7 @@ Partial Public Class FrmCaricamentoDati
                                 bitRigeDatiDocumenti = False
                                 arrDocNonSincronizzati.Add("Dati Reg. FatturaPagamenti non sincronizzati in Ricezione del documento: " & value_DescrizioneDoc & vbCrLf & "----------------------------------------------------------------------------------------------------")
                             End If
+                            End If
                         End If
 
                     ' For an existing document, the local key is found, the header is overwritten,
@@ -885,7 +886,7 @@ Partial Public Class FrmCaricamentoDati
                                                                   value_Colli_num, value_Sconto, value_TotaleImponibile,
                                                                   value_TotaleIVA, value_TotaleIvato, value_NettoAPagare,
                                                                   value_Peso, value_NoteGeneriche, value_DataTrasporto,
-                                                                  value_Ora, value_IDModPagamento,
+                                                                  value_OraTrasporto, value_IDModPagamento,
                                                                   intIDUtenteConnesso, value_IDAgente, value_DescrizioneSpesa,
                                                                   value_AliqIVASpesa, value_PrezzoSpesa, value_NotePieDiPagina,
                                                                   value_TotaleCosto, value_TotaleRicavo, value_percRitAcconto,
@@ -1052,7 +1053,7 @@ Partial Public Class FrmCaricamentoDati
                                                      value_Colli_num, value_Sconto, value_TotaleImponibile,
                                                      value_TotaleIVA, value_TotaleIvato, value_NettoAPagare,
                                                      value_Peso, value_NoteGeneriche, value_DataTrasporto,
-                                                     value_Ora, value_IDModPagamento,
+                                                     value_OraTrasporto, value_IDModPagamento,
                                                      intIDUtenteConnesso, value_IDAgente, value_DescrizioneSpesa,
                                                      value_AliqIVASpesa, value_PrezzoSpesa, value_NotePieDiPagina,
                                                      value_TotaleCosto, value_TotaleRicavo, value_percRitAcconto,
