@@ -279,6 +279,7 @@ Partial Public Class FrmCaricamentoDati
 
             ' The movement is attached to the local document ID, not the web one, while the web
             ' row ID travels along as the last argument.
+            If cl._sqlScalar_int("select count (IDMovArticoli) from MovimentazioneArticoli where IDMovArtTabWeb = '" & intIDMovArticoli & "'", Nothing) = 0 Then
             Call SQL_InserisciMovimentiInMagazzino(dteDataOperazione_InArrivo, intIDCategoria, strCategoria, intIDArticolo, strCodiceArticolo, strDescrArticolo,
                                                intIDAnagraficaScaricoMerce, strRagSociale_DescNominativo, strCaricato, strScaricato, dblPrzUnitario, strCausale, intAnnoDocumento,
                                                dblPercRicarico, intIDListino, intIDDocLocale, intIDTipoDocumento, intIDDettDocumento, intIDMagazzino, intIDUtente,
@@ -286,6 +287,7 @@ Partial Public Class FrmCaricamentoDati
                                                dblSconto1, dblSconto2, dblSconto3, dblEcoContributo, dteDataFattFornitore, strNumFattFornitore, dblQtaInArrivo, strMagazzino,
                                                intTipoContatto, strTipologiaConto, intIDArtAssemblato, intIDTaglia, intIDColore, strTaglia, strColore, intIDFornitoreRiferimento,
                                                strNomeFornitoreRiferimento, strDataProduzioneLotto, blnReso, strNote, dblPrzAcqScontato, dblPrzAcqScontatoIvato, bitSalvaBLackList, intIDMovArticoli)
+            End If
 
             ' Confirms the insert by looking for a local row that carries this web ID. On success
             ' the web row is marked with this till's ID, so the query above skips it next time.
