@@ -239,7 +239,7 @@ Public Class FrmEsportaArticoli
 
                 'CodiceArtSostituito
                 ObjWS.Cells(intRiga, 3).Value = objDataSet.Tables(0).Rows(i).Item("CodiceArtSostituito")
-                ObjWS.Cells(intRiga, 3).NumberFormat = "#,##0.00"
+                ObjWS.Cells(intRiga, 3).NumberFormat = "@"
                 ObjWS.Cells(intRiga, 3).ColumnWidth = 20.29
 
                 'CodiceFornitore
@@ -431,14 +431,15 @@ Public Class FrmEsportaArticoli
             Dim out_filename = SaveFileDialog1.FileName
             Dim dt As DataTable
             dt = objDataSet.Tables("ARTICOLI")
-            ' ExpCsv reports its own errors in a message box; its Boolean result is not read here.
-            Call ExpCsv(dt, out_filename, True)
+            ' ExpCsv reports its own errors in a message box; on failure nothing else is done here.
+            If ExpCsv(dt, out_filename, True) Then
 
-            MessageBoxAutoClose.Show("Esportazione Dati completata!", "Attenzione")
-            ' Requires the form to have been shown with an Elenco_Articoli as Owner; any other
-            ' owner makes the cast fail, and no owner at all leaves Nothing to call FiltraRecord
-            ' on.
-            CType(Owner, Elenco_Articoli).FiltraRecord()
+                MessageBoxAutoClose.Show("Esportazione Dati completata!", "Attenzione")
+                ' Requires the form to have been shown with an Elenco_Articoli as Owner; any other
+                ' owner makes the cast fail, and no owner at all leaves Nothing to call FiltraRecord
+                ' on.
+                CType(Owner, Elenco_Articoli).FiltraRecord()
+            End If
         Else
             MessageBoxAutoClose.Show("Esportazione Dati annullata!", "Attenzione")
         End If
@@ -482,12 +483,11 @@ Public Class FrmEsportaArticoli
                     For i = (0) To iColums - 1
                         ' A DBNull field turns into an empty string through ToString, so null
                         ' values leave an empty slot between separators.
-                        sLine = sLine & dtRow(i).ToString & ";"
+                        sLine = sLine & CampoCsv(dtRow(i).ToString) & ";"
                     Next
-                    ' TrimEnd strips every trailing semicolon, not just the last one: values "A",
-                    ' "", "" give "A;;;" and end up as "A", so trailing empty fields disappear
-                    ' from the line.
-                    sLine = sLine.TrimEnd(";")
+                    ' Only the last semicolon is removed: values "A", "", "" give "A;;;" and end
+                    ' up as "A;;", so trailing empty fields keep their place in the line.
+                    If sLine.EndsWith(";") Then sLine = sLine.Substring(0, sLine.Length - 1)
 
                     'eventuali ritorni a capo nella descrizione
                     sLine = sLine.ToString.Replace(Chr(13), "")
@@ -507,6 +507,13 @@ Public Class FrmEsportaArticoli
         End Try
         Return bResult
 
+    End Function
+
+    Private Function CampoCsv(ByVal strValore As String) As String
+        If strValore.Contains(";") Then
+            Return """" & strValore.Replace("""", """""") & """"
+        End If
+        Return strValore
     End Function
 #Region "CODICI VECCHI CSV"
     ''' <summary>
