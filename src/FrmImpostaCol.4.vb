@@ -142,7 +142,7 @@ Partial Public Class FrmImpostaCol
             If ModuloTaglieEColori = 1 Then
                 dgElenco.Rows.Add()
                 dgElenco.Item("col_NomeColonna", RigaCorrente).Value = "Taglie e Colori"
-                dgElenco.Item("col_Abilita", RigaCorrente).Value = _MostraColInFattProforma("(vis_TagliaColore")
+                dgElenco.Item("col_Abilita", RigaCorrente).Value = _MostraColInFattProforma("vis_TagliaColore")
                 RigaCorrente = RigaCorrente + 1
             End If
 
