@@ -119,6 +119,7 @@ Partial Public Class FrmImpostaCol
     ''' Only a click in the checkbox column changes anything.
     ''' </summary>
     Private Sub dgElenco_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgElenco.CellClick
+        If e.RowIndex < 0 Then Exit Sub
 
         Dim ColIndex As Integer = dgElenco.CurrentCell.ColumnIndex
 
