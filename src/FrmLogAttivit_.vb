@@ -53,8 +53,8 @@ Public Class FrmLogAttività
         Try
             Dim intIDUtente As Integer = 0
 
-            ' With empty combo text the ID stays 0, which GetViewLog treats as no user filter.
-            If Len2(cmbOperatore.Text) Then
+            ' With no selected item the ID stays 0, which GetViewLog treats as no user filter.
+            If cmbOperatore.SelectedIndex >= 0 AndAlso cmbOperatore.SelectedValue IsNot Nothing Then
                 intIDUtente = Convert.ToInt32(cmbOperatore.SelectedValue)
             End If
 
