@@ -31,6 +31,11 @@ Public Class FrmModifLottoSeriale
     Dim valqta As Single
 
     ''' <summary>
+    ''' Set by ModificaMovimento to True only after AggiornaMovimento has run.
+    ''' </summary>
+    Private blnMovimentoSalvato As Boolean
+
+    ''' <summary>
     ''' Activated fires every time the window becomes active, so the cursor returns to the code
     ''' field after the user switches away and back.
     ''' </summary>
@@ -168,7 +173,7 @@ Public Class FrmModifLottoSeriale
 
     ''' <summary>
     ''' Acts only when the grid has rows. After confirmation it saves the current row's movement and
-    ''' then closes the window.
+    ''' closes the window once the movement is saved.
     ''' </summary>
     Private Sub btnModificaMov_Click(sender As Object, e As EventArgs) Handles btnModificaMov.Click
 
@@ -189,7 +194,7 @@ Public Class FrmModifLottoSeriale
 
                 ModificaMovimento(IdentRiga)
 
-                Me.Close()
+                If blnMovimentoSalvato Then Me.Close()
 
             End If
         End If
@@ -202,6 +207,7 @@ Public Class FrmModifLottoSeriale
     ''' </summary>
     Public Sub ModificaMovimento(intIDMov As Integer)
         ' ------> ORA FA SOLO UPDATE, NON INSERT!!!
+        blnMovimentoSalvato = False
         Dim strDataScad As String
         Dim intIDMag As Integer = cmbMagazzino.SelectedValue
 
@@ -214,6 +220,7 @@ Public Class FrmModifLottoSeriale
         ' Convert.ToSingle uses the current culture, which matches the comma decimal separator
         ' that KeyPress enforces.
         Dim QtaRettificata As Single = Convert.ToSingle(txtQtaDaRettificare.Text)
+        valqta = QtaRettificata
 
         If intID_TipologiaArt = 2 Then ' SE LOTTO
             If Len2(txtLottoSeriale.Text) = 0 Then
@@ -267,6 +274,7 @@ Public Class FrmModifLottoSeriale
         ' The operation date is taken from the picker's display text, and FormattaDataISO converts
         ' it.
         AggiornaMovimento(strSerialeLotto, strDataScad, dteDataOperazione.Text, QtaRettificata, intIDMag, intIDMov)
+        blnMovimentoSalvato = True
 
     End Sub
 
@@ -363,6 +371,7 @@ Public Class FrmModifLottoSeriale
             txtLottoSeriale.Text = dsMov.Tables(0).Rows(i)("SerialeLotto").ToString
             If dsMov.Tables(0).Rows(i).Item("Scadenza") Is DBNull.Value Then
                 txtDataScadenza.Mask = "00/00/0000"
+                txtDataScadenza.Text = ""
             Else
                 ' The value is turned into text by Visual Basic conversion with the current
                 ' culture, and it has to fit the 00/00/0000 mask.
