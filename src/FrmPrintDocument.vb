@@ -14,5 +14,6 @@ Public Class FrmPrintDocument
         Dim Font18La As New Font("Arial", 18, FontStyle.Bold)
         Dim font12B As New Font("Arial", 12, FontStyle.Bold)
         Dim Font12 As New Font("Arial", 12)
+        Font18B.Dispose() : Font18La.Dispose() : font12B.Dispose() : Font12.Dispose()
     End Sub
 End Class
