@@ -46,9 +46,13 @@ Public Class FrmStampaInventario
 
         Dim QueryDataSet As New DataSet 'pulisco il dataset
         DataConnection.Open()
-        ' The table name must match the DataMember set next. Renaming one without the other leaves
-        ' the report with no rows.
-        QueryDataAdapter.Fill(QueryDataSet, "ARTICOLI")
+        Try
+            ' The table name must match the DataMember set next. Renaming one without the other leaves
+            ' the report with no rows.
+            QueryDataAdapter.Fill(QueryDataSet, "ARTICOLI")
+        Finally
+            DataConnection.Dispose()
+        End Try
 
         DTableInventarioBindingSource.DataSource = QueryDataSet
         DTableInventarioBindingSource.DataMember = "ARTICOLI"
