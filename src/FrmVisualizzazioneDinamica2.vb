@@ -108,7 +108,7 @@ Partial Public Class FrmVisualizzazioneDinamica2
 
         Dim dws As DataView
         dws = mydatatable.DefaultView
-        dws.Sort = "Word DESC"
+        dws.Sort = "[ID griglia] DESC"
 
 
     End Sub
