@@ -531,10 +531,10 @@ ORDER BY Descrizione, CodiceArticolo, IDArticolo {campiFinaliLottoVariante}
 
             Case "FiltraFinoAllAnno"
                 Dim anno As Integer
-                ' An unparsable year or one below 1900 falls back to the current year, which is
-                ' written back into cmbAnno1 so the screen matches the date used. The cut-off is
-                ' then 31 December of that year.
-                If Not Integer.TryParse(cmbAnno1.Text, anno) OrElse anno < 1900 Then
+                ' An unparsable year or one below 1900 or above 9999 falls back to the current
+                ' year, which is written back into cmbAnno1 so the screen matches the date used.
+                ' The cut-off is then 31 December of that year.
+                If Not Integer.TryParse(cmbAnno1.Text, anno) OrElse anno < 1900 OrElse anno > 9999 Then
                     anno = Date.Today.Year
                     cmbAnno1.Text = anno.ToString()
                 End If
