@@ -605,17 +605,18 @@ Partial Public Class Frm_Inventario
                     ' AttivaFiltroInCmb is 0 while PopolaComboBox fills the combos and is set to 1
                     ' only afterwards. The article is then loaded and edit mode applied before
                     ' showing.
-                    Dim frmArticoli As New Form_Articoli() With {
+                    Using frmArticoli As New Form_Articoli() With {
                         .Text = "Anagrafica Articoli - " & My.Application.Info.Title,
                         .Owner = Me,
                         .AttivaFiltroInCmb = 0
                     }
-                    frmArticoli.PopolaComboBox()
-                    frmArticoli.AttivaFiltroInCmb = 1
-                    frmArticoli.ImpostazioniInizialiMagazzino(idArticolo)
-                    frmArticoli.FIltraArticolo(idArticolo)
-                    frmArticoli.MOdalitaMOdificaInDocumento()
-                    frmArticoli.ShowDialog()
+                        frmArticoli.PopolaComboBox()
+                        frmArticoli.AttivaFiltroInCmb = 1
+                        frmArticoli.ImpostazioniInizialiMagazzino(idArticolo)
+                        frmArticoli.FIltraArticolo(idArticolo)
+                        frmArticoli.MOdalitaMOdificaInDocumento()
+                        frmArticoli.ShowDialog()
+                    End Using
                 End If
             Catch ex As Exception
 
