@@ -3,7 +3,7 @@ Public Class Frm_MessageBoxAutoClose
     Public Sub messageboxTesto(testoMessaggio As String, tipo As String)
         Dim i As Integer
         lblMessaggio.Text = testoMessaggio
-        Select Case tipo
+        Select Case LCase(tipo)
             Case "errore"
                 PictureBox1.Image = My.Resources.message_error_64px
             Case "info"
@@ -13,7 +13,7 @@ Public Class Frm_MessageBoxAutoClose
         End Select
         i = UBound(Split(lblMessaggio.Text, vbNewLine))
         Select Case i
-            Case 1
+            Case 1, 2
                 TimerMessagaBox.Interval = 1500
             Case Is >= 3
                 TimerMessagaBox.Interval = 2500
@@ -56,5 +56,6 @@ Public Class MessageBoxAutoClose
         Dim messageBox As New Frm_MessageBoxAutoClose
         messageBox.messageboxTesto(text, caption)
         messageBox.ShowDialog()
+        messageBox.Dispose()
     End Sub
 End Class
