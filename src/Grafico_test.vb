@@ -25,6 +25,9 @@ Public Class Grafico_test
         Valori1X = TDBMisuraValuta_Data.Columns(0).HeaderText.ToUpper()
         Valori1Y = TDBMisuraValuta_Data.Columns(1).HeaderText.ToUpper()
 
+        If chart_importazioni.Series.IndexOf("cat1") >= 0 Then chart_importazioni.Series.RemoveAt(chart_importazioni.Series.IndexOf("cat1"))
+        If chart_importazioni.ChartAreas.IndexOf("Area1") >= 0 Then chart_importazioni.ChartAreas.RemoveAt(chart_importazioni.ChartAreas.IndexOf("Area1"))
+
         Dim Area1 As New ChartArea()
 
         ' Series1 is a line series tied to its area by the name Area1, so the area must carry
