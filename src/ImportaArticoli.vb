@@ -23,6 +23,7 @@ Public Class ImportaArticoli
         Dim m_xlWb As Excel.Workbook
         Dim m_xlSheet As Excel.Worksheet
 
+        Try
         m_xlWb = m_xlApp.Workbooks.Add()
         m_xlSheet = m_xlApp.ActiveSheet
 
@@ -50,6 +51,10 @@ Public Class ImportaArticoli
 
         intriga = Nothing
         m_xlWb = Nothing
+        Finally
+            m_xlApp.DisplayAlerts = False
+            m_xlApp.Quit()
+        End Try
 
         '--------------- ATTENDO E LEGGO L'ID DEL PROCESSO ( EXCEL.EXE) CHE DEVO CHIUDERE ---------------------------
         Threading.Thread.Sleep(3000)
@@ -66,6 +71,7 @@ Public Class ImportaArticoli
                 For Each process As Process In processes
                     If nPid2 = process.Id Then
                         ok = False
+                        Exit For
                     Else
                         ok = True
                     End If
@@ -79,7 +85,7 @@ Public Class ImportaArticoli
 
 
         '----------- LO CHIUDO --------------------------------
-        Process.GetProcessById(nPid).Kill()
+        If nPid <> 0 Then Process.GetProcessById(nPid).Kill()
         '----------- FINE ---------------------------
 
     End Sub
@@ -685,7 +691,7 @@ Public Class ImportaArticoli
                             strCodiceIva = SQL_RicavaCodiceIva(valIDCodiceIVA)
 
 
-                        ElseIf VerificaLunghezzaNulla.Len2(cmbAliqIva.Text) = 0 And VerificaLunghezzaNulla.Len2(cmbCodiciIva.Text) <> 0 Then
+                        ElseIf VerificaLunghezzaNulla.Len2(cmbCodiciIva.Text) <> 0 Then
                             '---solo colonna codici iva compilata
                             Dim Col5 As Integer = FnumCol(DataGridView1, cmbCodiciIva.Text)
 
@@ -700,8 +706,10 @@ Public Class ImportaArticoli
                                 valIDCodiceIVA = ScalarIntConParametro("SELECT IDCodiceIva FROM TabellaCodiciIva WHERE CodIvaImport = @CodIvaImport", "@CodIvaImport", valCodiceIva)
                                 valAliquotaIva = SQL_RicavaAliqIva(valIDCodiceIVA)
                             Else
-                                valIDCodiceIVA = SQL_RicavaIDDaAliqIva_InImportArticoli(valAliquotaIva)
+                                valIDCodiceIVA = SQL_RecuperaIDCodIvaIvaPredef()
+                                valAliquotaIva = SQL_RicavaAliqIva(valIDCodiceIVA)
                             End If
+                            strCodiceIva = SQL_RicavaCodiceIva(valIDCodiceIVA)
 
                         End If
 
@@ -725,6 +733,8 @@ Public Class ImportaArticoli
                                     intIDTipoArt = 3
                                 ElseIf strTipologia = _Associazione_ArtTaglieEColori() Then                                 'ARTICOLO CON TAGLIE E/O COLORI
                                     intIDTipoArt = 4
+                                Else
+                                    intIDTipoArt = 0
                                 End If
                             Else
                                 intIDTipoArt = 0
@@ -912,7 +922,7 @@ Public Class ImportaArticoli
         If valScontoForn1 <> 0 Then sqlAggFields.Append(",[Sc1Forn] = @Sc1Forn ")
         If valScontoForn2 <> 0 Then sqlAggFields.Append(",[Sc2Forn] = @Sc2Forn ")
         If valScontoForn3 <> 0 Then sqlAggFields.Append(",[Sc3Forn] = @Sc3Forn ")
-        If valPrezzoFornitore <> 0 Then sqlAggFields.Append(",[PrezzoFornitore] = @PrezzoFornitore ")
+        If valPrezzoFornitore <> 0 Then sqlAggFields.Append(",[PrezzoFornitore] = @PrezzoFornitore ,[PrezzoFornitoreIvato] = @PrezzoFornitoreIvato ")
         If VerificaLunghezzaNulla.Len2(strUltimoFornitore) Then sqlAggFields.Append(",[UltimoFornitore] = @UltimoFornitore ")
         '-----------------------------------------------------------
 
@@ -1061,6 +1071,11 @@ Public Class ImportaArticoli
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
+        End If
+
+        If String.IsNullOrEmpty(strPercorsoFile) Then
+            fileRegole.Dispose()
+            Exit Sub
         End If
 
         txtPercorsoFile.BackColor = Color.LightYellow
