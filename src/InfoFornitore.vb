@@ -29,7 +29,7 @@ Public Class InfoFornitore
         Try
 
             'Creo e apro la connessione
-            Dim Connessione As New SqlConnection(strConnServer)
+            Using Connessione As New SqlConnection(strConnServer)
             Connessione.Open()
 
             'Creo la stringa con la query da passare al database
@@ -47,25 +47,24 @@ Public Class InfoFornitore
             ' The key matches at most one row, so the loop runs once, or never if no row exists,
             ' leaving the boxes blank.
             While Lettore.Read
-                ' A NULL column throws when converted to text, jumping to the Catch, so the boxes
-                ' after it stay empty.
-                Me.IDFornitoreTextBox.Text = Lettore.Item("IDFornitore")
-                Me.CodiceFornitoreTextBox.Text = Lettore.Item("CodiceFornitore")
-                Me.SocietàFTextBox.Text = Lettore.Item("SocietàF")
-                Me.PivaFTextBox.Text = Lettore.Item("PivaF")
-                Me.IndirizzoFTextBox.Text = Lettore.Item("IndirizzoF")
-                Me.CapFTextBox.Text = Lettore.Item("CapF")
-                Me.CittàFTextBox.Text = Lettore.Item("CittàF")
-                Me.ProvinciaFTextBox.Text = Lettore.Item("ProvinciaF")
-                Me.TelefonoFTextBox.Text = Lettore.Item("TelefonoF")
-                Me.CellulareFTextBox.Text = Lettore.Item("CellulareF")
-                Me.FaxFTextBox.Text = Lettore.Item("FaxF")
-                Me.EmailFTextBox.Text = Lettore.Item("EmailF")
-                Me.SitoWebFTextBox.Text = Lettore.Item("SitoWebF")
-                Me.NoteFTextBox.Text = Lettore.Item("NoteF")
-                Me.BancaTextBox.Text = Lettore.Item("Banca")
-                Me.CodIBANTextBox.Text = Lettore.Item("CodIBAN")
-                Me.RiferimentoPersonaTextBox.Text = Lettore.Item("RiferimentoPersona")
+                ' A NULL column is shown as an empty box.
+                Me.IDFornitoreTextBox.Text = Lettore.Item("IDFornitore").ToString()
+                Me.CodiceFornitoreTextBox.Text = Lettore.Item("CodiceFornitore").ToString()
+                Me.SocietàFTextBox.Text = Lettore.Item("SocietàF").ToString()
+                Me.PivaFTextBox.Text = Lettore.Item("PivaF").ToString()
+                Me.IndirizzoFTextBox.Text = Lettore.Item("IndirizzoF").ToString()
+                Me.CapFTextBox.Text = Lettore.Item("CapF").ToString()
+                Me.CittàFTextBox.Text = Lettore.Item("CittàF").ToString()
+                Me.ProvinciaFTextBox.Text = Lettore.Item("ProvinciaF").ToString()
+                Me.TelefonoFTextBox.Text = Lettore.Item("TelefonoF").ToString()
+                Me.CellulareFTextBox.Text = Lettore.Item("CellulareF").ToString()
+                Me.FaxFTextBox.Text = Lettore.Item("FaxF").ToString()
+                Me.EmailFTextBox.Text = Lettore.Item("EmailF").ToString()
+                Me.SitoWebFTextBox.Text = Lettore.Item("SitoWebF").ToString()
+                Me.NoteFTextBox.Text = Lettore.Item("NoteF").ToString()
+                Me.BancaTextBox.Text = Lettore.Item("Banca").ToString()
+                Me.CodIBANTextBox.Text = Lettore.Item("CodIBAN").ToString()
+                Me.RiferimentoPersonaTextBox.Text = Lettore.Item("RiferimentoPersona").ToString()
             End While
 
             'Chiudo il lettore
@@ -73,9 +72,10 @@ Public Class InfoFornitore
 
             'close connection
             Connessione.Close()
+            End Using
 
         Catch ex As Exception
-            ' Any failure (opening the connection, running the query or converting a field) shows
+            ' Any failure (opening the connection, running the query or reading a field) shows
             ' only the message, and the form stays open with whatever was filled.
             MessageBox.Show(ex.Message)
         End Try
