@@ -74,8 +74,10 @@ Module ModFatturaPro
 
             'Prendo la risposta
             Dim postreqreader As StreamReader
-            postreqreader = New StreamReader(richiesta.GetResponse().GetResponseStream())
-            responseData = postreqreader.ReadToEnd()
+            Using risposta As WebResponse = richiesta.GetResponse()
+                postreqreader = New StreamReader(risposta.GetResponseStream())
+                responseData = postreqreader.ReadToEnd()
+            End Using
 
             'CONVERTO IN UN OGGETTO DI TIPO RESPONSE (codice  operazione e messaggio della transazionE)
             stringaJSON_out = responseData
@@ -255,10 +257,13 @@ Module ModFatturaPro
         ' Get the response
         Dim response As WebResponse
         response = jRequest.GetResponse
-        dataStream = response.GetResponseStream
+        Dim responseFromServer As String
+        Using response
+            dataStream = response.GetResponseStream
 
-        Dim reader As StreamReader = New StreamReader(dataStream)
-        Dim responseFromServer As String = reader.ReadToEnd
+            Dim reader As StreamReader = New StreamReader(dataStream)
+            responseFromServer = reader.ReadToEnd
+        End Using
         Return responseFromServer
 
     End Function
@@ -291,7 +296,7 @@ Module ModFatturaPro
         'Lettura cel.valore del codice ckiente v1/ckiente2
         If Mod_CreaFileConfig._VisStatoCheckBox("chkCheckConnessione", "") Then
             If StatoConnessione.ConnessioneInternet() = False Then
-                Return (parametroSTR = "")
+                Return ""
             End If
         End If
 
@@ -375,10 +380,12 @@ Module ModFatturaPro
 
             'Prendo la risposta
             Dim postreqreader As StreamReader
-            postreqreader = New StreamReader(req.GetResponse().GetResponseStream())
             Dim responseData As String
             Dim method As String
-            responseData = postreqreader.ReadToEnd()
+            Using risposta As WebResponse = req.GetResponse()
+                postreqreader = New StreamReader(risposta.GetResponseStream())
+                responseData = postreqreader.ReadToEnd()
+            End Using
 
             'CONVERTO IN UN OGGETTO DI TIPO RESPONSE (codice  operazione e messaggio della transazionE)
             Dim stringaJSON_out As String = responseData
