@@ -10,25 +10,28 @@ Module ModSQLTabRegFatturaPagamenti
             strStr.Append("WHERE IDDocumento = '" & intIDDoc & "'")
         End If
         strSql = "SELECT * FROM TabRegFatturaPagamenti_Dettaglio " & strStr.ToString.Substring(0)
-        Dim cnSQL As New SqlConnection(strConnServer)
+        Using cnSQL As New SqlConnection(strConnServer)
         Dim dbAdp As New SqlDataAdapter(strSql, cnSQL)
         Dim dsCopy As New DataSet
         cnSQL.Open()
         dbAdp.Fill(dsCopy, "TabRegFatturaPagamenti_Dettaglio")
         cnSQL.Close()
         Return dsCopy
+        End Using
     End Function
     Public Sub SQL_DeleteInTabRegFatturaPagamenti_Dettaglio(ByVal intIDDoc As Integer)
         Try
-            Dim cnSQL As New SqlConnection(strConnServer)
+            Using cnSQL As New SqlConnection(strConnServer)
             cnSQL.Open()
             Dim strSql As String
             strSql = "DELETE FROM TabRegFatturaPagamenti_Dettaglio  WHERE IDDocumento = '" & intIDDoc & "'"
             Dim sqlCmm As New SqlCommand(strSql, cnSQL)
             sqlCmm.ExecuteNonQuery()
             cnSQL.Close()
+            End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Sub
     '********************************************************************************************************
