@@ -10,6 +10,7 @@ Module ModSQL_ANAGRAFICA
     ''' <returns></returns>
     Public Function _pathcartellaNominativo(ByVal intIDAnagrafica As Integer) As String
         Dim strDescrizioneNominativo As String = Trim(cl.sqlScalar_str("SELECT DescrizioneNominativo FROM  Anagrafica WHERE IDAnagrafica ='" & intIDAnagrafica & "'").ToString)
+        strDescrizioneNominativo = String.Join("_", strDescrizioneNominativo.Split(System.IO.Path.GetInvalidFileNameChars()))
         Dim strIDAnagrafica As String = Convert.ToString(intIDAnagrafica)
         Return Trim(My.Application.Info.DirectoryPath & "\" & strCartellaArchivio & "\Allegati\" & "Cod" & strIDAnagrafica & "_" & strDescrizioneNominativo & "")
     End Function
@@ -18,11 +19,12 @@ Module ModSQL_ANAGRAFICA
         Dim myDataSet As New DataSet
         Dim sql As String = "SELECT * FROM ANAGRAFICA  WHERE IDAnagrafica > '0' " & strCondizAND & " ORDER BY DescrizioneNominativo"
         If bitModalitàWeb = False Then
-            Dim myconnection As New SqlConnection(strConnServer)
-            Dim myAdapter As New SqlDataAdapter(sql, myconnection)
-            myconnection.Open()
-            myAdapter.Fill(myDataSet, "ANAGRAFICA")
-            myconnection.Close()
+            Using myconnection As New SqlConnection(strConnServer)
+                Dim myAdapter As New SqlDataAdapter(sql, myconnection)
+                myconnection.Open()
+                myAdapter.Fill(myDataSet, "ANAGRAFICA")
+                myconnection.Close()
+            End Using
         Else
             myDataSet = myServiceEvraLix._DataSet(sql, "ANAGRAFICA")
         End If
@@ -367,11 +369,12 @@ Module ModSQL_ANAGRAFICA
         Dim strSql As String = "UPDATE [ANAGRAFICA]   SET [bitCliente] =  '" & bitCliente & "'  WHERE IDAnagrafica =  '" & intIDAnagrafica & "' "
 
         If bitModalitàWeb = False Then
-            Dim myConnection As New SqlConnection(DB_connessione.strConnServer)
-            myConnection.Open()
-            Dim mycommand As New SqlCommand(strSql, myConnection)
-            Dim readerdb As SqlDataReader = mycommand.ExecuteReader
-            myConnection.Close()
+            Using myConnection As New SqlConnection(DB_connessione.strConnServer)
+                myConnection.Open()
+                Dim mycommand As New SqlCommand(strSql, myConnection)
+                Dim readerdb As SqlDataReader = mycommand.ExecuteReader
+                myConnection.Close()
+            End Using
         Else
             cl._sql_comando(strSql)
         End If
@@ -383,11 +386,12 @@ Module ModSQL_ANAGRAFICA
         Dim strSql As String = "UPDATE [ANAGRAFICA]   SET [bitFornitore] =  '" & bitFornitore & "'  WHERE IDAnagrafica =  '" & intIDAnagrafica & "' "
 
         If bitModalitàWeb = False Then
-            Dim myConnection As New SqlConnection(DB_connessione.strConnServer)
-            myConnection.Open()
-            Dim mycommand As New SqlCommand(strSql, myConnection)
-            Dim readerdb As SqlDataReader = mycommand.ExecuteReader
-            myConnection.Close()
+            Using myConnection As New SqlConnection(DB_connessione.strConnServer)
+                myConnection.Open()
+                Dim mycommand As New SqlCommand(strSql, myConnection)
+                Dim readerdb As SqlDataReader = mycommand.ExecuteReader
+                myConnection.Close()
+            End Using
         Else
             cl._sql_comando(strSql)
         End If
@@ -400,11 +404,12 @@ Module ModSQL_ANAGRAFICA
         Dim strSql As String = "UPDATE [ANAGRAFICA]   SET [bitCliente] =  '" & bitCliente & "' ,[bitFornitore] =  '" & bitFornitore & "'  WHERE IDAnagrafica =  '" & intIDAnagrafica & "' "
 
         If bitModalitàWeb = False Then
-            Dim myConnection As New SqlConnection(DB_connessione.strConnServer)
-            myConnection.Open()
-            Dim mycommand As New SqlCommand(strSql, myConnection)
-            Dim readerdb As SqlDataReader = mycommand.ExecuteReader
-            myConnection.Close()
+            Using myConnection As New SqlConnection(DB_connessione.strConnServer)
+                myConnection.Open()
+                Dim mycommand As New SqlCommand(strSql, myConnection)
+                Dim readerdb As SqlDataReader = mycommand.ExecuteReader
+                myConnection.Close()
+            End Using
         Else
             cl._sql_comando(strSql)
         End If
