@@ -24,6 +24,7 @@ Module ModSQL_ARTICOLI
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Function
 
@@ -39,7 +40,7 @@ Module ModSQL_ARTICOLI
                "WHERE IDArticolo > 0 " & strCondizWHERE.ToString.Substring(0) & " " &
                "ORDER BY Descrizione"
 
-        Dim connSQL As New SqlConnection(DB_connessione.strConnServer)
+        Using connSQL As New SqlConnection(DB_connessione.strConnServer)
         Dim dataAdp As New SqlDataAdapter(sSQL, connSQL)
         dsArticoli = New DataSet
 
@@ -51,6 +52,7 @@ Module ModSQL_ARTICOLI
 
         'chiudo db
         connSQL.Close()
+        End Using
 
         Return dsArticoli
     End Function
@@ -133,7 +135,8 @@ Module ModSQL_ARTICOLI
                  " @QtàDisponibile, @Assemblato, @selezionato, @ProdottoSfuso, @Finitura, @CodFinitura, @Misure, @Provvigione, @Sc1Art, @Sc2Art, @Sc3Art," &
                  " @IDContoAcquisti, @IDContoVendita, @CampoLibero1, @CampoLibero2, @PrezzoFornitoreIvato, @IDTipologiaArticolo, @AliquotaIva, @Peso, " &
                  "@PathFileImmagine,@IDTaglia, @Sc1Forn, @Sc2Forn, @Sc3Forn, @PrzAcqScontato, @PrzAcqScontatoIvato " &
-                 ", @UltimoFornitore, @NomeFileImmagine, @StatoInvioSuWeb, @TipoOperazione, @Modello, @Marca, @Tipo, @Serie, @CodiceMultiplo, @QtàRiordino, @MarcaArticolo)"
+                 ", @UltimoFornitore, @NomeFileImmagine, @StatoInvioSuWeb, @TipoOperazione, @Modello, @Marca, @Tipo, @Serie, @CodiceMultiplo, @QtàRiordino, @MarcaArticolo)" &
+                 "; SELECT CAST(SCOPE_IDENTITY() AS INT)"
 
 
         'Esegue Command su DB
@@ -230,12 +233,8 @@ Module ModSQL_ARTICOLI
 
             'apro connessione
             connSQL.Open()
-            sqlCmd.ExecuteNonQuery()
-
             'recupero l'ultimo ID
-            Dim strSQL1 As String = "SELECT MAX(IDArticolo) AS UltimoID FROM ARTICOLI WHERE IDAzienda='" & VariabiliGlobali.intIDAziendaCorrente & "'"
-            Dim sqlCmd1 As New SqlCommand(strSQL1, connSQL)
-            intULTIMO_ID = CInt(sqlCmd1.ExecuteScalar)
+            intULTIMO_ID = CInt(sqlCmd.ExecuteScalar)
 
             'REGISTRA LOG ATTIVITA
             Dim gest As New GestLogAttività
@@ -288,7 +287,7 @@ Module ModSQL_ARTICOLI
 
     Sub SQL_CancellaImmagineInARTICOLI(intIDArt As Integer)
 
-        Dim connSQL As New SqlConnection(DB_connessione.strConnServer)
+        Using connSQL As New SqlConnection(DB_connessione.strConnServer)
         connSQL.Open()
 
         Dim strImg As String
@@ -297,9 +296,11 @@ Module ModSQL_ARTICOLI
         Dim dataRead As SqlDataReader
         Dim sqlCmd As New SqlCommand(strImg, connSQL)
         dataRead = sqlCmd.ExecuteReader
+        dataRead.Close()
 
         'chiudo DB
         connSQL.Close()
+        End Using
 
     End Sub
 
@@ -555,20 +556,22 @@ Module ModSQL_ARTICOLI
     Function SQL_PesoArticolo(intidart As Integer) As Single
         Dim strSQL As String
         strSQL = "SELECT Peso FROM ARTICOLI WHERE IDArticolo = '" & intidart & "'"
-        Dim connSQL As New SqlConnection(DB_connessione.strConnServer)
+        Using connSQL As New SqlConnection(DB_connessione.strConnServer)
         Dim sqlCmd As New SqlCommand(strSQL, connSQL)
         Try
             connSQL.Open()
-            If sqlCmd.ExecuteScalar = Nothing Then
+            Dim objPeso As Object = sqlCmd.ExecuteScalar
+            If objPeso Is Nothing OrElse IsDBNull(objPeso) Then
                 SQL_PesoArticolo = 0
             Else
-                SQL_PesoArticolo = CSng(sqlCmd.ExecuteScalar)
+                SQL_PesoArticolo = CSng(objPeso)
             End If
             connSQL.Close()
 
         Catch ex As Exception
-
+            Throw
         End Try
+        End Using
     End Function
 
     Function SQL_UMPesoArticolo(intidart As Integer) As String
