@@ -16,24 +16,27 @@ Module ModSQL_ElencoProvvigioni
         Dim strSQL As String
         strSQL = "SELECT *" & _
         " FROM ElencoProvvigioni " & sb.ToString().Substring(0)
-        Dim cn As New SqlConnection(DB_connessione.strConnServer)
-        Dim da As New SqlDataAdapter(strSQL, cn)
         Dim ds As New DataSet
-        cn.Open()
-        da.Fill(ds, "ElencoProvvigioni")
-        cn.Close()
+        Using cn As New SqlConnection(DB_connessione.strConnServer)
+            Dim da As New SqlDataAdapter(strSQL, cn)
+            cn.Open()
+            da.Fill(ds, "ElencoProvvigioni")
+            cn.Close()
+        End Using
         Return ds
 
     End Function
     Public Sub SQL_EliminaIn_ElencoProvvigioni(ByVal strCondizWhere As String)
         Try
-            Dim ConnDEL As New SqlConnection(DB_connessione.strConnServer)
-            ConnDEL.Open()
-            Dim strSQLDELETE As String
-            strSQLDELETE = "DELETE FROM ElencoProvvigioni " & strCondizWhere
-            Dim cmdDelete = New SqlCommand(strSQLDELETE, ConnDEL)
-            cmdDelete.ExecuteNonQuery()
-            ConnDEL.Close()
+            Using ConnDEL As New SqlConnection(DB_connessione.strConnServer)
+                ConnDEL.Open()
+                Dim strSQLDELETE As String
+                strSQLDELETE = "DELETE FROM ElencoProvvigioni " & strCondizWhere
+                Using cmdDelete As New SqlCommand(strSQLDELETE, ConnDEL)
+                    cmdDelete.ExecuteNonQuery()
+                End Using
+                ConnDEL.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaProvviggione(" & vbNewLine & ex.Message)
         End Try
@@ -54,6 +57,7 @@ Module ModSQL_ElencoProvvigioni
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
 
     End Function
@@ -186,7 +190,7 @@ Module ModSQL_ElencoProvvigioni
     End Sub
 
     Public Function CalcTotProvvigione(ByVal TotImponibile As Decimal, ByVal percProvvigione As Single) As Decimal
-        Dim TotImportoProvvigione As Decimal = CDec(CSng(TotImponibile) * percProvvigione / 100)
+        Dim TotImportoProvvigione As Decimal = TotImponibile * CDec(percProvvigione) / 100
         Return Math.Round(TotImportoProvvigione, 2)
     End Function
 
