@@ -5,7 +5,8 @@ Imports System.Text
 ''' Counts the rows in each business table and loads selected tables into datasets so that backup
 ''' routines can size and copy the data. Every count function follows the same steps. It builds a
 ''' fixed COUNT(*) statement, opens a fresh connection inside a Using block, reads the single value
-''' with ExecuteScalar and returns it. Any error is swallowed and the function returns 0. The
+''' with ExecuteScalar and returns it. Most counters swallow any error and return 0, while the
+''' ANAGRAFICA and TabDocumenti counters pass the error on to the caller. The
 ''' dataset loaders turn an optional id string into an integer, add a WHERE clause only when an id
 ''' is given, and fill a new DataSet whose table carries the source table's name. Apart from the
 ''' connection strings they read, the functions share no state, so they can be called in any order.
@@ -68,6 +69,7 @@ Module ModSQL_FunzioniPerBackupDati
                 cn1.Close()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
 
@@ -207,6 +209,7 @@ Module ModSQL_FunzioniPerBackupDati
                 cn1.Close()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
 
@@ -523,11 +526,14 @@ Module ModSQL_FunzioniPerBackupDati
 
         ' Fill leaves a connection open if it was already open before the call, which is why an
         ' explicit Close follows it.
-        Sql_connection.Open()
-        ' The DataTable inside the DataSet is named after the source table, so callers look it up
-        ' by that name in ds.Tables.
-        Sql_adapter.Fill(ds, "TabRegFatturaPagamenti_Dettaglio")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            ' The DataTable inside the DataSet is named after the source table, so callers look it up
+            ' by that name in ds.Tables.
+            Sql_adapter.Fill(ds, "TabRegFatturaPagamenti_Dettaglio")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         Return ds
     End Function
@@ -556,9 +562,12 @@ Module ModSQL_FunzioniPerBackupDati
         Dim Sql_adapter As SqlDataAdapter = New SqlDataAdapter(SelectSql, Sql_connection)
         Dim ds As DataSet = New DataSet()
 
-        Sql_connection.Open()
-        Sql_adapter.Fill(ds, "ARTICOLI_CLIENTE")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            Sql_adapter.Fill(ds, "ARTICOLI_CLIENTE")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         Return ds
     End Function
@@ -581,9 +590,12 @@ Module ModSQL_FunzioniPerBackupDati
         Dim Sql_adapter As SqlDataAdapter = New SqlDataAdapter(SelectSql, Sql_connection)
         Dim ds As DataSet = New DataSet()
 
-        Sql_connection.Open()
-        Sql_adapter.Fill(ds, "ARTICOLI_PROD")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            Sql_adapter.Fill(ds, "ARTICOLI_PROD")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         Return ds
     End Function
@@ -609,9 +621,12 @@ Module ModSQL_FunzioniPerBackupDati
         Dim Sql_adapter As SqlDataAdapter = New SqlDataAdapter(SelectSql, Sql_connection)
         Dim ds As DataSet = New DataSet()
 
-        Sql_connection.Open()
-        Sql_adapter.Fill(ds, "SpeseCalcolate")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            Sql_adapter.Fill(ds, "SpeseCalcolate")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         Return ds
     End Function
@@ -635,9 +650,12 @@ Module ModSQL_FunzioniPerBackupDati
         Dim Sql_adapter As SqlDataAdapter = New SqlDataAdapter(SelectSql, Sql_connection)
         Dim ds As DataSet = New DataSet()
 
-        Sql_connection.Open()
-        Sql_adapter.Fill(ds, "TabPrimaNota")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            Sql_adapter.Fill(ds, "TabPrimaNota")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         Return ds
     End Function
@@ -660,9 +678,12 @@ Module ModSQL_FunzioniPerBackupDati
         Dim Sql_adapter As SqlDataAdapter = New SqlDataAdapter(SelectSql, Sql_connection)
         Dim ds As DataSet = New DataSet()
 
-        Sql_connection.Open()
-        Sql_adapter.Fill(ds, "TabPrimaNotaContabile")
-        Sql_connection.Close()
+        Try
+            Sql_connection.Open()
+            Sql_adapter.Fill(ds, "TabPrimaNotaContabile")
+        Finally
+            Sql_connection.Close()
+        End Try
 
         ' The returned DataSet always holds exactly one table, which is empty when no row matches
         ' the id.
