@@ -12,7 +12,7 @@ Module ModSQL_MOvimentazione
         '------------------------------------------------------------
         ' aggiunge alla stringa di ricerca l'id del magazzino selezionato
         '------------------------------------------------------------
-        If strIDMagazzino <> 0 Then
+        If strIDMagazzino <> "" And strIDMagazzino <> "0" Then
             Dim intID_Mag As Integer
             intID_Mag = Convert.ToInt32(strIDMagazzino)
             sb.Append(" AND (IDMagazzino = '" & intID_Mag & "')")
@@ -23,8 +23,7 @@ Module ModSQL_MOvimentazione
 
         strSQLCercaQtaImpegnateOrdinate = "SELECT SUM(QtaDaConsegnare) AS Qtà " &
                  " FROM TabDocumenti_Dettaglio " &
-                 " GROUP BY IDTipoDocumento, IDTipoDocumento, IDMagazzino, IDarticolo " &
-                 "  HAVING (IDArticolo = " & intID_Art & ")" &
+                 "  WHERE (IDArticolo = " & intID_Art & ")" &
                  " AND (IDTipoDocumento = '" & intIDTipoDocumento & "') " &
                  sb.ToString.Substring(0)
 
@@ -52,6 +51,7 @@ Module ModSQL_MOvimentazione
             End Using
         Catch e As Exception
             Console.WriteLine(e.Message)
+            Throw
         End Try
     End Function
     Public Function SQL_DS_CostiFornitore(strCondizAnd As String, strOrderMin_Max As String) As DataSet
@@ -67,13 +67,14 @@ Module ModSQL_MOvimentazione
         " PrezzoUnitario, PrzAcqScontato, IDMovArticoli, DataOperazione" &
         " HAVING (IDAzienda = '" & intIDAziendaCorrente & "') " & strCondizAnd & strOrderMin_Max
 
-        Dim objConn As New SqlConnection(strConnServer)
-        Dim da As New SqlDataAdapter(strSQL, objConn)
         Dim ds As New DataSet
+        Using objConn As New SqlConnection(strConnServer)
+            Dim da As New SqlDataAdapter(strSQL, objConn)
 
-        objConn.Open()
-        da.Fill(ds, "MovimentazioneArticoli")
-        objConn.Close()
+            objConn.Open()
+            da.Fill(ds, "MovimentazioneArticoli")
+            objConn.Close()
+        End Using
 
         Return ds
     End Function
@@ -85,13 +86,14 @@ Module ModSQL_MOvimentazione
         strSQL = "SELECT * FROM MovimentazioneArticoli" &
         " WHERE (1=1) AND TipologiaConto <> 'Rettifica quantità' " & strCondizAND & " " & strOrdinaPer
 
-        Dim objConn As New SqlConnection(strConnServer)
-        Dim da As New SqlDataAdapter(strSQL, objConn)
         Dim ds As New DataSet
+        Using objConn As New SqlConnection(strConnServer)
+            Dim da As New SqlDataAdapter(strSQL, objConn)
 
-        objConn.Open()
-        da.Fill(ds, "MovimentazioneArticoli")
-        objConn.Close()
+            objConn.Open()
+            da.Fill(ds, "MovimentazioneArticoli")
+            objConn.Close()
+        End Using
 
         Return ds
     End Function
@@ -138,7 +140,7 @@ Module ModSQL_MOvimentazione
 
             Dim strSQL As String
 
-            Dim objConn As New SqlConnection(strConnServer)
+            Using objConn As New SqlConnection(strConnServer)
             objConn.Open()
 
             strSQL = "DELETE FROM MovimentazioneArticoli" &
@@ -149,6 +151,7 @@ Module ModSQL_MOvimentazione
             MyComd.ExecuteNonQuery()
 
             objConn.Close()
+            End Using
 
 
         Catch ex As Exception
@@ -507,7 +510,7 @@ Module ModSQL_MOvimentazione
         '------------------------------------------------------------
         ' aggiunge alla stringa di ricerca l'id del magazzino selezionato
         '------------------------------------------------------------
-        If strIDMagazzino <> 0 Then
+        If strIDMagazzino <> "" And strIDMagazzino <> "0" Then
             intID_Mag = Convert.ToInt32(strIDMagazzino)
             sb.Append(" AND (IDMagazzino = '" & intID_Mag & "')")
         End If
@@ -649,8 +652,7 @@ Module ModSQL_MOvimentazione
 
         strSQL_PrzMedioAcq = "SELECT SUM(ImportoTotale) / NULLIF(SUM(Caricato), 0) AS przAcqMedio" &
                              " FROM MovimentazioneArticoli" &
-                             " GROUP BY IDMagazzino, IDArticolo, IDAzienda, TipoMovimento" &
-                             " HAVING (IDAzienda = '" & intIDAziendaCorrente & "') AND (TipoMovimento = 'CARICO') " & sb.ToString.Substring(0)
+                             " WHERE (IDAzienda = '" & intIDAziendaCorrente & "') AND (TipoMovimento = 'CARICO') " & sb.ToString.Substring(0)
 
         ' apre la connessione in base alla stringa strSQL_PrzMedioAcq
 
@@ -973,7 +975,7 @@ Module ModSQL_MOvimentazione
                     If Len2(NumSerialeLotto) = 0 Then
                         sqlComm.Parameters.AddWithValue("@SerialeLotto", DBNull.Value)
                     Else
-                        sqlComm.Parameters.AddWithValue("@SerialeLotto", Apici(NumSerialeLotto))
+                        sqlComm.Parameters.AddWithValue("@SerialeLotto", NumSerialeLotto)
                     End If
                     sqlComm.Parameters.AddWithValue("@Scadenza", DbDateOrNull(DataScadLotto))
                     sqlComm.Parameters.AddWithValue("@DataFattFornitore", DbDateOrNull(DataFattFornitore))
@@ -989,7 +991,7 @@ Module ModSQL_MOvimentazione
                     If Len2(strSerialeLottoPadre) = 0 Then
                         sqlComm.Parameters.AddWithValue("@SerialeLottoPadre", DBNull.Value)
                     Else
-                        sqlComm.Parameters.AddWithValue("@SerialeLottoPadre", Apici(strSerialeLottoPadre))
+                        sqlComm.Parameters.AddWithValue("@SerialeLottoPadre", strSerialeLottoPadre)
                     End If
 
                     sqlComm.Parameters.AddWithValue("@IdFornitoreRiferimento", intIDFornitoreRif)
@@ -1032,6 +1034,7 @@ Module ModSQL_MOvimentazione
 
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
 
