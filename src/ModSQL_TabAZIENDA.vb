@@ -9,8 +9,8 @@ Imports System.Text
 ''' return a scalar (name, row count, lowest or highest IDAzienda) or a DataSet whose table is named
 ''' AZIENDA. Inserts and updates bind every column through named parameters. DSAziendaCorrente and
 ''' SQL_UPDATE_AZIENDA take the company ID from intIDAziendaCorrente instead of an argument, so that
-''' value must identify the intended row before either is called. Some methods swallow exceptions
-''' and return a default, while the others let them reach the caller.
+''' value must identify the intended row before either is called. The ID lookups return a default
+''' for an empty table, and errors reach the caller.
 ''' </summary>
 Module ModSQL_TabAZIENDA
 
@@ -18,9 +18,8 @@ Module ModSQL_TabAZIENDA
     '                   S Q L   -    S C A L A R
     ' *************************************************************
     Public Function SQL_NOmeAziendaCorrente(intIDAzienda As Integer) As String
-        ' varTempValue is assigned only inside the Try, so if opening the connection or running
-        ' the query throws, the exception is swallowed and the function returns Nothing instead of
-        ' a string.
+        ' varTempValue is assigned only inside the Try, and if opening the connection or running
+        ' the query throws, the exception is passed on to the caller.
         Dim varTempValue As String
         Dim strSQL_Codice As String
         ' The query is parameterised on @IDAzienda, so the ID is sent as an integer value and is
@@ -44,6 +43,9 @@ Module ModSQL_TabAZIENDA
             End If
             myConnection_Script.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            myConnection_Script.Dispose()
         End Try
         '
         Return varTempValue
@@ -67,8 +69,9 @@ Module ModSQL_TabAZIENDA
         'apre connessione
         Dim myConnection_Script As SqlConnection = New SqlConnection(_connectStringAMDatabase())
         ' This connection uses _connectStringAMDatabase instead of strConnServer, unlike the rest
-        ' of this module. There is no Try block, so connection or SQL errors propagate to the
+        ' of this module. Errors are not caught, so connection or SQL errors propagate to the
         ' caller.
+        Try
         myConnection_Script.Open()
         '
         strSQL_Codice = "DELETE FROM AZIENDA  WHERE IDAzienda = @IDAzienda"
@@ -79,6 +82,9 @@ Module ModSQL_TabAZIENDA
         ' count from ExecuteNonQuery is discarded.
         myCommand_Script.ExecuteNonQuery()
         myConnection_Script.Close()
+        Finally
+            myConnection_Script.Dispose()
+        End Try
     End Sub
 
 
@@ -89,6 +95,7 @@ Module ModSQL_TabAZIENDA
         Dim strSQL_Codice As String
         'apre connessione
         Dim myConnection_Script As SqlConnection = New SqlConnection(strConnServer())
+        Try
         myConnection_Script.Open()
         '
         strSQL_Codice = "DELETE FROM TAB_PARAMETRI  WHERE IDAzienda = @IDAzienda"
@@ -99,6 +106,9 @@ Module ModSQL_TabAZIENDA
         myCommand_Script.Parameters.AddWithValue("@IDAzienda", intID)
         myCommand_Script.ExecuteNonQuery()
         myConnection_Script.Close()
+        Finally
+            myConnection_Script.Dispose()
+        End Try
     End Sub
 
 
@@ -144,11 +154,15 @@ Module ModSQL_TabAZIENDA
         ' table has no rows.
         daDati.SelectCommand.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorrente)
         dsDati = New DataSet
+        Try
         cnDB.Open()
         ' Fill stores the rows under the table name AZIENDA, so they are reachable as
         ' dsDati.Tables("AZIENDA").
         daDati.Fill(dsDati, "AZIENDA")
         cnDB.Close()
+        Finally
+            cnDB.Dispose()
+        End Try
         Return dsDati
 
     End Function
@@ -169,11 +183,15 @@ Module ModSQL_TabAZIENDA
         Dim cnDB = New SqlConnection(strConnServer)
         Dim daDati = New SqlDataAdapter(strSQL, cnDB)
         Dim dsDati = New DataSet
+        Try
         cnDB.Open()
         ' The DataTable is named AZIENDA, the same name DSAziendaCorrente uses, so code reading
         ' either DataSet can use one table name.
         daDati.Fill(dsDati, "AZIENDA")
         cnDB.Close()
+        Finally
+            cnDB.Dispose()
+        End Try
         Return dsDati
 
     End Function
@@ -185,19 +203,21 @@ Module ModSQL_TabAZIENDA
     Public Function SQL_UltimoIDAziendaRegistrato() As Integer
         Dim strSQL_Codice As String
         Dim sb As StringBuilder = New StringBuilder()
-        ' MAX over an empty table returns NULL, and Convert.ToInt32 throws on DBNull. The Catch
-        ' prints the message and the function falls through its end, returning the Integer default
-        ' 0. With IDs 3, 7 and 12 the result is 12; with no rows it is 0.
+        ' MAX over an empty table returns NULL, which is mapped to the Integer default 0. With
+        ' IDs 3, 7 and 12 the result is 12; with no rows it is 0.
         strSQL_Codice = "SELECT MAX(IDAzienda) AS UltimoID FROM AZIENDA "
         Using conn = New SqlConnection(strConnServer)
             Dim Cmd = New SqlCommand(strSQL_Codice, conn)
             Try
                 conn.Open()
-                Return Convert.ToInt32(Cmd.ExecuteScalar())
+                Dim result = Cmd.ExecuteScalar()
+                If IsDBNull(result) Then Return 0
+                Return Convert.ToInt32(result)
             Catch ex As Exception
-                ' Errors are only written to the console, so the caller sees 0 and cannot tell an
+                ' Errors are written to the console and then passed on, so the caller can tell an
                 ' empty table from a failed connection.
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
     End Function
@@ -216,10 +236,13 @@ Module ModSQL_TabAZIENDA
             Dim Cmd = New SqlCommand(strSQL_Codice, conn)
             Try
                 conn.Open()
-                ' An empty table, where MIN gives NULL, or any database error is caught with no
-                ' output. The function then ends without a Return, giving 0.
-                Return Convert.ToInt32(Cmd.ExecuteScalar())
+                ' An empty table, where MIN gives NULL, gives 0. Any database error is passed on to
+                ' the caller.
+                Dim result = Cmd.ExecuteScalar()
+                If IsDBNull(result) Then Return 0
+                Return Convert.ToInt32(result)
             Catch ex As Exception
+                Throw
             End Try
         End Using
     End Function
