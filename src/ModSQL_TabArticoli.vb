@@ -39,21 +39,21 @@ Module ModSQL_ProcEliminazArticolo
 
     Public Sub SQL_DeleteArticolo(ByVal intIDArt As Integer)
         Dim strSQL As String
-        Dim conn As New SqlConnection(DB_connessione.strConnServer)
+        Using conn As New SqlConnection(DB_connessione.strConnServer)
         conn.Open()
 
         strSQL = "DELETE FROM ARTICOLI  WHERE " & "IDArticolo = " & "'" & intIDArt & "'"
         Dim command As New SqlCommand(strSQL, conn)
         command.ExecuteNonQuery()
 
-        conn.Close()
+        End Using
     End Sub
 
     'ELIMINA PER ID Documento()
     Public Sub SQL_EliminaMovimento(ByVal strIntIDDoc As String, ByVal strintIDTipoDoc As String, ByVal strintIDArticolo As String)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
             Dim intIDDoc As Integer
@@ -76,7 +76,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaMovimento(" & vbCrLf & ex.Message)
         End Try
@@ -85,7 +85,7 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaListiniArticoli(ByVal intIDArt As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -93,7 +93,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaListiniArticoli(" & vbCrLf & ex.Message)
         End Try
@@ -102,7 +102,7 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaElementoInARTICOLI_PROD(ByVal intIDArticolo As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -110,7 +110,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaElementoInARTICOLI_PROD(" & vbCrLf & ex.Message)
         End Try
@@ -119,7 +119,7 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaTuttiComponentiInARTICOLI_PROD(ByVal intIDArticolo As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -127,7 +127,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaTuttiComponentiInARTICOLI_PROD(" & vbCrLf & ex.Message)
         End Try
@@ -147,7 +147,7 @@ Module ModSQL_ProcEliminazArticolo
         Try
             EliminaImmagineBARCODE_VARIANTI(intIDArt)
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -155,7 +155,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaInBARCODE_VARIANTI(" & vbCrLf & ex.Message)
         End Try
@@ -181,7 +181,7 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaArticoloInTabUbicazione(ByVal intIDArt As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -189,7 +189,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaArticoloInTabUbicazione(" & vbCrLf & ex.Message)
         End Try
@@ -198,7 +198,7 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaInARTICOLI_POS_VB(ByVal intIDArt As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
@@ -206,7 +206,7 @@ Module ModSQL_ProcEliminazArticolo
 
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaInARTICOLI_POS_VB(" & vbCrLf & ex.Message)
         End Try
@@ -215,14 +215,14 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaInARTICOLI_CLIENTE(ByVal intIDArt As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
             strSQL = "DELETE FROM ARTICOLI_CLIENTE WHERE " & "IDArticolo ='" & intIDArt & "'" & stbCondizione.ToString.Substring(0)
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaInARTICOLI_CLIENTE(" & vbCrLf & ex.Message)
         End Try
@@ -231,14 +231,14 @@ Module ModSQL_ProcEliminazArticolo
     Public Sub SQL_EliminaInARTICOLI_AGENTE(ByVal intIDArt As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
             Dim stbCondizione As New StringBuilder
 
             strSQL = "DELETE FROM ARTICOLI_AGENTE WHERE " & "IDArticolo ='" & intIDArt & "'" & stbCondizione.ToString.Substring(0)
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaInARTICOLI_AGENTE(" & vbCrLf & ex.Message)
         End Try
@@ -286,26 +286,26 @@ Module ModSQL_TabArticoli_Prod
                  " FROM  ARTICOLI_PROD LEFT OUTER JOIN" &
                  " ARTICOLI ON ARTICOLI_PROD.IDArtProd = ARTICOLI.IDArticolo" & stbCondizione.ToString.Substring(0)
 
-        Dim conn As New SqlConnection(DB_connessione.strConnServer)
+        Using conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(strSQL, conn)
         Dim ds As New DataSet
 
         conn.Open()
         da.Fill(ds, "ARTICOLI_PROD")
-        conn.Close()
         Return ds
+        End Using
     End Function
 
     Public Sub SQL_EliminaInArticolo_Prod(ByVal intIDArticolo As Integer)
         Try
             Dim strSQL As String
-            Dim conn As New SqlConnection(DB_connessione.strConnServer)
+            Using conn As New SqlConnection(DB_connessione.strConnServer)
             conn.Open()
 
             strSQL = "DELETE FROM ARTICOLI_PROD " & " WHERE IDArticolo = " & "'" & intIDArticolo & "'"
             Dim command As New SqlCommand(strSQL, conn)
             command.ExecuteNonQuery()
-            conn.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show("Errore nelle sub : SQL_EliminaInArticolo_Prod(" & vbCrLf & ex.Message)
         End Try
@@ -441,14 +441,14 @@ Module ModSQL_TabArticoli_Prod
                  "ARTICOLI_PROD.Quantità * " & strValQtaDaProd & " - ARTICOLI.QtàDisponibile AS QtaDaOrdinare " &
                  "FROM ARTICOLI_PROD LEFT OUTER JOIN " &
                  "ARTICOLI ON ARTICOLI_PROD.IDArtProd = ARTICOLI.IDArticolo " & stbCondizione.ToString.Substring(0)
-        Dim conn As New SqlConnection(DB_connessione.strConnServer)
+        Using conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(strSQL, conn)
         Dim ds As New DataSet
 
         conn.Open()
         da.Fill(ds, "ARTICOLI_PROD")
-        conn.Close()
         Return ds
+        End Using
     End Function
 
 End Module
