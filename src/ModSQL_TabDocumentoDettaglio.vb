@@ -30,8 +30,11 @@ Module ModSQL_TabDocumentoDettaglio
         dsDoc = New DataSet
 
         sConn.Open()
-        sDaDoc.Fill(dsDoc, "TabDocumenti_Dettaglio")
-        sConn.Close()
+        Try
+            sDaDoc.Fill(dsDoc, "TabDocumenti_Dettaglio")
+        Finally
+            sConn.Close()
+        End Try
 
         Return dsDoc
 
@@ -65,8 +68,11 @@ Module ModSQL_TabDocumentoDettaglio
         dsDoc = New DataSet
 
         sConn.Open()
-        sDaDoc.Fill(dsDoc, "TabDocumenti_Dettaglio")
-        sConn.Close()
+        Try
+            sDaDoc.Fill(dsDoc, "TabDocumenti_Dettaglio")
+        Finally
+            sConn.Close()
+        End Try
 
         Return dsDoc
 
