@@ -17,16 +17,18 @@ Module ModSQL_TabListiniDescrizione
 
         ' The UPDATE takes effect when the command executes; nothing is read from the returned
         ' reader.
-        reader = cmd.ExecuteReader()
-
-        db.Close()
+        Try
+            reader = cmd.ExecuteReader()
+            reader.Close()
+        Finally
+            db.Close()
+        End Try
 
     End Sub
 
     ''' <summary>
     ''' Returns the Listino number stored on the customer's ANAGRAFICA row for the current company,
-    ''' or 0 when no row matches or any exception is raised, because the empty Catch leaves int at
-    ''' its default.
+    ''' or 0 when no row matches or the Listino is empty; any exception is passed on to the caller.
     ''' </summary>
     Public Function ListinoCliente(ByVal intIDCLiente As Integer) As Integer
 
@@ -42,7 +44,7 @@ Module ModSQL_TabListiniDescrizione
             dbConnessione.Open()
             ' The query runs once for this test and a second time to read the value, so each
             ' lookup costs two round trips to the server.
-            If cmdScalar.ExecuteScalar() = Nothing Then
+            If IsDBNull(cmdScalar.ExecuteScalar()) OrElse cmdScalar.ExecuteScalar() = Nothing Then
 
                 int = 0
             Else
@@ -52,6 +54,9 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            dbConnessione.Close()
         End Try
         Return int
 
@@ -85,14 +90,16 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+        Finally
+            dbConnessione.Close()
         End Try
 
         Return str
 
     End Function
     ''' <summary>
-    ''' Reads the AggAutomDaPrzBase flag of one list, returning False for a missing list or on
-    ''' error; RegistraArtInTabListiniPrezzi copies this flag onto each new price row.
+    ''' Reads the AggAutomDaPrzBase flag of one list, returning False for a missing list and passing
+    ''' errors on; RegistraArtInTabListiniPrezzi copies this flag onto each new price row.
     ''' </summary>
     Public Function VerificaAggAutomDaPrzbase(ByVal intIDListino As Integer) As Boolean 'Verifica se il ListinoX si aggiorna automaticamente dal prezzo base
 
@@ -115,6 +122,9 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            dbConnessione.Close()
         End Try
         Return bool
 
@@ -144,6 +154,9 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            dbConnessione.Close()
         End Try
         Return bool
 
@@ -173,6 +186,8 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+        Finally
+            dbConnessione.Close()
         End Try
 
         Return int
@@ -203,6 +218,8 @@ Module ModSQL_TabListiniDescrizione
             End If
             dbConnessione.Close()
         Catch ex As Exception
+        Finally
+            dbConnessione.Close()
         End Try
         Return bool
 
@@ -249,9 +266,12 @@ Module ModSQL_TabListiniDescrizione
         Dim ds As DataSet = New DataSet
 
         conn.Open()
-        ' Callers find the rows in ds.Tables("TabListiniDescrizione").
-        adapter.Fill(ds, "TabListiniDescrizione")
-        conn.Close() ' close connection DB
+        Try
+            ' Callers find the rows in ds.Tables("TabListiniDescrizione").
+            adapter.Fill(ds, "TabListiniDescrizione")
+        Finally
+            conn.Close() ' close connection DB
+        End Try
 
         SQL_DSTabListiniDescrizione = ds
 
@@ -370,12 +390,10 @@ Module ModSQL_TabListiniDescrizione
         'CICLO PER PRENDERE TUTTI I LISTINI ABILITATI !
         'Cycle to read out the price lists that are enabled.
 
-        Dim intConteoIDListinoTAB As Integer
-        ' The number of enabled lists sets the loop bound, and each number from 1 to it is used as
-        ' an IDListino; with three enabled lists the loop visits lists 1, 2 and 3, and with none
+        ' The loop visits the IDListino of each enabled list of the current company; with none
         ' it does nothing.
-        intConteoIDListinoTAB = SQL_ContaRecord_TabListiniDescrizione("AND abilitato = 'True'")
-        For i As Integer = 1 To intConteoIDListinoTAB
+        For Each rowListino As DataRow In SQL_DSTabListiniDescrizione("AND abilitato = 'True'").Tables("TabListiniDescrizione").Select("IDAzienda = " & intIDAziendaCorrente)
+            Dim i As Integer = CInt(rowListino("IDListino"))
             'For every system list...
 
             ' i è l'ID del Listino
