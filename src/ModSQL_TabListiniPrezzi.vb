@@ -28,7 +28,7 @@ Module ModSQL_TabListiniPrezzi
                  "  TabListiniDescrizione ON TabListiniPrezzi.IDListino = TabListiniDescrizione.IDListino " &
                  " WHERE  IDAzienda = '" & intIDAziendaCorrente & "' AND abilitato = 'True' AND IDArticolo = '" & intiDArticolo & "'"
 
-            Dim cnAzi As New SqlConnection(strConnServer)
+            Using cnAzi As New SqlConnection(strConnServer)
             Dim daAzi As New SqlDataAdapter(strSQL, cnAzi)
             Dim dsAzi As New DataSet
 
@@ -36,8 +36,9 @@ Module ModSQL_TabListiniPrezzi
             daAzi.Fill(dsAzi, "TabListiniPrezzi")
             cnAzi.Close()
             Return dsAzi
+            End Using
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function
@@ -57,6 +58,7 @@ Module ModSQL_TabListiniPrezzi
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
 
 
@@ -65,7 +67,7 @@ Module ModSQL_TabListiniPrezzi
         Dim strSQL As String = "SELECT * FROM TabListiniPrezzi " &
                       "INNER JOIN TabListiniDescrizione ON TabListiniPrezzi.IDListino = TabListiniDescrizione.IDListino " & strCondizWHERE & " AND TabListiniDescrizione.abilitato = 1 ORDER BY TabListiniPrezzi.ID, TabListiniPrezzi.IDListino"
 
-        Dim cnAzi As New SqlConnection(strConnServer)
+        Using cnAzi As New SqlConnection(strConnServer)
         Dim daAzi As New SqlDataAdapter(strSQL, cnAzi)
         Dim dsAzi As New DataSet
 
@@ -74,6 +76,7 @@ Module ModSQL_TabListiniPrezzi
         cnAzi.Close()
 
         Return dsAzi
+        End Using
 
     End Function
     Public Sub SQL_INSERTInTabListiniPrezzi(ByVal intIDListino As Integer,
@@ -182,7 +185,7 @@ Module ModSQL_TabListiniPrezzi
     Public Sub SQL_DeleteInTabListiniPrezzi(ByVal strCondizWHERE As String)
         Try
             Dim strSQL_Delete As String
-            Dim cnAzi As New SqlConnection(strConnServer)
+            Using cnAzi As New SqlConnection(strConnServer)
             cnAzi.Open()
             ' Cancello i dat presenti
             strSQL_Delete = "DELETE FROM TabListiniPrezzi  " & strCondizWHERE
@@ -190,8 +193,10 @@ Module ModSQL_TabListiniPrezzi
             cmdAzi.ExecuteNonQuery()
 
             cnAzi.Close()
+            End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -199,7 +204,7 @@ Module ModSQL_TabListiniPrezzi
 
         Dim strSQLSelect As String = "SELECT Prezzo FROM TabListiniPrezzi " & strCondizWHERE
 
-        Dim cnAzi As New SqlConnection(strConnServer)
+        Using cnAzi As New SqlConnection(strConnServer)
         Dim cmdAzi As New SqlCommand(strSQLSelect, cnAzi)
 
         Dim dblPrezzo As Decimal
@@ -214,17 +219,18 @@ Module ModSQL_TabListiniPrezzi
             End If
             cnAzi.Close()
         Catch ex As Exception
-
+            Throw
         End Try
 
         Return dblPrezzo
+        End Using
 
     End Function
     Public Function SQL_percRicarico_InListiniPrezzi(ByVal strCondizWHERE As String) As Decimal
 
         Dim strSQLSelect As String = "SELECT percRicarico FROM TabListiniPrezzi " & strCondizWHERE
 
-        Dim cnAzi As New SqlConnection(strConnServer)
+        Using cnAzi As New SqlConnection(strConnServer)
         Dim cmdAzi As New SqlCommand(strSQLSelect, cnAzi)
 
         Dim dblPrezzo As Decimal
@@ -239,10 +245,11 @@ Module ModSQL_TabListiniPrezzi
             End If
             cnAzi.Close()
         Catch ex As Exception
-
+            Throw
         End Try
 
         Return dblPrezzo
+        End Using
 
     End Function
     Public Sub SQL_AggPrezzi_InTabListiniPrezzi(ByVal valPrezzo As Decimal,
