@@ -65,7 +65,7 @@ Module ModSQL_TabPagamenti
             End Using
 
         Catch ex As Exception
-            Console.WriteLine(ex.Message)
+            MessageBox.Show("Errore in SQL_ContaRecord_TabPagamenti." & vbCrLf & ex.Message, "Pagamenti", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Function
         End Try
 
