@@ -46,11 +46,11 @@ Module ModSQL_TabParametri
                 conn.Open()
                 ' COUNT(*) always yields exactly one row, so ExecuteScalar does not return Nothing
                 ' here and an empty table gives 0. A failure opening the connection or running the
-                ' query is caught and dropped, and control then leaves the function without a
-                ' Return. In VB that hands back the Integer default 0, so an unreachable server
-                ' looks the same to callers as an empty table.
+                ' query is raised again to the caller, so an unreachable server does not look
+                ' the same to callers as an empty table.
                 Return Convert.ToInt32(cmd.ExecuteScalar())
             Catch ex As Exception
+                Throw
             End Try
         End Using
     End Function
@@ -139,12 +139,12 @@ Module ModSQL_TabParametri
     End Function
 
     ''' <summary>
-    ''' Returns IDNumPredefVB, but the builder is left empty, so no WHERE clause is appended and the
-    ''' statement reads that column across every row of TAB_PARAMETRI. The result therefore does not
-    ''' depend on intIDAziendaCorrente.
+    ''' Returns IDNumPredefVB for the current company, the value stored from intIDNumPredefVB.
     ''' </summary>
     Public Function SQL_intNumerazPredefVB() As Integer
         Dim StringaWhere As New StringBuilder
+
+        StringaWhere.Append("WHERE IDAzienda = '" & intIDAziendaCorrente & "'")
 
         Sql = "SELECT IDNumPredefVB FROM TAB_PARAMETRI " & StringaWhere.ToString.Substring(0)
         Return cl._sqlScalar_int(Sql, Nothing)
@@ -633,8 +633,8 @@ Module ModSQL_TabParametri
             Return False
         Else
 
-            ' Passing Nothing makes the count cover the whole table. Since the count also returns
-            ' 0 when its query fails, an unreachable database makes this method answer False.
+            ' Passing Nothing makes the count cover the whole table. When the count query fails,
+            ' its error reaches the caller instead of being read as 0.
             If SQL_ContaRecInTAB_PARAMETRI_(Nothing) = 0 Then 'se non c'è alloga ricordati che il primario che cerchi poi viene inserito
                 Return False
             Else
@@ -691,6 +691,8 @@ Module ModSQL_TabParametri
 
         Catch ex As Exception
 
+        Finally
+            conn.Dispose()
         End Try
 
         ' Every failure path, from a connection that will not open to a bad column name, ends here
