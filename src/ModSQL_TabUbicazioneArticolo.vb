@@ -19,13 +19,14 @@ Module ModSQL_TabUbicazioneArticolo
 
         Sql = "SELECT * FROM TabUbicazioneVoci " & sb.ToString.Substring(0) & "ORDER BY Descrizione"
         ' Imposta la connessione e gli adattatori
-        Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+        Using Conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(Sql, Conn)
         Dim ds As New DataSet
         Conn.Open()
         da.Fill(ds, "TabUbicazioneVoci")
         Conn.Close()
         Return ds
+        End Using
     End Function
 
 
@@ -40,7 +41,7 @@ Module ModSQL_TabUbicazioneArticolo
 
         Sql = "SELECT * FROM TabPosizioneArticolo " & sb.ToString.Substring(0) & "ORDER BY DescrizionePosizione"
 
-        Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+        Using Conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(Sql, Conn)
         Dim ds As New DataSet
 
@@ -49,6 +50,7 @@ Module ModSQL_TabUbicazioneArticolo
         Conn.Close()
 
         Return ds
+        End Using
     End Function
 
 
@@ -56,13 +58,14 @@ Module ModSQL_TabUbicazioneArticolo
 
         Dim Sql As String
 
-        Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+        Using Conn As New SqlConnection(DB_connessione.strConnServer)
         Conn.Open()
 
         Sql = "DELETE FROM TabUbicazioneArticolo " & strWhere
         Dim cmd As SqlCommand = New SqlCommand(Sql, Conn)
         cmd.ExecuteNonQuery()
         Conn.Close()
+        End Using
 
     End Sub
 
@@ -92,6 +95,7 @@ Module ModSQL_TabUbicazioneArticolo
                 cmd.ExecuteNonQuery()
                 conn.Close()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End Using
 
