@@ -47,6 +47,7 @@ Module ModSQL_Tab_CodiciISOStati
             End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Function
 
@@ -54,13 +55,14 @@ Module ModSQL_Tab_CodiciISOStati
         Try
             Dim Sql As String
 
-            Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+            Using Conn As New SqlConnection(DB_connessione.strConnServer)
             Conn.Open()
 
             Sql = "DELETE FROM Tab_CodiciISOStati " & " WHERE ID= '" & intID & "'"
             Dim cmd As SqlCommand = New SqlCommand(Sql, Conn)
             cmd.ExecuteNonQuery()
             Conn.Close()
+            End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
         End Try
@@ -75,14 +77,18 @@ Module ModSQL_Tab_CodiciISOStati
         Dim cmd As SqlCommand = New SqlCommand(Sql, Conn)
         Try
             Conn.Open()
-            If cmd.ExecuteScalar = Nothing Then
+            Dim objDescrizione As Object = cmd.ExecuteScalar
+            If objDescrizione Is Nothing OrElse IsDBNull(objDescrizione) Then
                 strDescrizione = ""
             Else
-                strDescrizione = CStr(cmd.ExecuteScalar)
+                strDescrizione = CStr(objDescrizione)
             End If
 
             Conn.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            Conn.Dispose()
         End Try
         Return strDescrizione
     End Function
