@@ -62,10 +62,11 @@ Module ModSQl_ARTICOLI_CLIENTE
             Try
 
                 Conn.Open()
-                If cmdCount.ExecuteScalar = Nothing Then
+                Dim objUltimo As Object = cmdCount.ExecuteScalar
+                If objUltimo Is Nothing OrElse IsDBNull(objUltimo) Then
                     UltimoID = 0
                 Else
-                    UltimoID = Convert.ToInt32(cmdCount.ExecuteScalar)
+                    UltimoID = Convert.ToInt32(objUltimo)
                 End If
 
                 Return UltimoID
@@ -77,7 +78,7 @@ Module ModSQl_ARTICOLI_CLIENTE
     End Function
     Public Sub SQL_DeleteInARTICOLI_CLIENTE(ByVal intID As Integer)
         Try
-            Dim ConnDEL As New SqlConnection(DB_connessione.strConnServer)
+            Using ConnDEL As New SqlConnection(DB_connessione.strConnServer)
             ConnDEL.Open()
             Dim strSQLDELETE As String
             strSQLDELETE = "DELETE FROM ARTICOLI_CLIENTE " & " WHERE ID= @ID"
@@ -85,6 +86,7 @@ Module ModSQl_ARTICOLI_CLIENTE
             cmdDelete.Parameters.AddWithValue("@ID", intID)
             cmdDelete.ExecuteNonQuery()
             ConnDEL.Close()
+            End Using
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
@@ -178,7 +180,7 @@ Module ModSQl_ARTICOLI_CLIENTE
 
     End Sub
     Public Function SQL_IMpostaAbilitato_ARTICOLI_CLIENTE(ByVal intID As Integer, bitAbilita As Boolean)
-        Dim dbconnON As New SqlConnection(DB_connessione.strConnServer)
+        Using dbconnON As New SqlConnection(DB_connessione.strConnServer)
         dbconnON.Open()
         Dim stmton As String = "UPDATE [ARTICOLI_CLIENTE]  SET " & _
             "[Abilita] = @Abilita " & _
@@ -186,8 +188,10 @@ Module ModSQl_ARTICOLI_CLIENTE
         Dim cmdOnPrinc = New SqlCommand(stmton, dbconnON)
         cmdOnPrinc.Parameters.AddWithValue("@Abilita", bitAbilita)
         cmdOnPrinc.Parameters.AddWithValue("@ID", intID)
-        Dim ReaderON = cmdOnPrinc.ExecuteReader()
+        Using ReaderON = cmdOnPrinc.ExecuteReader()
+        End Using
         dbconnON.Close()
+        End Using
     End Function
 
 End Module
