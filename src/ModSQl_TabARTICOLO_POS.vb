@@ -20,9 +20,12 @@ Module ModSQl_TabARTICOLO_POS
         Dim myDataAdapter As New SqlClient.SqlDataAdapter(strSQL, myConnection)
         Dim myData As New DataSet()
 
-        myConnection.Open()
-        myDataAdapter.Fill(myData, "ARTICOLI_POS_VB")
-        myConnection.Close()
+        Try
+            myConnection.Open()
+            myDataAdapter.Fill(myData, "ARTICOLI_POS_VB")
+        Finally
+            myConnection.Close()
+        End Try
 
         Return myData
 
@@ -69,9 +72,12 @@ Module ModSQl_TabARTICOLO_POS
         Dim myConnection As New SqlClient.SqlConnection(DB_connessione.strConnServer)
         Dim myDataAdapter As New SqlClient.SqlDataAdapter(strSQL, myConnection)
 
-        myConnection.Open()
-        myDataAdapter.Fill(dataSet, "ARTICOLI_POS_VB")
-        myConnection.Close()
+        Try
+            myConnection.Open()
+            myDataAdapter.Fill(dataSet, "ARTICOLI_POS_VB")
+        Finally
+            myConnection.Close()
+        End Try
 
         Return dataSet
 
@@ -111,7 +117,7 @@ Module ModSQl_TabARTICOLO_POS
     End Function
     ''' <summary>
     ''' Reports whether the category intiDCateg of the current company already holds at least one
-    ''' item button. As above, an exception ends in False.
+    ''' item button. An exception reaches the caller.
     ''' </summary>
     Public Function SQL_verEsistenzaPulsantePerCategoria(intiDCateg As Integer) As Boolean
         Try
@@ -139,12 +145,13 @@ Module ModSQl_TabARTICOLO_POS
             Return bolValore
 
         Catch ex As Exception
+            Throw
         End Try
     End Function
     ''' <summary>
     ''' Counts the current company's rows with the given IDPulsante, optionally narrowed to a
     ''' category and to item buttons. It returns True when the count is above zero and False when it
-    ''' is zero or when any exception occurs.
+    ''' is zero. Any exception reaches the caller.
     ''' </summary>
     Public Function SQL_verEsistenzaPulsante(intIDPulsante As Integer, strIntIDCategoria As Integer, strbitArticoloPos As String) As Boolean
         Try
@@ -190,6 +197,7 @@ Module ModSQl_TabARTICOLO_POS
             Return bolValore
 
         Catch ex As Exception
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -367,9 +375,11 @@ Module ModSQl_TabARTICOLO_POS
         Dim myCommand As New SqlClient.SqlCommand(stringaSQL, myConnection)
 
         ' esegui comando
-        myCommand.ExecuteNonQuery()
-
-        myConnection.Close()
+        Try
+            myCommand.ExecuteNonQuery()
+        Finally
+            myConnection.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Proposes the next category button number for the current company: the highest IDPulsante
@@ -392,7 +402,8 @@ Module ModSQl_TabARTICOLO_POS
 
             Try
                 myConnection.Open()
-                lastReadInsert = Convert.ToInt32(myCommand.ExecuteScalar())
+                Dim valore As Object = myCommand.ExecuteScalar()
+                If Not IsDBNull(valore) Then lastReadInsert = Convert.ToInt32(valore)
                 ' On an Integer, Nothing is 0, so this branch catches a maximum of 0: a maximum of
                 ' 0 gives 1, and a maximum of 7 gives 8.
                 If lastReadInsert = Nothing Then
@@ -429,7 +440,8 @@ Module ModSQl_TabARTICOLO_POS
 
             Try
                 myConnection.Open()
-                lastReadInsert = Convert.ToInt32(myCommand.ExecuteScalar())
+                Dim valore As Object = myCommand.ExecuteScalar()
+                If Not IsDBNull(valore) Then lastReadInsert = Convert.ToInt32(valore)
                 If lastReadInsert = Nothing Then
                     lastReadInsert = 1
                 Else
