@@ -24,8 +24,8 @@ Module ModSQl_VerificaEliminazione
             ' Server converts it when comparing with the column. For example, 42 is sent as "42".
             cmd.Parameters.AddWithValue("@ID", CStr(intIDcategoria))
             ' If opening the connection or running the query throws, the exception is swallowed
-            ' and the function returns its default value, False. A failed check therefore reads as
-            ' "not used".
+            ' and the function returns True. A failed check therefore reads as
+            ' "in use".
             Try
                 cnn.Open()
                 ' Any count above zero means the category is in use. For example, a count of 3
@@ -37,13 +37,14 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDCategInARTICOLI_POS_VB = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDCategInARTICOLI_POS_VB = True
             End Try
         End Using
     End Function
 
     ''' <summary>
     ''' Same check as above against ARTICOLI, whose category column is IDcategorie. On any exception
-    ''' it returns False.
+    ''' it returns True.
     ''' </summary>
     Function SQL_verEsistIDCategInARTICOLI(ByVal intIDcategoria As Integer) As Boolean
         Dim strQuery As String = " SELECT COUNT(*) FROM ARTICOLI WHERE IDcategorie = @ID"
@@ -60,6 +61,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDCategInARTICOLI = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDCategInARTICOLI = True
             End Try
         End Using
     End Function
@@ -83,6 +85,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDCategInARTICOLI_CLIENTE = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDCategInARTICOLI_CLIENTE = True
             End Try
         End Using
     End Function
@@ -186,7 +189,7 @@ Module ModSQl_VerificaEliminazione
         Dim attenzione As String
 
         ' The three dedicated helpers and the generic SQL_verEsistIDInTabella all query through
-        ' strConnServer. Any of them returns False on error.
+        ' strConnServer. Any of them returns True on error.
         If SQL_verEsistIDArtInARTICOLI_POS_VB(intIDArticolo) Then
             strTabella = "Vendita a banco Articoli dei pulsanti"
             attenzione = attenzione & " -" & strTabella & vbNewLine
@@ -320,6 +323,7 @@ Module ModSQl_VerificaEliminazione
                     bitEliminaTutti = True
                     bitEsito = True
                 End If
+                frm.Dispose()
             Else
                 ' Single delete: a Yes/No box listing the tables that use the article. Only Yes
                 ' allows the deletion.
@@ -344,7 +348,7 @@ Module ModSQl_VerificaEliminazione
 
     ''' <summary>
     ''' Returns True when MovimentazioneArticoli has at least one stock movement for the article. It
-    ''' returns False on error.
+    ''' returns True on error.
     ''' </summary>
     Function SQL_verEsistIDArtInMovimenti(ByVal intIDArticolo As Integer) As Boolean
         Dim strQuery As String = " SELECT COUNT(*) FROM MovimentazioneArticoli WHERE IDArticolo = @ID"
@@ -361,6 +365,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDArtInMovimenti = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDArtInMovimenti = True
             End Try
         End Using
     End Function
@@ -383,6 +388,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDArtInARTICOLI_POS_VB = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDArtInARTICOLI_POS_VB = True
             End Try
         End Using
     End Function
@@ -405,6 +411,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDArtInARTICOLI_AGENTE = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDArtInARTICOLI_AGENTE = True
             End Try
         End Using
     End Function
@@ -428,6 +435,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDArtInARTICOLI_CLIENTE = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDArtInARTICOLI_CLIENTE = True
             End Try
         End Using
     End Function
@@ -790,7 +798,7 @@ Module ModSQl_VerificaEliminazione
         ' server and credentials.
         Using cnn As New SqlConnection(_connectStringAMDatabase.Replace("AMDatabase", strNomeArchivio))
             Dim cmd As New SqlCommand(strQuery, cnn)
-            ' Like the other checks, it returns False both when no row matches and when any
+            ' It returns False when no row matches and True when any
             ' exception occurs, such as a missing archive database or table.
             cmd.Parameters.AddWithValue("@ID", CStr(intID))
             Try
@@ -802,6 +810,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDInTabellaInArchivi = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDInTabellaInArchivi = True
             End Try
         End Using
     End Function
@@ -813,7 +822,7 @@ Module ModSQl_VerificaEliminazione
     ''' </summary>
     Function SQL_verEsistIDInTabella(ByVal intID As Integer, ByVal strNomeTab As String, ByVal strNomecampo As String) As Boolean
         ' Only @ID is parameterized. An unknown table or column name makes the query throw, which
-        ' is caught and reported as False.
+        ' is caught and reported as True.
         Dim strQuery As String = " SELECT COUNT(*) FROM " & strNomeTab & " WHERE " & strNomecampo & " = @ID"
         Using cnn As New SqlConnection(strConnServer)
             Dim cmd As New SqlCommand(strQuery, cnn)
@@ -827,6 +836,7 @@ Module ModSQl_VerificaEliminazione
                     SQL_verEsistIDInTabella = True
                 End If
             Catch ex As Exception
+                SQL_verEsistIDInTabella = True
             End Try
         End Using
     End Function
@@ -895,7 +905,7 @@ Module ModSQl_VerificaEliminazione
 
 
     ''' <summary>
-    ''' A size can be deleted only if no article in ARTICOLI refers to it through IDTaglie.
+    ''' A size can be deleted only if no article in ARTICOLI refers to it through IDTaglia.
     ''' Movements and documents are checked separately by SQL_ConsentiEliminaTaglieInMOvimenti.
     ''' </summary>
     Function SQL_ConsentiEliminaTaglia(ByVal intIDTaglie As Integer) As Boolean
@@ -907,8 +917,8 @@ Module ModSQl_VerificaEliminazione
         Dim bitConsenti As Boolean
         Dim bitEsito As Boolean
 
-        ' On a query error the helper returns False, so the size is treated as unused.
-        If SQL_verEsistIDInTabella(intIDTaglie, "ARTICOLI", "IDTaglie") Then
+        ' On a query error the helper returns True, so the size is treated as in use.
+        If SQL_verEsistIDInTabella(intIDTaglie, "ARTICOLI", "IDTaglia") Then
             strTabella = "ARTICOLI"
             attenzione = attenzione & " -" & strTabella & vbNewLine
             strDicitura = False
@@ -1070,7 +1080,7 @@ Module ModSQl_VerificaEliminazione
         Dim bitConsenti As Boolean
         Dim bitEsito As Boolean
 
-        ' As with the other checks, a failed query counts as "not found" and does not stop the
+        ' As with the other checks, a failed query counts as "found" and stops the
         ' deletion.
         If SQL_verEsistIDInTabella(intIDTaglia, "MovimentazioneArticoli", "IDTaglia") Then
             strTabella = "Movimentazione Articoli"
