@@ -272,10 +272,11 @@ Module ModSql_PrimaNota
                                             " AND (DATEPART(YEAR, TabDocumenti.DataDocumento) = '" & intAnnoCorr & "')")
             Case "PerAnno"
 
-                ' The year compared here is intAnnoCorr, taken from DataNow.
-                Str_Filtro.Append(" AND (DATEPART(YEAR, TabPrimaNotaContabile.Data) = '" & intAnnoCorr & "')")
+                ' The year compared here is intAnnoDoc; when it is 0, intAnnoCorr taken from DataNow is used.
+                Dim annoFiltro As Integer = If(intAnnoDoc = 0, intAnnoCorr, intAnnoDoc)
+                Str_Filtro.Append(" AND (DATEPART(YEAR, TabPrimaNotaContabile.Data) = '" & annoFiltro & "')")
 
-                Str_Filtro_TabDocum.Append(ControlloNumSec & " AND (DATEPART(YEAR, TabDocumenti.DataDocumento) = '" & intAnnoCorr & "')")
+                Str_Filtro_TabDocum.Append(ControlloNumSec & " AND (DATEPART(YEAR, TabDocumenti.DataDocumento) = '" & annoFiltro & "')")
 
             Case "PerDate"
 
