@@ -967,7 +967,7 @@ Partial Module Mod_CreaFileConfig
         writer.WriteEndElement()
 
         writer.WriteStartElement("PathFileNotaArticoli")
-        writer.WriteString(pathEcr)
+        writer.WriteString(strPathArtdaOrdinare)
         writer.WriteEndElement()
 
         writer.WriteStartElement("PathFileFattPA")
