@@ -100,6 +100,7 @@ Module Mod_FunzioniSQL
                 End If
             End If
         Loop
+        myReader.Close()
         If Len2(strDescrPosizione) > 0 Then
             strDescrPosizione = " -> " & strDescrPosizione
         End If
@@ -192,6 +193,7 @@ Module Mod_FunzioniSQL
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
 
     End Function
@@ -208,11 +210,14 @@ Module Mod_FunzioniSQL
 
         Try
             myConnessione.Open()
-            giacenza = Convert.ToInt32(myCommand.ExecuteScalar)
+            Dim objSomma As Object = myCommand.ExecuteScalar
+            If objSomma IsNot DBNull.Value Then giacenza = Convert.ToInt32(objSomma)
             myConnessione.Close()
 
         Catch ex As Exception
-
+            Throw
+        Finally
+            myConnessione.Close()
         End Try
 
         Return giacenza
@@ -226,13 +231,16 @@ Module Mod_FunzioniSQL
 
         Try
             myConnessione.Open()
-            If myCommand.ExecuteScalar() = Nothing Then
+            Dim objRagione As Object = myCommand.ExecuteScalar()
+            If objRagione Is Nothing OrElse objRagione Is DBNull.Value Then
                 rtnRagioneSociale = ""
             Else
-                rtnRagioneSociale = myCommand.ExecuteScalar
+                rtnRagioneSociale = objRagione
             End If
             myConnessione.Close()
         Catch ex As Exception
+            myConnessione.Close()
+            Throw
         End Try
 
         Return rtnRagioneSociale
@@ -290,9 +298,9 @@ Module Mod_FunzioniSQL
             End If
             If Trim(strDescrArt) <> String.Empty Then
                 If cercaArtPerPrimaLettera = True Then
-                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizionee LIKE '" & Trim(Apici(strDescrArt)) & "%'")
+                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizione LIKE '" & Trim(Apici(strDescrArt)) & "%'")
                 Else
-                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizionee LIKE '%" & Trim(Apici(strDescrArt)) & "%'")
+                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizione LIKE '%" & Trim(Apici(strDescrArt)) & "%'")
                 End If
             End If
             If Trim(strSerialeLotto) <> String.Empty Then
@@ -361,9 +369,9 @@ Module Mod_FunzioniSQL
             End If
             If Trim(strDescrArt) <> String.Empty Then
                 If cercaArtPerPrimaLettera = True Then
-                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizionee LIKE '" & Trim(Apici(strDescrArt)) & "%'")
+                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizione LIKE '" & Trim(Apici(strDescrArt)) & "%'")
                 Else
-                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizionee LIKE '%" & Trim(Apici(strDescrArt)) & "%'")
+                    sb_condizWhereAND.Append(" AND  ARTICOLI.Descrizione LIKE '%" & Trim(Apici(strDescrArt)) & "%'")
                 End If
             End If
             If Trim(strSerialeLotto) <> String.Empty Then
@@ -1063,8 +1071,8 @@ Module Mod_FunzioniSQL
             Case Is = "PerAnno"
 
             Case Is = "PerDate"
-                sb_condizWhere.Append("WHERE DataOperazione >= '" & FormattaDataISO(DataInizio) & "' AND " & _
-                                                "DataOperazione <= '" & FormattaDataISO(DataFine) & "'")
+                sb_condizWhere.Append("WHERE DataOperazione >= '" & FormattaDataISO(Data_Inizio) & "' AND " & _
+                                                "DataOperazione <= '" & FormattaDataISO(Data_fine) & "'")
         End Select
 
         If strIDAnagrafica <> Nothing Then
@@ -1221,7 +1229,7 @@ Module Mod_FunzioniSQL
         Dim przFornIva As String = Convert.ToString(przAcqFornIvato)
         Dim strSQL As String
 
-        Dim myConnessione As New SqlConnection(strConnServer())
+        Using myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
         przForn = przForn.ToString.Replace(",", ".")
@@ -1236,6 +1244,7 @@ Module Mod_FunzioniSQL
         Dim aggPrezzoListino As New SqlCommand(strSQL, myConnessione)
         aggPrezzoListino.ExecuteNonQuery()
         myConnessione.Close()
+        End Using
 
     End Sub
 
@@ -2030,7 +2039,7 @@ Module Mod_FunzioniSQL
         strSQL = "SELECT MAX(NumFattFornitore) AS NumFattFornitore " & _
                  "FROM   MovimentazioneArticoli " & _
                  "WHERE (IDAnagrafica = '" & intiIDAnagraficaForn & "') AND (IDArticolo = '" & intidArticolo & "') AND " & _
-                 "(DataFattFornitore = '" & UltimaDataFatt & "' ) "
+                 "(DataFattFornitore = '" & UltimaDataFatt.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ) "
         Using myConn As New SqlConnection(strConnServer())
             Dim myCommand As New SqlCommand(strSQL, myConn)
             Try
@@ -2172,6 +2181,7 @@ Module Mod_FunzioniSQL
                 myConnessione.Close()
                 Return NewIDTab
             Catch e As Exception
+                Throw
             End Try
 
         End Using
@@ -2593,7 +2603,7 @@ Module Mod_FunzioniSQL
             End If
             strSQL = " SELECT COUNT(*) AS Codice " &
            "FROM  ANAGRAFICA " &
-           "WHERE CodiceFiscale = '" & Trim(Apici(strCF)) & "'" &
+           "WHERE CodiceFiscale = '" & Trim(strCF) & "'" &
            sb_condizWhereAND.ToString.Substring(0)
 
             Using myConn As New SqlConnection(strConnServer())
