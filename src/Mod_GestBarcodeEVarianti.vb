@@ -14,11 +14,13 @@ Module Mod_GestBarcodeEVarianti
     Public Sub insInARTICOLI_VARIANTI(ByVal intIDColore As Integer, ByVal intIDtaglia As Integer, ByVal strCOlore As String, ByVal strTaglia As String, ByVal intIDArt As Integer)
         Dim strSql As String
         Dim strbarcode As String
-        strbarcode = GeneraBarcodePerVarianti(intIDArt, intIDColore, intIDtaglia, strTaglia)
+        Dim intIDArtBarcode As Integer = intIDArt
+        strbarcode = GeneraBarcodePerVarianti(intIDArtBarcode, intIDColore, intIDtaglia, strTaglia)
         While SQL_verEsistenzaBarcode(strbarcode, Nothing)
-            intIDArt = intIDArt + 1
-            strbarcode = GeneraBarcodePerVarianti(intIDArt, intIDColore, intIDtaglia, strTaglia)
+            intIDArtBarcode = intIDArtBarcode + 1
+            strbarcode = GeneraBarcodePerVarianti(intIDArtBarcode, intIDColore, intIDtaglia, strTaglia)
         End While
+        If strbarcode Is Nothing Then Exit Sub
         strSql = "INSERT INTO BARCODE_VARIANTI ([IDArticolo], [IDColore], [IDTaglia], [Colore], [Taglia], [Barcode]) VALUES (@IDArticolo, @IDColore, @IDTaglia, @Colore, @Taglia, @Barcode) "
         Using con As New SqlConnection(strConnServer)
             Dim cmd As New SqlCommand(strSql, con)
@@ -111,12 +113,13 @@ Module Mod_GestBarcodeEVarianti
                   " Colore, IDTaglia, IDColore, IDAzienda" & _
                   " HAVING (IDAzienda = '" & intIDAziendaCorrente & "') " & strStr2.ToString.Substring(0) & " " & strOrdinaPer
         Dim dtset As DataSet
-        Dim cnSQL As New SqlConnection(strConnServer)
-        Dim dbAdp As New SqlDataAdapter(strConsulta, cnSQL)
-        dtset = New DataSet
-        cnSQL.Open()
-        dbAdp.Fill(dtset, "MovimentazioneArticoli")
-        cnSQL.Close()
+        Using cnSQL As New SqlConnection(strConnServer)
+            Dim dbAdp As New SqlDataAdapter(strConsulta, cnSQL)
+            dtset = New DataSet
+            cnSQL.Open()
+            dbAdp.Fill(dtset, "MovimentazioneArticoli")
+            cnSQL.Close()
+        End Using
         Return dtset
     End Function
     Public Function SQL_DSMovTaglie(ByVal strIntIDArticolo As String, ByVal strOrdinaPer As String) As DataSet
@@ -223,6 +226,7 @@ Module Mod_GestBarcodeEVarianti
         If Len2(strTop) < (12) Then
             intCount = strTop.Length
             strTop = DataNow.Year & CompletaCampiBarcodeEAN13(intCount, 8, strTop)
+            strTop = strTop.Substring(strTop.Length - 12)
             intcheckSum = barcode.ChecksumEAN13(strTop)
             strTop = strTop & intcheckSum
         ElseIf Len2(strTop) = 12 Then
