@@ -15,7 +15,7 @@ Module Mod_SQL_DichiarazioneIntento
 
             strConn = DB_connessione.strConnServer()
 
-            Dim myconnection2 As New SqlConnection(strConn)
+            Using myconnection2 As New SqlConnection(strConn)
             myconnection2.Open()
 
             strSQL = "DELETE FROM TabDichiarazioneIntento " &
@@ -24,6 +24,7 @@ Module Mod_SQL_DichiarazioneIntento
             Dim mycommand2 As New SqlCommand(strSQL, myconnection2)
             mycommand2.ExecuteNonQuery()
             myconnection2.Close()
+            End Using
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
@@ -99,7 +100,7 @@ Module Mod_SQL_DichiarazioneIntento
                  "WHERE (IDAnagrafica <> '0') " & sb.ToString.Substring(0) &
                  "ORDER BY AnnoCompetenza DESC"
 
-        Dim myConnection As New SqlConnection(DB_connessione.strConnServer)
+        Using myConnection As New SqlConnection(DB_connessione.strConnServer)
         Dim myCommand As New SqlDataAdapter(strSQL, myConnection)
         Dim ds As New DataSet()
         myConnection.Open()
@@ -107,6 +108,7 @@ Module Mod_SQL_DichiarazioneIntento
         myConnection.Close()
 
         Return ds
+        End Using
     End Function
 
 #End Region
