@@ -27,6 +27,7 @@ Module Mod_SQL_UTENTI
             cl._sql_comando(strSQL_DeleteUSER)
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -73,8 +74,8 @@ Module Mod_SQL_UTENTI
             '---------------------
             Dim bitSospendiAccount = False
             Dim strCode2 As String = ""
-            Dim sqlINSUser As String = " INSERT INTO UTENTI ([Nominativo],[NomeUtente],[Password],[Administrator],[SospendiAccount],[Code]) " _
-                        & " VALUES (@Nominativo, @NomeUtente, @Password, @Administrator, @SospendiAccount, @Code)"
+            Dim sqlINSUser As String = " INSERT INTO UTENTI ([Nominativo],[NomeUtente],[Password],[Administrator],[SospendiAccount],[Code],[Note]) " _
+                        & " VALUES (@Nominativo, @NomeUtente, @Password, @Administrator, @SospendiAccount, @Code, @Note)"
             Using sqlconn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
                 Dim sqlComm As New SqlClient.SqlCommand(sqlINSUser, sqlconn)
                 sqlComm.Parameters.AddWithValue("@Nominativo", strNominativo)
@@ -114,6 +115,7 @@ Module Mod_SQL_UTENTI
                                    & " ,[Code]= @Code " _
                                    & " ,[Code2]= @Code " _
                                    & " ,[SospendiAccount]= @SospendiAccount" _
+                                   & " ,[Note]= @Note" _
                                    & " WHERE IDUtente = '" & intIDUtente & "'"
             Using sqlconn As New SqlClient.SqlConnection(DB_connessione.strConnServer)
                 Dim sqlComm As New SqlClient.SqlCommand(sqlUPUser, sqlconn)
@@ -151,8 +153,8 @@ Module Mod_SQL_UTENTI
             cl._sql_comando(strUpDateCode)
             strVerCodePrivilegi = "1111111111111111111111111111111111111111"
         End If
-        Dim lenCode = strVerCodePrivilegi.Length - 1
-        If strVerCodePrivilegi.Substring(npos - 1, 1) = "1" Then
+        Dim lenCode = VerificaLunghezzaNulla.Len2(strVerCodePrivilegi) - 1
+        If lenCode >= npos - 1 AndAlso strVerCodePrivilegi.Substring(npos - 1, 1) = "1" Then
             '--- abilita
             Return True
         Else
