@@ -109,9 +109,9 @@ Partial Module ModuloFunzioniStampe
         Next
         Dim dsDocDett As DataSet
         dsDocDett = DSTabDocumenti_Dettaglio(intIDDOc, False)
-        ' Assigning Nothing to a Single gives 0, so the sum starts from zero.
-        Dim Sommatoria_RitAcconto As Single = Nothing
-        Dim ImpSuRitenutaAcconto As Single
+        ' Assigning Nothing to a Decimal gives 0, so the sum starts from zero.
+        Dim Sommatoria_RitAcconto As Decimal = Nothing
+        Dim ImpSuRitenutaAcconto As Decimal
         For i As Integer = 0 To dsDocDett.Tables(0).Rows.Count - 1
             ImpSuRitenutaAcconto = dsDocDett.Tables(0).Rows(i).Item("TotaleImponibile")
             ' A null flag is written back as False into the in-memory row. Otherwise the
@@ -234,7 +234,7 @@ Partial Module ModuloFunzioniStampe
             If par_PercRitAcconto = Nothing Then
                 par_MsgRitAcconto = "Rit.Acconto "
             Else 'CALCOLO x PERCENTUALE da aplicare sul totale ESCLUSO SPESE e con SCONTO
-                Dim sComParziale As Single, sComFormatNum As String
+                Dim sComParziale As Decimal, sComFormatNum As String
                 ' The printed base is the full sum of flagged detail lines, and av is shown only
                 ' as a label. A rate of 20 with av 100 and a sum of 130 prints "Rit.Acconto
                 ' (20%)", then a new line with "sul 100 % di 130.00".
