@@ -101,9 +101,9 @@ Partial Module ModuloFunzioniStampe
         ' further down.
         For intNumRighe = 0 To rsTabPagamenti.Tables(0).Rows.Count - 1
             Dim DataScadenzaRata As String = rsTabPagamenti.Tables(0).Rows(intNumRighe).Item("DataScadenzaRata")
-            ' The amount is held as Single before formatting, so Format receives the value after
+            ' The amount is held as Decimal before formatting, so Format receives the value after
             ' conversion to that type.
-            Dim dbImportoRata As Single = rsTabPagamenti.Tables(0).Rows(intNumRighe).Item("ImportoRata")
+            Dim dbImportoRata As Decimal = CDec(rsTabPagamenti.Tables(0).Rows(intNumRighe).Item("ImportoRata"))
             strStringaPagamenti = strStringaPagamenti & DataScadenzaRata & Space(6) & _
                                   Format(dbImportoRata, strFormattazioneNumeroRata) & vbCrLf & _
                                   Space(19)
