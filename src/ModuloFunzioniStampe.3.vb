@@ -101,7 +101,7 @@ Partial Module ModuloFunzioniStampe
         For rowPag As Integer = 0 To dtPag.Tables(0).Rows.Count - 1
 
             Dim StrDataScad As String = dtPag.Tables(0).Rows(rowPag)("DataScadenzaRata")
-            Dim StrImportoRata As Single = dtPag.Tables(0).Rows(rowPag)("ImportoRata")
+            Dim StrImportoRata As Decimal = dtPag.Tables(0).Rows(rowPag)("ImportoRata")
 
             ' "FACC" layouts get "-date   amount" lines with the first three instalments in
             ' TxtRata. Other types get "Scad. n: date   amount" lines with the first four. The
@@ -371,11 +371,11 @@ Partial Module ModuloFunzioniStampe
 
             ' Vehicle data for the repair document: brand, model, plate, chassis number and
             ' mileage, trimmed and passed as text.
-            Dim Marca As String = Trim(dtTAbDoc.Tables(0).Rows(i)("Marca")).ToString()
-            Dim ModelloAutomezzo As String = Trim(dtTAbDoc.Tables(0).Rows(i)("ModelloAutomezzo")).ToString()
-            Dim Targa As String = Trim(dtTAbDoc.Tables(0).Rows(i)("Targa")).ToString()
-            Dim Telaio As String = Trim(dtTAbDoc.Tables(0).Rows(i)("Telaio")).ToString()
-            Dim KmPercorsi As String = Trim(dtTAbDoc.Tables(0).Rows(i)("KmPercorsi")).ToString()
+            Dim Marca As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Marca")))
+            Dim ModelloAutomezzo As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("ModelloAutomezzo")))
+            Dim Targa As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Targa")))
+            Dim Telaio As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Telaio")))
+            Dim KmPercorsi As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("KmPercorsi")))
 
             parametri.Add(New ReportParameter("par_Marca", Marca))
             parametri.Add(New ReportParameter("par_ModelloVeicolo", ModelloAutomezzo))
@@ -393,13 +393,13 @@ Partial Module ModuloFunzioniStampe
 
             ' Transport fields are read for every document type, but they become parameters only
             ' in the FACC branch.
-            Dim CausaleTrasporto As String = dtTAbDoc.Tables(0).Rows(i)("CausaleTrasporto")
-            Dim SpedizioneMezzo As String = dtTAbDoc.Tables(0).Rows(i)("SpedizioneMezzo")
-            Dim Vettore As String = dtTAbDoc.Tables(0).Rows(i)("Vettore")
-            Dim Porto As String = dtTAbDoc.Tables(0).Rows(i)("Porto")
-            Dim ColliAspetto As String = dtTAbDoc.Tables(0).Rows(i)("ColliAspetto")
-            Dim Peso As String = Trim(dtTAbDoc.Tables(0).Rows(i)("Peso"))
-            Dim ColliNum As String = Trim(dtTAbDoc.Tables(0).Rows(i)("ColliNum"))
+            Dim CausaleTrasporto As String = Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("CausaleTrasporto"))
+            Dim SpedizioneMezzo As String = Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("SpedizioneMezzo"))
+            Dim Vettore As String = Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Vettore"))
+            Dim Porto As String = Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Porto"))
+            Dim ColliAspetto As String = Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("ColliAspetto"))
+            Dim Peso As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("Peso")))
+            Dim ColliNum As String = Trim(Convert.ToString(dtTAbDoc.Tables(0).Rows(i)("ColliNum")))
 
             'verifico che questi campi non siano vuoti. 
 
