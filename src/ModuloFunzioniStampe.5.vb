@@ -121,7 +121,7 @@ Partial Module ModuloFunzioniStampe
         Dim intNumMaxRata As Integer = 1
         For n As Integer = 0 To tblRateFatt.Tables(0).Rows.Count - 1
             Dim tmp_strDataScadRata As String = tblRateFatt.Tables(0).Rows(n).Item("DataScadenzaRata")
-            Dim tmp_valRata As Single = tblRateFatt.Tables(0).Rows(n).Item("ImportoRata")
+            Dim tmp_valRata As Decimal = CDec(tblRateFatt.Tables(0).Rows(n).Item("ImportoRata"))
             If intNumMaxRata <= 4 Then
                 strPagamento = strPagamento & "Scad. " & intNumMaxRata & ": " & tmp_strDataScadRata & Space(6) & Format(tmp_valRata, strFormNum) & vbNewLine
             Else
