@@ -60,9 +60,9 @@ Partial Module ModuloFunzioniStampe
         ' instalment amounts.
         Dim strFormatNum2decimal As String = RicavaFormattazioneNumeri(2, _TipoValuta)
 
-        ' The instalment amount is held as Single, so each value from ImportoRata is converted to
-        ' single precision before it is formatted.
-        Dim decImportoRata As Single
+        ' The instalment amount is held as Decimal, so each value from ImportoRata keeps its
+        ' full precision before it is formatted.
+        Dim decImportoRata As Decimal
 
         '*** SCADENZE PAGAMENTI
         Dim dstPagamenti As DataSet = SQL_DSTabPagamenti("AND IDDocumento = '" & intIDDocNotaCredito & "'", "DataScadenzaRata")
@@ -92,7 +92,7 @@ Partial Module ModuloFunzioniStampe
         Dim dstDocumentiDett = DSTabDocumenti_Dettaglio(intIDDocNotaCredito, False)
         ' decRitAliq starts at zero and becomes the sum of the taxable amounts of the detail lines
         ' flagged for withholding tax. It stays zero when no line is flagged.
-        Dim decTotImponibileRitA As Single, decRitAliq As Single = 0
+        Dim decTotImponibileRitA As Decimal, decRitAliq As Decimal = 0
 
         For index = 0 To dstDocumentiDett.Tables(0).Rows.Count - 1
             decTotImponibileRitA = dstDocumentiDett.Tables(0).Rows(index)("TotaleImponibile")
@@ -179,6 +179,7 @@ Partial Module ModuloFunzioniStampe
         _param.Add(New ReportParameter("par_iva", strIVA))
         _param.Add(New ReportParameter("par_DescrizioneIVA", strDescrizioneIVA))
         _param.Add(New ReportParameter("par_Scadenze", strScadenzeVar1))
+        _param.Add(New ReportParameter("par_Scadenze2", strScadenzeVar2))
         _param.Add(New ReportParameter("par_PrzIvati", bitStampaPrzIvati))
 
         Dim dstDocumento = DSTabDocumenti(intIDDocNotaCredito)
