@@ -422,7 +422,7 @@ Partial Module ModuloFunzioniStampe
             Else : strPivADocDestinatario = "P.Iva: " & Trim(ds.Tables(0).Rows(i)("Piva"))
             End If
 
-            strNazioneDocDestinatario = CStr(ds.Tables(0).Rows(i)("Nazione"))
+            strNazioneDocDestinatario = If(ds.Tables(0).Rows(i)("Nazione") Is DBNull.Value, Nothing, CStr(ds.Tables(0).Rows(i)("Nazione")))
 
             'FUNZIONE PER RECUPERO AGENTE ASSOCIATO
             '*******************************************************************
@@ -453,7 +453,7 @@ Partial Module ModuloFunzioniStampe
             Else : strTitoloDestinatario = CStr(ds.Tables(0).Rows(i)("RagSociale_Nominativo"))
             End If
 
-            strCodiceCliente = Trim(cl.sqlScalar_str("SELECT Codice FROM ANAGRAFICA WHERE IDAnagrafica ='" & intIDAgenteZona & "' "))
+            strCodiceCliente = Trim(cl.sqlScalar_str("SELECT Codice FROM ANAGRAFICA WHERE IDAnagrafica ='" & ds.Tables(0).Rows(i)("IDAnagrafica") & "' "))
             If Len2(strCodiceCliente) > 0 Then
                 strTitoloDestinatario = strTitoloDestinatario & " - Cod. Cliente:" & strCodiceCliente
             End If
@@ -595,7 +595,7 @@ Partial Module ModuloFunzioniStampe
             Else : strProvinciaDocDestinazione = "(" & Trim(ds.Tables(0).Rows(i)("Provincia_D2")) & ")"
             End If
 
-            strNazioneDocDestinazione = CStr(ds.Tables(0).Rows(i)("Nazione_D2"))
+            strNazioneDocDestinazione = If(ds.Tables(0).Rows(i)("Nazione_D2") Is DBNull.Value, Nothing, CStr(ds.Tables(0).Rows(i)("Nazione_D2")))
 
         Next i
 
