@@ -177,13 +177,13 @@ Module Modulo_AggQtaDisp
             End If
 
             ' A serial that is null or that Len2 reports as zero length becomes DBNull; otherwise
-            ' it is passed through Mod_FunzioniSQL.Apici before binding.
+            ' it is bound as given.
             If NumSerialeLotto Is Nothing Then
                 cmd_sql.Parameters.AddWithValue("@SerialeLotto", DBNull.Value)
             ElseIf VerificaLunghezzaNulla.Len2(NumSerialeLotto) = 0 Then
                 cmd_sql.Parameters.AddWithValue("@SerialeLotto", DBNull.Value)
             Else
-                cmd_sql.Parameters.AddWithValue("@SerialeLotto", Mod_FunzioniSQL.Apici(NumSerialeLotto))
+                cmd_sql.Parameters.AddWithValue("@SerialeLotto", NumSerialeLotto)
             End If
             cmd_sql.Parameters.AddWithValue("@Scadenza", _DataScadenzaLotto)
             cmd_sql.Parameters.AddWithValue("@IDTipologiaArticolo", IntIDTipologiaArt)
