@@ -19,7 +19,7 @@ Module Modulo_AggiornaSaldoTotali
             Try
                 scn.Open()
                 ' No matching rows gives Nothing and therefore 0. An exception is written to the
-                ' console, and the function then ends without Return, giving 0.
+                ' console and then passed on to the caller.
                 If sqlcmd.ExecuteScalar = Nothing Then
                     decImportoSaldato = 0
                 Else
@@ -30,6 +30,7 @@ Module Modulo_AggiornaSaldoTotali
                 Return decImportoSaldato
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
 
@@ -116,8 +117,9 @@ Module Modulo_AggiornaSaldoTotali
                 Dim rowsAffected As Integer = sqlcmd.ExecuteNonQuery()
                 Console.WriteLine("RowsAffected: {0}", rowsAffected)
             Catch ex As Exception
-                ' A failure is only shown to the user; the caller is not told.
+                ' A failure is shown to the user and then passed on to the caller.
                 MessageBox.Show(ex.Message)
+                Throw
             End Try
 
         End Using
