@@ -35,8 +35,13 @@ Module Modulo_RegistraErrori
         Dim strIdentificativoCassa As String = Trim(Mod_CreaFileConfig._IdentificativoCASSA)
         Dim PercFine As String
         PercFine = "\Errore_" & strDataFile & ".TXT"
+        Dim intProg As Integer = 1
+        Do While System.IO.File.Exists(PercorsoFile & PercFine)
+            PercFine = "\Errore_" & strDataFile & "_" & intProg.ToString() & ".TXT"
+            intProg += 1
+        Loop
 
-        ' The StreamWriter constructor creates the file, or overwrites it if it already exists.
+        ' The loop above gives a name no file has yet, so the StreamWriter always creates a new file.
         Dim cm As New System.IO.StreamWriter(PercorsoFile & PercFine)
         ' Turns "-" back into "/" so the header shows the date in readable form.
         cm.WriteLine("ERRORE REGISTRATO IL : " & Replace(strData, "-", "/"))
