@@ -275,7 +275,7 @@ Module MosSQL_tabelle
 
         If strID <> Nothing Then
             Dim intIDNumerazione As Integer = Convert.ToInt32(strID)
-            selectCommand.Append(" WHERE IDNumSec = '" & intIDNumerazione & "'")
+            selectCommand.Append(" AND IDNumSec = '" & intIDNumerazione & "'")
         End If
 
         'escludo la fatture e le note di credito perchè per le PA è obbligatorio utilizzare la
@@ -433,8 +433,11 @@ Module MosSQL_tabelle
         Dim ComandoSelectUnitaMisura As New SqlClient.SqlDataAdapter(strSQL, UnitaMisuraConnessione)
         Dim TabUnitaMisuraDataSet As New DataSet
         UnitaMisuraConnessione.Open()
-        ComandoSelectUnitaMisura.Fill(TabUnitaMisuraDataSet, "TabellaUnitaMisura")
-        UnitaMisuraConnessione.Close()
+        Try
+            ComandoSelectUnitaMisura.Fill(TabUnitaMisuraDataSet, "TabellaUnitaMisura")
+        Finally
+            UnitaMisuraConnessione.Close()
+        End Try
 
         Return TabUnitaMisuraDataSet
     End Function
