@@ -224,9 +224,9 @@ Partial Public Class OrdiniWeb
                     "TabListiniPrezzi.PrezzoIvato, " &
                     "TabListiniPrezzi.IDListino " &
                     "FROM ARTICOLI " &
-                    "LEFT OUTER JOIN TabListiniPrezzi ON ARTICOLI.IDArticolo = TabListiniPrezzi.IDArticolo " &
+                    "LEFT OUTER JOIN TabListiniPrezzi ON ARTICOLI.IDArticolo = TabListiniPrezzi.IDArticolo AND TabListiniPrezzi.IDListino = " & listino & " " &
                     "LEFT OUTER JOIN CATEGORIE ON ARTICOLI.IDcategorie = CATEGORIE.IDcategorie " &
-                    filtro_agg & " AND TabListiniPrezzi.IDListino = " & listino &
+                    filtro_agg &
                     " ORDER BY ARTICOLI.Descrizione"
             End If
 
@@ -357,7 +357,7 @@ Partial Public Class OrdiniWeb
     Private Sub btnAccedi_Click(sender As Object, e As EventArgs) Handles btnAccedi.Click
         Dim Piva As String = Trim(txtPivaLoginOrdiniWeb.Text)
         Dim Pass As String = Trim(txtPasswordLoginOrdiniWeb.Text)
-        If Len2(Piva) = 0 And Len2(Pass) = 0 Then
+        If Len2(Piva) = 0 Or Len2(Pass) = 0 Then
             MessageBox.Show("Dati inseriti non validi!", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
