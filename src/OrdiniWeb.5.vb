@@ -682,9 +682,9 @@ Partial Public Class OrdiniWeb
         strCartellaAllegati += "\" & _NumDoc
         If Not Directory.Exists(strCartellaAllegati) Then Directory.CreateDirectory(strCartellaAllegati)
 
-        ' The name passes through Apici before validation, so the stored file, the URL and the
-        ' registered name all use that processed value.
-        nomefile = Apici(nomefile)
+        ' The stored file, the URL and the registered name use the name as read; the escaped copy
+        ' is used only in the record query.
+        Dim nomefileSql As String = Apici(nomefile)
         If Not NomeElementoPercorsoValido(nomefile) Then Exit Sub
 
         Dim nomeUnivocoFile As String = Path.Combine(strCartellaAllegati, nomefile)
@@ -722,7 +722,7 @@ Partial Public Class OrdiniWeb
         ' The record is checked and written right after the download starts, not after it
         ' completes, so a download that later fails still has its record. The lookup on local
         ' document ID and file name keeps repeated clicks from adding a second record.
-        Dim flgRegistraFileAllegato = cl._sqlScalar_int("SELECT COUNT(*) FROM TabFileAllegati WHERE IDTabella ='" & intIDOrdineLocale & "' AND Nomefile ='" & nomefile & "'", Nothing)
+        Dim flgRegistraFileAllegato = cl._sqlScalar_int("SELECT COUNT(*) FROM TabFileAllegati WHERE IDTabella ='" & intIDOrdineLocale & "' AND Nomefile ='" & nomefileSql & "'", Nothing)
         If flgRegistraFileAllegato = 0 Then Sql_RegistraFileAllegato(intIDOrdineLocale, strCartellaAllegati, nomefile)
     End Sub
 
@@ -751,10 +751,12 @@ Partial Public Class OrdiniWeb
         lblStatus1.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll1.Maximum = CInt(e.TotalBytesToReceive)
-        ' Maximum is refreshed to the total before Value is set, which keeps the received count
-        ' inside the bar's range.
-        prgAll1.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll1.Maximum = CInt(e.TotalBytesToReceive)
+            ' Maximum is refreshed to the total before Value is set, which keeps the received count
+            ' inside the bar's range.
+            prgAll1.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
 
@@ -766,8 +768,10 @@ Partial Public Class OrdiniWeb
         lblStatus2.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll2.Maximum = CInt(e.TotalBytesToReceive)
-        prgAll2.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll2.Maximum = CInt(e.TotalBytesToReceive)
+            prgAll2.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
     ''' <summary>
@@ -778,8 +782,10 @@ Partial Public Class OrdiniWeb
         lblStatus3.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll3.Maximum = CInt(e.TotalBytesToReceive)
-        prgAll3.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll3.Maximum = CInt(e.TotalBytesToReceive)
+            prgAll3.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
     ''' <summary>
@@ -790,8 +796,10 @@ Partial Public Class OrdiniWeb
         lblStatus4.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll4.Maximum = CInt(e.TotalBytesToReceive)
-        prgAll4.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll4.Maximum = CInt(e.TotalBytesToReceive)
+            prgAll4.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
     ''' <summary>
@@ -802,8 +810,10 @@ Partial Public Class OrdiniWeb
         lblStatus5.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll5.Maximum = CInt(e.TotalBytesToReceive)
-        prgAll5.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll5.Maximum = CInt(e.TotalBytesToReceive)
+            prgAll5.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
     Private Sub W_DownloadProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs) Handles W1.DownloadProgressChanged
@@ -811,8 +821,10 @@ Partial Public Class OrdiniWeb
         lblStatus1.Text = String.Format("Bytes ricevuti: {0} {3}Dimensione file: {1} {3}Progresso: {2:N0}%", FormattaDimensione(e.BytesReceived), FormattaDimensione(e.TotalBytesToReceive), e.ProgressPercentage, Environment.NewLine)
 
         ' Assicurarsi che il ProgressBar non superi il massimo
-        prgAll1.Maximum = CInt(e.TotalBytesToReceive)
-        prgAll1.Value = CInt(e.BytesReceived)
+        If e.TotalBytesToReceive >= 0 Then
+            prgAll1.Maximum = CInt(e.TotalBytesToReceive)
+            prgAll1.Value = CInt(e.BytesReceived)
+        End If
     End Sub
 
     ''' <summary>
