@@ -161,12 +161,14 @@ Partial Class OrdiniWeb
             ' "public/AllegatiWeb/C1/15/a.pdf".
             Dim sourceFolder As String = _UrlWebApp & "public/AllegatiWeb/" & strCodUtente & "/" & strNUmDOc
 
-            W1.Credentials = New NetworkCredential
             Dim strDestinazionefile As String = Path.Combine(strPercorsoDocumentoAllegato1, nomefile)
 
-            ' DownloadFileAsync returns as soon as the download has started, so the registration
-            ' below runs without waiting for the file to arrive.
-            W1.DownloadFileAsync(New Uri(sourceFolder & "/" & nomefile), strDestinazionefile)
+            ' Each call uses its own client and waits for the file to arrive, so the registration
+            ' below runs only after the download has finished.
+            Using wc As New WebClient
+                wc.Credentials = New NetworkCredential
+                wc.DownloadFile(New Uri(sourceFolder & "/" & nomefile), strDestinazionefile)
+            End Using
 
             Sql_RegistraFileAllegato(intIDDoc, strPercorsoDocumentoAllegato1, nomefile)
 
