@@ -19,6 +19,7 @@ Partial Public Class PannelloPrincipale
         Dim sqlCrediti As String
         ' The AddXY calls below look series up by the names Entrate and Crediti, so those series
         ' must exist once this call returns.
+        If Anno = "" Then Exit Sub
         PulisciGraficoEntrateCrediti()
 
         Chart1.ChartAreas(0).AxisX.Interval = 1 ' (1 = ogni 1 barra, 2 = ogni 2 barre, ecc.)
@@ -219,6 +220,8 @@ Partial Public Class PannelloPrincipale
 
         Dim TotMese_Debiti As Decimal
         Dim sqlDebiti As String
+
+        If Anno = "" Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
 
