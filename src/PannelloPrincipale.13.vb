@@ -36,7 +36,7 @@ Partial Public Class PannelloPrincipale
             End If
             ' This block repeats the range check keyed on the start year, so a reversed or equal
             ' pair always returns before drawing, whichever combo was filled first.
-            If cmbDaAnno.Text <> "" Then
+            If cmbDaAnno.Text <> "" AndAlso cmbAdAnno.Text <> "" Then
                 If cmbDaAnno.Text > cmbAdAnno.Text Then
                     MessageBox.Show("L'anno finale non può essere inferiore all'anno di partenza.", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
@@ -185,8 +185,8 @@ Partial Public Class PannelloPrincipale
     ''' <summary>
     ''' The worker waits 500 ms, then uses Invoke to run _ThrAndamento on the UI thread, because the
     ''' grids and labels may only be touched there; Invoke blocks this thread until the reload ends.
-    ''' If InvokeRequired is False nothing runs, and any exception raised by the reload is swallowed
-    ''' here.
+    ''' If InvokeRequired is False nothing runs; the reload reports its own errors, and any other
+    ''' exception raised by Invoke is swallowed here.
     ''' </summary>
     Sub WorkAndamento()
         Dim Deleg1 As New _Andamento(AddressOf _ThrAndamento)
@@ -207,12 +207,19 @@ Partial Public Class PannelloPrincipale
         Me.Cursor = Cursors.WaitCursor
 
         Attendere.Show()
-        Call PopolaGridTopArticoli()
-        Call PopolaGridTopClienti()
-        Call PopolaGridTopFornitori()
+        Try
+            Call PopolaGridTopArticoli()
+            Call PopolaGridTopClienti()
+            Call PopolaGridTopFornitori()
 
-        Call PopolaGridDebiti()
-        Call PopolaGridCrediti()
+            Call PopolaGridDebiti()
+            Call PopolaGridCrediti()
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            Attendere.Close()
+            MessageBox.Show(ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         Me.Cursor = Cursors.Default
         Attendere.Close()
 
@@ -484,7 +491,7 @@ Partial Public Class PannelloPrincipale
         End If
     End Sub
     ''' <summary>
-    ''' Rows whose AnnoDocumento has fewer than four characters, such as 23 (length 2), take the
+    ''' Rows whose AnnoDocumento is NULL or has fewer than four characters, such as 23, take the
     ''' year of their header document matched by IDDocumento. The articles ranking filters and
     ''' groups on the detail table's AnnoDocumento, so its year filter depends on this column being
     ''' filled.
@@ -495,7 +502,7 @@ Partial Public Class PannelloPrincipale
                    "(SELECT AnnoDocumento " &
                    " FROM  TabDocumenti" &
                    " Where IDDocumento = TabDocumenti_Dettaglio.IDDocumento)  " &
-               "WHERE LEN(TabDocumenti_Dettaglio.AnnoDocumento) < 4 "
+               "WHERE TabDocumenti_Dettaglio.AnnoDocumento IS NULL OR LEN(TabDocumenti_Dettaglio.AnnoDocumento) < 4 "
         cl._sql_comando(strSql)
     End Sub
 #End Region
