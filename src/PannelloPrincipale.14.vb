@@ -185,7 +185,7 @@ Partial Public Class PannelloPrincipale
                 StyleCell.Format = "n2"
                 StyleCell.NullValue = ""
 
-                Col.DefaultCellStyle = StyleCell
+                Col.DefaultCellStyle = StyleCell.Clone()
                 Col.HeaderText = CStr(ValoreCampoAnno)
                 ' Names such as "col2020" are rebuilt by ConfrontaValori from the same year list
                 ' to reach the cells. Changing this prefix breaks the trend arrows.
@@ -214,7 +214,7 @@ Partial Public Class PannelloPrincipale
                 StyleCell.Format = ModuloFunzioniVarie2.RicavaFormattazioneNumeri(ModSQL_TabParametri.SQL_intNumDecQta(), Mod_CreaFileConfig._TipoValuta())
                 StyleCell.NullValue = ""
 
-                Col1.DefaultCellStyle = StyleCell
+                Col1.DefaultCellStyle = StyleCell.Clone()
                 Col1.HeaderText = CStr(ValoreCampoAnno)
                 ' The "colRicavo" prefix keeps these names apart from the "col" names of the
                 ' quantity grid.
@@ -243,7 +243,7 @@ Partial Public Class PannelloPrincipale
             ' figures.
             StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), CType((FontStyle.Bold Or FontStyle.Italic), FontStyle), GraphicsUnit.Point, CType(0, Byte))
 
-            colTotVenduto.DefaultCellStyle = StyleCell
+            colTotVenduto.DefaultCellStyle = StyleCell.Clone()
             colTotVenduto.HeaderText = "Tot. Qtà Venduta"
 
             colTotVenduto.Name = "colTotVenduto"
@@ -489,7 +489,7 @@ Partial Public Class PannelloPrincipale
                 StyleCell.Format = "n2"
                 StyleCell.NullValue = ""
 
-                Col.DefaultCellStyle = StyleCell
+                Col.DefaultCellStyle = StyleCell.Clone()
                 Col.HeaderText = CStr(ValoreCampoAnno)
                 ' The "col" & year names must match what ConfrontaValori builds from the same
                 ' ArrayAnni.
@@ -513,7 +513,7 @@ Partial Public Class PannelloPrincipale
                 StyleCell.Format = ModuloFunzioniVarie2.RicavaFormattazioneNumeri(ModSQL_TabParametri.SQL_intNumDecQta(), Mod_CreaFileConfig._TipoValuta())
                 StyleCell.NullValue = ""
 
-                Col1.DefaultCellStyle = StyleCell
+                Col1.DefaultCellStyle = StyleCell.Clone()
                 Col1.HeaderText = CStr(ValoreCampoAnno)
                 ' The "colRicavo" prefix keeps these names apart from the "col" year names of the
                 ' quantity grid.
@@ -652,10 +652,10 @@ Partial Public Class PannelloPrincipale
 
 
                 ' LEN(NULL) yields NULL and LEN ignores trailing spaces. So NULL, empty and
-                ' all-blank categories all fall to the ELSE label and merge into one row, because
-                ' Categoria is the only grouping column left after the PIVOT.
-                NomeFam = "SELECT  CASE WHEN LEN(Categoria) > 0 THEN Categoria ELSE '++ SENZA CATEGORIA ++' END AS Categoria " & sb1.ToString.Substring(0) & ", (" & SbfnnulQta.ToString.Substring(0) & ") AS TotVenduto " &
-                    "FROM  (SELECT  TOP (100) PERCENT Categoria, SUM(Quantità) AS Quantità, AnnoDocumento  FROM TabDocumenti_Dettaglio  WHERE (IDTipoDocumento IN(2,8)) AND (IDarticolo <> 0) AND (AnnoDocumento IN (" & SbAnni1.ToString.Substring(0) & ")) " & sbWhere1.ToString.Substring(0) & " GROUP BY Categoria, AnnoDocumento) AS tmp  " &
+                ' all-blank categories all fall to the ELSE label inside the derived table and
+                ' merge into one row, because Categoria is the only grouping column left after the PIVOT.
+                NomeFam = "SELECT  Categoria " & sb1.ToString.Substring(0) & ", (" & SbfnnulQta.ToString.Substring(0) & ") AS TotVenduto " &
+                    "FROM  (SELECT  TOP (100) PERCENT CASE WHEN LEN(Categoria) > 0 THEN Categoria ELSE '++ SENZA CATEGORIA ++' END AS Categoria, SUM(Quantità) AS Quantità, AnnoDocumento  FROM TabDocumenti_Dettaglio  WHERE (IDTipoDocumento IN(2,8)) AND (IDarticolo <> 0) AND (AnnoDocumento IN (" & SbAnni1.ToString.Substring(0) & ")) " & sbWhere1.ToString.Substring(0) & " GROUP BY CASE WHEN LEN(Categoria) > 0 THEN Categoria ELSE '++ SENZA CATEGORIA ++' END, AnnoDocumento) AS tmp  " &
                     " PIVOT  (SUM(Quantità)  FOR [AnnoDocumento] IN (" & SbAnni2.ToString.Substring(0) & "))  AS PivotTable  ORDER BY " & Ordina
 
             End If
