@@ -113,9 +113,9 @@ Partial Public Class PannelloPrincipale
                 Dim Path As String = saveFileDialog1.FileName
                 ' The grid's DataSource is passed where a DataTable is expected, so the grid must
                 ' be bound to a DataTable for this call.
-                ExpCsv(dgArticoliAndamentoVendita.DataSource, Path, True)
-
-                MessageBoxAutoClose.Show("Esportazione Dati completata!", "Info")
+                If ExpCsv(dgArticoliAndamentoVendita.DataSource, Path, True) Then
+                    MessageBoxAutoClose.Show("Esportazione Dati completata!", "Info")
+                End If
             End If
         Else
             MessageBoxAutoClose.Show("Avviare analisi", "Attenzione")
@@ -502,6 +502,7 @@ Partial Public Class PannelloPrincipale
             Next
         End If
         form_Backup.ShowDialog()
+        form_Backup.Dispose()
     End Sub
 
     Private Sub PanBackupDb_Paint(sender As Object, e As PaintEventArgs) Handles PanBackupDb.Paint
@@ -582,12 +583,13 @@ Partial Public Class PannelloPrincipale
 
             If VerificaCredenzialiServizioSql() = False Then
                 MessageBox.Show("Credenziali non corrette", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ' After the credentials form the application is closed; because no Exit Sub
-                ' follows Application.Exit, the code below still sets the sync-mode controls.
+                ' After the credentials form the application is closed and the method ends, so
+                ' the sync-mode controls below are not set.
                 ApriFormCredenziali(Me, False)
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
                 Application.Exit()
+                Exit Sub
             Else
                 'Parametri passati come stringhe separate
                 Dim pDbWeb As String = _LoginSQL("dbname")
