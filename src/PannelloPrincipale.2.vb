@@ -14,6 +14,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Configuration
 Imports System.Reflection
+Imports System.Linq
 
 Partial Public Class PannelloPrincipale
     Inherits System.Windows.Forms.Form
@@ -224,11 +225,11 @@ Partial Public Class PannelloPrincipale
                        MessageBoxButtons.OK,
                        MessageBoxIcon.Information) = DialogResult.OK Then
                 Dim p As Process()
-                ' After the message is confirmed, processes named ObveVik are fetched again on
-                ' each pass and the first one is killed. A 300 ms pause gives it time to exit, and
-                ' the loop repeats until the list comes back empty.
+                ' After the message is confirmed, processes named ObveVik other than this one are
+                ' fetched again on each pass and the first one is killed. A 300 ms pause gives it
+                ' time to exit, and the loop repeats until the list comes back empty.
                 Do
-                    p = Process.GetProcessesByName("ObveVik")
+                    p = Process.GetProcessesByName("ObveVik").Where(Function(x) x.Id <> Process.GetCurrentProcess().Id).ToArray()
                     If p.Length > 0 Then
                         p(0).Kill()
                         Threading.Thread.Sleep(300)
@@ -275,12 +276,14 @@ Partial Public Class PannelloPrincipale
         ' *******************************************
         If My.Application.TestConnessioneSqlCorrente(True) = False Then
             ' When the connection test still fails after the wait, PathStrConnessione is shown
-            ' modally, pending finalizers are flushed, and the application is asked to exit.
+            ' modally, pending finalizers are flushed, the application is asked to exit, and the
+            ' rest of Load is skipped.
             PathStrConnessione.ShowDialog()
             ' *** SVUOTO LA MEMORIA
             GC.Collect()
             GC.WaitForPendingFinalizers()
             Application.Exit()
+            Exit Sub
         End If
         ' *******************************************
 
