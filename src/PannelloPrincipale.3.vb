@@ -168,7 +168,7 @@ Partial Public Class PannelloPrincipale
             Dim command As New SqlCommand(sql, connection)
             Try
                 connection.Open()
-                If command.ExecuteScalar = Nothing Then
+                If command.ExecuteScalar Is Nothing OrElse command.ExecuteScalar Is DBNull.Value Then
                     sqlScalar_int = 0
                 Else
                     sqlScalar_int = command.ExecuteScalar
@@ -189,21 +189,22 @@ Partial Public Class PannelloPrincipale
     ''' PathDB gets the same connection string that is used to open the connection here.
     ''' </summary>
     Sub AggiornaPAthENomeDbInTabAzienda(ByVal strNomeArchivioPrincipale As String, intIDAziendaCorr As Integer, strConnBelbeRel As String)
-        Dim myConn4 As New SqlConnection(strConnBelbeRel)
-        myConn4.Open()
-        Dim strSQL4 As String = "UPDATE AZIENDA " & _
-                 "  SET [PathDB] =  @PathDB," & _
-                 "[NomeArchivio] =  @NomeArchivio" & _
-                 " WHERE IDAzienda = @IDAzienda"
-        Dim myCmd4 As SqlCommand
-        myCmd4 = New SqlCommand(strSQL4, myConn4)
-        ' Null strings are sent as "" rather than as NULL, so both columns always get a value. The
-        ' values go in as parameters, never joined into the SQL text.
-        myCmd4.Parameters.AddWithValue("@PathDB", If(strConnBelbeRel, ""))
-        myCmd4.Parameters.AddWithValue("@NomeArchivio", If(strNomeArchivioPrincipale, ""))
-        myCmd4.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorr)
-        myCmd4.ExecuteReader()
-        myConn4.Close()
+        Using myConn4 As New SqlConnection(strConnBelbeRel)
+            myConn4.Open()
+            Dim strSQL4 As String = "UPDATE AZIENDA " & _
+                     "  SET [PathDB] =  @PathDB," & _
+                     "[NomeArchivio] =  @NomeArchivio" & _
+                     " WHERE IDAzienda = @IDAzienda"
+            Using myCmd4 As New SqlCommand(strSQL4, myConn4)
+                ' Null strings are sent as "" rather than as NULL, so both columns always get a value. The
+                ' values go in as parameters, never joined into the SQL text.
+                myCmd4.Parameters.AddWithValue("@PathDB", If(strConnBelbeRel, ""))
+                myCmd4.Parameters.AddWithValue("@NomeArchivio", If(strNomeArchivioPrincipale, ""))
+                myCmd4.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorr)
+                myCmd4.ExecuteNonQuery()
+            End Using
+            myConn4.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -463,9 +464,12 @@ Partial Public Class PannelloPrincipale
 
         Catch ex As System.Exception
             ' Any exception in the startup sequence restores the cursor and closes the wait
-            ' window, then skips the remaining steps without a message.
+            ' window, then shows the error and closes the application.
             Me.Cursor = Cursors.Default
             Attendere.Close()
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Dispose()
+            Application.Exit()
         End Try
     End Sub
 
