@@ -11,7 +11,7 @@ Partial Public Class PannelloPrincipale
 
     Public Sub _CompattaDatabase()
         Try
-            Dim MyConnectionDb As New SqlConnection(DB_connessione.strConnServer)
+            Using MyConnectionDb As New SqlConnection(DB_connessione.strConnServer)
             Dim MyCommand As SqlCommand
             Dim MyReader As SqlDataReader
             Dim sqlquery As String
@@ -25,6 +25,7 @@ Partial Public Class PannelloPrincipale
             MyCommand = New SqlCommand(sqlquery, MyConnectionDb)
             MyReader = MyCommand.ExecuteReader()
             MyConnectionDb.Close()
+            End Using
             MessageBox.Show("Compattazione eseguita!")
 
         Catch ex As Exception
@@ -130,7 +131,7 @@ Partial Public Class PannelloPrincipale
     End Sub
 
     Public Sub CopiaBarcodeInTabARTICOLI_BARCODE()
-        Dim MyConnectionDb As New SqlConnection(DB_connessione.strConnServer)
+        Using MyConnectionDb As New SqlConnection(DB_connessione.strConnServer)
         Dim MyCommand As SqlCommand
         Dim MyReader As SqlDataReader
         Dim sqlquery As String
@@ -138,14 +139,16 @@ Partial Public Class PannelloPrincipale
         MyConnectionDb.Open()
 
         sqlquery = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI' AND COLUMN_NAME = 'Barcode') " _
-                & " INSERT INTO [BARCODE_ARTICOLI] " _
+                & " EXEC('INSERT INTO [BARCODE_ARTICOLI] " _
                 & " ([IDArticolo],[Barcode],[NPezzi]) " _
-                & " (SELECT [ARTICOLI].IDArticolo,[ARTICOLI].Barcode, '0' " _
-                & " FROM [ARTICOLI]) "
+                & " (SELECT [ARTICOLI].IDArticolo,[ARTICOLI].Barcode, ''0'' " _
+                & " FROM [ARTICOLI] WHERE NOT EXISTS (SELECT * FROM [BARCODE_ARTICOLI] B " _
+                & " WHERE B.IDArticolo = [ARTICOLI].IDArticolo AND B.Barcode = [ARTICOLI].Barcode))') "
 
         MyCommand = New SqlCommand(sqlquery, MyConnectionDb)
         MyReader = MyCommand.ExecuteReader()
         MyConnectionDb.Close()
+        End Using
     End Sub
 
     Public Sub Sql_InsEan13InTabBarcodeArticoli(intIDArticolo As Integer, strBarcode As String)
