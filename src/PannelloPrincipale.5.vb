@@ -449,6 +449,7 @@ Partial Public Class PannelloPrincipale
                 AperturaForm.ApriFormCredenziali(Me, False)
 
                 Application.Exit()
+                Return
             Else
                 myServiceEvraLix._LoginSQL(dbName, dbHost, dbUser, dbPass)
             End If
