@@ -28,9 +28,9 @@ Partial Public Class PannelloPrincipale
         If Len2(valore) = 0 Then
             xpath = "//PulsantiPannello/ElencoPulsanti/" & nomeNodo
         Else
-            ' The value is placed between single quotes inside the XPath predicate, so the text
+            ' The value is placed as a quoted literal inside the XPath predicate, so the text
             ' must equal valore exactly.
-            xpath = "//PulsantiPannello/ElencoPulsanti/" & nomeNodo & "[. = '" & valore & "']"
+            xpath = "//PulsantiPannello/ElencoPulsanti/" & nomeNodo & "[. = " & LetteraleXPath(valore) & "]"
         End If
 
         ' SelectSingleNode returns only the first match, so one call removes at most one element
@@ -42,6 +42,12 @@ Partial Public Class PannelloPrincipale
         End If
 
     End Sub
+
+    Private Function LetteraleXPath(ByVal s As String) As String
+        If Not s.Contains("'") Then Return "'" & s & "'"
+        If Not s.Contains("""") Then Return """" & s & """"
+        Return "concat('" & s.Replace("'", "',""'"",'") & "')"
+    End Function
 #Region "FunzioniCreazionePulsanti"
 
     ''' <summary>
@@ -124,8 +130,8 @@ Partial Public Class PannelloPrincipale
 
                     Dim frm As New Form_Movimenti()
                     ' The form is created before the privilege check; if the check fails the
-                    ' method returns at once, before the cursor reset at the end.
-                    If Mod_SQL_UTENTI.verificaPrivilegi(17, intIDUtenteConnesso) = False Then Exit Sub
+                    ' branch ends at once and goes on to the cursor reset at the end.
+                    If Mod_SQL_UTENTI.verificaPrivilegi(17, intIDUtenteConnesso) = False Then Exit Select
 
                     frm.Text = My.Application.Info.Title & " - Movimenti Magazzino"
                     ' When a Form_Movimenti is already open, Exit Select skips Show, so the new
@@ -141,7 +147,7 @@ Partial Public Class PannelloPrincipale
                 Case "btnInventario"
                     ' Here the privilege check comes before the form is created, so nothing is
                     ' built when the user lacks privilege 18.
-                    If Mod_SQL_UTENTI.verificaPrivilegi(18, intIDUtenteConnesso) = False Then Exit Sub
+                    If Mod_SQL_UTENTI.verificaPrivilegi(18, intIDUtenteConnesso) = False Then Exit Select
                     Dim frm As New Frm_Inventario
                     frm.Text = My.Application.Info.Title & " - Inventario"
                     frm.Show()
@@ -199,13 +205,13 @@ Partial Public Class PannelloPrincipale
                     AperturaForm.visRiepilogoDocEntrateUscite()
                 Case "btnElencoPagamentoAssegni"
                     ' The cheque list and the RIBA export both check the same privilege ID, 30.
-                    If Mod_SQL_UTENTI.verificaPrivilegi(30, intIDUtenteConnesso) = False Then Exit Sub
+                    If Mod_SQL_UTENTI.verificaPrivilegi(30, intIDUtenteConnesso) = False Then Exit Select
                     Dim frm As New FrmSituazioneAssegni
                     frm.Owner = Me
                     frm.Text = My.Application.Info.Title & " - Gestione pagamenti con assegni"
                     frm.ShowDialog()
                 Case "btnEmissioneRIBA"
-                    If Mod_SQL_UTENTI.verificaPrivilegi(30, intIDUtenteConnesso) = False Then Exit Sub
+                    If Mod_SQL_UTENTI.verificaPrivilegi(30, intIDUtenteConnesso) = False Then Exit Select
                     Dim frm As New FrmEsportaRIBA
                     frm.Owner = Me
                     frm.ShowDialog()
@@ -342,12 +348,12 @@ Partial Public Class PannelloPrincipale
                     Catch ex As Exception
 
                         ' If Shell throws, the wait form is closed and the cursor reset only when
-                        ' Attendere is still open; the exception itself is swallowed with no
-                        ' message.
+                        ' Attendere is still open; the exception message is then shown.
                         If VerificaFormAperto("Attendere") = True Then
                             Me.Cursor = Cursors.Default
                             Attendere.Close()
                         End If
+                        MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End Try
             End Select
 
