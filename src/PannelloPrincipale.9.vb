@@ -404,7 +404,7 @@ Partial Public Class PannelloPrincipale
     ''' <summary>
     ''' On every mouse-up over a shortcut it compares the current location with the saved one. A
     ''' move is saved, or undone on collision. An unmoved left-button release opens the folder. Any
-    ''' exception, such as a missing entry or a bad position, is swallowed by the empty Catch.
+    ''' exception, such as a missing entry or a bad position, is shown to the user in a message box.
     ''' </summary>
     Private Sub OnButtonMouseUp_Cartella(sender As Object, e As MouseEventArgs)
 
@@ -510,7 +510,7 @@ Partial Public Class PannelloPrincipale
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
