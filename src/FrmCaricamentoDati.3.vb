@@ -1084,6 +1084,12 @@ Partial Public Class FrmCaricamentoDati
                                                                          value_NumFattFornitore, value_NumDDT,
                                                                          value_IDAnagrafica)
 
+                            If IDTabDocLocale = 0 Then
+                                bitSincrInvio_RicezioneDatiOK = False
+                                bitRigeDatiDocumenti = False
+                                arrDocNonSincronizzati.Add("Documento non sincronizzati - non ricevuto : " & value_DescrizioneDoc & vbCrLf & "----------------------------------------------------------------------------------------------------")
+                            Else
+
                             'DETTAGLIO
                             'Dettagli/Movimentazione Articoli
                             If ScriviNeiDettagli(IDTabDocLocale, value_IDDocumento,
@@ -1095,7 +1101,7 @@ Partial Public Class FrmCaricamentoDati
                                 myServiceEvraLix._sql_comando("UPDATE TabDocumenti_Dettaglio SET LastSincr ='" & Replace(strEffettuatoDaIDCassaLocale, "'", "''") & "' WHERE IDDocumento = '" & value_IDDocumento & "' AND LEN(LastSincr) = 0 ")
 
                                 ' Reached when a "MOD" document is not found locally. This branch
-                                ' has no check for a zero local key, and here the saldo date is
+                                ' skips its sections on a zero local key, and here the saldo date is
                                 ' handled after the ledger rather than before it. Movements follow
                                 ' the detail write, as on the other paths.
                                 ScriviInMovimentazione(IDTabDocLocale, value_IDDocumento,
@@ -1178,6 +1184,7 @@ Partial Public Class FrmCaricamentoDati
                                 bitSincrInvio_RicezioneDatiOK = False
                                 bitRigeDatiDocumenti = False
                                 arrDocNonSincronizzati.Add("Dati Reg. FatturaPagamenti non sincronizzati in Ricezione del documento: " & value_DescrizioneDoc & vbCrLf & "----------------------------------------------------------------------------------------------------")
+                            End If
                             End If
                         End If
 
