@@ -101,9 +101,7 @@ Partial Public Class FrmCaricamentoDati
                 Dim Vettore As String = rd.Item("Vettore").ToString
                 Dim ColliAspetto As String = rd.Item("ColliAspetto").ToString
                 Dim ColliNum As String = rd.Item("ColliNum").ToString
-                ' Unlike its neighbours, Peso has no ToString, so a NULL weight raises
-                ' InvalidCastException and aborts the run through the outer Catch.
-                Dim Peso As String = rd.Item("Peso")
+                Dim Peso As String = rd.Item("Peso").ToString
                 Dim Sconto As Decimal
                 ' DBNull and any value for which Len2 returns 0 both become 0. Otherwise the
                 ' column is converted to Decimal implicitly.
