@@ -329,7 +329,9 @@ Partial Public Class FrmCaricamentoDati
             Dim IDDocumento As Integer = 0
             IDArticolo = cl._sqlScalar_int("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo ='" & Apici(CodiceArticolo) & "'", Nothing)
             Reso = False
+            If cl._sqlScalar_int("select count (IDMovArticoli) from MovimentazioneArticoli where IDMovArtTabWeb = '" & IDMovArticoli & "'", Nothing) = 0 Then
             SQL_InserisciMovimentiInMagazzino(DataOperazione, IDcategorie, categoria, IDArticolo, CodiceArticolo, Descrizione, IDAnagrafica, RagSociale_DescNominativo, Caricato, Scaricato, PrezzoUnitario, Causale, AnnoDocumento, percRicarico, IDListino, IDDocumento, IDTipoDoc, IDDettDoc, IDMagazzino, IDUtente, IDAliqIva, AliqIva, IDTipoConto, TipoMovimento, SerialeLotto, CDate(Scadenza), IDTipologiaArticolo, Sconto1, Sconto2, Sconto3, EcoContributo, CDate(DataFattFornitore), NumFattFornitore, QtaInArrivo, Magazzino, TipoContatto, TipologiaConto, IDArtAssemblato, IDTaglia, IDColore, Taglia, Colore, IdFornitoreRiferimento, NomeFornitoreRiferimento, CDate(DataProduzioneLotto), Reso, Note, PrzAcqScontato, PrzAcqScontatoIvato, bitDaSincronizzazione, IDMovArticoli)
+            End If
 
             If cl._sqlScalar_int("select count (IDMovArticoli) from MovimentazioneArticoli where IDMovArtTabWeb = '" & IDMovArticoli & "'", Nothing) > 0 Then
                 myServiceEvraLix._sql_comando("UPDATE MovimentazioneArticoli SET LastSincr ='" & Apici(strEffettuatoDaIDCassaLocale) & "' WHERE IDMovArticoli = '" & IDMovArticoli & "' AND LEN(LastSincr) = 0 ")
