@@ -179,6 +179,8 @@ Partial Public Class FrmCaricamentoDati
             '##### invio dati movimenti su servizio web
             '----#### INPUT da ricordarsi di mantenere invariata la posizione e il tipo dei dati da passare in input
 
+            Dim query_ultimoIDInseritoLoc As String = "SELECT MAX(IDMovArticoli) AS UltimoID FROM MovimentazioneArticoli  WHERE EffettuatoDa = '" & strEffettuatoDaIDCassaLocale & "'"
+            Dim int_ultimoIDPrimaInvio As Integer = myServiceEvraLix._sqlScalar_int(query_ultimoIDInseritoLoc)
             myServiceEvraLix.RegistraMovimenti(IDAziendaLocale, dataOperazioneLocale, IDCategoriaLocale, categoriaLocale, IDArticoloLocale, codiceArticoloLocale, descrizioneLocale, IDAnagraficaLocale,
                                                         TipoContattoLocale, RagSociale_DescNominativoLocale, caricatoLocale, scaricatoLocale, UMPesoLocale, pesoLocale,
                                                         QtaInArrivoArriva, prezzoUnitarioLocale, prezzoUnitarioIvatoLocale, importoTotaleLocale, importoTotaleIvatoLocale,
@@ -195,17 +197,19 @@ Partial Public Class FrmCaricamentoDati
             '----####SINCRO FASE 3: gestione flag sincro in tabella !!! LOCALE  !!!
             '----------- prendo ultimo IDMovimento da tabella movimenti dove effettuato da IDCassaLocale, 
             '-----------otterrò così l'ultimoID inserito nella tabellaServer-------------
-            Dim query_ultimoIDInseritoLoc As String = "SELECT MAX(IDMovArticoli) AS UltimoID FROM MovimentazioneArticoli  WHERE EffettuatoDa = '" & strEffettuatoDaIDCassaLocale & "'"
             ' Relies on the row just registered being the newest one for this station on the
             ' server. Example: if this station's server rows went up to 512 and RegistraMovimenti
             ' inserted 513, MAX returns 513. That row then gets IDMovTabLocale set to the local ID
-            ' and LastSincr cleared.
+            ' and LastSincr cleared. If MAX has not grown past its value before the call, no row
+            ' was registered: nothing is retagged and the local row stays unsent.
             Dim int_recuperoUltimoIDArtVenduto As Integer = myServiceEvraLix._sqlScalar_int(query_ultimoIDInseritoLoc)
             '----------
             '-------------scrivo in table server il IDMovArticoloMDB (progressivo)
-            myServiceEvraLix._sql_comando("UPDATE MovimentazioneArticoli  SET LastSincr = '',  IDMovTabLocale = '" & IDMovArticoliLocale & "' WHERE IDMovArticoli = '" & int_recuperoUltimoIDArtVenduto & "'")
+            If int_recuperoUltimoIDArtVenduto > int_ultimoIDPrimaInvio Then
+                myServiceEvraLix._sql_comando("UPDATE MovimentazioneArticoli  SET LastSincr = '',  IDMovTabLocale = '" & IDMovArticoliLocale & "' WHERE IDMovArticoli = '" & int_recuperoUltimoIDArtVenduto & "'")
+            End If
             '----------
-            If myServiceEvraLix._sqlScalar_int("SELECT COUNT (IDMovArticoli) FROM MovimentazioneArticoli WHERE IDMovTabLocale ='" & IDMovArticoliLocale & "'") > 0 Then
+            If int_recuperoUltimoIDArtVenduto > int_ultimoIDPrimaInvio AndAlso myServiceEvraLix._sqlScalar_int("SELECT COUNT (IDMovArticoli) FROM MovimentazioneArticoli WHERE IDMovTabLocale ='" & IDMovArticoliLocale & "'") > 0 Then
                 ' Only a local row whose ID is now found in IDMovTabLocale on the server is
                 ' flagged True. This drops it from the select filter on the next run; a row left
                 ' False still matches that filter.
@@ -319,10 +323,11 @@ Partial Public Class FrmCaricamentoDati
         '-------------------------------------------------------------
         '### 30/09/2020 - modifica e cancello i movimentinon fiscali che sono stati sincronizzati ad eccezione dei causale rettifica e scarico e carico merce che cosi effettuo un controllo e non visualizza all'utente il messaggio errore
 
-        Dim StrSQL_Delete = "DELETE FROM MovimentazioneArticoli WHERE  (IDDocumento = 0) AND (Causale <> N'Rettifica quantità') AND (Causale <> N'Scarico Merce in Magazzino') AND (Causale <> N'Carico Merce in Magazzino')"
-        ' Removes every movement with IDDocumento 0, whatever its StatoInvioSuWeb. The only
-        ' exceptions are rows whose Causale is one of the three quantity-adjustment or stock
-        ' load/unload texts, which survive for the later check.
+        Dim StrSQL_Delete = "DELETE FROM MovimentazioneArticoli WHERE  (IDDocumento = 0) AND (StatoInvioSuWeb = 'True') AND (Causale <> N'Rettifica quantità') AND (Causale <> N'Scarico Merce in Magazzino') AND (Causale <> N'Carico Merce in Magazzino')"
+        ' Removes every movement with IDDocumento 0 already flagged as sent (StatoInvioSuWeb
+        ' True), so an unsent one waits for the next run. The only exceptions are rows whose
+        ' Causale is one of the three quantity-adjustment or stock load/unload texts, which
+        ' survive for the later check.
         cl._sql_comando(StrSQL_Delete)
 
         '### verifiche e cancellazione MOVIMNONFISCALI che non si sono trasferiti e sincronizzati
