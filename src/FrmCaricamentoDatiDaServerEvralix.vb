@@ -141,7 +141,7 @@ Partial Public Class FrmCaricamentoDati
 
         strNomeTabAggIncorso = "Utenti"
         cl.SincronizzaTabellaTabUtenti()
-        Thread_SincRicezTAbelleSistema.ReportProgress(7)
+        Thread_SincRicezTAbelleSistema.ReportProgress(8)
 
 
     End Sub
@@ -323,7 +323,7 @@ Partial Public Class FrmCaricamentoDati
                     ' the value left from an earlier row.
                     If bitVerPresenzaArt = False Then
                         IDArticolo = SQL_Registra_ARTICOLO(myIDTipologiaArticolo, mycodArt, myCodArtSostituito, myCodForn, myIDCATEGORIE, myDescrizione, myUM, myIDCodIva,
-                                                                           intIDFornitore, myPrezzoFornitore, myPrezzoForn_IVA_Confr, myBarcode, myNoteArticolo,
+                                                                           myIDFornitore, myPrezzoFornitore, myPrezzoForn_IVA_Confr, myBarcode, myNoteArticolo,
                                                                            myQtàMinima, myAssemblato, "", "", myMisure, myProvvigione, myIDContoAcquisti, myIDContoVendita,
                                                                            myCampoLibero1, myCampoLibero2, myEcoContributo, myQtàDisponibile, mysc1Art, mysc2Art, mysc3Art, "",
                                                                            myAliquotaIva, myPeso, myPathImage, myUMPeso, myIDTaglia,
@@ -340,7 +340,7 @@ Partial Public Class FrmCaricamentoDati
                     If bitVerPresenzaArt = False Then
 
                         IDArticolo = SQL_Registra_ARTICOLO(myIDTipologiaArticolo, mycodArt, myCodArtSostituito, myCodForn, myIDCATEGORIE, myDescrizione, myUM, myIDCodIva,
-                                                                           intIDFornitore, myPrezzoFornitore, myPrezzoForn_IVA_Confr, myBarcode, myNoteArticolo,
+                                                                           myIDFornitore, myPrezzoFornitore, myPrezzoForn_IVA_Confr, myBarcode, myNoteArticolo,
                                                                            myQtàMinima, myAssemblato, "", "", myMisure, myProvvigione,
                                                                            myIDContoAcquisti, myIDContoVendita,
                                                                            myCampoLibero1, myCampoLibero2, myEcoContributo, myQtàDisponibile, mysc1Art, mysc2Art, mysc3Art, "",
@@ -395,11 +395,11 @@ Partial Public Class FrmCaricamentoDati
             End Select
 
 
-            ' The check counts CodiceArticolo only; after a successful DEL the count is 0, so that
-            ' code goes to the else branch and is listed as not imported.
+            ' The check counts CodiceArticolo only; after a successful DEL the count is 0, so a DEL
+            ' row is tagged without needing the code to be present.
             Dim intVerPresenzaArtinDB As Integer = cl._sqlScalar_int("SELECT COUNT (CodiceArticolo) FROM ARTICOLI WHERE CodiceArticolo ='" & Apici(mycodArt) & "'", Nothing)
 
-            If intVerPresenzaArtinDB > 0 Then
+            If intVerPresenzaArtinDB > 0 OrElse myOpDaEseguire = "DEL" Then
                 ' Tags the server row by its server ID, and only while LastSincr is still empty,
                 ' so the first till that receives the row keeps its mark.
                 myServiceEvraLix._sql_comando("UPDATE ARTICOLI SET LastSincr ='" & Replace(strEffettuatoDaIDCassaLocale, "'", "''") & "' WHERE IDArticolo = '" & IDArticoloWeb & "' AND LEN(LastSincr) = 0 ")
