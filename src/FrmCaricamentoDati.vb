@@ -56,7 +56,7 @@ Partial Public Class FrmCaricamentoDati
     ''' A fixed count, not worked out from the tables themselves. Anything that uses it as a step
     ''' total must be updated by hand when the set of system tables changes.
     ''' </summary>
-    Private intNumTabSistema As Integer = 7
+    Private intNumTabSistema As Integer = 8
     Private strNomeTabAggIncorso As String
 
     ''' <summary>
