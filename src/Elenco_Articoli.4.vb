@@ -127,9 +127,9 @@ Partial Public Class Elenco_Articoli
                                          $"A.CodiceArtSostituito, A.IDTipologiaArticolo, A.AliquotaIva, A.Finitura, A.CodFinitura, A.Misure, A.Sc1Art, A.Sc2Art, A.Sc3Art, A.PrzAcqScontato, A.PrzAcqScontatoIvato, A.CodiceFornitore, " &
                                          "TabListiniPrezzi.Prezzo, TabListiniPrezzi.PrezzoIvato, TabListiniPrezzi.IDListino " &
                                                   "FROM  ARTICOLI A " &
-                                         "LEFT OUTER JOIN TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo " &
+                                         "LEFT OUTER JOIN TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo AND TabListiniPrezzi.IDListino = " & numIDListinoCorrente & " " &
                                          "LEFT OUTER JOIN CATEGORIE ON A.IDcategorie =CATEGORIE.IDcategorie " &
-                                         "WHERE 1=1 AND (TabListiniPrezzi.IDListino = " & numIDListinoCorrente & ") " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") " &
+                                         "WHERE 1=1 " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") " &
                                          "ORDER BY A.Descrizione"
             End If
 
@@ -159,8 +159,8 @@ Partial Public Class Elenco_Articoli
                 SELECT A.*, CATEGORIE.categoria,TabListiniPrezzi.Prezzo, TabListiniPrezzi.PrezzoIvato, TabListiniPrezzi.IDListino,  ROW_NUMBER() OVER (ORDER BY A.Descrizione) AS RowNum
                 FROM ARTICOLI A
                 LEFT OUTER JOIN CATEGORIE ON A.IDcategorie = CATEGORIE.IDcategorie
-                LEFT OUTER JOIN  TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo 
-                WHERE 1=1  AND TabListiniPrezzi.IDListino = " & numIDListinoCorrente & " " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") )
+                LEFT OUTER JOIN  TabListiniPrezzi ON A.IDArticolo = TabListiniPrezzi.IDArticolo AND TabListiniPrezzi.IDListino = " & numIDListinoCorrente & "
+                WHERE 1=1  " & strConSeleziona.ToString.Substring(0) & " AND (1=1 " & strCodicI.ToString.Substring(0) & codiciCodArtsostituiti & ") )
             
                 SELECT *
                 FROM Results_CTE
