@@ -195,7 +195,8 @@ Public Class ServiziWebTests
     ''' site left there, then closes and frees the central lock. The licence server never grants
     ''' the service, so the main window's button only names the module to buy. Receiving replaces
     ''' the site's shared tables (users, VAT codes, …) with the central ones, so the site is a copy
-    ''' of the archive.
+    ''' of the archive. Documents without a weight travel too, and an article another site deleted
+    ''' is deleted here without being listed as not imported.
     ''' </summary>
     <Fact>
     Public Sub SincronizzazioneTraSedi_InviaERiceveUnDocumento()
@@ -218,6 +219,11 @@ Public Class ServiziWebTests
             Archivio("WSSincr", "INSERT INTO TabDocumenti (" & COLONNE_DOC & ", IDCassa, EffettuatoDa, OpDaEseguire, LastSincr) VALUES (" & ValoriDoc(1802) & ", 'SEDE2', 'SEDE2', 'INS', '')")
             Dim idWeb = CInt(Archivio("WSSincr", "SELECT IDDocumento FROM TabDocumenti WHERE Numerazione = '1802/2024'"))
             Archivio("WSSincr", "INSERT INTO TabDocumenti_Dettaglio (" & COLONNE_RIGA & ") VALUES (" & ValoriRiga(idWeb, 1802) & ")")
+            Banco.Esegui("INSERT INTO TabDocumenti (" & COLONNE_DOC & ", IDCassa, StatoInvioSuWeb, TipoOperazione) VALUES (" & ValoriDoc(1811).Replace("'0', 10,", "NULL, 10,") & ", '" & cassa & "', 0, 'INS')")
+            Archivio("WSSincr", "INSERT INTO TabDocumenti (" & COLONNE_DOC & ", IDCassa, EffettuatoDa, OpDaEseguire, LastSincr) VALUES (" & ValoriDoc(1812).Replace("'0', 10,", "NULL, 10,") & ", 'SEDE2', 'SEDE2', 'INS', '')")
+            Banco.Esegui("INSERT INTO ARTICOLI (CodiceArticolo, Descrizione) VALUES ('ART-DEL18', 'Articolo eliminato')")
+            Dim numeriche = "IDcategorie IDCodiceIva IDAnagraficaFornitore PrezzoFornitore PrezzoFornitoreIvato Sc1Forn Sc2Forn Sc3Forn PrzAcqScontato PrzAcqScontatoIvato EcoContributo Assemblato Peso Provvigione Sc1Art Sc2Art Sc3Art IDContoAcquisti IDContoVendita IDTipologiaArticolo AliquotaIva IDTaglia".Split(" "c)
+            Archivio("WSSincr", "INSERT INTO ARTICOLI (CodiceArticolo, EffettuatoDa, OpDaEseguire, LastSincr, " & String.Join(", ", numeriche) & ") VALUES ('ART-DEL18', 'SEDE2', 'DEL', ''" & String.Concat(numeriche.Select(Function(c) ", 0")) & ")")
 
             Dim servizioSedi As Object = ObveVik.VariabiliGlobali.myServiceEvraLix
             servizioSedi._LoginSQL("WSSincr", "127.0.0.1", "sa", "ObveVik")
@@ -243,6 +249,10 @@ Public Class ServiziWebTests
             Assert.Equal(1, Banco.Conta("TabDocumenti_Dettaglio", "CodiceArticolo = 'ART-SEDI18' AND IDDocumento = " & idRicevuto))
             Assert.Equal(cassa, CStr(Archivio("WSSincr", "SELECT LastSincr FROM TabDocumenti WHERE IDDocumento = " & idWeb)))
             Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM TabStatoSincr WHERE SincrInCorso = 1")))
+            Assert.Equal(1, Banco.Conta("TabDocumenti", "Numerazione = '1811/2024' AND StatoInvioSuWeb = 1"))
+            Assert.Equal(1, Banco.Conta("TabDocumenti", "Numerazione = '1812/2024'"))
+            Assert.Equal(0, Banco.Conta("ARTICOLI", "CodiceArticolo = 'ART-DEL18'"))
+            Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'")))
 
             ' A price list another site left without its mark-up stops the price-list stage: the
             ' error is told instead of a sync that closes as done, and the window can still be closed.
@@ -262,6 +272,7 @@ Public Class ServiziWebTests
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
                            "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'",
                            "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
                 Archivio("WSSincr", s)
             Next
