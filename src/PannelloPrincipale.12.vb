@@ -390,6 +390,7 @@ Partial Public Class PannelloPrincipale
         Dim Mese, DataInizioMese, DataFineMese, sqlTotMese As String
         Dim TotMese_Entrate, TotMese_Uscite As Decimal
 
+        If Anno = "" Then Exit Sub
         PulisciGraficoEntrateUscite()
 
         Chart1.ChartAreas(0).AxisX.Interval = 1 ' (1 = ogni 1 barra, 2 = ogni 2 barre, ecc.)
@@ -521,10 +522,8 @@ Partial Public Class PannelloPrincipale
             Else
             End If
             ' With both combos filled this is reached only when the first block passed, so its
-            ' checks pass again. When cmbAdAnno is empty, any non-empty start compares greater
-            ' than the empty text, e.g. 2020 > empty, so the user gets the end-year warning and
-            ' the method exits.
-            If cmbDaAnno.Text <> "" Then
+            ' checks pass again.
+            If cmbDaAnno.Text <> "" AndAlso cmbAdAnno.Text <> "" Then
                 If cmbDaAnno.Text > cmbAdAnno.Text Then
                     MessageBox.Show("L'anno finale non può essere inferiore all'anno di partenza." & "", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
@@ -536,7 +535,7 @@ Partial Public Class PannelloPrincipale
             Else
             End If
 
-            ' With both combos empty, or only the start empty, the checks above all pass silently
+            ' With either combo empty, the checks above all pass silently
             ' and this branch draws nothing. Any range that reaches the drawing call spans at
             ' least two years, since equal years were rejected.
             If cmbDaAnno.Text = "" Or cmbAdAnno.Text = "" Then
@@ -581,7 +580,7 @@ Partial Public Class PannelloPrincipale
                 End If
             Else
             End If
-            If cmbDaAnno.Text <> "" Then
+            If cmbDaAnno.Text <> "" AndAlso cmbAdAnno.Text <> "" Then
                 If cmbDaAnno.Text > cmbAdAnno.Text Then
                     MessageBox.Show("L'anno finale non può essere inferiore all'anno di partenza." & "", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
