@@ -609,7 +609,7 @@ Module ModuloFunzioniVarie2
             Dim serv_Command As New SqlClient.SqlCommand(SERV_Str_sql, serv_ConnSql)
             Try
                 serv_ConnSql.Open()
-                If serv_Command.ExecuteScalar = Nothing Then
+                If IsDBNull(serv_Command.ExecuteScalar) OrElse serv_Command.ExecuteScalar = Nothing Then
                     valTotQtaresidua = 0
                 Else
                     valTotQtaresidua = Convert.ToSingle(serv_Command.ExecuteScalar())
@@ -656,7 +656,7 @@ Module ModuloFunzioniVarie2
         Dim serv_Command As New SqlClient.SqlCommand(SERV_Str_sql, serv_ConnSql)
         Try
             serv_ConnSql.Open()
-            If serv_Command.ExecuteScalar = Nothing Then
+            If IsDBNull(serv_Command.ExecuteScalar) OrElse serv_Command.ExecuteScalar = Nothing Then
                 intIDDocGenerato = 0
             Else
                 intIDDocGenerato = CInt(serv_Command.ExecuteScalar())
@@ -685,7 +685,7 @@ Module ModuloFunzioniVarie2
         Dim serv_Command As New SqlClient.SqlCommand(SERV_Str_sql, serv_ConnSql)
         Try
             serv_ConnSql.Open()
-            If serv_Command.ExecuteScalar = Nothing Then
+            If IsDBNull(serv_Command.ExecuteScalar) OrElse serv_Command.ExecuteScalar = Nothing Then
                 intIDTipoDocGenerato = 0
             Else
                 intIDTipoDocGenerato = CInt(serv_Command.ExecuteScalar())
@@ -718,7 +718,7 @@ Module ModuloFunzioniVarie2
         Dim serv_Command As New SqlClient.SqlCommand(SERV_Str_sql, serv_ConnSql)
         Try
             serv_ConnSql.Open()
-            If serv_Command.ExecuteScalar = Nothing Then
+            If IsDBNull(serv_Command.ExecuteScalar) OrElse serv_Command.ExecuteScalar = Nothing Then
                 strTipoDocGenerato = Nothing
             Else
                 strTipoDocGenerato = CStr(serv_Command.ExecuteScalar())
