@@ -729,7 +729,7 @@ Partial Public Class PannelloPrincipale
         myConn.Open()
         ' As in sqlScalar_int, the check and the returned value come from two separate
         ' ExecuteScalar calls.
-        If myCmd.ExecuteScalar = Nothing Then
+        If IsDBNull(myCmd.ExecuteScalar) OrElse myCmd.ExecuteScalar = Nothing Then
             IDDatabaseCorrente = 0
         Else
             IDDatabaseCorrente = myCmd.ExecuteScalar
