@@ -296,9 +296,10 @@ Partial Public Class PannelloPrincipale
                             MessageBox.Show("Credenziali non corrette", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             ' On failed credentials the credentials form is opened and then
                             ' Application.Exit is called; Application.Exit asks all forms to
-                            ' close, and execution then continues to the second check below.
+                            ' close, and the branch ends without the second check below.
                             ApriFormCredenziali(Me, False)
                             Application.Exit()
+                            Exit Select
 
                         Else
                             ' When the credentials pass, the four values read above are handed on
