@@ -37,12 +37,12 @@ Partial Module ModuloFunzioniStampe
         Dim strDataTrasporto As String
         Dim strOraTrasporto As String
         Dim decTotImponibile As Decimal
-        Dim sinTotImponibile As Single
+        Dim sinTotImponibile As Decimal
         Dim decAliqIVADet As Decimal
         Dim decTotIva As Decimal
         ' Running sum of the taxable amount of detail lines flagged for withholding tax, used only
         ' in the text of the withholding message.
-        Dim sinSommaImponib As Single
+        Dim sinSommaImponib As Decimal
         Dim strRitAcconto As String
         Dim sinSommaRitAcconto As Single
         Dim strNettoAPagare As String
@@ -135,9 +135,8 @@ Partial Module ModuloFunzioniStampe
 
         ' questi campi mi servono per la gestione del ritorno di acconto
         For n As Integer = 0 To tblTotDettagli.Tables(0).Rows.Count - 1
-            ' Reads each detail line's taxable amount as a Single, so large totals are summed with
-            ' Single precision.
-            sinTotImponibile = CSng(tblTotDettagli.Tables(0).Rows(n).Item("TotaleImponibile"))
+            ' Reads each detail line's taxable amount as a Decimal, so large totals keep their cents.
+            sinTotImponibile = CDec(tblTotDettagli.Tables(0).Rows(n).Item("TotaleImponibile"))
             ' calcolo RIT ACCONTO
             If tblTotDettagli.Tables(0).Rows(n).Item("CalcRitAcconto") Is DBNull.Value Then
                 ' Sets a missing flag to False in the in-memory table only, so the Boolean
