@@ -133,8 +133,8 @@ Partial Module ModuloFunzioniStampe
         End If
 
         '---------- DEFINISCO IL MIO RIT ACC 
-        Dim RitAcc As Single
-        Dim ImponibileACC As Single
+        Dim RitAcc As Decimal
+        Dim ImponibileACC As Decimal
         ' Detail lines of the document, used only to find the taxable base subject to withholding
         ' tax.
         Dim dr As DataSet = DSTabDocumenti_Dettaglio(intIDDocFattura, False)
