@@ -98,7 +98,7 @@ Partial Module ModuloFunzioniStampe
         For i = 0 To svuTabella.Tables(0).Rows.Count() - 1
 
             Dim dataScadenzaRata As String = svuTabella.Tables(0).Rows(i).Item("DataScadenzaRata")
-            Dim importoRata As Single = svuTabella.Tables(0).Rows(i).Item("ImportoRata")
+            Dim importoRata As Decimal = svuTabella.Tables(0).Rows(i).Item("ImportoRata")
 
             ' Only the first four installments go into svuScadenza. With six installments, numbers
             ' 1–4 land there and numbers 5–6 go to svuScadenzaExtra. Each line is "Scad. n: date",
@@ -190,7 +190,7 @@ Partial Module ModuloFunzioniStampe
         modrep.Add(New ReportParameter("par_SommaImposta", svuImposta))
         modrep.Add(New ReportParameter("par_iva", svuInf_AliqIva))
         modrep.Add(New ReportParameter("par_DescrizioneIVA", par_TipoIVA))
-        modrep.Add(New ReportParameter("par_Scadenze", svuScadenza))
+        modrep.Add(New ReportParameter("par_Scadenze", svuScadenza & svuScadenzaExtra))
         ' CStr of a Boolean gives "True" or "False", which the report reads to decide whether
         ' prices are shown with VAT included.
         modrep.Add(New ReportParameter("par_PrzIvati", CStr(bitStampaPrzIvati)))
