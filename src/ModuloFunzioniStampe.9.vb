@@ -305,21 +305,21 @@ Partial Module ModuloFunzioniStampe
                 strDataDoc = dstDocumento.Tables(0).Rows(index)("DataDocumento")
             End If
 
-            ' The columns read from here to ColliNum have no DBNull check, so the document row
-            ' must contain values for all of them. Otherwise the conversion to String fails.
+            ' Number and totals have no DBNull check, so the document row must contain values for
+            ' them. The transport columns go through Convert.ToString, so a null one gives "".
             strNumDocumento = dstDocumento.Tables(0).Rows(index)("Numerazione")
 
             strTotImponibileNC = dstDocumento.Tables(0).Rows(index)("TotaleImponibile")
             strTotIVANC = dstDocumento.Tables(0).Rows(index)("TotaleIVA")
             strTotIvatoNC = dstDocumento.Tables(0).Rows(index)("TotaleIvato")
 
-            strCausaleTrasporto = dstDocumento.Tables(0).Rows(index)("CausaleTrasporto")
-            strSpedizioneMezzo = dstDocumento.Tables(0).Rows(index)("SpedizioneMezzo")
-            strVettore = dstDocumento.Tables(0).Rows(index)("Vettore")
-            strPorto = dstDocumento.Tables(0).Rows(index)("Porto")
-            strColliAspetto = dstDocumento.Tables(0).Rows(index)("ColliAspetto")
-            strPeso = Trim(dstDocumento.Tables(0).Rows(index)("Peso"))
-            strColliNum = Trim(dstDocumento.Tables(0).Rows(index)("ColliNum"))
+            strCausaleTrasporto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("CausaleTrasporto"))
+            strSpedizioneMezzo = Convert.ToString(dstDocumento.Tables(0).Rows(index)("SpedizioneMezzo"))
+            strVettore = Convert.ToString(dstDocumento.Tables(0).Rows(index)("Vettore"))
+            strPorto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("Porto"))
+            strColliAspetto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("ColliAspetto"))
+            strPeso = Trim(Convert.ToString(dstDocumento.Tables(0).Rows(index)("Peso")))
+            strColliNum = Trim(Convert.ToString(dstDocumento.Tables(0).Rows(index)("ColliNum")))
 
             ' The transport date and time are assigned only when present, so otherwise they keep
             ' their earlier value.
