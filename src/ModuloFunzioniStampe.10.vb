@@ -31,7 +31,7 @@ Partial Module ModuloFunzioniStampe
         Dim PrezzoSpesaAccessoriaStampa, AliqIVASpesaStampa, noteGenDoc, notePieDiPagina As String
         Dim intIDDestinazione, intImporto As Integer
         Dim cvalutaSpesa, cvalutaPrezzoSpesa, cvalutaImportoTotDDT, cvalutaImportoTotDDTIvato, cvalutaImpostaTotDDT As String
-        Dim imponibiliRitAcc As Single
+        Dim imponibiliRitAcc As Decimal
         Dim importoRitAcc, percentRitAcc, cPercSuImponRitAcc As String
         Dim sDataTrasporto, sOraTrasporto As String
         Dim descRitAcc As String
@@ -40,7 +40,7 @@ Partial Module ModuloFunzioniStampe
         Dim percRitAcconto As Single
         ' Starts at zero and grows by the TotaleImponibile of every detail row flagged
         ' CalcRitAcconto; it is printed later inside the withholding description.
-        Dim ImponibiliRitAccConsiderati As Single
+        Dim ImponibiliRitAccConsiderati As Decimal
         ' variabili per i mezzi
         Dim marca As String
         Dim modello As String
@@ -91,7 +91,7 @@ Partial Module ModuloFunzioniStampe
         Dim k As Integer = 1
         For i As Integer = 0 To dstab.Tables(0).Rows.Count - 1
             Dim DataScadenzaTB As String
-            Dim ImportoRataTB As Single
+            Dim ImportoRataTB As Decimal
             DataScadenzaTB = dstab.Tables(0).Rows(i).Item("DataScadenzaRata")
             ImportoRataTB = dstab.Tables(0).Rows(i).Item("ImportoRata")
             If k <= 4 Then
@@ -115,8 +115,7 @@ Partial Module ModuloFunzioniStampe
                 rispTabDoc.Tables(0).Rows(i).Item("CalcRitAcconto") = False
             End If
             If rispTabDoc.Tables(0).Rows(i).Item("CalcRitAcconto") = True Then
-                ' Example: detail rows of 100 (flagged) and 50 (not flagged) give 100. The sum is
-                ' a Single, so large totals lose precision.
+                ' Example: detail rows of 100 (flagged) and 50 (not flagged) give 100.
                 ImponibiliRitAccConsiderati = ImponibiliRitAccConsiderati + imponibiliRitAcc
             End If
         Next
@@ -189,7 +188,7 @@ Partial Module ModuloFunzioniStampe
         rapGenerico.Add(New ReportParameter("par_iva", stringaSommaAliquotaIVA))
         rapGenerico.Add(New ReportParameter("par_DescrizioneIVA", descrizioneCodIva))
         ' Only the first four installments are sent to the report, as one multi-line value.
-        rapGenerico.Add(New ReportParameter("par_Scadenze", ScadenzaPagam1))
+        rapGenerico.Add(New ReportParameter("par_Scadenze", ScadenzaPagam1 & ScadenzaPagam2))
         ' init di spese e sconto
         If modPagamento = Nothing Then modPagamento = ""
         If descSpesaAccessoriaStampa = Nothing Then descSpesaAccessoriaStampa = ""
@@ -300,20 +299,20 @@ Partial Module ModuloFunzioniStampe
             Else
                 DataDocumento = rispTabDoc.Tables(0).Rows(i).Item("DataDocumento")
             End If
-            ' These columns are assigned with no null check, so each must hold a value; VB cannot
-            ' convert DBNull to String.
+            ' Number and totals are assigned with no null check, so each must hold a value; VB
+            ' cannot convert DBNull to String. The transport columns go through Convert.ToString.
             Numerazione = rispTabDoc.Tables(0).Rows(i).Item("Numerazione")
             TotaleImponibile = rispTabDoc.Tables(0).Rows(i).Item("TotaleImponibile")
             TotaleIVA = rispTabDoc.Tables(0).Rows(i).Item("TotaleIVA")
             TotaleIvato = rispTabDoc.Tables(0).Rows(i).Item("TotaleIvato")
             ' nuovi campi
-            CausaleTrasporto = rispTabDoc.Tables(0).Rows(i).Item("CausaleTrasporto")
-            cmbSpedizioneMezzo = rispTabDoc.Tables(0).Rows(i).Item("SpedizioneMezzo")
-            cmbVettore = rispTabDoc.Tables(0).Rows(i).Item("Vettore")
-            cmbPorto = rispTabDoc.Tables(0).Rows(i).Item("Porto")
-            colliAsp = rispTabDoc.Tables(0).Rows(i).Item("ColliAspetto")
-            Peso = Trim(rispTabDoc.Tables(0).Rows(i).Item("Peso"))
-            colliNum = Trim(rispTabDoc.Tables(0).Rows(i).Item("ColliNum"))
+            CausaleTrasporto = Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("CausaleTrasporto"))
+            cmbSpedizioneMezzo = Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("SpedizioneMezzo"))
+            cmbVettore = Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("Vettore"))
+            cmbPorto = Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("Porto"))
+            colliAsp = Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("ColliAspetto"))
+            Peso = Trim(Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("Peso")))
+            colliNum = Trim(Convert.ToString(rispTabDoc.Tables(0).Rows(i).Item("ColliNum")))
             ' Transport date and time are optional and become empty text when null.
             If rispTabDoc.Tables(0).Rows(i).Item("DataTrasporto") Is DBNull.Value Then
                 sDataTrasporto = ""
