@@ -25,7 +25,7 @@ Partial Module ModuloFunzioniStampe
             percRitAcconto, RitAccontoPercent, ImportoRitAcconto As String, sngRitAccontoPercent, sngPercImponRitAcc, importoSuPercRitAcc As Single, NettoAPagare As String
         ' Starts at zero so that the withholding loop below can add each flagged row's taxable
         ' amount to it directly.
-        Dim DescMezzoPagamento, scadenzepagamento As String, sngSommaImponibileIVA As Single = 0.0, sngSommaImponibileRitAcconto As Single = 0.0
+        Dim DescMezzoPagamento, scadenzepagamento As String, sngSommaImponibileIVA As Single = 0.0, sngSommaImponibileRitAcconto As Decimal = 0
         Dim strDestinatario As String
         Dim strDestinazione As String
 
@@ -35,7 +35,7 @@ Partial Module ModuloFunzioniStampe
         '
         Dim TotaleImpon As Decimal, TotaleIvaRiga As Decimal, dsTempImponIVA As DataSet = SQL_DSSommaAliquotaIVA(intIDDocDDT), SommaImponib,
             SommaIVA, sommaAliqIva As String, strFormatoTotali As String, dsScadenzeRatePagamento As DataSet, bytNumCampoScadenza As Byte = 1,
-            dsDatiDoc As DataSet, sngImporto As Single, ImportoPrevisto As String, sommaDescIva, dsEst, DatiDestred As String, dsInfoAziende As DataSet
+            dsDatiDoc As DataSet, sngImporto As Decimal, ImportoPrevisto As String, sommaDescIva, dsEst, DatiDestred As String, dsInfoAziende As DataSet
 
         ' Each row of dsTempImponIVA is one VAT-rate group of the document; every pass appends one
         ' CRLF-terminated line to each of the four column strings, keeping them aligned row by row
@@ -106,11 +106,10 @@ Partial Module ModuloFunzioniStampe
             ' Compongo testo scadenza pagamento rata
             '
             Dim DataScadenzaRata As String = dsScadenzeRatePagamento.Tables(0).Rows(bytNumRataCorrente - 1)("DataScadenzaRata")
-            Dim ImportoRata As Single = dsScadenzeRatePagamento.Tables(0).Rows(bytNumRataCorrente - 1)("ImportoRata")
-            ' Only the first four installments reach par_Scadenze. For example, with five
-            ' installments, "Scad. 1" to "Scad. 4" go there and "Scad. 5" is appended to
-            ' Datidestred instead. Each line is "Scad. n: date", six spaces, then the amount
-            ' formatted with strFormatoTotali.
+            Dim ImportoRata As Decimal = dsScadenzeRatePagamento.Tables(0).Rows(bytNumRataCorrente - 1)("ImportoRata")
+            ' For example, with five installments, "Scad. 1" to "Scad. 4" go to scadenzepagamento
+            ' and "Scad. 5" to Datidestred, which follows them in par_Scadenze. Each line is
+            ' "Scad. n: date", six spaces, then the amount formatted with strFormatoTotali.
             If bytNumRataCorrente <= 4 Then '4 scadenze vanno messe nella stampa
                 scadenzepagamento = scadenzepagamento & "Scad. " & bytNumRataCorrente & ": " & DataScadenzaRata & Space(6) & Format(ImportoRata, strFormatoTotali) & Chr(13) & Chr(10)
             Else
@@ -224,7 +223,7 @@ Partial Module ModuloFunzioniStampe
         listParam.Add(New ReportParameter("par_SommaImposta", SommaIVA))
         listParam.Add(New ReportParameter("par_iva", sommaAliqIva))
         listParam.Add(New ReportParameter("par_DescrizioneIVA", sommaDescIva))
-        listParam.Add(New ReportParameter("par_Scadenze", scadenzepagamento))
+        listParam.Add(New ReportParameter("par_Scadenze", scadenzepagamento & Datidestred))
         ' The Boolean is converted to "True" or "False" for the report parameter.
         listParam.Add(New ReportParameter("par_PrzIvati", bitStampaPrzIvati))
 
@@ -328,21 +327,22 @@ Partial Module ModuloFunzioniStampe
                 DataDoc = dsDDTView.Tables(0).Rows(bytContaRecord).Item("DataDocumento")
             End If
 
-            ' These columns are read without a DBNull check, so the document row must have values
-            ' in all of them for the conversion to String to succeed.
+            ' Number and totals are read without a DBNull check, so the document row must have
+            ' values in them for the conversion to String to succeed. The transport columns go
+            ' through Convert.ToString, so a null one gives "".
             strNumerazDoc = dsDDTView.Tables(0).Rows(bytContaRecord).Item("Numerazione")
             TotaleImponibile = dsDDTView.Tables(0).Rows(bytContaRecord).Item("TotaleImponibile")
             TotaleIVA = dsDDTView.Tables(0).Rows(bytContaRecord).Item("TotaleIVA")
             TotaleIvato = dsDDTView.Tables(0).Rows(bytContaRecord).Item("TotaleIvato")
-            CausaleTrasporto = dsDDTView.Tables(0).Rows(bytContaRecord).Item("CausaleTrasporto")
-            SpedizioneMezzo = dsDDTView.Tables(0).Rows(bytContaRecord).Item("SpedizioneMezzo")
-            Vettore = dsDDTView.Tables(0).Rows(bytContaRecord).Item("Vettore")
-            Porto = dsDDTView.Tables(0).Rows(bytContaRecord).Item("Porto")
-            ColliAspetto = dsDDTView.Tables(0).Rows(bytContaRecord).Item("ColliAspetto")
+            CausaleTrasporto = Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("CausaleTrasporto"))
+            SpedizioneMezzo = Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("SpedizioneMezzo"))
+            Vettore = Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Vettore"))
+            Porto = Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Porto"))
+            ColliAspetto = Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("ColliAspetto"))
             ' Weight and number of packages are trimmed, unlike the other transport fields, which
             ' are passed exactly as stored.
-            Peso = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Peso"))
-            ColliNum = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("ColliNum"))
+            Peso = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Peso")))
+            ColliNum = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("ColliNum")))
             ' Transport date and time are optional and fall back to empty strings.
             If dsDDTView.Tables(0).Rows(bytContaRecord).Item("DataTrasporto") Is DBNull.Value Then
                 DataTrasporto = ""
@@ -390,13 +390,13 @@ Partial Module ModuloFunzioniStampe
             ' These are declared inside the loop, so each header row gets its own vehicle values.
             Dim par_Marca, par_ModelloVeicolo, par_Targa, par_Telaio, par_KmPercorsi As String
 
-            ' The vehicle columns (make, model, plate, chassis, mileage) also have no DBNull
-            ' check, so Trim needs non-null values to convert.
-            par_Marca = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Marca")).ToString
-            par_ModelloVeicolo = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("ModelloAutomezzo")).ToString
-            par_Targa = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Targa")).ToString
-            par_Telaio = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Telaio")).ToString
-            par_KmPercorsi = Trim(dsDDTView.Tables(0).Rows(bytContaRecord).Item("KmPercorsi")).ToString
+            ' The vehicle columns (make, model, plate, chassis, mileage) are turned into text
+            ' before Trim, so a null column gives "".
+            par_Marca = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Marca")))
+            par_ModelloVeicolo = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("ModelloAutomezzo")))
+            par_Targa = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Targa")))
+            par_Telaio = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("Telaio")))
+            par_KmPercorsi = Trim(Convert.ToString(dsDDTView.Tables(0).Rows(bytContaRecord).Item("KmPercorsi")))
 
             listParam.Add(New ReportParameter("par_Marca", par_Marca))
             listParam.Add(New ReportParameter("par_ModelloVeicolo", par_ModelloVeicolo))
