@@ -81,8 +81,8 @@ Partial Module ModuloFunzioniStampe
         Next
 
         Dim DtsTabDocumenti_Dettaglio As DataSet = DSTabDocumenti_Dettaglio(intIDDocOrdine, False)
-        Dim strImponibileRitAcc As Single
-        Dim intImponibileRitAcc As Single
+        Dim strImponibileRitAcc As Decimal
+        Dim intImponibileRitAcc As Decimal
         ' Adds up TotaleImponibile of the detail lines flagged CalcRitAcconto. That sum is the
         ' base shown in the withholding-tax message.
         For k As Integer = 0 To DtsTabDocumenti_Dettaglio.Tables(0).Rows.Count - 1
@@ -315,19 +315,20 @@ Partial Module ModuloFunzioniStampe
             Else
                 strDataOrdine = (dtsDatiDocum.Tables(0).Rows(i).Item("DataDocumento"))
             End If
-            ' These columns are read without a DBNull check, so the query must supply non-null
-            ' values. A DBNull cannot be converted to String and raises an exception here.
+            ' Number and totals are read without a DBNull check, so the query must supply non-null
+            ' values. A DBNull cannot be converted to String and raises an exception here. The
+            ' transport columns go through Convert.ToString, so a null one gives "".
             strNumeroOrdine = (dtsDatiDocum.Tables(0).Rows(i).Item("Numerazione"))
             strTotImponibile = (dtsDatiDocum.Tables(0).Rows(i).Item("TotaleImponibile"))
             strTotIVA = (dtsDatiDocum.Tables(0).Rows(i).Item("TotaleIVA"))
             strTotIvato = (dtsDatiDocum.Tables(0).Rows(i).Item("TotaleIvato"))
-            strCausaleTrasp = (dtsDatiDocum.Tables(0).Rows(i).Item("CausaleTrasporto"))
-            strSpedVia = (dtsDatiDocum.Tables(0).Rows(i).Item("SpedizioneMezzo"))
-            strVettore = (dtsDatiDocum.Tables(0).Rows(i).Item("Vettore"))
-            strPorto = (dtsDatiDocum.Tables(0).Rows(i).Item("Porto"))
-            strColliAspetto = (dtsDatiDocum.Tables(0).Rows(i).Item("ColliAspetto"))
-            strPeso = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("Peso"))
-            strNumColli = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("ColliNum"))
+            strCausaleTrasp = Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("CausaleTrasporto"))
+            strSpedVia = Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("SpedizioneMezzo"))
+            strVettore = Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Vettore"))
+            strPorto = Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Porto"))
+            strColliAspetto = Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("ColliAspetto"))
+            strPeso = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Peso")))
+            strNumColli = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("ColliNum")))
             If dtsDatiDocum.Tables(0).Rows(i).Item("DataTrasporto") IsNot DBNull.Value Then
                 strDataTrasp = (dtsDatiDocum.Tables(0).Rows(i).Item("DataTrasporto"))
             End If
@@ -388,13 +389,12 @@ Partial Module ModuloFunzioniStampe
             Dim strTelaio As String
             Dim strKmPercorsi As String
 
-            ' Trim receives the raw column value, so these vehicle columns must not be DBNull
-            ' either.
-            strMarca = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("Marca")).ToString
-            strModelloVeicolo = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("ModelloAutomezzo")).ToString
-            strTarga = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("Targa")).ToString
-            strTelaio = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("Telaio")).ToString
-            strKmPercorsi = Trim(dtsDatiDocum.Tables(0).Rows(i).Item("KmPercorsi")).ToString
+            ' The vehicle columns are turned into text before Trim, so a null column gives "".
+            strMarca = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Marca")))
+            strModelloVeicolo = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("ModelloAutomezzo")))
+            strTarga = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Targa")))
+            strTelaio = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("Telaio")))
+            strKmPercorsi = Trim(Convert.ToString(dtsDatiDocum.Tables(0).Rows(i).Item("KmPercorsi")))
             Parametri.Add(New ReportParameter("par_Marca", strMarca))
             Parametri.Add(New ReportParameter("par_ModelloVeicolo", strModelloVeicolo))
             Parametri.Add(New ReportParameter("par_Targa", strTarga))
