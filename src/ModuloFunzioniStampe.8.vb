@@ -38,7 +38,7 @@ Partial Module ModuloFunzioniStampe
             strNoteGeneriche As String, _
             intCount As Integer, sngImportoRata As Single, _
             drcScadenze As DataSet, _
-            sngImponibile As Single, sngImponibileRitAcconto As Single, _
+            sngImponibile As Decimal, sngImponibileRitAcconto As Decimal, _
             drcAziendaCorrente As DataSet, _
             strDenominazione As String
 
@@ -332,19 +332,19 @@ Partial Module ModuloFunzioniStampe
                 strDataDoc = drc_Documenti.Tables(0).Rows(k)("DataDocumento")
             End If
 
-            ' These columns are converted without a DBNull check, so they must hold values for
-            ' every document row.
+            ' Number and totals are converted without a DBNull check, so they must hold values for
+            ' every document row. The transport columns go through Convert.ToString.
             strNumDocumento = drc_Documenti.Tables(0).Rows(k)("Numerazione")
             strImponibile = drc_Documenti.Tables(0).Rows(k)("TotaleImponibile")
             strTotIVA = drc_Documenti.Tables(0).Rows(k)("TotaleIVA")
             strTotIvato = drc_Documenti.Tables(0).Rows(k)("TotaleIvato")
-            strCausaleTrasporto = drc_Documenti.Tables(0).Rows(k)("CausaleTrasporto")
-            strSpedizioneMezzo = drc_Documenti.Tables(0).Rows(k)("SpedizioneMezzo")
-            strVettore = drc_Documenti.Tables(0).Rows(k)("Vettore")
-            strPorto = drc_Documenti.Tables(0).Rows(k)("Porto")
-            strColliAspetto = drc_Documenti.Tables(0).Rows(k)("ColliAspetto")
-            strPeso = Trim(drc_Documenti.Tables(0).Rows(k)("Peso"))
-            strColliNum = Trim(drc_Documenti.Tables(0).Rows(k)("ColliNum"))
+            strCausaleTrasporto = Convert.ToString(drc_Documenti.Tables(0).Rows(k)("CausaleTrasporto"))
+            strSpedizioneMezzo = Convert.ToString(drc_Documenti.Tables(0).Rows(k)("SpedizioneMezzo"))
+            strVettore = Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Vettore"))
+            strPorto = Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Porto"))
+            strColliAspetto = Convert.ToString(drc_Documenti.Tables(0).Rows(k)("ColliAspetto"))
+            strPeso = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Peso")))
+            strColliNum = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("ColliNum")))
             ' The transport date and time are kept only when present; a null leaves the value from
             ' the previous row.
             If Not IsDBNull(drc_Documenti.Tables(0).Rows(k)("DataTrasporto")) Then
@@ -388,11 +388,11 @@ Partial Module ModuloFunzioniStampe
 
             ' Vehicle data of the order; each value is trimmed before it becomes a report
             ' parameter.
-            Dim strMarca As String = Trim(drc_Documenti.Tables(0).Rows(k)("Marca")).ToString
-            Dim strModelloAuto As String = Trim(drc_Documenti.Tables(0).Rows(k)("ModelloAutomezzo")).ToString
-            Dim strTarga As String = Trim(drc_Documenti.Tables(0).Rows(k)("Targa")).ToString
-            Dim strTelaio As String = Trim(drc_Documenti.Tables(0).Rows(k)("Telaio")).ToString
-            Dim strKmPercorsi As String = Trim(drc_Documenti.Tables(0).Rows(k)("KmPercorsi")).ToString
+            Dim strMarca As String = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Marca")))
+            Dim strModelloAuto As String = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("ModelloAutomezzo")))
+            Dim strTarga As String = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Targa")))
+            Dim strTelaio As String = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("Telaio")))
+            Dim strKmPercorsi As String = Trim(Convert.ToString(drc_Documenti.Tables(0).Rows(k)("KmPercorsi")))
 
             parList.Add(New ReportParameter("par_Marca", strMarca))
             parList.Add(New ReportParameter("par_ModelloVeicolo", strModelloAuto))
