@@ -36,8 +36,8 @@ Partial Module ModuloFunzioniStampe
 
         Dim strFormattazNum As String
 
-        Dim sngTotaleImponibRitAcc As Single
-        Dim sngImponibRitAcc As Single
+        Dim sngTotaleImponibRitAcc As Decimal
+        Dim sngImponibRitAcc As Decimal
         Dim dsTabDocumenti_Dettaglio As DataSet
         Dim strDenominazione As String
         Dim strDatiAzienda As String
@@ -90,7 +90,7 @@ Partial Module ModuloFunzioniStampe
         strFormattazNum = ModuloFunzioniVarie2.RicavaFormattazioneNumeri(2, Mod_CreaFileConfig._TipoValuta)
 
         Dim strDataRata As String
-        Dim sngImportoRata As Single
+        Dim sngImportoRata As Decimal
 
         For i As Integer = 0 To dsAliquoteFattura.Tables(0).Rows.Count - 1
 
@@ -422,11 +422,11 @@ Partial Module ModuloFunzioniStampe
             strNumDocumento = dsTabDocumenti.Tables(0).Rows(i)("Numerazione")
 
             'se i seguenti dati sono presenti nel dataset dsTabDocumenti allora mi li stampa.
-            strMarca = Trim(dsTabDocumenti.Tables(0).Rows(i)("Marca")).ToString
-            strModello = Trim(dsTabDocumenti.Tables(0).Rows(i)("ModelloAutomezzo")).ToString
-            strTarga = Trim(dsTabDocumenti.Tables(0).Rows(i)("Targa")).ToString
-            strTelaio = Trim(dsTabDocumenti.Tables(0).Rows(i)("Telaio")).ToString
-            strKmpercorsi = Trim(dsTabDocumenti.Tables(0).Rows(i)("KmPercorsi")).ToString
+            strMarca = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Marca")))
+            strModello = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("ModelloAutomezzo")))
+            strTarga = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Targa")))
+            strTelaio = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Telaio")))
+            strKmpercorsi = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("KmPercorsi")))
 
             reportParameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("par_Marca", strMarca))
             reportParameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("par_ModelloVeicolo", strModello))
@@ -437,13 +437,13 @@ Partial Module ModuloFunzioniStampe
             strTotImponib = dsTabDocumenti.Tables(0).Rows(i)("TotaleImponibile")
             strTotIva = dsTabDocumenti.Tables(0).Rows(i)("TotaleIVA")
             strTotIvato = dsTabDocumenti.Tables(0).Rows(i)("TotaleIvato")
-            strCausaleTrasp = dsTabDocumenti.Tables(0).Rows(i)("CausaleTrasporto")
-            strSpeditoMezzo = dsTabDocumenti.Tables(0).Rows(i)("SpedizioneMezzo")
-            strVettore = dsTabDocumenti.Tables(0).Rows(i)("Vettore")
-            strPorto = dsTabDocumenti.Tables(0).Rows(i)("Porto")
-            strColliAspetto = dsTabDocumenti.Tables(0).Rows(i)("ColliAspetto")
-            strPeso = Trim(dsTabDocumenti.Tables(0).Rows(i)("Peso"))
-            strColliNum = Trim(dsTabDocumenti.Tables(0).Rows(i)("ColliNum"))
+            strCausaleTrasp = Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("CausaleTrasporto"))
+            strSpeditoMezzo = Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("SpedizioneMezzo"))
+            strVettore = Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Vettore"))
+            strPorto = Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Porto"))
+            strColliAspetto = Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("ColliAspetto"))
+            strPeso = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("Peso")))
+            strColliNum = Trim(Convert.ToString(dsTabDocumenti.Tables(0).Rows(i)("ColliNum")))
 
 
             ' Missing transport date or time becomes empty text so the transport block prints
