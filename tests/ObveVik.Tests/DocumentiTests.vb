@@ -822,6 +822,44 @@ Public Class DocumentiTests
         Next
     End Function
 
+    ''' <summary>S1: the preview shows the customer's own code, also when the document's country, vehicle and transport fields are empty (NULL).</summary>
+    <Fact>
+    Public Sub AnteprimaStampa_CodiceClienteConCampiVuoti()
+        Banco.Esegui("UPDATE ANAGRAFICA SET Codice = 'CDOC1' WHERE IDAnagrafica = " & idCli)
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "3")
+            Registra(doc)
+            Banco.Esegui("UPDATE TabDocumenti SET Nazione = NULL, Nazione_D2 = NULL, Marca = NULL, Vettore = NULL, Peso = NULL WHERE IDDocumento = " & DocumentiDelCliente(2).Single())
+            Dim testo As String = Nothing
+            Using q As New QuandoSiApre(Of ObveVik.StampaDoc)(
+                Sub(f)
+                    testo = TestoDelReport(f)
+                    f.Close()
+                End Sub)
+                doc.btnAnteprimaStampa.PerformClick()
+            End Using
+            Assert.Contains("Cod. Cliente:CDOC1", testo)
+        End Using
+    End Sub
+
+    ''' <summary>F8, S3: the credit note's PDF gets every instalment with its cents, from the fifth on in par_Scadenze2.</summary>
+    <Fact>
+    Public Sub NotaDiCredito_StampaTutteLeRate()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(12, Nothing, "2")
+            Registra(doc)
+            doc.Close()
+        End Using
+        Dim id = DocumentiDelCliente(12).Single()
+        Dim copia = "INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, DataScadenzaRata, ImportoRata) SELECT IDAzienda, IDDocumento, TipoDocumento, DataScadenzaRata, 123456.78 FROM TabPagamenti WHERE IDDocumento = " & id
+        Banco.Esegui(copia)
+        Banco.Esegui(copia)
+        Dim par As IEnumerable(Of Microsoft.Reporting.WinForms.ReportParameter) = ObveVik.ModuloFunzioniStampe.Parametri_StampaNotaDiCredito(id, False)
+        Dim scadenze2 = par.Single(Function(p) p.Name = "par_Scadenze2").Values(0)
+        Assert.Contains("Scad. 5: ", scadenze2)
+        Assert.Contains("123.456,78", scadenze2)
+    End Sub
+
 End Class
 
 ''' <summary>
