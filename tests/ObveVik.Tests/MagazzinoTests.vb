@@ -231,12 +231,13 @@ Public Class MagazzinoTests
     Public Sub ElencoArticoli_FiltraMentreSiScriveEdEsporta()
         Pulisci()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_esporta.xlsx")
+        Dim csv = IO.Path.ChangeExtension(file, "csv")
         Try
             NuovoArticolo("TMAGBULLONE")
             NuovoArticolo("TMAGDADO")
             Banco.Esegui("UPDATE ARTICOLI SET Descrizione = 'TMAGZ bullone zincato' WHERE CodiceArticolo = 'TMAGBULLONE'")
             Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 2, CodiceArtSostituito = 'TMAGDA1', MarcaArticolo = 'TMAGALTRA' WHERE CodiceArticolo = 'TMAGBULLONE'")
-            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 3, PrezzoFornitore = 20, MarcaArticolo = 'TMAGMARCA' WHERE CodiceArticolo = 'TMAGDADO'")
+            Banco.Esegui("UPDATE ARTICOLI SET QtàDisponibile = 3, PrezzoFornitore = 20, MarcaArticolo = 'TMAGMARCA', Descrizione = 'TMAG dado; M8' WHERE CodiceArticolo = 'TMAGDADO'")
             ConFinestra(Of Elenco_Articoli)(Sub() AperturaForm.visElencoArticoli(New Form),
                 Sub(f)
                     f.chkFiltraInTempoReale.Checked = True
@@ -258,7 +259,21 @@ Public Class MagazzinoTests
                             Sub(esporta) ConFileScelto(Sub() esporta.btnOK.PerformClick(), file))
                         Assert.Contains(r.Messaggi, Function(m) m.StartsWith("File Excel creato correttamente"))
                     End Using
+                    Using r As New RispostaAiMessaggi(DialogResult.OK)
+                        ConFinestra(Of FrmEsportaArticoli)(Sub() f.MnuEsportaFiltrati.PerformClick(),
+                            Sub(esporta)
+                                esporta.opzCSV.Checked = True
+                                ConFileScelto(Sub() esporta.btnOK.PerformClick(), csv)
+                            End Sub)
+                    End Using
                 End Sub)
+            ' In the .csv a description with a semicolon and the empty last columns keep every field in its column.
+            Using p As New FileIO.TextFieldParser(csv) With {.Delimiters = {";"}, .HasFieldsEnclosedInQuotes = True}
+                Dim intestazione = p.ReadFields()
+                Dim riga = p.ReadFields()
+                Assert.Equal(intestazione.Length, riga.Length)
+                Assert.Equal("TMAG dado; M8", riga(5))
+            End Using
             Using wb As New ClosedXML.Excel.XLWorkbook(file)
                 Dim ws = wb.Worksheet(1)
                 Assert.Equal("Cod.Articolo", ws.Cell(1, 2).GetString())
@@ -267,6 +282,7 @@ Public Class MagazzinoTests
             End Using
         Finally
             IO.File.Delete(file)
+            IO.File.Delete(csv)
             Pulisci()
         End Try
     End Sub
@@ -633,6 +649,7 @@ Public Class MagazzinoTests
                 End Using
                 Assert.Equal(1, Banco.Conta("ARTICOLI", "CodiceArticolo = 'TMAGIMP1'"))
                 Assert.Equal(CDec(prezzo), CDec(Banco.Scalare("SELECT PrezzoFornitore FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP1'")))
+                Assert.Equal(CDec(prezzo) * 1.22D, CDec(Banco.Scalare("SELECT PrezzoFornitoreIvato FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP1'")))
                 Assert.Equal(2, CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGIMP2'")))
             Next
         Finally
@@ -1169,6 +1186,7 @@ Public Class MagazzinoTests
                 Dim ws = wb.Worksheets.Add("Articoli")
                 ws.Cell(1, 1).Value = "Codice" : ws.Cell(1, 2).Value = "Descrizione" : ws.Cell(1, 3).Value = "CodIva" : ws.Cell(1, 4).Value = "Tipo"
                 ws.Cell(2, 1).Value = "TMAGASSOC" : ws.Cell(2, 2).Value = MARCA & " associato" : ws.Cell(2, 3).Value = "TMAGI10" : ws.Cell(2, 4).Value = "TMAG A LOTTI"
+                ws.Cell(3, 1).Value = "TMAGASSOC2" : ws.Cell(3, 2).Value = MARCA & " non associato" : ws.Cell(3, 3).Value = "TMAGIXX" : ws.Cell(3, 4).Value = "TMAG ALTRO"
                 wb.SaveAs(file)
             End Using
             Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -1198,10 +1216,28 @@ Public Class MagazzinoTests
             End Using
             Assert.Equal(idIva10, CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC'")))
             Assert.Equal(2, CInt(Banco.Scalare("SELECT IDTipologiaArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC'")))
+            ' A code and a type with no association take the default VAT and the generic type, not the row above's.
+            Assert.Equal(SQL_RecuperaIDCodIvaIvaPredef(), CInt(Banco.Scalare("SELECT IDCodiceIva FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC2'")))
+            Assert.Equal(0, CInt(Banco.Scalare("SELECT IDTipologiaArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGASSOC2'")))
         Finally
             Mod_CreaFileConfig._Aggiorna_Associazione_LottiEScadenza(lotti)
             Banco.Esegui("UPDATE TabellaCodiciIva SET CodIvaImport = " & If(codImport Is DBNull.Value OrElse codImport Is Nothing, "NULL", "'" & CStr(codImport) & "'") & " WHERE IDCodiceIva = " & idIva10)
             IO.File.Delete(file)
+            Pulisci()
+        End Try
+    End Sub
+
+    ''' <summary>E1: a colour variant whose barcode another article already uses gets the next barcode, a valid EAN-13, on its own article.</summary>
+    <Fact>
+    Public Sub Varianti_BarcodeGiaUsatoRestaSullArticolo()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGVAR1")
+            Sql_InserisciInTabBARCODE_VARIANTI_StockArticoli(NuovoArticolo("TMAGVAR2"), GeneraBarcodePerVarianti(idArt, 5, 0, "M"), 1)
+            insInARTICOLI_VARIANTI(5, 0, "ROSSO", "M", idArt)
+            Assert.Equal(1, Banco.Conta("BARCODE_VARIANTI", "IDArticolo = " & idArt & " AND Colore = 'ROSSO'"))
+            VerificaEAN13(GeneraBarcodePerVarianti(123456, 789, 0, "M"))
+        Finally
             Pulisci()
         End Try
     End Sub
