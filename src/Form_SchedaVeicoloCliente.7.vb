@@ -544,6 +544,7 @@ Partial Public Class Form_SchedaVeicoloCliente
         If intIDVeicoloCliente = 0 Then MessageBoxAutoClose.Show("E' necessario registrare prima il veicolo", "Attenzione") : Exit Sub
         ' The customer's name is read by id because it becomes part of the attachment folder name.
         Dim Nominativo As String = Trim(Convert.ToString(cl.sqlScalar_str("SELECT DescrizioneNominativo FROM  ANAGRAFICA WHERE IDAnagrafica ='" & intIDCliente & "'")))
+        Nominativo = String.Join("_", Nominativo.Split(IO.Path.GetInvalidFileNameChars()))
         Dim Codice As String = Convert.ToString(intIDCliente)
         ' Folder layout: application folder, archive folder, Allegati, then Cod plus customer id,
         ' an underscore and the name, then AllegatiVeicoli. Example: customer 42 named "Nome"
