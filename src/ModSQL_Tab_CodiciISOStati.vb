@@ -19,7 +19,7 @@ Module ModSQL_Tab_CodiciISOStati
         Sql = "SELECT * FROM Tab_CodiciISOStati " & sb.ToString.Substring(0)
 
         ' Imposta la connessione e gli adattatori
-        Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+        Using Conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(Sql, Conn)
         Dim ds As New DataSet
 
@@ -28,6 +28,7 @@ Module ModSQL_Tab_CodiciISOStati
         Conn.Close()
 
         Return ds
+        End Using
     End Function
 
     Function SQL_ContaNumRecord_Tab_CodiciISOStati(ByVal strCondizWhere As String) As Integer
