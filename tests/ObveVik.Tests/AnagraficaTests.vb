@@ -356,6 +356,17 @@ Public Class AnagraficaTests
         End Try
     End Sub
 
+    ''' <summary>D1: a contact's attachment folder is one folder even when its name has a slash.</summary>
+    <Fact>
+    Public Sub Nominativo_CartellaAllegatiConLaBarraNelNome()
+        Try
+            Dim id = NuovoNominativo("PROVA D1 ROSSI/BIANCHI")
+            Assert.EndsWith("\Allegati\Cod" & id & "_PROVA D1 ROSSI_BIANCHI", ModSQL_ANAGRAFICA._pathcartellaNominativo(id))
+        Finally
+            Banco.Esegui("DELETE FROM ANAGRAFICA WHERE RagSociale = 'PROVA D1 ROSSI/BIANCHI'")
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>

@@ -294,7 +294,8 @@ Public Class SistemaTests
 
     ''' <summary>
     ''' Job K6: a new user with its privileges is saved, a second user with the same name is refused,
-    ''' and the user can be deleted.
+    ''' and the user can be deleted; a user's note is stored, and a privilege code shorter than the
+    ''' function's number refuses it.
     ''' </summary>
     <Fact>
     Public Sub Utenti_RegistraConPrivilegiRifiutaIlDoppioEdElimina()
@@ -327,6 +328,16 @@ Public Class SistemaTests
             Assert.Equal("0001" & New String("0"c, 36), codice)
             Assert.True(ObveVik.Mod_SQL_UTENTI.verificaPrivilegi(4, 1))
             Assert.Equal(0, dopoElimina)
+
+            ObveVik.Mod_SQL_UTENTI.SQL_INSERT_InUTENTI("TEST AVVIO UTENTE", "testutente", "pw", False, "0001", "nota")
+            Dim id = CInt(Banco.Scalare("SELECT IDUtente FROM UTENTI WHERE NomeUtente = 'testutente'"))
+            Assert.Equal("nota", Convert.ToString(Banco.Scalare("SELECT Note FROM UTENTI WHERE IDUtente = " & id)))
+            ObveVik.Mod_SQL_UTENTI.SQL_UPDATE_InUTENTI("TEST AVVIO UTENTE", "testutente", "pw", False, "0001", id, False, "altra nota")
+            Assert.Equal("altra nota", Convert.ToString(Banco.Scalare("SELECT Note FROM UTENTI WHERE IDUtente = " & id)))
+            Using r As New RispostaAiMessaggi(DialogResult.OK)
+                Assert.False(ObveVik.Mod_SQL_UTENTI.verificaPrivilegi(30, id))
+                Assert.Equal({"Utente non abilitato per questa funzione!"}, r.Messaggi)
+            End Using
         Finally
             Banco.Esegui("DELETE FROM UTENTI WHERE NomeUtente = 'testutente'")
             AvvioTests.ChiudiPannello()
