@@ -26,7 +26,7 @@ Module ModFatturaPro
 
         If Mod_CreaFileConfig._VisStatoCheckBox("chkCheckConnessione", "") Then
             If StatoConnessione.ConnessioneInternet() = False Then
-                Return CInt(idCliente = 0)
+                Return idCliente
             End If
         End If
 
