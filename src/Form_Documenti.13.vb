@@ -240,14 +240,13 @@ Partial Public Class Form_Documenti
     Public Sub CalcolaProvvigioniinScheda(intIDAgente As Integer)
         Dim sngProvvAgente As Single
 
-        Dim nTotProvv As Single
+        Dim nTotProvv As Decimal
 
         sngProvvAgente = SQL_RicavapercProvvAgente(intIDAgente)
 
         If sngProvvAgente > 0 Then
-            ' The taxable text must parse as Decimal in the current culture; the result is
-            ' narrowed to Single for display.
-            nTotProvv = CSng(CalcTotProvvigione(Convert.ToDecimal(txtTotImponibile.Text), sngProvvAgente))
+            ' The taxable text must parse as Decimal in the current culture.
+            nTotProvv = CalcTotProvvigione(Convert.ToDecimal(txtTotImponibile.Text), sngProvvAgente)
 
             Dim nTotImp As Decimal = CDec(txtTotImponibile.Text)
 
