@@ -356,4 +356,20 @@ Public Class FatturaPATests
         Return ObveVik.VariabiliGlobali.cl._DataTable(sql).Rows(0)
     End Function
 
+    ''' <summary>M8: with the connection check on and no connection, no FatturaPro service or customer counts as found.</summary>
+    <Fact>
+    Public Sub FatturaPro_SenzaConnessioneNessunServizio()
+        Dim indirizzo = ObveVik.My.MySettings.Default.ObveVik_it_evralix_www_Service1
+        Dim controllo = ObveVik.Mod_CreaFileConfig._VisStatoCheckBox("chkCheckConnessione", "")
+        Try
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("chkCheckConnessione", "", True)
+            ObveVik.My.MySettings.Default("ObveVik_it_evralix_www_Service1") = "http://127.0.0.1:9/WebActiManager/Service1.asmx"
+            Assert.Equal("", ObveVik.ModFatturaPro._TipoServizioFattProAttivo())
+            Assert.Equal(0, ObveVik.ModFatturaPro._intIDClienteWS())
+        Finally
+            ObveVik.My.MySettings.Default("ObveVik_it_evralix_www_Service1") = indirizzo
+            ObveVik.Mod_CreaFileConfig._Agg_StatoCheckBox("chkCheckConnessione", "", controllo)
+        End Try
+    End Sub
+
 End Class
