@@ -841,4 +841,10 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
+    ''' <summary>K5: an agent's commission on a taxable total over a million is right to the cent.</summary>
+    <Fact>
+    Public Sub Provvigioni_CalcoloAlCentesimo()
+        Assert.Equal(123456.79D, ModSQL_ElencoProvvigioni.CalcTotProvvigione(1234567.89D, 10))
+    End Sub
+
 End Class
