@@ -77,8 +77,8 @@ Module Modulo_AggiornaSaldoTotali
                 scn.Close()
                 Return decTotDocSaldato
             Catch ex As Exception
-                ' After a logged exception the function returns the Decimal default of 0.
                 Console.WriteLine(ex.Message)
+                Throw
             End Try
         End Using
 
