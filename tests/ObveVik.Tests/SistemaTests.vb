@@ -423,4 +423,21 @@ Public Class SistemaTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The error log keeps two errors logged within the same second, each in its own file.
+    ''' </summary>
+    <Fact>
+    Public Sub RegistroErrori_DueErroriNelloStessoSecondoRestanoEntrambi()
+        Dim errori = Path.Combine(My.Application.Info.DirectoryPath, "CartellaErrori")
+        While Now.Millisecond > 700
+            Threading.Thread.Sleep(50)
+        End While
+        Dim prima = Now.AddSeconds(-1)
+        ObveVik.ModuloLog.LogErrore(New Exception("TEST ERRORE UNO"))
+        ObveVik.ModuloLog.LogErrore(New Exception("TEST ERRORE DUE"))
+        Dim testi = Directory.GetFiles(errori).Where(Function(fl) File.GetLastWriteTime(fl) >= prima).Select(Function(fl) File.ReadAllText(fl)).ToList()
+        Assert.Contains(testi, Function(t) t.Contains("TEST ERRORE UNO"))
+        Assert.Contains(testi, Function(t) t.Contains("TEST ERRORE DUE"))
+    End Sub
+
 End Class
