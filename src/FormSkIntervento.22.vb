@@ -177,7 +177,7 @@ Partial Public Class FormSkIntervento
     ''' InserisciRateInCollection and RicalcolaSaldoPagamenti.
     ''' </summary>
     Private Sub dgDettagli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagli.CellClick
-        If dgDettagli.Rows.Count = 0 Then Exit Sub
+        If dgDettagli.Rows.Count = 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim RigaDG, ColDG As Integer
         ' The row and column are taken from CurrentRow and CurrentCell rather than from the event
         ' arguments, and a click moves the current cell before CellClick is raised.
