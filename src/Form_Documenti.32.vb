@@ -367,7 +367,7 @@ Partial Public Class Form_Documenti
     ''' RicalcolaSaldoPagamenti otherwise.
     ''' </summary>
     Private Sub dgDettagli_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDettagli.CellClick
-        If dgDettagli.Rows.Count = 0 Then Exit Sub
+        If dgDettagli.Rows.Count = 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim rigacorr As Integer = dgDettagli.CurrentRow.Index
         Dim cellacorr As Integer = dgDettagli.CurrentCell.ColumnIndex
         If dgDettagli.Rows(rigacorr).Cells("CalcRitAcconto").ColumnIndex <> cellacorr Then Exit Sub
