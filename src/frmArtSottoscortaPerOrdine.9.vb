@@ -392,8 +392,9 @@ Partial Public Class frmArtSottoscortaPerOrdine
     ''' the totals are refreshed at once so the footer always matches the current selection.
     ''' </summary>
     Private Sub dgDettagli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettagli.CellClick
-        ' An empty grid has no current row, so the handler exits before reading CurrentRow.
-        If dgDettagli.Rows.Count = 0 Then Exit Sub
+        ' An empty grid has no current row, so the handler exits before reading CurrentRow; a
+        ' header click changes no row either.
+        If dgDettagli.Rows.Count = 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim intCodiceIVA As Integer
         Dim intRigaCorrente As Integer
         Dim intColonnaCorrente As Integer
