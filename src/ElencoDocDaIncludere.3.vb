@@ -372,8 +372,8 @@ Partial Public Class ElencoDocDaIncludere
     Private Sub dgDettegli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDettegli.CellClick
         Try
             Dim selectedCell As DataGridViewCell = dgDettegli.CurrentCell
-            ' An empty list has no current cell: a click there changes nothing.
-            If selectedCell Is Nothing Then Exit Sub
+            ' An empty list has no current cell: a click there, or on a header, changes nothing.
+            If selectedCell Is Nothing OrElse e.RowIndex < 0 Then Exit Sub
             Dim indexRow = selectedCell.RowIndex
             Dim indexCol = selectedCell.ColumnIndex
             Dim IDRiga As Integer
