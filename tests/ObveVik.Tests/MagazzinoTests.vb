@@ -1242,4 +1242,37 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' E15: in the lot movement editor, a movement without expiry shows no date after one that has
+    ''' it, and confirming it without a date keeps the window open and the movement unchanged.
+    ''' </summary>
+    <Fact>
+    Public Sub ModificaLotto_MovimentoSenzaScadenza()
+        Pulisci()
+        Try
+            Dim idArt = NuovoArticolo("TMAGLOTMOD", tipologia:=2)
+            Movimento(idArt, 1, 5, 0, lotto:="TMAGLM1", scadenza:="20301231")
+            Movimento(idArt, 1, 2, 0, lotto:="TMAGLM1")
+            Dim idSenza = CInt(Banco.Scalare("SELECT IDMovArticoli FROM MovimentazioneArticoli WHERE IDArticolo = " & idArt & " AND Scadenza IS NULL"))
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of FrmModifLottoSeriale)(
+                    Sub()
+                        Dim m As New FrmModifLottoSeriale
+                        m.InizializzaForm(1, idArt, "TMAGLM1", Nothing)
+                        m.ShowDialog()
+                    End Sub,
+                    Sub(f)
+                        For Each riga In f.dgMovimenti.Rows.Cast(Of DataGridViewRow).OrderBy(Function(x) CInt(x.Cells(0).Value) = idSenza)
+                            f.dgMovimenti.CurrentCell = riga.Cells("SerialeLotto")
+                        Next
+                        f.btnModificaMov.PerformClick()
+                        Assert.True(f.Visible)
+                    End Sub)
+            End Using
+            Assert.True(IsDBNull(Banco.Scalare("SELECT Scadenza FROM MovimentazioneArticoli WHERE IDMovArticoli = " & idSenza)))
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
 End Class
