@@ -226,8 +226,7 @@ Module ModSQL_TabListiniDescrizione
     End Function
     ''' <summary>
     ''' Counts the current company's lists that also satisfy strCondizAND, which must begin with
-    ''' AND; on an exception the message goes to the console and the function returns its default of
-    ''' 0.
+    ''' AND; on an exception the message goes to the console and the exception is passed on.
     ''' </summary>
     Public Function SQL_ContaRecord_TabListiniDescrizione(ByVal strCondizAND As String) As Integer
 
@@ -246,7 +245,7 @@ Module ModSQL_TabListiniDescrizione
             End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
-
+            Throw
         End Try
     End Function
 
