@@ -571,9 +571,12 @@ Public Class DocumentiTests
     ''' <summary>S1: the print preview hands the report the document's header, lines and totals.</summary>
     <Fact>
     Public Sub AnteprimaStampa_MostraIDatiDelDocumento()
+        Banco.Esegui("UPDATE ANAGRAFICA SET Codice = 'CDOC1' WHERE IDAnagrafica = " & idCli)
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
             Dim doc = Compila(2, "FIMM", "3")
             Registra(doc)
+            ' The country, vehicle and transport fields may be empty (NULL); the customer's own code still shows.
+            Banco.Esegui("UPDATE TabDocumenti SET Nazione = NULL, Nazione_D2 = NULL, Marca = NULL, Vettore = NULL, Peso = NULL WHERE IDDocumento = " & DocumentiDelCliente(2).Single())
             Dim testo As String = Nothing
             Using q As New QuandoSiApre(Of ObveVik.StampaDoc)(
                 Sub(f)
@@ -586,6 +589,7 @@ Public Class DocumentiTests
             Assert.Contains("Articolo prova documenti", testo)
             Assert.Contains(CLIENTE, testo)
             Assert.Contains("36,6", testo)
+            Assert.Contains("Cod. Cliente:CDOC1", testo)
         End Using
     End Sub
 
@@ -821,26 +825,6 @@ Public Class DocumentiTests
             Next
         Next
     End Function
-
-    ''' <summary>S1: the preview shows the customer's own code, also when the document's country, vehicle and transport fields are empty (NULL).</summary>
-    <Fact>
-    Public Sub AnteprimaStampa_CodiceClienteConCampiVuoti()
-        Banco.Esegui("UPDATE ANAGRAFICA SET Codice = 'CDOC1' WHERE IDAnagrafica = " & idCli)
-        Using r As New RispostaAiMessaggi(DialogResult.Yes)
-            Dim doc = Compila(2, "FIMM", "3")
-            Registra(doc)
-            Banco.Esegui("UPDATE TabDocumenti SET Nazione = NULL, Nazione_D2 = NULL, Marca = NULL, Vettore = NULL, Peso = NULL WHERE IDDocumento = " & DocumentiDelCliente(2).Single())
-            Dim testo As String = Nothing
-            Using q As New QuandoSiApre(Of ObveVik.StampaDoc)(
-                Sub(f)
-                    testo = TestoDelReport(f)
-                    f.Close()
-                End Sub)
-                doc.btnAnteprimaStampa.PerformClick()
-            End Using
-            Assert.Contains("Cod. Cliente:CDOC1", testo)
-        End Using
-    End Sub
 
     ''' <summary>F8, S3: the credit note's PDF gets every instalment with its cents, from the fifth on in par_Scadenze2.</summary>
     <Fact>

@@ -658,11 +658,12 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E12: a sheet of three articles with a quantity column chosen as stock imports every row with its stock.</summary>
+    ''' <summary>E12: a sheet of three articles with a quantity column chosen as stock imports every row with its stock, and a price row in each enabled price list only.</summary>
     <Fact>
     Public Sub ImportaArticoli_ConGiacenza()
         Pulisci()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_import_giac.xlsx")
+        Banco.Esegui("UPDATE TabListiniDescrizione SET abilitato = 0 WHERE IDListino = 2")
         Try
             Using wb As New ClosedXML.Excel.XLWorkbook()
                 Dim ws = wb.Worksheets.Add("Articoli")
@@ -689,7 +690,12 @@ Public Class MagazzinoTests
                 Assert.Equal(n * 4D, Giacenza(idArt))
                 Assert.Equal(n * 4.0F, CSng(Banco.Scalare("SELECT QtàDisponibile FROM ARTICOLI WHERE IDArticolo = " & idArt)))
             Next
+            Dim abilitati = "abilitato = 1 AND IDAzienda = " & VariabiliGlobali.intIDAziendaCorrente
+            Dim prezzi = "IDArticolo = (SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGGIAC1')"
+            Assert.Equal(0, Banco.Conta("TabListiniPrezzi", prezzi & " AND IDListino NOT IN (SELECT IDListino FROM TabListiniDescrizione WHERE " & abilitati & ")"))
+            Assert.Equal(Banco.Conta("TabListiniDescrizione", abilitati), Banco.Conta("TabListiniPrezzi", prezzi))
         Finally
+            Banco.Esegui("UPDATE TabListiniDescrizione SET abilitato = 1 WHERE IDListino = 2")
             IO.File.Delete(file)
             Pulisci()
         End Try
@@ -1271,40 +1277,6 @@ Public Class MagazzinoTests
             End Using
             Assert.True(IsDBNull(Banco.Scalare("SELECT Scadenza FROM MovimentazioneArticoli WHERE IDMovArticoli = " & idSenza)))
         Finally
-            Pulisci()
-        End Try
-    End Sub
-
-    ''' <summary>E12: an imported article gets a price row in each enabled price list and none in a disabled one.</summary>
-    <Fact>
-    Public Sub ImportaArticoli_PrezziNeiListiniAbilitati()
-        Pulisci()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tmag_import_listini.xlsx")
-        Banco.Esegui("UPDATE TabListiniDescrizione SET abilitato = 0 WHERE IDListino = 2")
-        Try
-            Using wb As New ClosedXML.Excel.XLWorkbook()
-                Dim ws = wb.Worksheets.Add("Articoli")
-                ws.Cell(1, 1).Value = "Codice" : ws.Cell(1, 2).Value = "Descrizione"
-                ws.Cell(2, 1).Value = "TMAGLIST" : ws.Cell(2, 2).Value = MARCA & " listini"
-                wb.SaveAs(file)
-            End Using
-            Using r As New RispostaAiMessaggi(DialogResult.Yes)
-                ConFinestra(Of ImportaArticoli)(Sub() Call (New ImportaArticoli).ShowDialog(),
-                    Sub(f)
-                        ConFileScelto(Sub() f.btnCerca.PerformClick(), file)
-                        f.btnVisualizzaDati.PerformClick()
-                        f.cmbCodArticolo.Text = "Codice"
-                        f.cmbDescrizione.Text = "Descrizione"
-                        f.btnImportaDati.PerformClick()
-                    End Sub)
-            End Using
-            Dim abilitati = "abilitato = 1 AND IDAzienda = " & VariabiliGlobali.intIDAziendaCorrente
-            Dim prezzi = "IDArticolo = (SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = 'TMAGLIST')"
-            Assert.Equal(0, Banco.Conta("TabListiniPrezzi", prezzi & " AND IDListino NOT IN (SELECT IDListino FROM TabListiniDescrizione WHERE " & abilitati & ")"))
-            Assert.Equal(Banco.Conta("TabListiniDescrizione", abilitati), Banco.Conta("TabListiniPrezzi", prezzi))
-        Finally
-            Banco.Esegui("UPDATE TabListiniDescrizione SET abilitato = 1 WHERE IDListino = 2")
-            IO.File.Delete(file)
             Pulisci()
         End Try
     End Sub
