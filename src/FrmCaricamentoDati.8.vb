@@ -119,29 +119,29 @@ Partial Public Class FrmCaricamentoDati
             Dim PrCommittente = dtrListino.Item("PrCommittente").ToString
             Dim PivaCommittente = dtrListino.Item("PivaCommittente").ToString
             Dim TelCommittente = dtrListino.Item("TelCommittente").ToString
-            Dim RagSocCaricatore = CStr(dtrListino.Item("RagSocCaricatore"))
-            Dim IndirizzoCaricatore = CStr(dtrListino.Item("IndirizzoCaricatore"))
-            Dim ComuneCaricatore = CStr(dtrListino.Item("ComuneCaricatore"))
-            Dim CapCaricatore = CStr(dtrListino.Item("CapCaricatore"))
-            Dim PrCaricatore = CStr(dtrListino.Item("PrCaricatore"))
-            Dim PivaCaricatore = CStr(dtrListino.Item("PivaCaricatore"))
-            Dim TelCaricatore = CStr(dtrListino.Item("TelCaricatore"))
-            Dim RagSocProprietario = CStr(dtrListino.Item("RagSocProprietario"))
-            Dim IndirizzoProprietario = CStr(dtrListino.Item("IndirizzoProprietario"))
-            Dim ComuneProprietario = CStr(dtrListino.Item("ComuneProprietario"))
-            Dim CapProprietario = CStr(dtrListino.Item("CapProprietario"))
-            Dim PrProprietario = CStr(dtrListino.Item("PrProprietario"))
-            Dim PivaProprietario = CStr(dtrListino.Item("PivaProprietario"))
-            Dim TelProprietario = CStr(dtrListino.Item("TelProprietario"))
-            Dim NominativoCompilatore = CStr(dtrListino.Item("NominativoCompilatore"))
-            Dim IndirizzoLuogocarico = CStr(dtrListino.Item("IndirizzoLuogocarico"))
-            Dim ComuneLuogoCarico = CStr(dtrListino.Item("ComuneLuogoCarico"))
-            Dim CapLuogoCarico = CStr(dtrListino.Item("CapLuogoCarico"))
-            Dim PrLuogocarico = CStr(dtrListino.Item("PrLuogocarico"))
-            Dim IndirizzoLuogoScarico = CStr(dtrListino.Item("IndirizzoLuogoScarico"))
-            Dim ComuneLuogoScarico = CStr(dtrListino.Item("ComuneLuogoScarico"))
-            Dim CapLuogoScarico = CStr(dtrListino.Item("CapLuogoScarico"))
-            Dim PrLuogoScarico = CStr(dtrListino.Item("PrLuogoScarico"))
+            Dim RagSocCaricatore = dtrListino.Item("RagSocCaricatore").ToString
+            Dim IndirizzoCaricatore = dtrListino.Item("IndirizzoCaricatore").ToString
+            Dim ComuneCaricatore = dtrListino.Item("ComuneCaricatore").ToString
+            Dim CapCaricatore = dtrListino.Item("CapCaricatore").ToString
+            Dim PrCaricatore = dtrListino.Item("PrCaricatore").ToString
+            Dim PivaCaricatore = dtrListino.Item("PivaCaricatore").ToString
+            Dim TelCaricatore = dtrListino.Item("TelCaricatore").ToString
+            Dim RagSocProprietario = dtrListino.Item("RagSocProprietario").ToString
+            Dim IndirizzoProprietario = dtrListino.Item("IndirizzoProprietario").ToString
+            Dim ComuneProprietario = dtrListino.Item("ComuneProprietario").ToString
+            Dim CapProprietario = dtrListino.Item("CapProprietario").ToString
+            Dim PrProprietario = dtrListino.Item("PrProprietario").ToString
+            Dim PivaProprietario = dtrListino.Item("PivaProprietario").ToString
+            Dim TelProprietario = dtrListino.Item("TelProprietario").ToString
+            Dim NominativoCompilatore = dtrListino.Item("NominativoCompilatore").ToString
+            Dim IndirizzoLuogocarico = dtrListino.Item("IndirizzoLuogocarico").ToString
+            Dim ComuneLuogoCarico = dtrListino.Item("ComuneLuogoCarico").ToString
+            Dim CapLuogoCarico = dtrListino.Item("CapLuogoCarico").ToString
+            Dim PrLuogocarico = dtrListino.Item("PrLuogocarico").ToString
+            Dim IndirizzoLuogoScarico = dtrListino.Item("IndirizzoLuogoScarico").ToString
+            Dim ComuneLuogoScarico = dtrListino.Item("ComuneLuogoScarico").ToString
+            Dim CapLuogoScarico = dtrListino.Item("CapLuogoScarico").ToString
+            Dim PrLuogoScarico = dtrListino.Item("PrLuogoScarico").ToString
             Dim Descrizione = ""
 
 
@@ -329,7 +329,9 @@ Partial Public Class FrmCaricamentoDati
             Dim IDDocumento As Integer = 0
             IDArticolo = cl._sqlScalar_int("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo ='" & Apici(CodiceArticolo) & "'", Nothing)
             Reso = False
+            If cl._sqlScalar_int("select count (IDMovArticoli) from MovimentazioneArticoli where IDMovArtTabWeb = '" & IDMovArticoli & "'", Nothing) = 0 Then
             SQL_InserisciMovimentiInMagazzino(DataOperazione, IDcategorie, categoria, IDArticolo, CodiceArticolo, Descrizione, IDAnagrafica, RagSociale_DescNominativo, Caricato, Scaricato, PrezzoUnitario, Causale, AnnoDocumento, percRicarico, IDListino, IDDocumento, IDTipoDoc, IDDettDoc, IDMagazzino, IDUtente, IDAliqIva, AliqIva, IDTipoConto, TipoMovimento, SerialeLotto, CDate(Scadenza), IDTipologiaArticolo, Sconto1, Sconto2, Sconto3, EcoContributo, CDate(DataFattFornitore), NumFattFornitore, QtaInArrivo, Magazzino, TipoContatto, TipologiaConto, IDArtAssemblato, IDTaglia, IDColore, Taglia, Colore, IdFornitoreRiferimento, NomeFornitoreRiferimento, CDate(DataProduzioneLotto), Reso, Note, PrzAcqScontato, PrzAcqScontatoIvato, bitDaSincronizzazione, IDMovArticoli)
+            End If
 
             If cl._sqlScalar_int("select count (IDMovArticoli) from MovimentazioneArticoli where IDMovArtTabWeb = '" & IDMovArticoli & "'", Nothing) > 0 Then
                 myServiceEvraLix._sql_comando("UPDATE MovimentazioneArticoli SET LastSincr ='" & Apici(strEffettuatoDaIDCassaLocale) & "' WHERE IDMovArticoli = '" & IDMovArticoli & "' AND LEN(LastSincr) = 0 ")

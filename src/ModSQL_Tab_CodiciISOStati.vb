@@ -19,7 +19,7 @@ Module ModSQL_Tab_CodiciISOStati
         Sql = "SELECT * FROM Tab_CodiciISOStati " & sb.ToString.Substring(0)
 
         ' Imposta la connessione e gli adattatori
-        Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+        Using Conn As New SqlConnection(DB_connessione.strConnServer)
         Dim da As New SqlDataAdapter(Sql, Conn)
         Dim ds As New DataSet
 
@@ -28,6 +28,7 @@ Module ModSQL_Tab_CodiciISOStati
         Conn.Close()
 
         Return ds
+        End Using
     End Function
 
     Function SQL_ContaNumRecord_Tab_CodiciISOStati(ByVal strCondizWhere As String) As Integer
@@ -47,6 +48,7 @@ Module ModSQL_Tab_CodiciISOStati
             End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
+            Throw
         End Try
     End Function
 
@@ -54,13 +56,14 @@ Module ModSQL_Tab_CodiciISOStati
         Try
             Dim Sql As String
 
-            Dim Conn As New SqlConnection(DB_connessione.strConnServer)
+            Using Conn As New SqlConnection(DB_connessione.strConnServer)
             Conn.Open()
 
             Sql = "DELETE FROM Tab_CodiciISOStati " & " WHERE ID= '" & intID & "'"
             Dim cmd As SqlCommand = New SqlCommand(Sql, Conn)
             cmd.ExecuteNonQuery()
             Conn.Close()
+            End Using
         Catch ex As Exception
             Console.WriteLine(ex.Message)
         End Try
@@ -75,14 +78,18 @@ Module ModSQL_Tab_CodiciISOStati
         Dim cmd As SqlCommand = New SqlCommand(Sql, Conn)
         Try
             Conn.Open()
-            If cmd.ExecuteScalar = Nothing Then
+            Dim objDescrizione As Object = cmd.ExecuteScalar
+            If objDescrizione Is Nothing OrElse IsDBNull(objDescrizione) Then
                 strDescrizione = ""
             Else
-                strDescrizione = CStr(cmd.ExecuteScalar)
+                strDescrizione = CStr(objDescrizione)
             End If
 
             Conn.Close()
         Catch ex As Exception
+            Throw
+        Finally
+            Conn.Dispose()
         End Try
         Return strDescrizione
     End Function

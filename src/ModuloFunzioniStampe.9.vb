@@ -60,9 +60,9 @@ Partial Module ModuloFunzioniStampe
         ' instalment amounts.
         Dim strFormatNum2decimal As String = RicavaFormattazioneNumeri(2, _TipoValuta)
 
-        ' The instalment amount is held as Single, so each value from ImportoRata is converted to
-        ' single precision before it is formatted.
-        Dim decImportoRata As Single
+        ' The instalment amount is held as Decimal, so each value from ImportoRata keeps its
+        ' full precision before it is formatted.
+        Dim decImportoRata As Decimal
 
         '*** SCADENZE PAGAMENTI
         Dim dstPagamenti As DataSet = SQL_DSTabPagamenti("AND IDDocumento = '" & intIDDocNotaCredito & "'", "DataScadenzaRata")
@@ -92,7 +92,7 @@ Partial Module ModuloFunzioniStampe
         Dim dstDocumentiDett = DSTabDocumenti_Dettaglio(intIDDocNotaCredito, False)
         ' decRitAliq starts at zero and becomes the sum of the taxable amounts of the detail lines
         ' flagged for withholding tax. It stays zero when no line is flagged.
-        Dim decTotImponibileRitA As Single, decRitAliq As Single = 0
+        Dim decTotImponibileRitA As Decimal, decRitAliq As Decimal = 0
 
         For index = 0 To dstDocumentiDett.Tables(0).Rows.Count - 1
             decTotImponibileRitA = dstDocumentiDett.Tables(0).Rows(index)("TotaleImponibile")
@@ -179,6 +179,7 @@ Partial Module ModuloFunzioniStampe
         _param.Add(New ReportParameter("par_iva", strIVA))
         _param.Add(New ReportParameter("par_DescrizioneIVA", strDescrizioneIVA))
         _param.Add(New ReportParameter("par_Scadenze", strScadenzeVar1))
+        _param.Add(New ReportParameter("par_Scadenze2", strScadenzeVar2))
         _param.Add(New ReportParameter("par_PrzIvati", bitStampaPrzIvati))
 
         Dim dstDocumento = DSTabDocumenti(intIDDocNotaCredito)
@@ -304,21 +305,21 @@ Partial Module ModuloFunzioniStampe
                 strDataDoc = dstDocumento.Tables(0).Rows(index)("DataDocumento")
             End If
 
-            ' The columns read from here to ColliNum have no DBNull check, so the document row
-            ' must contain values for all of them. Otherwise the conversion to String fails.
+            ' Number and totals have no DBNull check, so the document row must contain values for
+            ' them. The transport columns go through Convert.ToString, so a null one gives "".
             strNumDocumento = dstDocumento.Tables(0).Rows(index)("Numerazione")
 
             strTotImponibileNC = dstDocumento.Tables(0).Rows(index)("TotaleImponibile")
             strTotIVANC = dstDocumento.Tables(0).Rows(index)("TotaleIVA")
             strTotIvatoNC = dstDocumento.Tables(0).Rows(index)("TotaleIvato")
 
-            strCausaleTrasporto = dstDocumento.Tables(0).Rows(index)("CausaleTrasporto")
-            strSpedizioneMezzo = dstDocumento.Tables(0).Rows(index)("SpedizioneMezzo")
-            strVettore = dstDocumento.Tables(0).Rows(index)("Vettore")
-            strPorto = dstDocumento.Tables(0).Rows(index)("Porto")
-            strColliAspetto = dstDocumento.Tables(0).Rows(index)("ColliAspetto")
-            strPeso = Trim(dstDocumento.Tables(0).Rows(index)("Peso"))
-            strColliNum = Trim(dstDocumento.Tables(0).Rows(index)("ColliNum"))
+            strCausaleTrasporto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("CausaleTrasporto"))
+            strSpedizioneMezzo = Convert.ToString(dstDocumento.Tables(0).Rows(index)("SpedizioneMezzo"))
+            strVettore = Convert.ToString(dstDocumento.Tables(0).Rows(index)("Vettore"))
+            strPorto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("Porto"))
+            strColliAspetto = Convert.ToString(dstDocumento.Tables(0).Rows(index)("ColliAspetto"))
+            strPeso = Trim(Convert.ToString(dstDocumento.Tables(0).Rows(index)("Peso")))
+            strColliNum = Trim(Convert.ToString(dstDocumento.Tables(0).Rows(index)("ColliNum")))
 
             ' The transport date and time are assigned only when present, so otherwise they keep
             ' their earlier value.

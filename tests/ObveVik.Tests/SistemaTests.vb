@@ -294,7 +294,8 @@ Public Class SistemaTests
 
     ''' <summary>
     ''' Job K6: a new user with its privileges is saved, a second user with the same name is refused,
-    ''' and the user can be deleted.
+    ''' and the user can be deleted; a user's note is stored, and a privilege code shorter than the
+    ''' function's number refuses it.
     ''' </summary>
     <Fact>
     Public Sub Utenti_RegistraConPrivilegiRifiutaIlDoppioEdElimina()
@@ -327,6 +328,16 @@ Public Class SistemaTests
             Assert.Equal("0001" & New String("0"c, 36), codice)
             Assert.True(ObveVik.Mod_SQL_UTENTI.verificaPrivilegi(4, 1))
             Assert.Equal(0, dopoElimina)
+
+            ObveVik.Mod_SQL_UTENTI.SQL_INSERT_InUTENTI("TEST AVVIO UTENTE", "testutente", "pw", False, "0001", "nota")
+            Dim id = CInt(Banco.Scalare("SELECT IDUtente FROM UTENTI WHERE NomeUtente = 'testutente'"))
+            Assert.Equal("nota", Convert.ToString(Banco.Scalare("SELECT Note FROM UTENTI WHERE IDUtente = " & id)))
+            ObveVik.Mod_SQL_UTENTI.SQL_UPDATE_InUTENTI("TEST AVVIO UTENTE", "testutente", "pw", False, "0001", id, False, "altra nota")
+            Assert.Equal("altra nota", Convert.ToString(Banco.Scalare("SELECT Note FROM UTENTI WHERE IDUtente = " & id)))
+            Using r As New RispostaAiMessaggi(DialogResult.OK)
+                Assert.False(ObveVik.Mod_SQL_UTENTI.verificaPrivilegi(30, id))
+                Assert.Equal({"Utente non abilitato per questa funzione!"}, r.Messaggi)
+            End Using
         Finally
             Banco.Esegui("DELETE FROM UTENTI WHERE NomeUtente = 'testutente'")
             AvvioTests.ChiudiPannello()
@@ -410,6 +421,23 @@ Public Class SistemaTests
             figlio.WaitForExit()
             Assert.True(figlio.ExitCode = 0 AndAlso uscita.Contains("Total: 1, Errors: 0, Failed: 0"), uscita & errori.Result)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The error log keeps two errors logged within the same second, each in its own file.
+    ''' </summary>
+    <Fact>
+    Public Sub RegistroErrori_DueErroriNelloStessoSecondoRestanoEntrambi()
+        Dim errori = Path.Combine(My.Application.Info.DirectoryPath, "CartellaErrori")
+        While Now.Millisecond > 700
+            Threading.Thread.Sleep(50)
+        End While
+        Dim prima = Now.AddSeconds(-1)
+        ObveVik.ModuloLog.LogErrore(New Exception("TEST ERRORE UNO"))
+        ObveVik.ModuloLog.LogErrore(New Exception("TEST ERRORE DUE"))
+        Dim testi = Directory.GetFiles(errori).Where(Function(fl) File.GetLastWriteTime(fl) >= prima).Select(Function(fl) File.ReadAllText(fl)).ToList()
+        Assert.Contains(testi, Function(t) t.Contains("TEST ERRORE UNO"))
+        Assert.Contains(testi, Function(t) t.Contains("TEST ERRORE DUE"))
     End Sub
 
 End Class
