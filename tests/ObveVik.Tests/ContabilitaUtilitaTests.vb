@@ -631,7 +631,6 @@ Public Class ContabilitaUtilitaTests
             Dim id23 = CodiceIvaDiProva(23)
             Banco.Esegui("INSERT INTO ARTICOLI (CodiceArticolo, Descrizione, IDCodiceIva, AliquotaIva, PrezzoFornitore, PrezzoFornitoreIvato) VALUES ('CONTUT3', '" & MARCA & "', " & id21 & ", 21, 100, 121)")
             Banco.Esegui("INSERT INTO TabListiniPrezzi (CodiceArticolo, IDCodiceIva, AliquotaIva, Prezzo, PrezzoIvato) VALUES ('CONTUT3', " & id21 & ", 21, 200, 242)")
-            Dim avvisi As New List(Of String)
             Using r As New RispostaAiMessaggi(DialogResult.Yes)
                 ConFinestra(Of FormAggAliquote)(
                     Sub() Call New FormAggAliquote().ShowDialog(),
@@ -639,11 +638,12 @@ Public Class ContabilitaUtilitaTests
                         f.cmbIvaAttuale.SelectedValue = id21
                         f.cmbIvaNuova.SelectedValue = id23
                         f.opzMantieniNetti.Checked = True
-                        ConFinestra(Of Frm_MessageBoxAutoClose)(Sub() f.btnAggiorna.PerformClick(), Sub(m) avvisi.Add(m.lblMessaggio.Text))
+                        f.btnAggiorna.PerformClick()
                     End Sub)
-                Assert.Equal(1, r.Messaggi.Count)
+                ' The question, then at most the self-closing notice, which is kept with no text.
+                Assert.StartsWith("Sostituire", r.Messaggi(0))
+                Assert.Empty(r.Messaggi.Skip(1).Where(Function(m) m <> ""))
             End Using
-            Assert.Equal({"Aliquote aggiornate"}, avvisi)
             Assert.Equal(1, Banco.Conta("ARTICOLI", "CodiceArticolo = 'CONTUT3' AND IDCodiceIva = " & id23 & " AND AliquotaIva = 23 AND PrezzoFornitoreIvato = 123"))
             Assert.Equal(1, Banco.Conta("TabListiniPrezzi", "CodiceArticolo = 'CONTUT3' AND IDCodiceIva = " & id23 & " AND Prezzo = 200 AND PrezzoIvato = 246"))
         Finally

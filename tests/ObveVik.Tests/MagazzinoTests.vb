@@ -303,7 +303,9 @@ Public Class MagazzinoTests
                     f.dteDataFine.Value = giorno
                     f.opzDate.PerformClick()
                     f.txtCodArticolo.Text = "TMAGMOV"
-                    Assert.True(Attendi(Function() f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 2), "righe: " & f.dgMovimenti.RowCount)
+                    ' The code box filters through a 400 ms timer: wait for it, or it reloads the grid later.
+                    Dim timer = CType(GetType(Form_Movimenti).GetField("filtroTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Windows.Forms.Timer)
+                    Assert.True(Attendi(Function() Not timer.Enabled AndAlso f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 2), "righe: " & f.dgMovimenti.RowCount)
                     ' Cercando un lotto anche tra i componenti, il filtro per data resta.
                     Movimento(idArt, idMag, 3, 0, lotto:="TMAGL1", data:=giorno)
                     Movimento(idArt, idMag, 4, 0, lotto:="TMAGL1", data:=giorno.AddMonths(1))
