@@ -299,6 +299,8 @@ Public Class MagazzinoTests
             Movimento(idArt, idMag, 0, 2, data:=giorno)
             ConFinestra(Of Form_Movimenti)(Sub() AperturaForm.visMovimenti(),
                 Sub(f)
+                    Dim cariche = 0
+                    AddHandler f.dgMovimenti.DataSourceChanged, Sub() cariche += 1
                     f.dteDataInizio.Value = giorno
                     f.dteDataFine.Value = giorno
                     f.opzDate.PerformClick()
@@ -306,6 +308,13 @@ Public Class MagazzinoTests
                     ' The code box filters through a 400 ms timer: wait for it, or it reloads the grid later.
                     Dim timer = CType(GetType(Form_Movimenti).GetField("filtroTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Windows.Forms.Timer)
                     Assert.True(Attendi(Function() Not timer.Enabled AndAlso f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow) = 2), "righe: " & f.dgMovimenti.RowCount)
+                    ' Each filter fills the grid after an awaited task, and these loads may land out of order:
+                    ' let them all land now, or the last may reload the grid inside the delete's question.
+                    Dim viste As Integer
+                    Do
+                        viste = cariche
+                    Loop While Attendi(Function() cariche <> viste, 1500)
+                    Assert.Equal(2, f.dgMovimenti.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
                     ' Cercando un lotto anche tra i componenti, il filtro per data resta.
                     Movimento(idArt, idMag, 3, 0, lotto:="TMAGL1", data:=giorno)
                     Movimento(idArt, idMag, 4, 0, lotto:="TMAGL1", data:=giorno.AddMonths(1))
