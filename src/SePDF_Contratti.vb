@@ -13,8 +13,8 @@ Public Class SePDF_Contratti
     Private CreazionePdfInError As Boolean
 
     ''' <summary>
-    ''' Holds the base folder until Conferma runs. From then on it holds the base folder plus
-    ''' strCartellDoc, and the write and Process.Start use it as it stands.
+    ''' Holds the base folder. Conferma appends strCartellDoc to it in a local path, and the
+    ''' write and Process.Start use that local path.
     ''' </summary>
     Private strPercorsoDefaultPdf As String
     Private strCartellDoc As String
@@ -94,16 +94,18 @@ Public Class SePDF_Contratti
 
         'Percorso Definitivo
 
+        Dim strPercorsoPdf As String
+
         If Not System.IO.Directory.Exists(strPercorsoDefaultPdf & strCartellDoc) Then
 
             ' CreateDirectory also builds any missing parent folders. Both branches then append
-            ' the subfolder, so the field ends up holding the same full path either way.
+            ' the subfolder, so the local path ends up holding the same full path either way.
             System.IO.Directory.CreateDirectory(strPercorsoDefaultPdf & strCartellDoc)
-            strPercorsoDefaultPdf = strPercorsoDefaultPdf & strCartellDoc
+            strPercorsoPdf = strPercorsoDefaultPdf & strCartellDoc
 
         Else
 
-            strPercorsoDefaultPdf = strPercorsoDefaultPdf & strCartellDoc
+            strPercorsoPdf = strPercorsoDefaultPdf & strCartellDoc
 
         End If
 
@@ -266,7 +268,8 @@ Public Class SePDF_Contratti
         ' Parameters must be set before Render.
         rptContrattoCompravendita.LocalReport.SetParameters(ListaDeiParametri)
 
-        ' Rendering runs outside the Try, so a report error does not reach the "file already open"
+        Try
+        ' Rendering runs outside the Try below, so a report error does not reach the "file already open"
         ' message below.
         Dim bytes As Byte() = rptContrattoCompravendita.LocalReport.Render("PDF", Nothing, mimeType, encoding, fileNameExtension, streams, warnings)
 
@@ -275,17 +278,17 @@ Public Class SePDF_Contratti
         ' underscores>.pdf.
         Try
             'Esporta PDF
-            System.IO.File.WriteAllBytes(strPercorsoDefaultPdf & "\" & "Contratto_" & TipoContratto & "_Num" & NumeroContratto & "-del-" & DataContratto & ".pdf", bytes)
+            System.IO.File.WriteAllBytes(strPercorsoPdf & "\" & "Contratto_" & TipoContratto & "_Num" & NumeroContratto & "-del-" & DataContratto & ".pdf", bytes)
 
             MessageBox.Show(" Il file pdf è stato Creato in " & ControlChars.NewLine &
-                        strPercorsoDefaultPdf)
+                        strPercorsoPdf)
 
-            If Not System.IO.Directory.Exists(strPercorsoDefaultPdf) Then
-                System.IO.Directory.CreateDirectory(strPercorsoDefaultPdf)
+            If Not System.IO.Directory.Exists(strPercorsoPdf) Then
+                System.IO.Directory.CreateDirectory(strPercorsoPdf)
             End If
 
             'Apre il percorso
-            System.Diagnostics.Process.Start(strPercorsoDefaultPdf)
+            System.Diagnostics.Process.Start(strPercorsoPdf)
 
         Catch ex As Exception
             ' Every failure in this block shows the same message, whatever its cause.
@@ -298,10 +301,12 @@ Public Class SePDF_Contratti
 
         'Pulizia documentalmente
         rptContrattoCompravendita.RefreshReport()
+        Finally
         ' The viewer is cleared and disposed after every export, whether the write succeeded or
         ' failed.
         rptContrattoCompravendita.Clear()
         rptContrattoCompravendita.Dispose()
+        End Try
 
     End Sub
 End Class
