@@ -484,10 +484,11 @@ Public Class SelPathFilePDF
                     ' The dialog is modal, so each customer's mail form must be closed before the
                     ' next customer's PDFs are rendered.
                     FrmInvioEmail.ShowDialog()
+                    FrmInvioEmail.Dispose()
                 Else
                     ' This branch runs once per customer, so the message and the folder window
                     ' appear once for each of them.
-                    MessageBox.Show("N° " & CollectionDocSelect.Count & " Documenti Pdf Creati in " + vbNewLine + strPercorsoDefaultPdf)
+                    MessageBox.Show("N° " & drr.Count & " Documenti Pdf Creati in " + vbNewLine + strPercorsoDefaultPdf)
                     '2019
                     If IO.Directory.Exists(strPercorsoDefaultPdf) = False Then
                         IO.Directory.CreateDirectory(strPercorsoDefaultPdf)
@@ -517,6 +518,7 @@ Public Class SelPathFilePDF
     ''' </summary>
     Private Sub btnConferma_Click(sender As Object, e As EventArgs) Handles btnConferma.Click
         CreazionePdfInError = False
+        Dim strPercorsoBasePdf As String = strPercorsoDefaultPdf
         ' With no tables in _DSElencoDocInvioMultiplo the single-batch path runs; otherwise the
         ' per-customer path runs.
         If _DSElencoDocInvioMultiplo.Tables.Count = 0 Then
@@ -524,6 +526,7 @@ Public Class SelPathFilePDF
         Else
             Conferma_InviaPerOgniDestinatario()
         End If
+        strPercorsoDefaultPdf = strPercorsoBasePdf
     End Sub
     ''' <summary>
     ''' Setup the caller must run before showing the form. It stores the type, id, subtype, price
@@ -1340,12 +1343,12 @@ Public Class SelPathFilePDF
 
 
     ''' <summary>
-    ''' Saves the text box value as the default path. That value already includes the type
-    ''' subfolder, for example "C:\Pdf\Preventivi".
+    ''' Saves the base folder as the default path, without the type subfolder that the text box
+    ''' shows, for example "C:\Pdf" rather than "C:\Pdf\Preventivi".
     ''' </summary>
     Private Sub linkPath_Predef_Pdf_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkPath_Predef_Pdf.LinkClicked
         '2019 modificato path per Pdf
-        _AggiornaPath_PDF(Trim(txtPercorsoPDF.Text))
+        _AggiornaPath_PDF(Trim(strPercorsoDefaultPdf))
     End Sub
 
     ''' <summary>
