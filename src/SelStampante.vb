@@ -33,6 +33,10 @@ Public Class SelStampante
     ''' </summary>
     Private m_streams As IList(Of Stream)
     ''' <summary>
+    ''' False when the last Print call found no printer with the given name.
+    ''' </summary>
+    Private m_stampaInviata As Boolean
+    ''' <summary>
     ''' Folder where rendered page files are written; CreateStream creates it when it is missing.
     ''' </summary>
     Public pathCartellaReport As String = My.Application.Info.DirectoryPath & "\Report"
@@ -219,6 +223,7 @@ Public Class SelStampante
         ' the third, which ends the job.
         Dim pageImage As New Metafile(m_streams(m_currentPageIndex))
         ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        pageImage.Dispose()
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
     End Sub
@@ -228,6 +233,7 @@ Public Class SelStampante
     ''' count; an unknown printer name shows a warning and prints nothing.
     ''' </summary>
     Private Sub Print()
+        m_stampaInviata = True
         Dim printDoc As New Drawing.Printing.PrintDocument
         Dim printerName As String
         ' printerName first gets the system default but is replaced by the text box value below,
@@ -240,6 +246,7 @@ Public Class SelStampante
 
             If Not printDocum.PrinterSettings.IsValid Then
                 MessageBox.Show(String.Format("Stampante non trovata ""{0}"".", printerName), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                m_stampaInviata = False
                 Exit Sub
             End If
             AddHandler printDocum.PrintPage, AddressOf PrintPage
@@ -368,8 +375,8 @@ Public Class SelStampante
 #Region "Stampa report DDT"
 
     ''' <summary>
-    ''' Recreated on every Run and added hidden to the form's controls, so each printed document
-    ''' adds one more hidden viewer to the form.
+    ''' Recreated on every Run and added hidden to the form's controls; the previous viewer is
+    ''' removed from the form and disposed first.
     ''' </summary>
     Private WithEvents rptFattura As ReportViewer
 
@@ -395,6 +402,10 @@ Public Class SelStampante
         Dim DataFatt As String
 
         ' The viewer is created only to host a LocalReport; it stays invisible.
+        If rptFattura IsNot Nothing Then
+            Me.Controls.Remove(rptFattura)
+            rptFattura.Dispose()
+        End If
         rptFattura = New ReportViewer
         rptFattura.DocumentMapWidth = 15
         RDSDettagliDoc.Name = "DSDettaglioDoc" ' Name of the report dataset in our .RDLC file
@@ -772,7 +783,7 @@ Public Class SelStampante
 
         ' The "OLD" report setting prefixes every chosen file with "old_", so the test below
         ' checks both forms of the double-copy name.
-        If _StampaTipoReport("OLD") = True Then NomeFIleReport = "old_" & NomeFIleReport
+        If _StampaTipoReport("OLD") = True AndAlso Not (NomeFIleReport & "").StartsWith("old_") Then NomeFIleReport = "old_" & NomeFIleReport
 
         If NomeFIleReport = "RicFiscale_2.rdlc" Or NomeFIleReport = "old_RicFiscale_2.rdlc" Then
             Dim dcSumEsenteIva As Decimal
@@ -818,33 +829,36 @@ Public Class SelStampante
 
             rptFattura.RefreshReport()
             .Refresh()
-            ' Types 2 and 9 use the zero-margin export when the pre-printed sheet setting is on;
-            ' every other case uses the standard margins.
-            If intTipoDocumento = 2 Or intTipoDocumento = 9 Then
-                If _VisStatoCheckBox("chkStampaRicFiscaleSuFoglPrestamp", "") = True Then
-                    ExportSuFoglPrestamp(ReportDDT)
+            Try
+                ' Types 2 and 9 use the zero-margin export when the pre-printed sheet setting is on;
+                ' every other case uses the standard margins.
+                If intTipoDocumento = 2 Or intTipoDocumento = 9 Then
+                    If _VisStatoCheckBox("chkStampaRicFiscaleSuFoglPrestamp", "") = True Then
+                        ExportSuFoglPrestamp(ReportDDT)
+                    Else
+                        Export(ReportDDT)
+                    End If
                 Else
                     Export(ReportDDT)
                 End If
-            Else
-                Export(ReportDDT)
-            End If
 
-            ' Resetting the index makes PrintPage start from the first stream of this document.
-            m_currentPageIndex = 0
-            Print()
-            ' Calls the parameterless overload above, closing this document's page files before
-            ' the next Run renders again.
-            Dispose()
+                ' Resetting the index makes PrintPage start from the first stream of this document.
+                m_currentPageIndex = 0
+                Print()
+            Finally
+                ' Calls the parameterless overload above, closing this document's page files before
+                ' the next Run renders again.
+                Dispose()
+            End Try
 
         End With
 
         'setto come gia stampato il documento selezionato
         Dim boollkstampato As Boolean
         boollkstampato = True
-        ' Runs after Print returns, for every document handled by Run; the Boolean is joined into
+        ' Runs after Print returns, unless Print found no such printer; the Boolean is joined into
         ' the text "True".
-        cl._sql_comando("UPDATE TabDocumenti SET [DocStampato] = '" & boollkstampato & "' WHERE IDDocumento = '" & intIDDoc & "'")
+        If m_stampaInviata Then cl._sql_comando("UPDATE TabDocumenti SET [DocStampato] = '" & boollkstampato & "' WHERE IDDocumento = '" & intIDDoc & "'")
 
     End Sub
 
