@@ -20,7 +20,7 @@ Public Class SelezionTipoBtnPan
 
         ' Group nodes carry Tag "0" and leaf nodes carry no Tag, so only a leaf function gets
         ' through.
-        If CStr(TreeViewElencoPulsanti.SelectedNode.Tag) <> "0" Then
+        If TreeViewElencoPulsanti.SelectedNode IsNot Nothing AndAlso CStr(TreeViewElencoPulsanti.SelectedNode.Tag) <> "0" Then
 
 
             ' Trim removes the trailing space that several node names carry, such as "btnFornitori
