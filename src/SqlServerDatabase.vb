@@ -437,9 +437,9 @@ Public Class SqlServerDatabase
             Else
 
                 ' Web mode is on but the text names no routed table, so it runs on the local
-                ' server. This connection is not wrapped in Using and is released only by the
-                ' explicit Close further down.
-                Dim sqlconn As New SqlConnection(DB_connessione.strConnServer)
+                ' server. This connection is wrapped in Using, so it is released even when the
+                ' statement fails.
+                Using sqlconn As New SqlConnection(DB_connessione.strConnServer)
                 sqlconn.Open()
 
                 ' CreateCommand returns a command already bound to sqlconn, so no separate
@@ -452,6 +452,7 @@ Public Class SqlServerDatabase
 
                 ' Reached only when ExecuteNonQuery completes normally.
                 sqlconn.Close()
+                End Using
 
             End If
         Else
@@ -645,7 +646,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_dbl(Comando)
+                _sqlScalar_dbl = myServiceEvraLix._sqlScalar_dbl(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                 Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -656,7 +657,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_dbl(Comando)
+                _sqlScalar_dbl = myServiceEvraLix._sqlScalar_dbl(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                 Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -845,7 +846,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_dec(Comando)
+                _sqlScalar_dec = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                 Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -856,7 +857,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_dec(Comando)
+                _sqlScalar_dec = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                 Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -947,8 +948,8 @@ Public Class SqlServerDatabase
 
     ''' <summary>
     ''' Long version of the scalar read, for counts or keys that may exceed Integer. In web mode,
-    ''' text naming a routed table is handed to myServiceEvraLix._sql_comando rather than to a
-    ''' scalar endpoint.
+    ''' text naming a routed table is read through myServiceEvraLix._sqlScalar_dec and converted
+    ''' to Long.
     ''' </summary>
     Public Function _sqlScalarLng(ByVal Comando As String) As Long
         If bitModalitàWeb = True Then
@@ -964,19 +965,19 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_Automezzi") = True Or
                 Comando.Contains("UPDATE TabVeicoli_Automezzi") = True Or
                     Comando.Contains("INTO TabVeicoli_Automezzi") = True Then
 
                 'verifica se disponibile connessione internet
                 If StatoConnessione.ConnessioneInternet = False Then
-                    ' The vehicle table is routed through the service's command endpoint.
+                    ' The vehicle table is routed through the service's decimal endpoint.
                     MessageBox.Show("Connessione Internet assente!", "Errore connessione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_Marche") = True Or
                 Comando.Contains("UPDATE TabVeicoli_Marche") = True Or
                     Comando.Contains("INTO TabVeicoli_Marche") = True Then
@@ -987,7 +988,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_Marche") = True Or
                 Comando.Contains("UPDATE TabVeicoli_Marche") = True Or
                     Comando.Contains("INTO TabVeicoli_Marche") = True Then
@@ -998,7 +999,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_Optional") = True Or
                 Comando.Contains("UPDATE TabVeicoli_Optional") = True Or
                     Comando.Contains("INTO TabVeicoli_Optional") = True Then
@@ -1010,7 +1011,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_OptionalsCaricato") = True Or
                 Comando.Contains("UPDATE TabVeicoli_OptionalsCaricato") = True Or
                     Comando.Contains("INTO TabVeicoli_OptionalsCaricato") = True Then
@@ -1021,7 +1022,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_SchedaCliente") = True Or
                 Comando.Contains("UPDATE TabVeicoli_SchedaCliente") = True Or
                     Comando.Contains("INTO TabVeicoli_SchedaCliente") = True Then
@@ -1032,19 +1033,19 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_TipoScadenze") = True Or
                 Comando.Contains("UPDATE TabVeicoli_TipoScadenze") = True Or
                     Comando.Contains("INTO TabVeicoli_TipoScadenze") = True Then
 
                 'verifica se disponibile connessione internet
                 If StatoConnessione.ConnessioneInternet = False Then
-                    ' The deadlines-type table is routed through the command endpoint.
+                    ' The deadlines-type table is routed through the decimal endpoint.
                     MessageBox.Show("Connessione Internet assente!", "Errore connessione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                 Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -1055,7 +1056,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                 Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -1066,7 +1067,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabVeicolo_Tipo") = True Or
             Comando.Contains("UPDATE TabVeicolo_Tipo") = True Or
                     Comando.Contains("INTO TabVeicolo_Tipo") = True Then
@@ -1077,19 +1078,19 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabPlanning") = True Or
             Comando.Contains("UPDATE TabPlanning") = True Or
                     Comando.Contains("INTO TabPlanning") = True Then
 
                 'verifica se disponibile connessione internet
                 If StatoConnessione.ConnessioneInternet = False Then
-                    ' The planning table is routed through the command endpoint.
+                    ' The planning table is routed through the decimal endpoint.
                     MessageBox.Show("Connessione Internet assente!", "Errore connessione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             ElseIf Comando.Contains("FROM TabRisorsePlanning") = True Or
             Comando.Contains("UPDATE TabRisorsePlanning") = True Or
                     Comando.Contains("INTO TabRisorsePlanning") = True Then
@@ -1100,7 +1101,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sql_comando(Comando)
+                _sqlScalarLng = myServiceEvraLix._sqlScalar_dec(Comando)
             Else
 
                 ' Local fallback for text that names no routed table.
@@ -1265,7 +1266,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix.sqlScalar_str(Comando)
+                sqlScalar_str = myServiceEvraLix.sqlScalar_str(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                         Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -1276,7 +1277,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix.sqlScalar_str(Comando)
+                sqlScalar_str = myServiceEvraLix.sqlScalar_str(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                         Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -1482,7 +1483,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix.sqlScalar_bit(Comando)
+                sqlScalar_bit = myServiceEvraLix.sqlScalar_bit(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                 Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -1493,7 +1494,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix.sqlScalar_bit(Comando)
+                sqlScalar_bit = myServiceEvraLix.sqlScalar_bit(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                 Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -1689,7 +1690,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_int(Comando)
+                _sqlScalar_int = myServiceEvraLix._sqlScalar_int(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_ScadenzeAuto") = True Or
                 Comando.Contains("UPDATE TabVeicoli_ScadenzeAuto") = True Or
                     Comando.Contains("INTO TabVeicoli_ScadenzeAuto") = True Then
@@ -1700,7 +1701,7 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                myServiceEvraLix._sqlScalar_int(Comando)
+                _sqlScalar_int = myServiceEvraLix._sqlScalar_int(Comando)
             ElseIf Comando.Contains("FROM TabVeicoli_StatoLavoro") = True Or
                 Comando.Contains("UPDATE TabVeicoli_StatoLavoro") = True Or
                     Comando.Contains("INTO TabVeicoli_StatoLavoro") = True Then
@@ -2193,7 +2194,7 @@ Public Class SqlServerDatabase
 
 
     ''' <summary>
-    ''' Integer scalar on the current server with every exception swallowed. Because the result is
+    ''' Integer scalar on the current server; every exception is shown, not rethrown. Because the result is
     ''' preset to 0 before the Using block, a failure returns 0, just like an empty or DBNull
     ''' result.
     ''' </summary>
@@ -2208,13 +2209,14 @@ Public Class SqlServerDatabase
                 If cmd.ExecuteScalar Is DBNull.Value Then
                     _sqlScalar_int_ConnCorrente = 0
                 Else
-                    ' A value outside the Integer range raises OverflowException, which the empty
-                    ' Catch turns into a return of 0.
+                    ' A value outside the Integer range raises OverflowException, which the Catch
+                    ' reports before returning 0.
                     _sqlScalar_int_ConnCorrente = cmd.ExecuteScalar
                 End If
                 Return _sqlScalar_int_ConnCorrente
             End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Function
 
@@ -2255,11 +2257,12 @@ Public Class SqlServerDatabase
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the local VAT-code table from the server. Unlike CATEGORIE and ANAGRAFICA, there is
-    ''' no early exit when the server is empty, so the local table is dropped and recreated even if
-    ''' no rows follow.
+    ''' Rebuilds the local VAT-code table from the server. Like CATEGORIE and ANAGRAFICA, it returns
+    ''' before dropping anything when the server has no VAT codes, so an existing local table
+    ''' survives an empty server.
     ''' </summary>
     Public Sub SincronizzaTabellaCodiciIva()
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from TabellaCodiciIva") = 0 Then Exit Sub
         ' verificaEsistTabellaInDB returns 1 when the table is present. Any other value skips the
         ' drop, and the CREATE below then fails if the table exists after all.
         If verificaEsistTabellaInDB("TabellaCodiciIva") = 1 Then
@@ -2292,8 +2295,8 @@ Public Class SqlServerDatabase
         Dim dst As New DataSet
 
 
-        ' All rows are fetched in one call and held in memory. Offline, the service call throws,
-        ' and nothing here catches it, leaving an empty local table.
+        ' All rows are fetched in one call and held in memory. Offline, the count check at the
+        ' top has already thrown before any local change.
         dst = myServiceEvraLix._DataSet("SELECT * FROM TabellaCodiciIva", "TabellaCodiciIva")
 
         ' Leggiamo tutte le Aliquote 
