@@ -399,14 +399,14 @@ Public Class StampaDoc
             End If
         End If
         ' Type 2 reaches the final Else branch above, which fills only the parameters, so its file
-        ' is chosen here. The pre-printed paper setting overrides the model; otherwise "Modello1"
-        ' and "Modello2" share files and "Modello4" has its own. For example "Modello2", code
+        ' is chosen here. The pre-printed paper setting overrides the model; otherwise "Modello4"
+        ' has its own files and every other model uses the default ones. For example "Modello2", code
         ' "FACC", transport sheet off and packages column shown gives FattAccompNC.rdlc.
         If intIDTipoDOc = 2 Then 'Vendita immediata
             If _VisStatoCheckBox("chkStampaRicFiscaleSuFoglPrestamp", "") = True Then 'Vendita immediata
                 strNomeFileRpt = "FattImmediata_PrSt.rdlc"
             Else
-                If strModelloDocumentoCliente = "Modello1" Or strModelloDocumentoCliente = "Modello2" Then
+                If strModelloDocumentoCliente <> "Modello4" Then
                     If strCodTipoDoc = "FIMM" Or strCodTipoDoc = "FNDA" Then
                         If _MostraColInFattureV("vis_NumColli") Then
                             strNomeFileRpt = "FattImmediataNC.rdlc"
