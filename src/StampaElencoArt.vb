@@ -40,6 +40,7 @@ Public Class StampaElencoArt
                 Attendere.Close()
             End If
             Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' Finally also runs on success, so Attendere is always closed and the cursor reset
             ' once the report is refreshed.
