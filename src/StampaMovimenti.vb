@@ -87,6 +87,7 @@ Public Class StampaMovimenti
             ' is restored. The exception is not rethrown.
             If VerificaFormAperto("Attendere") = True Then Attendere.Close()
             Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
