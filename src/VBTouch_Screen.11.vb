@@ -913,8 +913,10 @@ Partial Public Class VBTouch_Screen
             Else
                 MessageBox.Show("Data saldo documento non valida.", "Errore data", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Leaving here skips the total and date update, the included-document references,
-                ' the type 2 print choice, the archive refresh and the switch to edit mode, though
-                ' the header, details and payments are already written.
+                ' the type 2 print choice and the archive refresh. The header, details and payments
+                ' are already written, so the screen switches to edit mode first.
+                Registra = False
+                btnRegistra.Text = "Modifica"
                 Exit Sub
             End If
         End If
