@@ -282,6 +282,22 @@ Partial Public Class VBTouch_Screen
             Dim ecomm_Sync_ErroriDescrizione As String = ""
             Dim ecomm_Sync_IDFromAPI As Integer = 0
 
+            Dim dataSaldoDoc As Date? = Nothing
+            Dim dataSaldoDocTxt As String = txtDataSaldoDoc.Text.Trim
+            ' A blank field, or one holding either of the two listed mask placeholders, leaves the
+            ' settlement date as Nothing. Any other text must parse with Date.TryParse under the
+            ' current culture. If parsing fails, an error is shown and the method returns before
+            ' anything is written.
+            If dataSaldoDocTxt <> "" AndAlso dataSaldoDocTxt <> "/  /" AndAlso dataSaldoDocTxt <> "__/__/____" Then
+                Dim tmpDataSaldo As Date
+                If Date.TryParse(dataSaldoDocTxt, tmpDataSaldo) Then
+                    dataSaldoDoc = tmpDataSaldo.Date
+                Else
+                    MessageBox.Show("Data saldo documento non valida.", "Errore data", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+            End If
+
             ' All arguments are positional and must follow the parameter order of SQL_ModificaDoc
             ' exactly, so any new argument has to be added in the matching slot. The cash-register
             ' identifier comes from the configuration, and the receipt and VAT-inclusive options
@@ -329,22 +345,6 @@ Partial Public Class VBTouch_Screen
             SQL_EliminaPagamento("AND IDDocumento = '" & intIDDoc & "' AND TipoDocumento = '" & intTipoDocumento & "'")
             SQL_DeleteInTabPrimaNotaCont(0, Nothing, intIDDoc, intTipoDocumento)
             ScriviNeiPagamenti(intIDDoc, intTipoDocumento, docDescription)
-
-            Dim dataSaldoDoc As Date? = Nothing
-            Dim dataSaldoDocTxt As String = txtDataSaldoDoc.Text.Trim
-            ' A blank field, or one holding either of the two listed mask placeholders, leaves the
-            ' settlement date as Nothing. Any other text must parse with Date.TryParse under the
-            ' current culture. If parsing fails, an error is shown and the method returns before
-            ' SQL_AggiornaDataSaldoTotNeiDoc runs.
-            If dataSaldoDocTxt <> "" AndAlso dataSaldoDocTxt <> "/  /" AndAlso dataSaldoDocTxt <> "__/__/____" Then
-                Dim tmpDataSaldo As Date
-                If Date.TryParse(dataSaldoDocTxt, tmpDataSaldo) Then
-                    dataSaldoDoc = tmpDataSaldo.Date
-                Else
-                    MessageBox.Show("Data saldo documento non valida.", "Errore data", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Exit Sub
-                End If
-            End If
 
             ' Stores the VAT-inclusive total and the optional settlement date on the document
             ' header.
@@ -410,6 +410,7 @@ Partial Public Class VBTouch_Screen
             Dim FormStampa As New StampaVB
             FormStampa.Stampa_VB(intIDFatt, visPrzIvato, 0)
             FormStampa.ShowDialog()
+            FormStampa.Dispose()
 
         Else
             'se il documento è nuovo ed è in forma di "registrazione"...
@@ -439,6 +440,7 @@ Partial Public Class VBTouch_Screen
                         Dim FormStampa As New StampaVB
                         FormStampa.Stampa_VB(intIDFatt, visPrzIvato, 0)
                         FormStampa.ShowDialog()
+                        FormStampa.Dispose()
 
                         NuovoDocumento()
 
@@ -455,6 +457,7 @@ Partial Public Class VBTouch_Screen
                     Dim FormStampa As New StampaVB
                     FormStampa.Stampa_VB(intIDFatt, visPrzIvato, 0)
                     FormStampa.ShowDialog()
+                    FormStampa.Dispose()
 
                     NuovoDocumento()
 
@@ -638,6 +641,7 @@ Partial Public Class VBTouch_Screen
         Dim IDModPag As Integer
         If VerificaLunghezzaNulla.Len2(objTextBox) = 0 Then
             intIDCliente = 0
+            txtIDCliente.Text = CStr(0)
             txtCliente.Text = "CLIENTE GENERICO"
 
             strSQL = "AND Predefinito = '" & isPredefinito & "'"
@@ -787,7 +791,8 @@ Partial Public Class VBTouch_Screen
     End Sub
 
     ''' <summary>
-    ''' Always recalculates the number and year suffix from the new date, in both new and edit mode.
+    ''' Recalculates the number and year suffix from the new date only for a new document, so an
+    ''' existing document keeps its number.
     ''' After that it rebuilds the installments for a new document, or recalculates the balance for
     ''' an existing one.
     ''' </summary>
@@ -806,8 +811,10 @@ Partial Public Class VBTouch_Screen
 
         End If
 
-        txtNumDoc.Text = SQL_NuovoNumeroDoc(intAnnoDocumento, NumerazSecondaria, intTipoDocumento)
-        txtNumerazAnno.Text = "/" & Convert.ToString(intAnnoDocumento)
+        If Registra = True Then
+            txtNumDoc.Text = SQL_NuovoNumeroDoc(intAnnoDocumento, NumerazSecondaria, intTipoDocumento)
+            txtNumerazAnno.Text = "/" & Convert.ToString(intAnnoDocumento)
+        End If
 
         If Registra = True Then
             InserisciRateInCollection()
