@@ -800,6 +800,7 @@ Partial Public Class VBTouch_Screen
     If _PathFileScambioECR() Is Nothing Or Len2(_PathFileScambioECR()) = 0 Then
       MessageBoxAutoClose.Show("impostare percorso salvataggio file scontrino", "attenzione")
       SelPathFileERC.ShowDialog()
+      CartellaFileErr = _PathFileScambioECR()
     Else
       CartellaFileErr = _PathFileScambioECR()
     End If
@@ -829,6 +830,7 @@ Partial Public Class VBTouch_Screen
     If _PathFileScambioECR() Is Nothing Or Len2(_PathFileScambioECR()) = 0 Then
       MessageBoxAutoClose.Show("impostare percorso salvataggio file scontrino", "attenzione")
       SelPathFileERC.ShowDialog()
+      CartellaFileErr = _PathFileScambioECR()
     Else
       CartellaFileErr = _PathFileScambioECR()
     End If
