@@ -188,7 +188,7 @@ Partial Public Class VBTouch_Screen
                     If valContante > 0 Then
 
                         Dim strValContante As String =
-            Convert.ToString(valContante)
+            valContante.ToString("F2")
 
                         ' With a comma decimal separator, 20,50 gives "CASH,V20.50;" for DITRON
                         ' and "CASH,V2050;" for other models, whose format has no separator.
@@ -246,6 +246,8 @@ Partial Public Class VBTouch_Screen
         Dim sY_seg As String
         Dim sX As String
         Dim path As String
+        Dim writer_Start As StreamWriter = Nothing
+        Dim writer_dati As StreamWriter = Nothing
 
         Try
 
@@ -304,6 +306,7 @@ Partial Public Class VBTouch_Screen
 
                 MessageBoxAutoClose.Show("impostare percorso salvataggio file scontrino", "Attenzione")
                 SelPathFileERC.ShowDialog()
+                Return False
 
             Else
                 path = _PathFileScambioECR()
@@ -317,8 +320,8 @@ Partial Public Class VBTouch_Screen
                 End If
                 ' StreamWriter creates each file or overwrites an existing one, so old .TXT
                 ' content is discarded.
-                Dim writer_Start As New StreamWriter(path + NomefileDati)
-                Dim writer_dati As New StreamWriter(path + PathfileDati)
+                writer_Start = New StreamWriter(path + NomefileDati)
+                writer_dati = New StreamWriter(path + PathfileDati)
                 Dim nReparto As Integer
                 Dim cod_att As String
                 cod_att = Trim(_CodAttivazioneECR)
@@ -339,13 +342,13 @@ Partial Public Class VBTouch_Screen
                     Case ("Fattura")
                         ' Invoice header data comes from the customer text boxes, not from
                         ' strNominativo; the document number joins txtNumDoc and cmbNr2.
-                        strNominativo = Trim(txtRagSoc_D.Text)
+                        strNominativo = Trim(txtRagSoc_D.Text).Replace(",", ".").Replace(";", ".")
                         Dim indirizzoC As String
                         Dim cittaC As String
                         Dim capC As String
                         Dim cfPiva As String
-                        indirizzoC = Trim(txtIndirizzo_D.Text)
-                        cittaC = Trim(txtCittà_D.Text)
+                        indirizzoC = Trim(txtIndirizzo_D.Text).Replace(",", ".").Replace(";", ".")
+                        cittaC = Trim(txtCittà_D.Text).Replace(",", ".").Replace(";", ".")
                         capC = Trim(txtCap_D.Text)
                         cfPiva = Trim(txtCF_D.Text) & " " & Trim(txtPIVA_D.Text)
                         Dim nr As String = Trim(txtNumDoc.Text) & Trim(cmbNr2.Text)
@@ -646,6 +649,8 @@ Partial Public Class VBTouch_Screen
 
         Catch ex As Exception
 
+            If writer_Start IsNot Nothing Then writer_Start.Dispose()
+            If writer_dati IsNot Nothing Then writer_dati.Dispose()
 
             MessageBox.Show(
         "Errore durante la generazione dei file per il registratore di cassa." & vbNewLine &
