@@ -110,9 +110,9 @@ Partial Public Class VBTouch_Screen
                     ' The shop setting decides whether a repeated article raises the quantity of a
                     ' matching row or gets a row of its own.
                     If verificaIncremQtaNeiDoc() = True Then
-                        ' CInt rounds the Single quantity to a whole number with banker's
-                        ' rounding, so 2.5 becomes 2 and 3.5 becomes 4.
-                        VerificaArticoloInDatagrid(intIDArt, CInt(QtaInsArticolo), intIDMagazzino, bitPrzManualePulsanti, ValprzImponManPulsanti, 0, "")
+                        ' The Single quantity is passed as a Decimal, so fractional amounts
+                        ' such as 2.5 are kept.
+                        VerificaArticoloInDatagrid(intIDArt, Convert.ToDecimal(QtaInsArticolo), intIDMagazzino, bitPrzManualePulsanti, ValprzImponManPulsanti, 0, "")
                     Else
                         InserisciArticoloInRiga(Convert.ToDecimal(QtaInsArticolo), intIDMagazzino, intIDArt, bitPrzManualePulsanti, ValprzImponManPulsanti, Nothing, dataVuota, 0, 0, Nothing, Nothing, 0, "", DataProdLotto)
                     End If
@@ -134,7 +134,7 @@ Partial Public Class VBTouch_Screen
                     InserisciArticoloInRiga(Convert.ToDecimal(QtaInsArticolo), intIDMagazzino, intIDArt, bitPrzManualePulsanti, ValprzImponManPulsanti, Nothing, dataVuota, 0, 0, Nothing, Nothing, intIdFornitoreRif, strNomeFornitoreRif, DataProdLotto)
                 ElseIf Me.bitmodificaInRiga = False Then ' SE NON è in modifica in Riga (rientra anche nel caso di riga vuota) VERIFICA POI L'IMPOSTAZIONE PERSONALIZZATA CHE RIGUARDA L'INCREMENTO DELL'ARTICOLO IN DOCUMENTO
                     If verificaIncremQtaNeiDoc() = True Then
-                        VerificaArticoloInDatagrid(intIDArt, CInt(QtaInsArticolo), intIDMagazzino, bitPrzManualePulsanti, ValprzImponManPulsanti, intIdFornitoreRif, strNomeFornitoreRif)
+                        VerificaArticoloInDatagrid(intIDArt, Convert.ToDecimal(QtaInsArticolo), intIDMagazzino, bitPrzManualePulsanti, ValprzImponManPulsanti, intIdFornitoreRif, strNomeFornitoreRif)
                     Else
                         InserisciArticoloInRiga(Convert.ToDecimal(QtaInsArticolo), intIDMagazzino, intIDArt, bitPrzManualePulsanti, ValprzImponManPulsanti, Nothing, dataVuota, 0, 0, Nothing, Nothing, intIdFornitoreRif, strNomeFornitoreRif, DataProdLotto)
                     End If

@@ -418,7 +418,7 @@ Partial Public Class VBTouch_Screen
     ''' recalculates the row and refreshes the displays. Otherwise it delegates to
     ''' InserisciArticoloInRiga with empty lot, size and colour data.
     ''' </summary>
-    Public Sub VerificaArticoloInDatagrid(ByVal intIDArt As Integer, ByVal qtaDaInserire As Integer, ByVal intIDMag As Integer,
+    Public Sub VerificaArticoloInDatagrid(ByVal intIDArt As Integer, ByVal qtaDaInserire As Decimal, ByVal intIDMag As Integer,
                                       ByVal bitPrzManualePulsanti As Boolean, ByVal ValprzImponManPulsanti As Decimal, ByVal ValintIDFornRif As Integer, ByVal ValstrFornRif As String)
         ' POSSO AVERE IN UNA DGComboMagazzini.SelectedIndex una DGLinkLabel o una DGTextBox Non effettuo il test errato if IlCbx.Selectedindex <> Nothing
         Dim ValinsValoreInCelle As Boolean
