@@ -179,7 +179,7 @@ Partial Public Class VBTouch_Screen
 
                         ' A price typed on the touch buttons replaces the list's net price. The
                         ' gross price is recomputed from the VAT code as resolved at this point,
-                        ' which is before the ARTICOLI fallback below.
+                        ' and again after the ARTICOLI fallback below.
                         If bitPrzManualePulsanti = True Then
                             prz = ValprzImponManPulsanti
                             przIvato = CalcoloIVA(prz, intIDCodIva)                                                             'lo ricalcolo perchèp potr essere stata effettuatuna variazione percentIVA
@@ -219,6 +219,7 @@ Partial Public Class VBTouch_Screen
                                 ' nCol_IDCodIva and used for the reparto number and for
                                 ' scorporoIVA.
                                 intIDCodIva = cl._sqlScalar_int("SELECT IDCodiceIva FROM ARTICOLI WHERE IDArticolo = " & intIDArt, Nothing)
+                                If bitPrzManualePulsanti = True Then przIvato = CalcoloIVA(prz, intIDCodIva)
                             End If
                             If intIDCodIva = 0 Then
                                 dgDettagli.Item(nCol_AliquotaIVA, NumRiga).Value = "Selezionare Aliquota"
@@ -413,7 +414,7 @@ Partial Public Class VBTouch_Screen
     End Sub
 
     ''' <summary>
-    ''' If the article already sits in a non-returned row with the same stored warehouse, the method
+    ''' If return mode is off and the article already sits in a non-returned row with the same stored warehouse, the method
     ''' adds qtaDaInserire to that row's quantity, optionally reapplies the per-article cell values,
     ''' recalculates the row and refreshes the displays. Otherwise it delegates to
     ''' InserisciArticoloInRiga with empty lot, size and colour data.
@@ -450,22 +451,22 @@ Partial Public Class VBTouch_Screen
 
         ' The stored warehouse may be the article's associated warehouse rather than the one
         ' passed at insertion, so a merge happens only when intIDMag equals that stored value.
-        If intIDArt = intIDArtDelGrid And intIDMag = intIDMagDelGrid And bitISReso = False Then                              'stessa riga e prendo i valori già inseriti e li riscrivo con +1
+        If intIDArt = intIDArtDelGrid And intIDMag = intIDMagDelGrid And bitISReso = False And bitArticoloReso = False Then                              'stessa riga e prendo i valori già inseriti e li riscrivo con +1
 
             'quindi se trova che l'articolo è già stato inserito in DGDoc incrementa la quantità:
             QtaDoc = dgDettagli.Item(nCol_Quantità, numrigaDoc).Value
             ' The quantities are summed: for example, 2 already in the row plus 1 gives 3.
             QtaDoc = QtaDoc + qtaDaInserire
             dgDettagli.Item(nCol_Quantità, numrigaDoc).Value = QtaDoc                         'scrive nella cella Qta
-            ' The merged row is set to unload stock whatever its typology, whereas the insert path
-            ' turns this off for typology 5.
-            dgDettagli.Item(nCol_ScaricaMagazzino, numrigaDoc).Value = True
+            ' The merged row unloads stock except for typology 5, as in the insert path.
+            dgDettagli.Item(nCol_ScaricaMagazzino, numrigaDoc).Value = (DbInteger(dgDettagli.Item(ncol_IDTipologiaArt, numrigaDoc).Value) <> 5)
 
             '#########################################################################
             Dim selDammiCaratteriSconti As String = "SELECT " & Col_InsQtà & ", " & Col_InsPrzImp & ", " & Col_InsPrzIvato & ", " & Col_InsSc1 & ", " & Col_InsSc2 & ", " & Col_InsSc3 & " FROM ARTICOLI WHERE IDArticolo = " & intIDArt
             ' The same Col_Ins columns as in the insert path, re-read so that the merged row
             ' follows the article's cell values again.
-            Dim sdrCaratteriSconti As SqlClient.SqlDataReader = cl._command_for_SqlDataReader(selDammiCaratteriSconti).ExecuteReader(CommandBehavior.CloseConnection) 'effettuo lettura dati articolo
+            Using cmdCaratteriSconti As SqlClient.SqlCommand = cl._command_for_SqlDataReader(selDammiCaratteriSconti)
+            Using sdrCaratteriSconti As SqlClient.SqlDataReader = cmdCaratteriSconti.ExecuteReader(CommandBehavior.CloseConnection) 'effettuo lettura dati articolo
             ' With no matching article the loop is skipped, but the summed quantity written above
             ' stays in the row.
             While sdrCaratteriSconti.Read
@@ -559,6 +560,8 @@ Partial Public Class VBTouch_Screen
                 dgDettagli.Item(nCol_Sconto3, numrigaDoc).Value = sc3InCella
 
             End While
+            End Using
+            End Using
 
             ' The totals are recalculated only after all cells are updated, then the row is
             ' selected and its figures are written to the displays.
