@@ -169,10 +169,11 @@ Partial Public Class VBTouch_Screen
         valPrzIvaIncl = dgDettagli(ncol_PrzIvaIncl, numRiga).Value
 
         ' Discounts are read again straight from the cells. The empty-cell branches above wrote 0
-        ' back, so an empty cell arrives here as a number.
-        sconto1 = dgDettagli(nCol_Sconto1, numRiga).Value
-        sconto2 = dgDettagli(nCol_Sconto2, numRiga).Value
-        sconto3 = dgDettagli(nCol_Sconto3, numRiga).Value
+        ' back, so an empty cell arrives here as a number; a lone comma or minus sign keeps the 0
+        ' set above.
+        If IsNumeric(dgDettagli(nCol_Sconto1, numRiga).Value) Then sconto1 = dgDettagli(nCol_Sconto1, numRiga).Value
+        If IsNumeric(dgDettagli(nCol_Sconto2, numRiga).Value) Then sconto2 = dgDettagli(nCol_Sconto2, numRiga).Value
+        If IsNumeric(dgDettagli(nCol_Sconto3, numRiga).Value) Then sconto3 = dgDettagli(nCol_Sconto3, numRiga).Value
         sconto4 = 0
         sconto5 = 0
 
