@@ -163,18 +163,19 @@ Partial Public Class VBTouch_Screen
         If dgRatePagamenti.RowCount <> 0 Then
 
             ' Existing instalments would be replaced, so the user must confirm. The combo is set
-            ' before the answer is checked, so it shows the new payment mode whichever button is
-            ' pressed.
+            ' only when the user confirms, so it shows the new payment mode only with the new
+            ' instalments.
             Dim result As DialogResult = MessageBox.Show("Verranno cancellati tutti i pagamenti inseriti inseriti " & vbCrLf & _
             "Vuoi proseguire?", "Attenzione", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-            cmbPagamento.SelectedValue = inIDModPag
-
             If result = DialogResult.Yes Then
 
-                ' On this path the balance is not recalculated here, unlike the branch with no
-                ' existing instalments.
+                cmbPagamento.SelectedValue = inIDModPag
+
+                ' The instalments are regenerated and the balance recalculated, as in the branch
+                ' with no existing instalments.
                 InserisciRateInCollection()
+                RicalcolaSaldoPagamenti()
 
             End If
 
