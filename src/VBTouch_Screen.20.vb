@@ -3,6 +3,7 @@ Imports System.Runtime.InteropServices
 Imports System.IO
 Imports Microsoft.VisualBasic
 Imports System.ComponentModel
+Imports System.Linq
 
 Partial Public Class VBTouch_Screen
     Inherits System.Windows.Forms.Form
@@ -177,6 +178,7 @@ Partial Public Class VBTouch_Screen
             'LE COORDINATE NON SONO SULL'HEADER DI COLONNA O SUL ROW HEADER -1 IDENTIFICA ROWHEADER QUINDI ESCLUDO TUTTA LA RIGA
             If (hti.ColumnIndex <> -1) And (hti.RowIndex <> -1) Then
                 'TUTTA LA RIGA IN FASE DI EVIDENZIAMENTO
+                dgDettagli.CurrentCell = dgDettagli.Item(hti.ColumnIndex, hti.RowIndex)
                 sender.Item(hti.ColumnIndex, hti.RowIndex).Selected = True
 
                 ' The article ID and type are read from the clicked row, not from the current
@@ -512,9 +514,9 @@ Partial Public Class VBTouch_Screen
     ''' in intIDCategoriaSelez.
     ''' </summary>
     Public Sub ClearTextBox()
-        For Each c In FlowLayoutPanelArt.Controls
+        For Each c In FlowLayoutPanelArt.Controls.Cast(Of Control)().ToList()
             If TypeOf c Is UserCtrButton Then
-                FlowLayoutPanelArt.Controls.Clear()
+                FlowLayoutPanelArt.Controls.Remove(c)
                 'controllo condizione per deferenziare
                 c.dispose()
             End If
@@ -585,6 +587,7 @@ Partial Public Class VBTouch_Screen
             ' The button's hidden boxes keep its slot number and the category just loaded.
             txtIDCategoria.Text = intIDcateg
             'reset immagine
+            If imgArt.Image IsNot Nothing Then imgArt.Image.Dispose()
             imgArt.Image = Nothing
             'reset config art
             lblConfigArt.Visible = False
@@ -685,8 +688,13 @@ Partial Public Class VBTouch_Screen
         ' also returns False for it.
         If strPercorsoImmagine <> "" And System.IO.File.Exists(strPercorsoImmagine) Then
             ' si legge il file dei dati e lo carichiamo nella picutrebox
-            Dim bmp As New Bitmap(strPercorsoImmagine)
+            Dim bmp As Bitmap
+            Using bmpFile As New Bitmap(strPercorsoImmagine)
+                bmp = New Bitmap(bmpFile)
+            End Using
+            Dim imgPrecedente As Image = ctrImgArticolo.Image
             ctrImgArticolo.Image = bmp
+            If imgPrecedente IsNot Nothing Then imgPrecedente.Dispose()
 
         End If
 
