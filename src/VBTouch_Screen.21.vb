@@ -496,11 +496,12 @@ Partial Public Class VBTouch_Screen
                     Console.WriteLine("RowsAffected: {0}", rowsAffected)
                     connection.Close()
                 Catch ex As Exception
-                    ' An exception only shows its message; the steps below still run.
+                    ' An exception shows its message and ends the procedure; the steps below do not run.
                     MessageBox.Show(ex.Message)
+                    Exit Sub
                 End Try
             End Using
-            ' The screen fields are filled from the record whether or not the update above
+            ' The screen fields are filled from the record once the update above has
             ' succeeded.
             txtRagSoc_D.Text = Trim$(strdescrFornitore)
             txtIndirizzo_D.Text = Trim$(varDescrIndirizzo)
@@ -548,7 +549,7 @@ Partial Public Class VBTouch_Screen
     ''' Opens quick registration for a new customer. intElementoSel is reset to 0 first, so a
     ''' nonzero value afterwards can only be the id set during this call. On nonzero, the customer's
     ''' data and default payments are loaded; on zero, the typed name is kept, trimmed. Any
-    ''' exception is caught and ignored.
+    ''' exception is caught and its message shown.
     ''' </summary>
     Public Sub RegNuovoCLiente()
         Try
@@ -568,6 +569,7 @@ Partial Public Class VBTouch_Screen
                 InserisciPagamentiPredefinitiAutom()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -602,7 +604,7 @@ Partial Public Class VBTouch_Screen
     ''' <summary>
     ''' Uses the same intElementoSel protocol as RegNuovoCLiente. When something is picked in
     ''' DlgNoteDocumenti, its text comes from SQL_FiltraInTabNoteDocumento. Otherwise the previous
-    ''' note is put back, trimmed. Exceptions are swallowed.
+    ''' note is put back, trimmed. Exceptions show their message.
     ''' </summary>
     Private Sub btnNoteDoc_Click(sender As Object, e As EventArgs) Handles btnNoteDoc.Click
         Dim strNota As String
@@ -624,6 +626,7 @@ Partial Public Class VBTouch_Screen
                 txtNoteGeneriche.Text = Trim$(varrNota)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
