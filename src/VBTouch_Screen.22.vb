@@ -448,7 +448,7 @@ Partial Public Class VBTouch_Screen
         ' The loop walks every detail line and compares the pair that SQL_InsDettagliDocIncluso
         ' stored in nCol_IDDocIncluso and nCol_IDTipoDocIncluso. Lines whose pair differs are
         ' deselected, so they survive the removal below.
-        Do
+        Do While intnRowDett < dgDettagli.RowCount
 
             intcolIDDocIncluso = dgDettagli(nCol_IDDocIncluso, intnRowDett).Value
             Dim intColIDTipoDocIncluso As Integer = dgDettagli(nCol_IDTipoDocIncluso, intnRowDett).Value
@@ -462,7 +462,7 @@ Partial Public Class VBTouch_Screen
             End If
 
             intnRowDett = intnRowDett + 1
-        Loop Until intnRowDett = dgDettagli.RowCount
+        Loop
 
         For Each dRow As DataGridViewRow In dgDettagli.SelectedRows
             intnRow = dRow.Index
@@ -622,13 +622,14 @@ Partial Public Class VBTouch_Screen
                 If solQtaDaCons <= 0 Then
                     Dim Sql_s As String
 
-                    Dim SqlConnectionTS As New SqlConnection(DB_connessione.strConnServer)
+                    Using SqlConnectionTS As New SqlConnection(DB_connessione.strConnServer)
                     SqlConnectionTS.Open()
                     Sql_s = "UPDATE TabDocumenti SET [Evaso] = 'True' WHERE IDDocumento = @IDDocumento"
                     Dim Sql_cmTS As New SqlCommand(Sql_s, SqlConnectionTS)
                     Sql_cmTS.Parameters.AddWithValue("@IDDocumento", intIDDocIncluso)
                     Sql_cmTS.ExecuteNonQuery()
                     SqlConnectionTS.Close()
+                    End Using
                 End If
             End If
             nRow = nRow + 1
@@ -659,9 +660,13 @@ Partial Public Class VBTouch_Screen
         Da_dd.SelectCommand.Parameters.AddWithValue("@IDDocIncluso", intIDDocIncluso)
         Da_dd.SelectCommand.Parameters.AddWithValue("@IDTipoDocIncluso", intIDTipoDocIncluso)
 
-        SqlConnectionDD.Open()
-        Da_dd.Fill(ds_TD, "TabDocumenti_Dettaglio")
-        SqlConnectionDD.Close()
+        Try
+            SqlConnectionDD.Open()
+            Da_dd.Fill(ds_TD, "TabDocumenti_Dettaglio")
+        Finally
+            SqlConnectionDD.Close()
+            SqlConnectionDD.Dispose()
+        End Try
 
         ' For example, lines in documents 10 and 12 that both include document 7 give two rows, so
         ' the result is "più Documenti".
@@ -726,7 +731,7 @@ Partial Public Class VBTouch_Screen
     ''' <summary>
     ''' When bitEliminaArtSottoscortaDalDoc is True, the method removes from dgDettagli the lines
     ''' whose Col_nPos value is in the collection, then refreshes instalments and totals. When the
-    ''' flag is False it does nothing. Any exception is caught and dropped without a message.
+    ''' flag is False it does nothing. Any exception is caught and its message is shown.
     ''' </summary>
     Sub ConfermaCreazioneOrdine(bitEliminaArtSottoscortaDalDoc As Boolean, collectionArtInSottoscortaSelezionati As Collection)
 
@@ -776,6 +781,7 @@ Partial Public Class VBTouch_Screen
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
