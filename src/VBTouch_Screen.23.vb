@@ -260,6 +260,7 @@ Partial Public Class VBTouch_Screen
                 SelezionaBancaAssociataModalità(intElementoSel)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
 
