@@ -193,9 +193,9 @@ Partial Public Class VBTouch_Screen
                 End If
             End If
         Next
-        ' Because And binds tighter than Or, a value consisting of a single comma is counted as an
-        ' error here.
-        If valoreCella.Length = 0 And valoreCella = "." Or valoreCella = "," Then
+        ' An empty value, or one consisting of a single period or comma, is counted as an error
+        ' here.
+        If valoreCella.Length = 0 Or valoreCella = "." Or valoreCella = "," Then
             lngNumCaratteriErrati = lngNumCaratteriErrati + 1
         End If
         If valoreCella.Length > 0 Then
@@ -248,7 +248,8 @@ Partial Public Class VBTouch_Screen
     ''' <summary>
     ''' Opens the customer picker. If it leaves intElementoSel at zero, no customer was chosen and
     ''' the typed name is kept; otherwise the customer's data, default payments and ID are loaded.
-    ''' Any exception is discarded, which also skips the final focus move.
+    ''' Any exception is reported and the customer fields are cleared, which also skips the final
+    ''' focus move.
     ''' </summary>
     Private Sub btnClienti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClienti.Click
         Try
@@ -279,6 +280,8 @@ Partial Public Class VBTouch_Screen
             End If
             txtBarcode.Focus()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            PulisciCampiCliente()
         End Try
     End Sub
     ''' <summary>
@@ -345,15 +348,15 @@ Partial Public Class VBTouch_Screen
 
             Me.txtTipoContatto.Text = riga("TipoContatto").ToString
             Me.txtRagSoc_D.Text = strDescrizione
-            Me.txtIndirizzo_D.Text = riga("Indirizzo")
-            Me.txtCittà_D.Text = riga("Città")
-            Me.txtProvincia_D.Text = riga("Provincia")
-            Me.txtCap_D.Text = riga("Cap")
-            Me.cmbNazione_D.Text = riga("Nazione")
-            Me.txtPIVA_D.Text = riga("Piva")
-            Me.txtCF_D.Text = riga("CodiceFiscale")
+            Me.txtIndirizzo_D.Text = riga("Indirizzo").ToString()
+            Me.txtCittà_D.Text = riga("Città").ToString()
+            Me.txtProvincia_D.Text = riga("Provincia").ToString()
+            Me.txtCap_D.Text = riga("Cap").ToString()
+            Me.cmbNazione_D.Text = riga("Nazione").ToString()
+            Me.txtPIVA_D.Text = riga("Piva").ToString()
+            Me.txtCF_D.Text = riga("CodiceFiscale").ToString()
             Dim intIDDestPred As Integer
-            intIDDestPred = riga("IDDestinazionePred")
+            intIDDestPred = If(IsDBNull(riga("IDDestinazionePred")), 0, CInt(riga("IDDestinazionePred")))
         Next
     End Sub
     Private Sub del_noteFattV_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles del_noteFattV.LinkClicked
@@ -427,6 +430,7 @@ Partial Public Class VBTouch_Screen
                 frmPazArtReso.txtPrzVenditaIVATO.Text = FormatNumber(dgDettagli.Item(ncol_PrzIvaIncl, intRiga).Value, SQL_intNumDecPrz())
                 frmPazArtReso.txtPrzVenditaIVATO.Focus()
                 frmPazArtReso.ShowDialog()
+                frmPazArtReso.Dispose()
             End If
         End If
         txtBarcode.Focus()
