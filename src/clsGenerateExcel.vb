@@ -23,7 +23,7 @@ Public Class clsGenerateExcel
     Sub esportaDatagrid(ByVal datagrid As DataGridView)
 
         'Creo un'istanza della classe Workbook, uguale al foglio Excel.
-        Dim wb As New ClosedXML.Excel.XLWorkbook
+        Using wb As New ClosedXML.Excel.XLWorkbook
 
         'Aggiungo un foglio di lavoro all'istanza precedente.
         wb.AddWorksheet("Foglio 1")
@@ -36,6 +36,7 @@ Public Class clsGenerateExcel
 
         'Salvo il file Excel.
         wb.SaveAs("percorso") 'es. C:\test.xlsx
+        End Using
 
     End Sub
 
