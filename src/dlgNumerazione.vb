@@ -159,9 +159,8 @@ Public Class dlgNumerazione
     End Sub
 
     ''' <summary>
-    ''' KeyDown fires before the pressed key's character reaches the text box, so Filtra sees the
-    ''' earlier text. For example, after typing "F" then "A", the filter on A's key-down still uses
-    ''' "F". Down also copies the typed text into the owner's cmbNr2 for the three non-VAT owners.
+    ''' The list is rebuilt from TextChanged, after the pressed key's character reaches the text
+    ''' box. Down also copies the typed text into the owner's cmbNr2 for the three non-VAT owners.
     ''' </summary>
     Private Sub txtCercaXDescr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCercaXDescr.KeyDown
         If e.KeyCode = Keys.Down Then
@@ -179,12 +178,10 @@ Public Class dlgNumerazione
             ChiudiForm()
         End If
 
+    End Sub
+
+    Private Sub txtCercaXDescr_TextChanged(sender As Object, e As EventArgs) Handles txtCercaXDescr.TextChanged
         Filtra()
-
-        If e.KeyCode = Keys.Escape Then
-            ChiudiForm()
-        End If
-
     End Sub
 
     Private Sub dgElenco_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgElenco.KeyDown
