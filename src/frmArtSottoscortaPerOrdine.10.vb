@@ -256,6 +256,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
             ' The loop walks from row 0 up to RowCount − 1. Rows with article ID 0 keep whatever
             ' colour they had.
             Do Until numRiga = dgDettagli.RowCount
+                Try
                 IDartic = dgDettagli.Item("IDarticolo", numRiga).Value
 
                 If IDartic <> Nothing Then
@@ -273,11 +274,13 @@ Partial Public Class frmArtSottoscortaPerOrdine
                         dgDettagli.Rows(numRiga).Cells("PrzIvaIncl").Style.BackColor = Color.White
                     End If
                 End If
+                Catch exRiga As Exception
+                End Try
                 numRiga += 1
             Loop
 
-            ' If any row throws, for example because its supplier price is 0, the Catch exits with
-            ' False. Rows after the failing one are then neither checked nor recoloured.
+            ' A row that throws, for example because its supplier price is 0, is skipped and keeps
+            ' its colour. The remaining rows are still checked and recoloured.
             Return lgThereAreBadProducts
 
         Catch ex As Exception
@@ -291,8 +294,8 @@ Partial Public Class frmArtSottoscortaPerOrdine
     ''' cell is selected and False is returned. Every other type returns True.
     ''' </summary>
     Public Function verificaInsDataScadenzaLottoSuRiga(ByVal numRiga As Integer) As Boolean
-        If dgDettagli.Item("IDTipologiaArt", numRiga).Value = 2 Then
-            If Not IsDBNull(dgDettagli.Item("IDTipologiaArt", numRiga).Value) Then
+        If Not IsDBNull(dgDettagli.Item("IDTipologiaArt", numRiga).Value) Then
+            If dgDettagli.Item("IDTipologiaArt", numRiga).Value = 2 Then
                 If VerificaInserimentoData(dgDettagli.Item("DataScadLotto", numRiga).Value) = False Then
                     MessageBox.Show("Data Scadenza Lotto errata", "Errore di inserimento Data", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dgDettagli.Columns("SerialeLotto").Visible = True
@@ -377,7 +380,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
         Dim strPrezzo As String = prezzo
         Dim Pos As Integer = 0
 
-        For r = 0 To strPrezzo.Length
+        For r = 0 To strPrezzo.Length - 1
             If strPrezzo(r) = "," Then
                 Exit For
             Else
@@ -386,6 +389,11 @@ Partial Public Class frmArtSottoscortaPerOrdine
             End If
 
         Next
+
+        If Pos = strPrezzo.Length Then
+            prezzo = Math.Round(prezzo, SQL_intNumDecTotDoc)
+            Return prezzo
+        End If
 
         'pos = intero numero in Posizione virgola
 
