@@ -343,9 +343,9 @@ Partial Public Class frmArtSottoscortaPerOrdine
             ' used above.
             Dim dtPrzUnitarioMateriale As Decimal = dgDettagli("PrzIvaEscl", numRiga).Value
             Dim dtPrzIvatoUnitarioMateriale As Decimal = dgDettagli("PrzIvaIncl", numRiga).Value
-            Dim dblSconto1Riga As Decimal = dgDettagli("Sconto1", numRiga).Value
-            Dim dblSconto2Riga As Decimal = dgDettagli("Sconto2", numRiga).Value
-            Dim dblSconto3Riga As Decimal = dgDettagli("Sconto3", numRiga).Value
+            Dim dblSconto1Riga As Decimal = dblSconto1
+            Dim dblSconto2Riga As Decimal = dblSconto2
+            Dim dblSconto3Riga As Decimal = dblSconto3
             Dim intIDIvaRiga As Decimal = dgDettagli("IDCodIva", numRiga).Value
             ' Never assigned, so the fourth and fifth discounts are always 0 in the calculations
             ' below.
