@@ -58,6 +58,11 @@ Partial Public Class frmArtSottoscortaPerOrdine
                 intRighe = intRighe + 1                 'passo alla riga successiva
             Loop
 
+            If collection.Count = 0 Then
+                Me.Close()
+                Exit Sub
+            End If
+
             ' Totals are recomputed once before registration; in the supplier branch they are
             ' recomputed for each supplier.
             Call CalcoloTotali()
