@@ -119,8 +119,8 @@ Partial Public Class frmArtSottoscortaPerOrdine
             SQL_RicavaTipoContatto(intIDAnagr)
         End If
 
-        ' annoNum is declared outside the loop, so its value carries over from one row to the
-        ' next.
+        ' annoNum is declared outside the loop and is set again for every row from the Anno cell
+        ' or the current year.
         Dim annoNum As Integer
         Dim nrGiorni1 As Integer
 
@@ -131,6 +131,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
             If Len2(dgDettagli.Item("Anno", posizione).Value) = 0 Then
                 annoNum = DataNow.Year
             Else
+                annoNum = dgDettagli.Item("Anno", posizione).Value
                 If annoNum = 0 Then
                     annoNum = DataNow.Year
                 End If
@@ -313,6 +314,8 @@ Partial Public Class frmArtSottoscortaPerOrdine
 
             If Not IsDBNull(dgDettagli.Item("NumColli", posizione).Value) Then
                 NumColli = dgDettagli.Item("NumColli", posizione).Value
+            Else
+                NumColli = 0
             End If
 
             ' A missing letter-of-intent reference is saved as ID zero and an empty protocol
