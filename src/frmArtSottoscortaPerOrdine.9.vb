@@ -11,7 +11,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
     ''' them back to TabDocumenti. The per-row taxable amounts and VAT are accumulated in one pass
     ''' over a data reader. They are then rounded or not according to the document type's
     ''' DocConPrzIvati flag, and stored through a single parameterised UPDATE. Any exception in the
-    ''' method is caught without a message, so the stored totals stay as they were.
+    ''' method is shown in a message box, and the stored totals stay as they were.
     ''' </summary>
     Public Sub CalcoloTotaliDoc(ByVal intIDDoc As Integer)
         Dim decTotIVA As Decimal
@@ -141,6 +141,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
 
                 decTotQtaReale = decTotQtaReale + decQtaReale
             End While
+            dr.Close()
 
             decTotProvvVal_2 = decTotProvvVal_2
             ' Margin equals the sale value minus the purchase cost over the account-typed rows.
@@ -212,7 +213,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -328,7 +329,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
             ' renaming a column breaks the totals.
             While intLoop <> dgDettagli.RowCount
 
-                If dgDettagli.Item("Col_SelezionaInDg", intLoop).Value = True Then
+                If dgDettagli.Item("Col_SelezionaInDg", intLoop).Value IsNot DBNull.Value AndAlso dgDettagli.Item("Col_SelezionaInDg", intLoop).Value = True Then
                     decPrzUnit4Dec = dgDettagli.Item("prezzoAcquisto", intLoop).Value
 
 
@@ -416,7 +417,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
             Dim blnSelezionato As Boolean
             ' A DBNull tick value counts as unticked, so the first click on a fresh row selects
             ' it.
-            If dgDettagli.Item("Col_SelezionaInDg", intRigaCorrente).Value Is DBNull.Value Or dgDettagli.Item("Col_SelezionaInDg", intRigaCorrente).Value = False Then
+            If dgDettagli.Item("Col_SelezionaInDg", intRigaCorrente).Value Is DBNull.Value OrElse dgDettagli.Item("Col_SelezionaInDg", intRigaCorrente).Value = False Then
                 blnSelezionato = True
                 dgDettagli.Item("Col_SelezionaInDg", intRigaCorrente).Value = blnSelezionato
             Else
