@@ -6,10 +6,39 @@ Partial Public Class frmConfigPrint
     ''' checkboxes and text boxes are read into locals, and each value is written under its own
     ''' string key through the _Agg_ helpers. Last, the owning preview form is told to reload. The
     ''' header and detail blocks are all read before any of them is written, while the totals and
-    ''' VAT blocks read and write one block at a time. Nothing is validated beyond the empty check,
-    ''' so what the user types is what gets stored.
+    ''' VAT blocks read and write one block at a time. Before any write, every box must be blank or
+    ''' convertible to Single; beyond that, what the user types is what gets stored.
     ''' </summary>
     Private Sub btnRegistra_Click(sender As Object, e As EventArgs) Handles btnRegistra.Click
+
+        If Not CampiNumericiValidi(txtXLogo, txtYLogo, txtHeightLogo, txtWidthLogo,
+                txtXEticTipoDoc, txtYEticTipoDoc, txtWidthEticTipoDoc, txtHeightEticTipoDoc,
+                txtXEticNumDoc, txtYEticNumDoc, txtWidthEticNumDoc, txtHeightEticNumDoc,
+                txtXEticDataDoc, txtYEticDataDoc, txtWidthEticDataDoc, txtHeightEticDataDoc,
+                txtXTopDestinazione, txtYTopDestinazione, txtWidthTopDestinazione, txtHeightTopDestinazione,
+                txtXEticCodCliente, txtYEticCodCliente, txtWidthEticCodCliente, txtHeightEticCodCliente,
+                txtXEticPiva, txtYEticPiva, txtWidthEticPiva, txtHeightEticPiva,
+                txtXEticCodFisc, txtYEticCodFisc, txtWidthEticCodFisc, txtHeightEticCodFisc,
+                txtXEticNPagina, txtYEticNPagina, txtWidthEticNPagina, txtHeightEticNPagina,
+                txtXEticDescrPag, txtYEticDescrPag, txtWidthEticDescrPag, txtHeightEticDescrPag,
+                txtXEticBanca, txtYEticBanca, txtWidthEticBanca, txtHeightEticBanca,
+                txtYDettagli, txtYDettagliFinale, txtColCodArt, txtDescrizione, txtUM, txtQTa,
+                txtPrezzo, txtSconto, txtImporto, txtCodIva, txtNumRighePerPagina,
+                txtXEticTotMerce, txtYEticTotMerce, txtWidthEticTotMerce, txtHeightEticTotMerce,
+                txtXEticTotSconto, txtYEticTotSconto, txtWidthEticTotSconto, txtHeightEticTotSconto,
+                txtXEticNettoMerce, txtYEticNettoMerce, txtWidthEticNettoMerce, txtHeightEticNettoMerce,
+                txtXEticTotImponibile, txtYEticTotImponibile, txtWidthEticTotImponibile, txtHeightEticTotImponibile,
+                txtXEticTotImposta, txtYEticTotImposta, txtWidthEticTotImposta, txtHeightEticTotImposta,
+                txtXEticTotDoc, txtYEticTotDoc, txtWidthEticTotDoc, txtHeightEticTotDoc,
+                txtXEticNote, txtYEticNote, txtWidthEticNote, txtHeightEticNote,
+                txtXEticCodIvaRiep, txtYEticCodIvaRiep, txtWidthEticCodIvaRiep, txtHeightEticCodIvaRiep,
+                txtXImponibileIvaRiep, txtYImponibileIvaRiep, txtWidthImponibileIvaRiep, txtHeightImponibileIvaRiep,
+                txtXEticAliqIvaRiep, txtYEticAliqIvaRiep, txtWidthEticAliqIvaRiep, txtHeightEticAliqIvaRiep,
+                txtXImpostaIvaRiep, txtYImpostaIvaRiep, txtWidthImpostaIvaRiep, txtHeightImpostaIvaRiep,
+                txtposYPagineSucc) Then
+            MessageBox.Show("Inserire un valore numerico valido", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
 
         ' Size and family are applied with scope "All", so one choice here sets the font of every
@@ -41,8 +70,8 @@ Partial Public Class frmConfigPrint
 
         ' The empty check turns a blank box into 0 instead of converting it. Any other text is
         ' converted to Single implicitly, using the current culture: under an Italian locale
-        ' "12,5" becomes 12.5. Text that is not a number throws and ends the handler at that
-        ' point, which skips every later write, the preview refresh and the confirmation message.
+        ' "12,5" becomes 12.5. Text that is not a number is rejected by the check at the start
+        ' of the handler, before anything is written.
         If Len2(txtXLogo.Text) = 0 Then
             xLogo = 0
         Else
@@ -209,8 +238,8 @@ Partial Public Class frmConfigPrint
         Dim WidthCodCliente, HeightCodCliente As Single
 
         ' The customer code values are only held in locals here and are not written until the long
-        ' write section further down. A conversion error in any later box means they are never
-        ' saved in this run.
+        ' write section further down. Every box was already checked for conversion at the start
+        ' of the handler.
         If Len2(txtXEticCodCliente.Text) = 0 Then
             xRectCodCliente = 0
         Else
@@ -673,8 +702,8 @@ Partial Public Class frmConfigPrint
         End If
 
 
-        ' Writing right after reading means that a conversion error in a later block leaves the
-        ' totals up to this point already passed to the helpers.
+        ' Writing right after reading means the totals up to this point are passed to the helpers
+        ' before the next block is read.
         _Agg_visOggettoInStampa("VisBordoTotSconto", VisBordoTotSconto)
         _Agg_visOggettoInStampa("VisEticTotSconto", VisEticTotSconto)
         _Agg_XPosColStampa("xRectTotSconto", xRectTotSconto)
@@ -1063,5 +1092,19 @@ Partial Public Class frmConfigPrint
         MessageBox.Show("Dati salvati", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
+
+    Private Function CampiNumericiValidi(ParamArray caselle() As Control) As Boolean
+        For Each c As Control In caselle
+            If Len2(c.Text) <> 0 Then
+                Try
+                    Dim valore As Single = CSng(c.Text)
+                Catch ex As Exception
+                    c.Focus()
+                    Return False
+                End Try
+            End If
+        Next
+        Return True
+    End Function
 
 End Class
