@@ -63,8 +63,8 @@ Public Class frmDownloadAgg
     End Sub
     Private Sub W_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs) Handles W.DownloadProgressChanged
         lblStatus.Text = $"Bytes ricevuti: {ModuloFunzioniVarie2.FormattaDimensione(e.BytesReceived)} {Environment.NewLine}Dimensione file: {ModuloFunzioniVarie2.FormattaDimensione(e.TotalBytesToReceive)} {Environment.NewLine}Progresso: {e.ProgressPercentage:N0}%"
-        ProgressBar1.Maximum = CInt(e.TotalBytesToReceive)
-        ProgressBar1.Value = CInt(e.BytesReceived)
+        ProgressBar1.Maximum = 100
+        ProgressBar1.Value = Math.Min(100, Math.Max(0, e.ProgressPercentage))
 
     End Sub
     Private Sub W_DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles W.DownloadFileCompleted
