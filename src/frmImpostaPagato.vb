@@ -29,6 +29,10 @@ Partial Public Class frmImpostaPagato
     ''' batch mode. btnConfermaPagato_Click and Modificapagamento both branch on its Count.
     ''' </summary>
     Public CollectionPagSelect As New Collection
+    ''' <summary>
+    ''' Set by Modificapagamento when it stops on an invalid field without writing anything.
+    ''' </summary>
+    Private bitDatiPagamentoNonValidi As Boolean = False
 
     ''' <summary>
     ''' Repaints the status panel to match the checkbox, using the same colours and captions as
@@ -294,6 +298,9 @@ Partial Public Class frmImpostaPagato
                 End If
 
                 Modificapagamento(intIDPag, bitStatoPagamento, strAccreditoIn, DataPagamento, strTipoPagamento)
+                If bitDatiPagamentoNonValidi Then
+                    Exit Sub
+                End If
 
             Else
                 ' Batch with override: the same checks apply to the shared values. Without the
@@ -368,8 +375,11 @@ Partial Public Class frmImpostaPagato
     Sub Modificapagamento(intIDPag As Integer, bitStatoPagamento As Boolean, strAccreditoIn As String, DataPagamento As Date?, strTipoPagamento As String)
 
         Try
+            bitDatiPagamentoNonValidi = False
 
             Dim bitEntrata As Boolean = False
+            Dim bitAssegnoIncassatoSalvato As Boolean = False
+            Dim DataVersamentoSalvata As Date? = Nothing
             Dim decImportoRata As Decimal = 0
             Dim decImportoDoc As Decimal = 0
             Dim intIdTipoConto As Integer = 0
@@ -426,6 +436,8 @@ Partial Public Class frmImpostaPagato
                         DataVisualizza = DataScadenzaRata
                         strAccreditoIn = Mod_SqlDataHelper.SafeText(.Item("AccreditoIn"))
                         strTipoPagamento = Mod_SqlDataHelper.SafeText(.Item("TipoPagamento"))
+                        bitAssegnoIncassatoSalvato = DbBoolean(.Item("AssegnoIncassato"))
+                        DataVersamentoSalvata = ToNullableDate(.Item("DataVersamentoAssegno"))
                     End If
 
                 End With
@@ -464,15 +476,21 @@ Partial Public Class frmImpostaPagato
             Dim dataVersamentoAssegno As Date? = Nothing
             Dim assegnoIncassato As Boolean = False
 
-            ' The combo's current text decides the cheque handling, even when strTipoPagamento
-            ' came from the stored row.
-            If cmbTipoPagamento.Text = "Assegno" OrElse cmbTipoPagamento.Text = "Assegno circolare" Then
-                ' An unreadable deposit date skips this payment before anything is written.
-                If Not TryRicavaDataVersamentoAssegno(dataVersamentoAssegno) Then
-                    Exit Sub
-                End If
+            ' The effective method decides the cheque handling. Without the override the stored
+            ' cheque values are kept.
+            If strTipoPagamento = "Assegno" OrElse strTipoPagamento = "Assegno circolare" Then
+                If opzDataPagMultipli.Checked = False Then
+                    dataVersamentoAssegno = DataVersamentoSalvata
+                    assegnoIncassato = bitAssegnoIncassatoSalvato
+                Else
+                    ' An unreadable deposit date skips this payment before anything is written.
+                    If Not TryRicavaDataVersamentoAssegno(dataVersamentoAssegno) Then
+                        bitDatiPagamentoNonValidi = True
+                        Exit Sub
+                    End If
 
-                assegnoIncassato = chkAssegnoIncassato.Checked
+                    assegnoIncassato = chkAssegnoIncassato.Checked
+                End If
             Else
                 dataVersamentoAssegno = Nothing
                 assegnoIncassato = False
@@ -483,6 +501,7 @@ Partial Public Class frmImpostaPagato
             If bitStatoPagamento AndAlso Not DataVisualizza.HasValue Then
                 MessageBox.Show("Non è possibile impostare il pagamento come saldato senza una data di pagamento valida.",
                                 "Modifica pagamento", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                bitDatiPagamentoNonValidi = True
                 Exit Sub
             End If
 
