@@ -80,7 +80,14 @@ Public Class frmInfoHelp
 
             ' Send runs on the UI thread and blocks until the server answers, which the wait
             ' cursor marks. If it throws, the success message and Close are skipped.
-            InviaEmail()
+            Try
+                InviaEmail()
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MessageBox.Show("Invio della richiesta non riuscito." & vbCrLf & ex.Message, "Attenzione",
+                                MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End Try
 
             Me.Cursor = Cursors.Default
 
@@ -97,7 +104,7 @@ Public Class frmInfoHelp
 
 
     ''' <summary>
-    ''' Filled with &amp;= by corpoEmail and never reset in this class, so each call appends another
+    ''' Reset by the first row of corpoEmail and then filled with &amp;=, so each call holds one
     ''' full copy of the body.
     ''' </summary>
     Dim RichiestaInfo As String
@@ -105,7 +112,7 @@ Public Class frmInfoHelp
     Function corpoEmail()
 
 
-        RichiestaInfo &= "Modulo invio Dati per informazioni sul prodotto " & My.Application.Info.AssemblyName & vbCrLf
+        RichiestaInfo = "Modulo invio Dati per informazioni sul prodotto " & My.Application.Info.AssemblyName & vbCrLf
 
         RichiestaInfo &= " " & vbCrLf
 
@@ -160,7 +167,12 @@ Public Class frmInfoHelp
         mail.To.Add(emailTo)
         mail.Subject = emailSubject
         mail.Body = emailBody
-        sm.Send(mail)
+        Try
+            sm.Send(mail)
+        Finally
+            mail.Dispose()
+            sm.Dispose()
+        End Try
 
 
     End Sub
