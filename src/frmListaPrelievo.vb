@@ -38,7 +38,7 @@ Public Class frmListaPrelievo
             ' Estrazione prodotti con ubicazione
             dtPreview = EstraiProdottiConUbicazione(dgDettagli, dtUbicazioni)
             ' Caricamento dati nella griglia
-            If dtUbicazioni IsNot Nothing Then
+            If dtPreview IsNot Nothing Then
                 dgElencoProdotti.DataSource = dtPreview
                 dgElencoProdotti.ReadOnly = True
                 dgElencoProdotti.AllowUserToAddRows = False
