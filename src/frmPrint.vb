@@ -33,8 +33,8 @@ Public Class frmPrint
     Dim strPathEFIleLogo As String
 
     ''' <summary>
-    ''' Vertical offset added to every converted Y coordinate. It keeps its field default of zero
-    ''' for the first page of the first job. It is set from Y_IncrMargineSuper only after a page has
+    ''' Vertical offset added to every converted Y coordinate. It is zero for the first page of
+    ''' each job, since EndPrint clears it. It is set from Y_IncrMargineSuper only after a page has
     ''' asked for another one, so it moves the pages that follow.
     ''' </summary>
     Dim Y_INCR_SALT As Single
@@ -591,14 +591,14 @@ Public Class frmPrint
         Dim valDouble As Double
 
         Dim drawFont As New Font("Arial Black", 18)
-        Dim drawFontIntestazioni As New Font(_strStyleFont, 18, System.Drawing.FontStyle.Bold)
+        Dim drawFontIntestazioni As New Font(_strNomeFont, 18, System.Drawing.FontStyle.Bold)
         ' The bold font is used for the column headings, drawFontTopDati for the header and totals
         ' boxes, and drawFontTopDettaglio for the row cells; all of them use the configured family
         ' and size.
-        Dim drawFontTopTitoli As New Font(_strStyleFont, _DImFont, System.Drawing.FontStyle.Bold)
-        Dim drawFontTopDati As New Font(_strStyleFont, _DImFont, System.Drawing.FontStyle.Regular)
-        Dim drawFontTopDettaglio As New Font(_strStyleFont, _DImFont)
-        Dim drawFontDettagli As New Font(_strStyleFont, _DImFont)
+        Dim drawFontTopTitoli As New Font(_strNomeFont, _DImFont, System.Drawing.FontStyle.Bold)
+        Dim drawFontTopDati As New Font(_strNomeFont, _DImFont, System.Drawing.FontStyle.Regular)
+        Dim drawFontTopDettaglio As New Font(_strNomeFont, _DImFont)
+        Dim drawFontDettagli As New Font(_strNomeFont, _DImFont)
         Dim numRigheDaStamp As Integer
 
         ' Must run before the conversions below, which divide the freshly loaded values in place.
@@ -748,7 +748,9 @@ Public Class frmPrint
             If bitLogoVisibile = True Then
                 ' The image is loaded from disk on every page. The existence check above skips the
                 ' logo when the file is missing, so printing goes on without it.
-                e.Graphics.DrawImage(Image.FromFile(strPathEFIleLogo), xLogo, YLogo, WidthLogo, HeightLogo)
+                Using imgLogo As Image = Image.FromFile(strPathEFIleLogo)
+                    e.Graphics.DrawImage(imgLogo, xLogo, YLogo, WidthLogo, HeightLogo)
+                End Using
             End If
         End If
 
@@ -1000,11 +1002,14 @@ Public Class frmPrint
             Else
                 ' Example with 20 rows per page and 45 rows: the third page prints rows 40 to 44,
                 ' and indexes 45 to 59 set this to False, which ends the job. With exactly 40
-                ' rows, the second page ends on a real row, so a third page follows with headings
-                ' and totals but no rows.
+                ' rows, the second page ends on the last row, and the check after the loop ends
+                ' the job.
                 e.HasMorePages = False 'caso non ha altre pagine quindi stampo TOTALIZZAZIONI altrimenti comando di print contina a incrementare la "PAGINA"
             End If
         Next
+        If i >= dsDettgaliDOc.Tables(0).Rows.Count Then
+            e.HasMorePages = False
+        End If
 
         ' The offset set here only reaches the coordinates of the next page, when
         ' LeggiImpostazioniParam and the conversions above run again.
@@ -1203,6 +1208,13 @@ Public Class frmPrint
             End If
         End If
 
+        drawFont.Dispose()
+        drawFontIntestazioni.Dispose()
+        drawFontTopTitoli.Dispose()
+        drawFontTopDati.Dispose()
+        drawFontTopDettaglio.Dispose()
+        drawFontDettagli.Dispose()
+
     End Sub
     ''' <summary>
     ''' Resets the job counters once printing or preview rendering ends, so the next job starts from
@@ -1210,6 +1222,7 @@ Public Class frmPrint
     ''' </summary>
     Private Sub PrintDocument1_EndPrint(sender As Object, e As Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
         Pagina = 0
+        Y_INCR_SALT = 0
         Incrementale = 0
         Totale = 0
         ' i is also the For counter of PrintPage; without this reset, a later job would start past
@@ -1320,7 +1333,7 @@ Public Class frmPrint
 
         'CODICE IVA
         valore = Format(SQL_RicavaAliqIva(dsDettgaliDOc.Tables("TabDocumenti_Dettaglio").Rows(numRiga)("IDCodiceIva")), RicavaFormattazioneNumeri(0))
-        _CalcolaintHeight(e, xCodIva, Y, 780 - xCodIva, drawFont.Height, drawFont, valore, "Center", "Near")
+        _CalcolaintHeight(e, xCodIva, Y, xLineaVertDx - xCodIva, drawFont.Height, drawFont, valore, "Center", "Near")
 
         ' Also copies the row height into _valAltezzaCelleDXettegli; the drawing code itself reads
         ' valAltezzaMaxCella.
