@@ -213,8 +213,8 @@ Public Class frmStoricoPrzApplicati
                 dgStorico.Rows(rowIndex).Cells("col_PrzVenditaScontato").Value = przVenditaScontato
 
                 ' For example, a price of 100 with a 22% rate gives 22 of VAT, so 122 is written.
-                imptIVA = (przUnitIvaEscl * AliquotaIva) / 100
-                przUnitIvato = przUnitIvaEscl + imptIVA
+                imptIVA = (przVenditaScontato * AliquotaIva) / 100
+                przUnitIvato = przVenditaScontato + imptIVA
                 dgStorico.Rows(rowIndex).Cells("col_PrzScontatoivato").Value = przUnitIvato
 
             Else
@@ -240,9 +240,9 @@ Public Class frmStoricoPrzApplicati
         '***********************************************************
         '***  Applica gli Sconti, uno di seguito all'altro(cumulativi)
         '***********************************************************
-        przDopoSconto1 = przListinoCostruttore - (przListinoCostruttore * Convert.ToSingle(valSc1) / 100)
-        przDopoSconto2 = przDopoSconto1 - (przDopoSconto1 * Convert.ToSingle(valsc2) / 100)
-        przDopoSconto3 = przDopoSconto2 - (przDopoSconto2 * Convert.ToSingle(valsc3) / 100)
+        przDopoSconto1 = przListinoCostruttore - (przListinoCostruttore * Convert.ToDecimal(valSc1) / 100)
+        przDopoSconto2 = przDopoSconto1 - (przDopoSconto1 * Convert.ToDecimal(valsc2) / 100)
+        przDopoSconto3 = przDopoSconto2 - (przDopoSconto2 * Convert.ToDecimal(valsc3) / 100)
         Return przDopoSconto3
     End Function
 
