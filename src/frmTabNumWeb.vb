@@ -131,8 +131,8 @@ Public Class frmTabNumWeb
             ' With no year the value 0 is still used below, so only rows whose AnnoDocumento is 0
             ' can match.
             Ann = 0
-        Else
-            Ann = Convert.ToInt32(cmbAnno1.Text)
+        ElseIf Not Integer.TryParse(cmbAnno1.Text, Ann) Then
+            Exit Sub
         End If
         ' The year condition is always appended, and every fragment starts with " AND" so that it
         ' can follow the TipoDocumento condition.
