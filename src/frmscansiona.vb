@@ -67,9 +67,9 @@ Public Class frmScansiona
             Cursor = Cursors.Default
             Attendere.Close()
         Catch ex As Exception
-            _twain32.Dispose()
             Cursor = Cursors.Default
             Attendere.Close()
+            MessageBox.Show(ex.Message, ex.[GetType]().Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -81,7 +81,7 @@ Public Class frmScansiona
         Try
             _twain32.Acquire()
         Catch ex As Exception
-            _twain32.Dispose()
+            MessageBox.Show(ex.Message, ex.[GetType]().Name, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -118,7 +118,7 @@ Public Class frmScansiona
                 MessageBox.Show("Immagine salvata in :" & vbNewLine & _strCartellaCLiente & "\" & mioNome & ".jpg", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Catch ex As Exception
                 MessageBox.Show("Immagine non acquisita", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                _twain32.Dispose()
+                Exit Sub
             End Try
 
             ' Registers the saved file as an attachment through the owner's own
@@ -147,7 +147,7 @@ Public Class frmScansiona
                 MessageBox.Show("Immagine salvata in :" & vbNewLine & _strPathPersonalizzato & "\" & mioNome & ".jpg", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Catch ex As Exception
                 MessageBox.Show("Immagine non acquisita", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                _twain32.Dispose()
+                Exit Sub
             End Try
 
             If _NomeFormPadre = "FrmFileAllegati" Then
@@ -205,14 +205,12 @@ Public Class frmScansiona
     End Function
 
     ''' <summary>
-    ''' Shows the driver's error. It then resets every capability of the source before releasing the
-    ''' TWAIN component.
+    ''' Shows the driver's error. It then resets every capability of the source.
     ''' </summary>
     Private Sub _twain32_AcquireError(sender As Object, e As Twain32.AcquireErrorEventArgs) Handles _twain32.AcquireError
         MessageBox.Show("Errore Acquisizione: " & vbNewLine & e.Exception.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         _twain32.ResetAllCap()
-        _twain32.Dispose()
 
     End Sub
 End Class
