@@ -9,6 +9,7 @@ Public Class provaStampaPOS
 
 
     Dim intIDDoc As Integer
+    Dim bitStampato As Boolean
 
 
     Private Sub provaStampaPOS_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -24,6 +25,7 @@ Public Class provaStampaPOS
     Sub StampaPos(ByVal intIDFattura As Integer, ByVal bitStampaPrzIvati As Boolean)
 
         intIDDoc = intIDFattura
+        bitStampato = False
         Dim CmdParametriReportFatture As New Object
         CmdParametriReportFatture = New Object
         CmdParametriReportFatture = Parametri_StampaVBancoSuPOS(intIDDoc, bitStampaPrzIvati)
@@ -45,13 +47,16 @@ Public Class provaStampaPOS
 
 
     ''' <summary>
-    ''' Runs after each render, so every StampaPos call ends in the print dialog; exceptions from
-    ''' the dialog are caught and dropped here.
+    ''' Runs after each render; the first successful render of each StampaPos call opens the print
+    ''' dialog, and exceptions from the dialog are caught and shown to the user.
     ''' </summary>
     Private Sub rptStampaPOS_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles rptStampaPOS.RenderingComplete
+        If e.Exception IsNot Nothing OrElse bitStampato Then Exit Sub
+        bitStampato = True
         Try
             rptStampaPOS.PrintDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

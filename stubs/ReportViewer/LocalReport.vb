@@ -77,6 +77,13 @@ Namespace Microsoft.Reporting.WinForms
         End Sub
 
         Public ReadOnly Property Warnings As Warning()
+
+        ''' <summary>The error of the rendering, if any (the real viewer's name for it).</summary>
+        Public ReadOnly Property Exception As Exception
+            Get
+                Return [Error]
+            End Get
+        End Property
     End Class
 
     ''' <summary>
