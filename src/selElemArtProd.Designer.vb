@@ -495,7 +495,7 @@ Partial Class selElemArtProd
         '
         'PanPulsanti
         '
-        Me.PanPulsanti.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.PanPulsanti.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PanPulsanti.BackColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(149, Byte), Integer), CType(CType(207, Byte), Integer))
         Me.PanPulsanti.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
@@ -579,7 +579,7 @@ Partial Class selElemArtProd
         Me.lblNumArt.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblNumArt.BackColor = System.Drawing.Color.White
         Me.lblNumArt.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.lblNumArt.ForeColor = System.Drawing.Color.White
+        Me.lblNumArt.ForeColor = System.Drawing.Color.Black
         Me.lblNumArt.Location = New System.Drawing.Point(9, 21)
         Me.lblNumArt.Name = "lblNumArt"
         Me.lblNumArt.Size = New System.Drawing.Size(68, 19)
