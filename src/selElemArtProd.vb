@@ -219,7 +219,7 @@ Public Class selElemArtProd
 
         ' A fresh connection is opened for this single DELETE and closed right after
         ' ExecuteNonQuery.
-        Dim cn As New SqlConnection(strConnServer)
+        Using cn As New SqlConnection(strConnServer)
         '-----------------------------------------------------------------------------------------
         cn.Open()
 
@@ -233,6 +233,7 @@ Public Class selElemArtProd
         cmd.ExecuteNonQuery()
 
         cn.Close()
+        End Using
 
     End Sub
     Public Sub ConteggioArticoli()
@@ -387,7 +388,10 @@ Public Class selElemArtProd
 
             ' The quantity box text, "1" by default, is converted to Single using the current
             ' culture. With an Italian culture, "2,5" becomes 2.5.
-            valQtaRichiesta = txtPezzi.Text
+            If Not Single.TryParse(txtPezzi.Text, valQtaRichiesta) Then
+                MessageBox.Show("Quantità non valida", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
 
             Call InsArticoliProd(intIDArtProd, strCodArtProd, strDescrArtProd, valQtaRichiesta, prezzoFornProd, intIDCodIVA_ART_Prod, intIDContoAcq, intIDContoVen, prezzoFornProdIvato, valQtaDisp, intIDCategoriaProd, intIDTipologia, strFornitore)
 
@@ -697,10 +701,11 @@ Public Class selElemArtProd
             da.SelectCommand.Parameters.AddRange(parametri.ToArray())
             ds = New DataSet
             cn.Open()
-
-            da.Fill(ds, "ARTICOLI")
-
-            cn.Close()
+            Try
+                da.Fill(ds, "ARTICOLI")
+            Finally
+                cn.Close()
+            End Try
 
             ' Must be False before binding, so only the designer's columns are shown, each bound
             ' by its DataPropertyName. DataMember "ARTICOLI" matches the table name used in Fill.
