@@ -227,8 +227,7 @@ Partial Public Class selezionaArt
     ''' <summary>
     ''' Sends quantity, warehouse ID and article ID to the owner's AggiornaDataGrid; the owner class
     ''' is chosen by intTipoDocAttivo, as in btnNuovo_Click. The wait cursor and the Attendere form
-    ''' are reset on both the normal and the Catch path. Exceptions are swallowed without any
-    ''' message.
+    ''' are reset on both the normal and the Catch path. Exceptions are shown in a message box.
     ''' </summary>
     Sub AggiungiInDoc(intIDMag As Integer, QtàArticolo As Single, intIDArticolo As Integer)
         Try
@@ -291,6 +290,7 @@ Partial Public Class selezionaArt
             ' Attendere form showing.
             Cursor = Cursors.Default
             Attendere.Close()
+            MessageBox.Show("Errore in: " & "Sub AggiungiInDoc" & vbCrLf & ex.Message)
         End Try
 
     End Sub
@@ -339,6 +339,8 @@ Partial Public Class selezionaArt
         If e.KeyCode = Keys.Enter Then
 
 
+            If dgArticolo.CurrentRow Is Nothing Then Exit Sub
+
             numriga = dgArticolo.CurrentRow.Index
             intIDArticolo = dgArticolo.Item("IDArticolo", numriga).Value
 
@@ -376,6 +378,7 @@ Partial Public Class selezionaArt
 
         Dim ColIndex, RowIndex As Integer
         Dim Cell As DataGridViewCell = dgArticolo.CurrentCell
+        If Cell Is Nothing Then Exit Sub
 
         RowIndex = Cell.RowIndex
         ColIndex = Cell.ColumnIndex
@@ -396,8 +399,8 @@ Partial Public Class selezionaArt
         intElementoSel = dgArticolo.Item("IDArticolo", Numriga).Value
 
         ' When a form named Form_Articoli is open, a double-click only selects and closes.
-        ' Otherwise it inserts as OK does, but without OK's warehouse check: a missing selection
-        ' reaches AggiungiInDoc as 0, because Convert.ToInt32(Nothing) returns 0.
+        ' Otherwise it inserts as OK does, with the same warehouse check: without a selection
+        ' the user is told to pick one and nothing is inserted.
         If VerificaFormAperto("Form_Articoli") = True Then
 
             Call SelezionaVoce()
@@ -409,6 +412,11 @@ Partial Public Class selezionaArt
                 QtàArticolo = 0
             Else
                 QtàArticolo = Convert.ToSingle(txtQtaDaCar.Text)
+            End If
+
+            If cmbMagazzino.SelectedValue = Nothing Then
+                MessageBox.Show("Selezionare il magazzino di riferimento!", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
             End If
 
             intIDMag = Convert.ToInt32(cmbMagazzino.SelectedValue)
@@ -426,7 +434,7 @@ Partial Public Class selezionaArt
 
     ''' <summary>
     ''' Column 1 toggles the checked state of a row, and the Dettagli column opens the article's
-    ''' details. Errors are swallowed silently.
+    ''' details. Errors are shown in a message box.
     ''' </summary>
     Private Sub dgArticolo_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticolo.CellContentClick
         Try
@@ -447,7 +455,7 @@ Partial Public Class selezionaArt
                 ' "42") is removed from CollectionArtInDoc, the row turns white and the flag is
                 ' saved as 'False' in the column named by Col_seleziona. The saved flag lets the
                 ' choice outlast a refilter.
-                If dgArticolo.Rows(RowIndex).Cells("_seleziona").Value = True Then
+                If DbBoolean(dgArticolo.Rows(RowIndex).Cells("_seleziona").Value) Then
 
                     dgArticolo.Rows(RowIndex).Cells("_seleziona").Value = False
                     intIDArticolo = dgArticolo.Item("IDArticolo", RowIndex).Value
@@ -455,7 +463,7 @@ Partial Public Class selezionaArt
 
 
                     ' Rimuove l’elemento dalla collection
-                    CollectionArtInDoc.Remove(StrKeyID)
+                    If CollectionArtInDoc.Contains(StrKeyID) Then CollectionArtInDoc.Remove(StrKeyID)
 
                     ' Sfondo bianco
                     dgArticolo.Rows(RowIndex).DefaultCellStyle.BackColor = Color.White
@@ -471,14 +479,14 @@ Partial Public Class selezionaArt
                     dgArticolo.Rows(RowIndex).Cells("_seleziona").Value = True
 
                     ' Checking a row adds the ID under its string key, turns the row yellow and
-                    ' saves 'True'. Collection.Add raises an ArgumentException for a key that is
-                    ' already present; the outer Catch drops that error after the cell has already
-                    ' been set.
+                    ' saves 'True'. A key that is already present is not added again.
                     intIDArticolo = dgArticolo.Item("IDArticolo", RowIndex).Value
                     StrKeyID = Convert.ToString(intIDArticolo)
 
                     ' Aggiunge l’elemento alla collection
-                    CollectionArtInDoc.Add(intIDArticolo, StrKeyID)
+                    If Not CollectionArtInDoc.Contains(StrKeyID) Then
+                        CollectionArtInDoc.Add(intIDArticolo, StrKeyID)
+                    End If
 
                     ' Sfondo giallo
                     dgArticolo.Rows(RowIndex).DefaultCellStyle.BackColor = Color.Yellow
@@ -513,6 +521,7 @@ Partial Public Class selezionaArt
 
         Catch ex As Exception
 
+            MessageBox.Show("Errore in: " & "Sub dgArticolo_CellContentClick" & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -823,7 +832,7 @@ Partial Public Class selezionaArt
 
         ' Sums QtaDaConsegnare from TabDocumenti_Dettaglio rows with IDTipoDocumento '4' for each
         ' article. ISNULL turns "no such rows" into 0.
-        Dim sqlData As String = " ISNULL((SELECT SUM(QtaDaConsegnare) AS Qtà FROM TabDocumenti_Dettaglio GROUP BY IDTipoDocumento,   IDTipoDocumento, IDMagazzino, IDarticolo HAVING (ARTICOLI.IDArticolo = IDarticolo) AND (IDTipoDocumento = '4')), 0) "
+        Dim sqlData As String = " ISNULL((SELECT SUM(QtaDaConsegnare) AS Qtà FROM TabDocumenti_Dettaglio GROUP BY IDTipoDocumento, IDarticolo HAVING (ARTICOLI.IDArticolo = IDarticolo) AND (IDTipoDocumento = '4')), 0) "
         cl._sql_comando("UPDATE ARTICOLI SET [QtàOrdinata] =  " & sqlData)
 
     End Sub
