@@ -68,6 +68,7 @@ Partial Public Class VBTouch_Screen
         cmd.Parameters.AddWithValue("@IDDocumento", intIDFattura)
         ' CloseConnection means the underlying connection is closed when this reader is closed.
         rst = cmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Try
         ' The whole load, grids included, runs again for each row returned for this IDDocumento.
         While rst.Read()
             '---carico qui per ogni record
@@ -305,6 +306,9 @@ Partial Public Class VBTouch_Screen
             'filtra i documenti inclusi sotto la griglia
             FiltraDocInclusi(intIDFattura, intTipoDocumento)
         End While
+        Finally
+            rst.Close()
+        End Try
         ' Runs once after the loop, even when no row matched.
         Me.ResumeLayout()
     End Sub
