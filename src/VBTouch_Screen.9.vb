@@ -365,9 +365,10 @@ Partial Public Class VBTouch_Screen
             Dim importoPerRata = totResiduo / numRate
             For i As Integer = dgRatePagamenti.Rows.Count - 1 To 0 Step -1
                 If Me.dgRatePagamenti.Item("dgSaldato", i).Value = False Then
-                    ' Only dgImportoRata is rewritten. The other amount columns of the row keep
-                    ' their previous values.
+                    ' dgImportoRata is rewritten and dgImportoResiduo follows it. The other amount
+                    ' columns of the row keep their previous values.
                     Me.dgRatePagamenti.Item("dgImportoRata", i).Value = importoPerRata
+                    Me.dgRatePagamenti.Item("dgImportoResiduo", i).Value = importoPerRata - DbDecimal(Me.dgRatePagamenti.Item("dgImportoSaldato", i).Value)
                 End If
             Next
         Else
@@ -415,9 +416,9 @@ Partial Public Class VBTouch_Screen
                 Exit Sub
             End If
 
-            ' Only an outstanding amount of exactly zero is refused. A negative outstanding amount
-            ' passes this check.
-            If DbDecimal(txtDaSaldare.Text) = 0 Then
+            ' With payment rows present, only an outstanding amount of exactly zero is refused. A
+            ' negative outstanding amount passes this check.
+            If dgRatePagamenti.RowCount > 0 AndAlso DbDecimal(txtDaSaldare.Text) = 0 Then
                 MessageBoxAutoClose.Show("Il documento risulta già saldato!" & vbCrLf &
                                 "Non è possibile aggiungere acconti o pagamenti" & vbCrLf & vbCrLf &
                                 "Per ulteriori modifiche è necessario modificare " & vbCrLf &
