@@ -335,7 +335,7 @@ Partial Public Class VBTouch_Screen
                     Case ("ScontrinoParlante")
                         Dim str_CF_PIVA As String
                         str_CF_PIVA = "C.F. / P.IVA " & _CF_PivaScontrinoParlante
-                        writer_dati.WriteLine("PRNT,:" & strNominativo & ";")
+                        writer_dati.WriteLine("PRNT,:" & strNominativo.Replace(",", ".").Replace(";", ".") & ";")
                         writer_dati.WriteLine("PRNT,:" & str_CF_PIVA & ";")
                         _CF_PivaScontrinoParlante = Nothing
 
