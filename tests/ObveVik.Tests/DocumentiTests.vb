@@ -651,6 +651,27 @@ Public Class DocumentiTests
         End Using
     End Sub
 
+    ''' <summary>S7: a customer order confirmed with no line ticked registers no order.</summary>
+    <Fact>
+    Public Sub OrdineSottoscorta_SenzaRigheSpuntateNessunOrdineCliente()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "8")
+            doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+            Using q As New QuandoSiApre(Of ObveVik.frmArtSottoscortaPerOrdine)(
+                Sub(f)
+                    f.opzOrdineCliente.PerformClick()
+                    For Each riga As DataGridViewRow In f.dgDettagli.Rows
+                        riga.Cells("Col_SelezionaInDg").Value = False
+                    Next
+                    f.btnConferma.PerformClick()
+                End Sub)
+                doc.btnGeneraOrdineSottoscorta.PerformClick()
+            End Using
+            Assert.Equal(0, Banco.Conta("TabDocumenti", "TipoDocumento = 5 AND IDAnagrafica = " & idCli))
+            Assert.DoesNotContain("L'ordine è stato registrato correttamente.", r.Messaggi)
+        End Using
+    End Sub
+
     ''' <summary>S8: the picking list of a document lists its lines in the report.</summary>
     <Fact>
     Public Sub ListaPrelievo_ElencaLeRigheDelDocumento()
