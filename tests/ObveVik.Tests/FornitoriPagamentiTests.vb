@@ -524,6 +524,19 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(1, Banco.Conta("TabPagamenti", "IDDocumento = " & idDoc & " AND AssegnoIncassato = 1"))
     End Sub
 
+    ''' <summary>Several instalments marked paid without shared values keep a cheque's cashed flag and deposit date.</summary>
+    <Fact>
+    Public Sub StatoPagamento_PiuRateSenzaValoriComuni_LAssegnoTieneIncassoEVersamento()
+        Dim idDoc = FatturaConRate(NuovoCliente())
+        Banco.Esegui("UPDATE TabPagamenti SET AssegnoIncassato = 1 WHERE IDDocumento = " & idDoc & " AND TipoPagamento = 'Assegno'")
+        Dim ids As New List(Of Integer) From {CInt(Banco.Scalare("SELECT MIN(IDPagamento) FROM TabPagamenti WHERE IDDocumento = " & idDoc)), CInt(Banco.Scalare("SELECT MAX(IDPagamento) FROM TabPagamenti WHERE IDDocumento = " & idDoc))}
+        Using r As New RispostaAiMessaggi(), p As New QuandoSiApre(Of ObveVik.frmImpostaPagato)(Sub(f) f.btnConfermaPagato.PerformClick())
+            ObveVik.ModScadenzePagamenti.ApriImpostaPagato(New Form, ids)
+        End Using
+        Assert.Equal(2, Banco.Conta("TabPagamenti", "IDDocumento = " & idDoc & " AND Saldato = 1"))
+        Assert.Equal(1, Banco.Conta("TabPagamenti", "IDDocumento = " & idDoc & " AND AssegnoIncassato = 1 AND DataVersamentoAssegno = " & Giorno(2)))
+    End Sub
+
     <Fact>
     Public Sub SituazioneAssegni_StatoAssegno_PannelloDellAssegnoAttivo()
         FatturaConRate(NuovoCliente())
