@@ -732,13 +732,13 @@ Public Class SelStampante
 
         ' Type 2 chooses its template after the parameters: the pre-printed sheet setting wins,
         ' then the model and invoice type decide. For example, "Modello1" with "FACC" and the
-        ' transport sheet enabled gives FattAccomp_SKTrasp.rdlc. Any model other than 1, 2 or 4,
-        ' or any other invoice type, assigns nothing.
+        ' transport sheet enabled gives FattAccomp_SKTrasp.rdlc. Any model other than 4 uses the
+        ' default files; any other invoice type assigns nothing.
         If intTipoDocumento = 2 Then
             If _VisStatoCheckBox("chkStampaRicFiscaleSuFoglPrestamp", "") Then
                 NomeFIleReport = "FattImmediata_PrSt.rdlc"
             Else
-                If ModelloReportDaStamp = "Modello1" Or ModelloReportDaStamp = "Modello2" Then
+                If ModelloReportDaStamp <> "Modello4" Then
                     If strSQLTipoFatt = "FIMM" Or strSQLTipoFatt = "FNDA" Then
 
                         If _MostraColInFattureV("vis_NumColli") = True Then
