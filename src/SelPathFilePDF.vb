@@ -837,7 +837,7 @@ Public Class SelPathFilePDF
                 ReportDaCaricare = "FattImmediata_PrSt.rdlc"
             Else
                 'mostra modello vec o mod 4 senza considerare più/ vecchio rdlc
-                If ModelloReport = "Modello1" OrElse ModelloReport = "Modello2" Then
+                If ModelloReport <> "Modello4" Then
                     If strTipoFattura = "FIMM" Or strTipoFattura = "FNDA" Then
                         If _MostraColInFattureV("vis_NumColli") Then
                             ReportDaCaricare = "FattImmediataNC.rdlc"
