@@ -607,7 +607,12 @@ Public Class DocumentiTests
             Using r As New RispostaAiMessaggi(DialogResult.Yes)
                 Dim doc = Compila(2, "FIMM", "3")
                 Registra(doc)
-                Using q As New QuandoSiApre(Of ObveVik.SelPathFilePDF)(Sub(f) f.btnConferma.PerformClick())
+                Using q As New QuandoSiApre(Of ObveVik.SelPathFilePDF)(
+                    Sub(f)
+                        ' "imposta come percorso predefinito" keeps the base folder, not the type's subfolder
+                        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.linkPath_Predef_Pdf, {New LinkLabelLinkClickedEventArgs(f.linkPath_Predef_Pdf.Links(0))})
+                        f.btnConferma.PerformClick()
+                    End Sub)
                     Using m As New QuandoSiApre(Of ObveVik.frmInviaEmail)(
                         Sub(f)
                             f.cmbAccount.SelectedValue = idAccount
@@ -625,6 +630,7 @@ Public Class DocumentiTests
             Dim testo = File.ReadAllText(mail)
             Assert.Contains("cliente@prova.test", testo)
             Assert.Contains(Path.GetFileName(pdf), testo)
+            Assert.Equal(cartella, ObveVik.Mod_CreaFileConfig._PathFilePDF())
         Finally
             ObveVik.Mod_CreaFileConfig._AggiornaPath_PDF(If(pathPrima, ""))
         End Try
