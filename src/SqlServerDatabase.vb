@@ -2875,8 +2875,8 @@ Public Class SqlServerDatabase
     ''' installment table is then rebuilt through SincronizzaTabRatePagamenti.
     ''' </summary>
     Public Sub SincronizzaTabellaTabModalitaPagamento()
-        ' The drop happens only if the table exists. There is no empty-server guard, so an empty
-        ' server still leaves an empty local table.
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from TabModalitaPagamento") = 0 Then Exit Sub
+        ' The drop happens only if the table exists.
         If verificaEsistTabellaInDB("TabModalitaPagamento") = 1 Then
             EliminaTabella("TabModalitaPagamento")
         End If
@@ -3104,6 +3104,7 @@ Public Class SqlServerDatabase
     ''' text to a local IDTipoConto. At the end it compares the local and server counts.
     ''' </summary>
     Public Sub SincronizzaTabellaTabBanche()
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from TabBanche") = 0 Then Exit Sub
         ' The table is dropped only when present.
         If verificaEsistTabellaInDB("TabBanche") = 1 Then
             EliminaTabella("TabBanche")
@@ -3268,6 +3269,7 @@ Public Class SqlServerDatabase
     ''' any rows lost.
     ''' </summary>
     Public Sub SincronizzaTabellaDestinazioneMerce()
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from DestinazioneMerce") = 0 Then Exit Sub
         ' The table is dropped only when present.
         If verificaEsistTabellaInDB("DestinazioneMerce") = 1 Then
             EliminaTabella("DestinazioneMerce")
@@ -3391,6 +3393,7 @@ Public Class SqlServerDatabase
     ''' is no final count check, so failed rows are reported only through their own message boxes.
     ''' </summary>
     Public Sub SincronizzaTabellaTabUtenti()
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from UTENTI") = 0 Then Exit Sub
         ' The table is dropped only when present.
         If verificaEsistTabellaInDB("UTENTI") = 1 Then
             EliminaTabella("UTENTI")
@@ -3543,6 +3546,7 @@ Public Class SqlServerDatabase
     ''' rest.
     ''' </summary>
     Public Sub SincronizzaTabellaTabMagazzini()
+        If VariabiliGlobali.myServiceEvraLix._sqlScalar_int("select count(*) as conta from TabMagazzini") = 0 Then Exit Sub
         ' The table is dropped only when present.
         If verificaEsistTabellaInDB("TabMagazzini") = 1 Then
             EliminaTabella("TabMagazzini")
