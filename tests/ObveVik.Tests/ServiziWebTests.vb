@@ -241,8 +241,9 @@ Public Class ServiziWebTests
                 Assert.Empty(r.Messaggi)
                 Assert.True(f.IsDisposed)
             End Using
-            ' The central archive holds no VAT codes, so the site keeps its own.
+            ' The central archive holds no VAT codes and no users, so the site keeps its own.
             Assert.True(Banco.Conta("TabellaCodiciIva") > 0)
+            Assert.True(Banco.Conta("UTENTI") > 0)
 
             Assert.Equal(1, Banco.Conta("TabDocumenti", "IDDocumento = " & idLocale & " AND StatoInvioSuWeb = 1"))
             Dim idInviato = CInt(Archivio("WSSincr", "SELECT IDDocumento FROM TabDocumenti WHERE Numerazione = '1801/2024' AND EffettuatoDa = '" & cassa & "' AND OpDaEseguire = 'INS'"))
