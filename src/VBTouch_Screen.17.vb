@@ -264,6 +264,7 @@ Partial Public Class VBTouch_Screen
         frmElencoComuni.ShowDialog()
         'posizionamento automatico nella casella di ricerca
         frmElencoComuni.txtCercaComune.Focus()
+        frmElencoComuni.Dispose()
     End Sub
 
     ''' <summary>
@@ -409,10 +410,11 @@ Partial Public Class VBTouch_Screen
         Dim intNumRecord As Integer = frmScontriniSospesi.DS_FiltraScontriniSospesi(strData1).Tables("TabDocumenti").Rows.Count
         ' When TabDocumenti has no rows, the dialog never opens and focus is not moved to
         ' txtBarcode.
-        If intNumRecord = 0 Then MsgBox("Non ci sono scontrini in sospeso.", MsgBoxStyle.Information, "Vendita Sospesa") : Exit Sub
+        If intNumRecord = 0 Then MsgBox("Non ci sono scontrini in sospeso.", MsgBoxStyle.Information, "Vendita Sospesa") : frmScontriniSospesi.Dispose() : Exit Sub
 
         frmScontriniSospesi.Owner = Me
         frmScontriniSospesi.ShowDialog()
+        frmScontriniSospesi.Dispose()
         ' Focus returns to the barcode field so scanning can resume after the dialog.
         txtBarcode.Focus()
     End Sub
