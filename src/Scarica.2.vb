@@ -31,10 +31,9 @@ Partial Public Class Scarica
 
         If VerificaLunghezzaNulla.Len2(txtQtà.Text) = 0 Then
             myQtà = 0
-        Else
-            ' Text that is not a number makes Convert.ToDecimal throw, and nothing in this handler
-            ' catches it.
-            myQtà = CSng(Convert.ToDecimal(txtQtà.Text))
+        ElseIf Not Single.TryParse(txtQtà.Text, myQtà) Then
+            ' Text that is not a number is shown as 0.
+            myQtà = 0
         End If
 
         txtQtà.Text = String.Format("{0:N}", myQtà)
@@ -125,6 +124,7 @@ Partial Public Class Scarica
         ' intElementoSel is cleared first so that a value left over from an earlier lookup is not
         ' taken as this selection.
         intElementoSel = Nothing
+        Dim objMagazzinoPrec As Object = Me.cmbMagazzino.SelectedValue
         visTabMagazzini()
 
         ' The warehouse list is reloaded before SelectedValue is set, so the chosen ID is matched
@@ -133,7 +133,7 @@ Partial Public Class Scarica
 
         ' se non hai selezionato nulla allora...
         If intElementoSel = 0 Or intElementoSel = Nothing Then
-            Me.cmbMagazzino.SelectedValue = intElementoSel
+            Me.cmbMagazzino.SelectedValue = If(objMagazzinoPrec, intElementoSel)
         Else
             Me.cmbMagazzino.SelectedValue = intElementoSel
             intElementoSel = Nothing
@@ -450,7 +450,7 @@ Partial Public Class Scarica
     ''' <summary>
     ''' Opens the account-type list and reloads the combo. If nothing was picked, the text shown
     ''' before the reload is put back (or cleared when it was empty), because rebinding changes the
-    ''' displayed item. Exceptions are swallowed.
+    ''' displayed item. Exceptions are reported in a message box.
     ''' </summary>
     Private Sub btnRegistro_Click(sender As System.Object, e As System.EventArgs) Handles btnRegistro.Click
         Try
@@ -475,7 +475,7 @@ Partial Public Class Scarica
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
