@@ -74,7 +74,7 @@ Partial Public Class Scarica
 
             ' Opening the list does not continue the save: the user must pick a lot and press the
             ' button again.
-            If (txtIDFornitore.Text = 0 And txtIDFornitoreRif.Text = 0) Then
+            If (Val(txtIDFornitore.Text) = 0 And Val(txtIDFornitoreRif.Text) = 0) Then
                 MessageBox.Show("Selezionare Lotto/Seriale Caricato.")
                 btnApriElencoSerialiLotti.PerformClick()
                 Exit Sub
@@ -115,7 +115,7 @@ Partial Public Class Scarica
                                 "Confermi?"
 
         ElseIf intIDTipologiaArt = 3 Then ' seriali in ingresso 
-            If (txtIDFornitore.Text = 0 And txtIDFornitoreRif.Text = 0) Then
+            If (Val(txtIDFornitore.Text) = 0 And Val(txtIDFornitoreRif.Text) = 0) Then
                 MessageBox.Show("Selezionare Lotto/Seriale Caricato.")
                 btnApriElencoSerialiLotti.PerformClick()
                 Exit Sub
@@ -447,8 +447,8 @@ Partial Public Class Scarica
         If Len2(txtPrezzoUIvato.Text) = 0 Then
             decPrezzoUIvato = 0
         Else
-            ' A lone "," would make CDec fail, so it is treated as 0 just like an empty box.
-            If txtPrezzoUIvato.Text = "," Then
+            ' Text that CDec cannot read, such as a lone "," or "-", is treated as 0 just like an empty box.
+            If Not IsNumeric(txtPrezzoUIvato.Text) Then
                 decPrezzoUIvato = 0
             Else
                 decPrezzoUIvato = CDec(txtPrezzoUIvato.Text)
@@ -735,8 +735,8 @@ Partial Public Class Scarica
     End Sub
     ''' <summary>
     ''' Backspace clears the contact and writes ID "0", which btnScarica_Click treats as no contact.
-    ''' Down on an empty box opens the dialog with no seed. Other keys open it seeded with the key's
-    ''' character, and only while no contact dialog is already open.
+    ''' Down opens the dialog seeded with the box's text, or with no seed on an empty box. Other keys
+    ''' open it seeded with the key's character, and only while no contact dialog is already open.
     ''' </summary>
     Private Sub txtNominativo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNominativo.KeyDown
         Select Case e.KeyCode
@@ -747,7 +747,7 @@ Partial Public Class Scarica
                 If Len2(txtNominativo.Text) = 0 Then
                     ApriDLgRicerca()
                 Else
-                    ApriDLgRicerca(Convert.ToChar(e.KeyCode))
+                    ApriDLgRicerca(Trim(txtNominativo.Text))
                 End If
             Case Else
                 ApriDLgRicerca(Convert.ToChar(e.KeyCode))
