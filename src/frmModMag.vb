@@ -451,6 +451,7 @@ Public Class frmModMag
                 conn.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Exit Sub
             End Try
         End Using
 
