@@ -195,6 +195,7 @@ Public Class frmInsServizi
                 End Select
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -240,7 +241,7 @@ Public Class frmInsServizi
                 ' The trimmed text is stored, so "  Tagliando " is inserted as "Tagliando".
                 Dim DescrizioneServizio As String = Trim(cmbDescrizioneServizio.Text)
 
-                Dim queryT As String = "INSERT INTO TabServiziOfferti_Descrizione ([DescrizioneServizio]) VALUES (@DescrizioneServizio) "
+                Dim queryT As String = "INSERT INTO TabServiziOfferti_Descrizione ([DescrizioneServizio]) VALUES (@DescrizioneServizio); SELECT CAST(SCOPE_IDENTITY() AS int) "
                 Using conn As New SqlConnection(DB_connessione.strConnServer)
                     Dim Sql As New SqlCommand(queryT, conn)
 
@@ -248,17 +249,9 @@ Public Class frmInsServizi
 
                     Try
                         conn.Open()
-                        ' The affected-row count is only written to the console; it does not
-                        ' change what happens next.
-                        Dim rowsAffected As Integer = Sql.ExecuteNonQuery()
-                        Console.WriteLine("RowsAffected: {0}", rowsAffected)
+                        ' Recupera l'ID appena inserito: the insert itself returns the new row's key.
+                        IDDescrizione = Convert.ToInt32(Sql.ExecuteScalar())
                         conn.Close()
-
-                        ' Recupera l'ID appena inserito
-                        Dim sqlID As String = "SELECT MAX(IDDescrizione) AS UltimoID FROM TabServiziOfferti_Descrizione"
-                        ' The new row's key is read back as MAX(IDDescrizione). This picks the row
-                        ' just inserted only if every insert produces the highest key so far.
-                        IDDescrizione = cl._sqlScalar_int(sqlID, Nothing)
 
                         ' RIPOPOLO LA TABELLA DI RIFERIMENTO
                         Me.txtIDDescrizione.Text = IDDescrizione
@@ -267,9 +260,9 @@ Public Class frmInsServizi
                         PopolaCmbDescrizioneServizio()
                         Me.cmbDescrizioneServizio.SelectedValue = IDDescrizione
                     Catch ex As Exception
-                        ' If anything fails before the key is read back, IDDescrizione stays 0,
-                        ' and the service row below is still inserted with IDDescrizione 0.
+                        ' If anything fails before the key is read back, the save stops here.
                         MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -285,7 +278,7 @@ Public Class frmInsServizi
 
                 Dim TariffaServizio As String = Trim(cmbCodTariffa.Text)
 
-                Dim queryT As String = "INSERT INTO TabServiziOfferti_CodTariffa ([CodTariffa]) VALUES (@CodTariffa) "
+                Dim queryT As String = "INSERT INTO TabServiziOfferti_CodTariffa ([CodTariffa]) VALUES (@CodTariffa); SELECT CAST(SCOPE_IDENTITY() AS int) "
                 Using conn As New SqlConnection(DB_connessione.strConnServer)
                     Dim Sql As New SqlCommand(queryT, conn)
 
@@ -293,15 +286,9 @@ Public Class frmInsServizi
 
                     Try
                         conn.Open()
-                        Dim rowsAffected As Integer = Sql.ExecuteNonQuery()
-                        Console.WriteLine("RowsAffected: {0}", rowsAffected)
+                        ' Recupera l'ID appena inserito, as for the description.
+                        IDCodTariffa = Convert.ToInt32(Sql.ExecuteScalar())
                         conn.Close()
-
-                        ' Recupera l'ID appena inserito
-                        Dim sqlID As String = "SELECT MAX(IDCodTariffa) AS UltimoID FROM TabServiziOfferti_CodTariffa"
-                        ' Same MAX-key read-back as for the description, so it has the same
-                        ' condition on growing keys.
-                        IDCodTariffa = cl._sqlScalar_int(sqlID, Nothing)
 
                         ' RIPOPOLO LA TABELLA DI RIFERIMENTO
                         Me.txtIDTariffa.Text = IDCodTariffa
@@ -311,6 +298,7 @@ Public Class frmInsServizi
                         Me.cmbCodTariffa.SelectedValue = IDCodTariffa
                     Catch ex As Exception
                         MessageBox.Show(ex.Message)
+                        Exit Sub
                     End Try
                 End Using
             End If
@@ -402,6 +390,8 @@ Public Class frmInsServizi
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+            Finally
+                Sqlc1.Connection.Close()
             End Try
         Catch Ex As Exception
             MessageBox.Show(Ex.Message)
@@ -445,7 +435,7 @@ Public Class frmInsServizi
 
                     Dim DescrizioneServizio As String = Trim(cmbDescrizioneServizio.Text)
 
-                    Dim queryT As String = "INSERT INTO TabServiziOfferti_Descrizione ([DescrizioneServizio]) VALUES (@DescrizioneServizio) "
+                    Dim queryT As String = "INSERT INTO TabServiziOfferti_Descrizione ([DescrizioneServizio]) VALUES (@DescrizioneServizio); SELECT CAST(SCOPE_IDENTITY() AS int) "
                     Using conn As New SqlConnection(DB_connessione.strConnServer)
                         Dim SqlCmd As New SqlCommand(queryT, conn)
 
@@ -453,15 +443,9 @@ Public Class frmInsServizi
 
                         Try
                             conn.Open()
-                            Dim rowsAffected As Integer = SqlCmd.ExecuteNonQuery()
-                            Console.WriteLine("RowsAffected: {0}", rowsAffected)
+                            ' Recupera l'ID appena inserito, as Inserisci does.
+                            IDDescrizione = Convert.ToInt32(SqlCmd.ExecuteScalar())
                             conn.Close()
-
-                            ' Recupera l'ID appena inserito
-                            Dim sqlID As String = "SELECT MAX(IDDescrizione) AS UltimoID FROM TabServiziOfferti_Descrizione"
-                            ' The new key is taken as MAX(IDDescrizione), the same read-back
-                            ' Inserisci uses.
-                            IDDescrizione = cl._sqlScalar_int(sqlID, Nothing)
 
                             ' RIPOPOLO LA TABELLA DI RIFERIMENTO
                             Me.txtIDDescrizione.Text = IDDescrizione
@@ -469,6 +453,7 @@ Public Class frmInsServizi
                             Me.cmbDescrizioneServizio.SelectedValue = IDDescrizione
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
+                            Exit Sub
                         End Try
                     End Using
                 End If
@@ -484,7 +469,7 @@ Public Class frmInsServizi
 
                     Dim TariffaServizio As String = Trim(cmbCodTariffa.Text)
 
-                    Dim queryT As String = "INSERT INTO TabServiziOfferti_CodTariffa ([CodTariffa]) VALUES (@CodTariffa) "
+                    Dim queryT As String = "INSERT INTO TabServiziOfferti_CodTariffa ([CodTariffa]) VALUES (@CodTariffa); SELECT CAST(SCOPE_IDENTITY() AS int) "
                     Using conn As New SqlConnection(DB_connessione.strConnServer)
                         Dim SqlCmd As New SqlCommand(queryT, conn)
 
@@ -492,13 +477,9 @@ Public Class frmInsServizi
 
                         Try
                             conn.Open()
-                            Dim rowsAffected As Integer = SqlCmd.ExecuteNonQuery()
-                            Console.WriteLine("RowsAffected: {0}", rowsAffected)
-                            conn.Close()
-
                             ' Recupera l'ID appena inserito
-                            Dim sqlID As String = "SELECT MAX(IDCodTariffa) AS UltimoID FROM TabServiziOfferti_CodTariffa"
-                            IDCodTariffa = cl._sqlScalar_int(sqlID, Nothing)
+                            IDCodTariffa = Convert.ToInt32(SqlCmd.ExecuteScalar())
+                            conn.Close()
 
                             ' RIPOPOLO LA TABELLA DI RIFERIMENTO
                             Me.txtIDTariffa.Text = IDCodTariffa
@@ -506,6 +487,7 @@ Public Class frmInsServizi
                             Me.cmbCodTariffa.SelectedValue = IDCodTariffa
                         Catch ex As Exception
                             MessageBox.Show(ex.Message)
+                            Exit Sub
                         End Try
                     End Using
                 End If
@@ -589,6 +571,8 @@ Public Class frmInsServizi
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+            Finally
+                Sqlc1.Connection.Close()
             End Try
         Catch ex As Exception
             MessageBox.Show(ex.Message)
