@@ -244,13 +244,14 @@ Partial Public Class Carico
 
     Private Sub btnMagazzino_Click(sender As Object, e As EventArgs) Handles btnMagazzino.Click
         intElementoSel = 0
+        Dim objMagazzinoPrec As Object = cmbMagazzino.SelectedValue
         ' The warehouse table form may add or edit rows, so the combo is rebound afterwards,
         ' before the returned ID is selected.
         AperturaForm.visTabMagazzini()
         Call PopolaCmbMagazzino()
-        ' Both branches select intElementoSel. Only the second resets it to 0 afterwards.
+        ' With nothing picked, the warehouse chosen before is selected again.
         If intElementoSel = 0 Or intElementoSel = 0 Then
-            cmbMagazzino.SelectedValue = intElementoSel
+            cmbMagazzino.SelectedValue = If(objMagazzinoPrec, intElementoSel)
         Else
             cmbMagazzino.SelectedValue = intElementoSel
             intElementoSel = 0
