@@ -512,16 +512,16 @@ Public Class frmModMag
     End Sub
 
     ''' <summary>
-    ''' An empty quantity becomes 0, and the parsed value is shown again with SQL_intNumDecQta
-    ''' decimals.
+    ''' An empty quantity or text that is not a number becomes 0, and the value is shown again
+    ''' with SQL_intNumDecQta decimals.
     ''' </summary>
     Private Sub txtQtà_LostFocus(sender As Object, e As EventArgs) Handles txtQtà.LostFocus
         WhiteColor(txtQtà)
         Dim decIvaTot As Decimal
         If Len2(txtQtà.Text) = 0 Then
             decIvaTot = 0
-        Else
-            decIvaTot = Convert.ToDecimal(txtQtà.Text)
+        ElseIf Not Decimal.TryParse(txtQtà.Text, decIvaTot) Then
+            decIvaTot = 0
         End If
 
         txtQtà.Text = FormatNumber(decIvaTot, SQL_intNumDecQta)
