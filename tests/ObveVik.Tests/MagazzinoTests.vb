@@ -139,6 +139,29 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
+    ''' <summary>E5: unloading a lot article before a lot is picked asks for one and opens the lot list.</summary>
+    <Fact>
+    Public Sub Scarico_ArticoloALottiSenzaLottoScelto()
+        Pulisci()
+        Try
+            Dim idMag = NuovoMagazzino(MARCA & " A")
+            Dim idArt = NuovoArticolo("TMAGLS", tipologia:=2, idMag:=idMag)
+            NuovoFornitore(1)
+            Using r As New RispostaAiMessaggi()
+                ConFinestra(Of Scarica)(Sub() AperturaForm.visSCarica(New Form, idArt, 0, 0, idMag),
+                    Sub(f)
+                        f.opzCliente.Checked = True
+                        ScegliNominativo(f.btnNominativo, MARCA & " CLIENTE")
+                        f.txtQtà.Text = "1"
+                        ConFinestra(Of Form_ElencoLottiSeriali)(Sub() f.btnScarica.PerformClick(), Sub(l) Assert.True(l.Visible))
+                    End Sub)
+                Assert.Contains("Selezionare Lotto/Seriale Caricato.", r.Messaggi)
+            End Using
+        Finally
+            Pulisci()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' E1 and S15: a new article typed in the article master is saved with its minimum stock, a
     ''' price in every enabled price list and a generated EAN-13 barcode whose check digit is right.
