@@ -607,7 +607,12 @@ Public Class DocumentiTests
             Using r As New RispostaAiMessaggi(DialogResult.Yes)
                 Dim doc = Compila(2, "FIMM", "3")
                 Registra(doc)
-                Using q As New QuandoSiApre(Of ObveVik.SelPathFilePDF)(Sub(f) f.btnConferma.PerformClick())
+                Using q As New QuandoSiApre(Of ObveVik.SelPathFilePDF)(
+                    Sub(f)
+                        ' "imposta come percorso predefinito" keeps the base folder, not the type's subfolder
+                        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.linkPath_Predef_Pdf, {New LinkLabelLinkClickedEventArgs(f.linkPath_Predef_Pdf.Links(0))})
+                        f.btnConferma.PerformClick()
+                    End Sub)
                     Using m As New QuandoSiApre(Of ObveVik.frmInviaEmail)(
                         Sub(f)
                             f.cmbAccount.SelectedValue = idAccount
@@ -625,6 +630,7 @@ Public Class DocumentiTests
             Dim testo = File.ReadAllText(mail)
             Assert.Contains("cliente@prova.test", testo)
             Assert.Contains(Path.GetFileName(pdf), testo)
+            Assert.Equal(cartella, ObveVik.Mod_CreaFileConfig._PathFilePDF())
         Finally
             ObveVik.Mod_CreaFileConfig._AggiornaPath_PDF(If(pathPrima, ""))
         End Try
@@ -648,6 +654,27 @@ Public Class DocumentiTests
             Dim ordine = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE TipoDocumento = 4 AND IDAnagrafica = " & idForn))
             Assert.Contains("L'ordine è stato registrato correttamente.", r.Messaggi)
             Assert.Equal(idArt, CInt(Banco.Scalare("SELECT IDarticolo FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & ordine)))
+        End Using
+    End Sub
+
+    ''' <summary>S7: a customer order confirmed with no line ticked registers no order.</summary>
+    <Fact>
+    Public Sub OrdineSottoscorta_SenzaRigheSpuntateNessunOrdineCliente()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "8")
+            doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+            Using q As New QuandoSiApre(Of ObveVik.frmArtSottoscortaPerOrdine)(
+                Sub(f)
+                    f.opzOrdineCliente.PerformClick()
+                    For Each riga As DataGridViewRow In f.dgDettagli.Rows
+                        riga.Cells("Col_SelezionaInDg").Value = False
+                    Next
+                    f.btnConferma.PerformClick()
+                End Sub)
+                doc.btnGeneraOrdineSottoscorta.PerformClick()
+            End Using
+            Assert.Equal(0, Banco.Conta("TabDocumenti", "TipoDocumento = 5 AND IDAnagrafica = " & idCli))
+            Assert.DoesNotContain("L'ordine è stato registrato correttamente.", r.Messaggi)
         End Using
     End Sub
 
