@@ -3,7 +3,7 @@
 ''' parameter and rebinds the binding source behind the report's "dsMovimenti" source to the
 ''' caller's "MovimentazioneArticoli" table. It then refreshes the report.
 ''' </summary>
-Public Class StampaMoviStampaMovProduzionementi
+Public Class StampaMovProduzione
 
     Private Sub StampaMovProduzione_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = IconaProgramma()

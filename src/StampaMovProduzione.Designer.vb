@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class StampaMoviStampaMovProduzionementi
+Partial Class StampaMovProduzione
     Inherits System.Windows.Forms.Form
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
@@ -24,7 +24,7 @@ Partial Class StampaMoviStampaMovProduzionementi
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim ReportDataSource1 As Microsoft.Reporting.WinForms.ReportDataSource = New Microsoft.Reporting.WinForms.ReportDataSource()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StampaMoviStampaMovProduzionementi))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StampaMovProduzione))
         Me.MovimentazioneArticoliBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.DataSet1 = New ObveVik.DataSet1()
         Me.rptStampMovimArtProdotto = New Microsoft.Reporting.WinForms.ReportViewer()
@@ -59,14 +59,14 @@ Partial Class StampaMoviStampaMovProduzionementi
         '
         Me.MovimentazioneArticoliTableAdapter.ClearBeforeFill = True
         '
-        'StampaMoviStampaMovProduzionementi
+        'StampaMovProduzione
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(784, 562)
         Me.Controls.Add(Me.rptStampMovimArtProdotto)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = "StampaMoviStampaMovProduzionementi"
+        Me.Name = "StampaMovProduzione"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Stampa Movimenti"
         CType(Me.MovimentazioneArticoliBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
