@@ -295,14 +295,14 @@ Partial Public Class Form_Documenti
 
             'select x vedere se l'articolo ha un magazzino associato
             If intIDMagAssoc <> 0 Then
-                cmbMagazzino.SelectedValue = CInt(intIDMagAssoc)
+                cmbMagazzino.SelectedValue = intIDMagAssoc
             Else
                 'vado a prendere il magazzino predefinito
                 Dim intIDmagPred As Integer = cl._sqlScalar_int("SELECT IDMagazzinoPredef FROM TAB_PARAMETRI", Nothing)
                 If intIDmagPred <> 0 Then
                     cmbMagazzino.SelectedValue = intIDmagPred
                 Else
-                    cmbMagazzino.SelectedValue = CInt(1)
+                    cmbMagazzino.SelectedValue = 1
                 End If
             End If
 
