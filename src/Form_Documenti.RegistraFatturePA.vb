@@ -283,11 +283,11 @@ Partial Public Class Form_Documenti
 
     ''' <summary>
     ''' Fills the company bank fields from the bank linked to the payment method. When the method
-    ''' has no bank, CInt gives 0 and the company's default bank is used instead.
+    ''' has no bank, the read gives 0 and the company's default bank is used instead.
     ''' </summary>
     Private Sub SelezionaBancaAssociataModalità(intModPag As Integer)
-        Dim idBanca As Integer = CInt(cl._sqlScalar_int("SELECT IDBanca FROM TabModalitaPagamento WHERE IDModPagamento ='" & intModPag & "'",
-                                                     Nothing))
+        Dim idBanca As Integer = cl._sqlScalar_int("SELECT IDBanca FROM TabModalitaPagamento WHERE IDModPagamento ='" & intModPag & "'",
+                                                     Nothing)
         'Cerca la Banca Selezionata con Primo Intestatario Titolare Effettivo MIO
         'Se NULLO mette la banca Predefinita
         If idBanca = Nothing Then
@@ -304,7 +304,7 @@ Partial Public Class Form_Documenti
     ''' yields, even 0, is passed straight on.
     ''' </summary>
     Private Sub BancaPredefinitaAzienda()
-        Dim idBanca As Integer = CInt(cl._sqlScalar_int("SELECT IDBanca FROM TabBanche WHERE IDAnagrafica = '0' AND Predefinito = 'True'", Nothing))
+        Dim idBanca As Integer = cl._sqlScalar_int("SELECT IDBanca FROM TabBanche WHERE IDAnagrafica = '0' AND Predefinito = 'True'", Nothing)
         DatiBancaPerIDBanca(idBanca)
     End Sub
 
@@ -387,8 +387,8 @@ Partial Public Class Form_Documenti
                 If intIDBancaNS = Nothing Then
                     idConto = cl.idContoBancaPredefinito()
                 Else
-                    idConto = CInt(cl._sqlScalar_int("SELECT IDConto FROM TabBanche WHERE IDBanca='" & intIDBancaNS & "'",
-                                                     Nothing))
+                    idConto = cl._sqlScalar_int("SELECT IDConto FROM TabBanche WHERE IDBanca='" & intIDBancaNS & "'",
+                                                     Nothing)
 
                 End If
                 Return idConto
