@@ -395,8 +395,7 @@ Partial Public Class Form_Documenti
 
 
             ElseIf strAccreditoIn = "Cassa" Then
-                idConto = cl.idContoCassaPredefinito()
-                Return idConto
+                Return cl.idContoCassaPredefinito()
             Else
                 Return 0
             End If
