@@ -50,7 +50,7 @@ Partial Public Class Form_Documenti
 
 
         'imposta magazzino predefinito
-        Dim intMagazzinoPredef As Integer = CInt(cl._sqlScalar_int("SELECT IDMagazzinoPredef FROM TAB_PARAMETRI", Nothing))
+        Dim intMagazzinoPredef As Integer = cl._sqlScalar_int("SELECT IDMagazzinoPredef FROM TAB_PARAMETRI", Nothing)
 
         ' A stored default of 0 means none is set, and warehouse 1 is selected instead. A stored 3
         ' selects the combo item whose value is 3.
