@@ -13,7 +13,7 @@ Partial Public Class ArchivioDocumenti
     ''' Today's day, month and year are captured once when the form is created, so they keep those
     ''' values even if the form stays open past midnight.
     ''' </summary>
-    Private giornoCorr As Integer = CInt(DataNow.Day)
+    Private giornoCorr As Integer = DataNow.Day
     Private intMeseCorr As Integer = DataNow.Month
     Private intAnnoCorr As Integer = DataNow.Year
     Private CollectionDocSelect As New Collection
