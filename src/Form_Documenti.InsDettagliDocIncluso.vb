@@ -342,7 +342,7 @@ Partial Public Class Form_Documenti
             ' The quantity is stored as text with the configured number of decimals, in the
             ' current culture's format. For example, 2.5 with three decimals becomes "2.500" on an
             ' English-culture system.
-            dgDettagli(nCol_Quantità, intRow).Value = CStr(FormatNumber(sngQtaDaConsegnare, ModSQL_TabParametri.SQL_intNumDecQta))
+            dgDettagli(nCol_Quantità, intRow).Value = FormatNumber(sngQtaDaConsegnare, ModSQL_TabParametri.SQL_intNumDecQta)
             dgDettagli(ncol_NumColli, intRow).Value = intNumColli
             ' The 4-decimal and VAT-exclusive price columns both get the same unit price. The
             ' VAT-inclusive price is derived from it through the row's VAT code ID.
