@@ -502,8 +502,7 @@ Partial Public Class Form_SchedaVeicoloCliente
 
             ' The finished query runs through cl._DataSet, and the result table is named
             ' TabDocumenti.
-            Dim ds As DataSet = cl._DataSet(strSQL, "TabDocumenti")
-            Return ds
+            Return cl._DataSet(strSQL, "TabDocumenti")
         Catch ex As Exception
             MessageBox.Show(
                 "Errore durante il filtro dell'archivio documenti automezzi." & Chr(13) & Chr(10) & "Dettaglio errore: " & ex.Message,
