@@ -110,7 +110,7 @@ Partial Public Class FormSkIntervento
 
                     Dim nIDArticolo As Integer = CInt(dgDettagli.Rows(NumRigaCliccata).Cells(nCol_IDarticolo).Value)
                     Dim IDTipoArt As Integer = CInt(dgDettagli.Rows(NumRigaCliccata).Cells(ncol_IDTipologiaArt).Value)
-                    Dim IDTipo_Doc As Integer = CInt(intTipoDocumento)
+                    Dim IDTipo_Doc As Integer = intTipoDocumento
                     Dim IDMagPArt As Integer = CInt(dgDettagli.Rows(NumRigaCliccata).Cells("colIDMagazzino").Value)
                     ' The quantity is read as Single and passed to the loader as the amount to
                     ' cover with serials or lots.
