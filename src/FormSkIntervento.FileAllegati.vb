@@ -286,12 +286,12 @@ Partial Public Class FormSkIntervento
             ' rows already present, the new row is index 2.
             rw = dgFileAllegati.RowCount
             dgFileAllegati.Rows.Add()
-            dgFileAllegati.Item("col_IDallegato", rw).Value = CInt(intIDAll)
+            dgFileAllegati.Item("col_IDallegato", rw).Value = intIDAll
             dgFileAllegati.Item("col_Percorso", rw).Value = strPerc
             dgFileAllegati.Item("col_NomeFile", rw).Value = strNF
             dgFileAllegati.Item("col_NomeTabella", rw).Value = strTab
-            dgFileAllegati.Item("col_IDTabella", rw).Value = CInt(intIDTab)
-            dgFileAllegati.Item("col_ExpInFattPA", rw).Value = CBool(blnEspFatt)
+            dgFileAllegati.Item("col_IDTabella", rw).Value = intIDTab
+            dgFileAllegati.Item("col_ExpInFattPA", rw).Value = blnEspFatt
             rw = rw + 1
         Next i
 
