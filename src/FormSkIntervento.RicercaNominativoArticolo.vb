@@ -583,7 +583,7 @@ Partial Public Class FormSkIntervento
                 ' The same anagrafica ID is used as both the customer and the supplier for the
                 ' price lookup.
                 ultimoPrezzo.IntIDFornitore = Convert.ToInt32(txtIDAnagrafica.Text)
-                ultimoPrezzo.IntIDArticolo = CInt(intIDArt)
+                ultimoPrezzo.IntIDArticolo = intIDArt
                 ultimoPrezzo.BitIVAPredefinita = bitIvaEsclInclusa
                 ultimoPrezzo.IntIDCIva = IntIDCIvaZ
                 ultimoPrezzo.IntIDListino = intIDListino
