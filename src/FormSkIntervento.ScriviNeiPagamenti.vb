@@ -136,7 +136,7 @@ Partial Public Class FormSkIntervento
 
             ' The residual read from the grid is replaced by a recomputed one. For example, an
             ' instalment of 100 with 40 already paid gives a residual of 60.
-            ImportoResiduo = CDec(ImportoRata - ImportoSaldato)
+            ImportoResiduo = ImportoRata - ImportoSaldato
 
             ' Number text, year text and secondary number are joined with no separator. The result
             ' is the same for every row, since none of the parts depend on the row.
