@@ -74,7 +74,7 @@ Partial Public Class FormSkIntervento
     ''' then the cost and revenue visibility from the saved checkbox state.
     ''' </summary>
     Private Sub FormSkIntervento_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = CType(IconaProgramma(), System.Drawing.Icon)
+        Me.Icon = IconaProgramma()
         ' The grid is prepared before any later step in Load touches the form's columns.
         SetUpDataGridView()
         insPrzManuale = False
