@@ -193,7 +193,7 @@ Partial Public Class FormSkIntervento
             ' is stored as text formatted to SQL_intNumDecPrz decimals.
             totPrezzoAcquisto = (prezzoAcq * qta)
             TotImponibileRicavo = CalcImportXQtaESconti(prezzoLordo, qta, scontoRiga1, scontoRiga2, scontoRiga3, 0, 0) - totPrezzoAcquisto
-            dgDettagli.Item("TotImponibileRicavo", numRiga).Value = FormatNumber(Convert.ToDecimal(TotImponibileRicavo), SQL_intNumDecPrz, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            dgDettagli.Item("TotImponibileRicavo", numRiga).Value = FormatNumber(TotImponibileRicavo, SQL_intNumDecPrz, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         End If
 
         ' Totals are refreshed only after all of this row's cells have been written, so they
