@@ -669,7 +669,7 @@ Partial Public Class FormSkIntervento
             ' (20%)" followed by "sul 100 % di 1.500,00", with the base formatted according to the
             ' culture.
             Dim Testo1 As String = "Rit.Acconto (" & txtPercRitAcconto.Text & "%)" & vbNewLine &
-                                    "sul " & dcmPercSuImpon & " % di " & System.Convert.ToString(QtaConvertStr)
+                                    "sul " & dcmPercSuImpon & " % di " & QtaConvertStr
             lblRitAccontoSuImpon.Text = Testo1
 
         End If
