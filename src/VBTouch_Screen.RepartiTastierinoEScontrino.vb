@@ -13,11 +13,9 @@ Partial Public Class VBTouch_Screen
 
 
         Dim s As String = stringa
-        Dim lette As Integer
         Dim numero As String() = Split(s, CarattereDaContare)
 
-        lette = UBound(numero)
-        Return lette
+        Return UBound(numero)
 
     End Function
 
