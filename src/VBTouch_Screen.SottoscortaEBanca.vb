@@ -297,9 +297,7 @@ Partial Public Class VBTouch_Screen
                     Return intIDConto
 
                 Case "Cassa"
-                    Dim intIDConto As Integer = cl.idContoCassaPredefinito
-
-                    Return intIDConto
+                    Return cl.idContoCassaPredefinito
                 Case Else
                     Return 0
 
