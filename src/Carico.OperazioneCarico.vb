@@ -323,7 +323,7 @@ dteDataOperaz,
 
                     ' The discounted purchase price, its VAT-inclusive value and the three
                     ' discounts are saved for this article and supplier pair.
-                    SQL_AggPrzAcqScontatoESconti(intIDArticolo, intIDFornitore, decPrzScontato, decPrzAcqScontatoIvato, CSng(sngScontoForn1), CSng(sngScontoForn2), CSng(sngScontoForn3))
+                    SQL_AggPrzAcqScontatoESconti(intIDArticolo, intIDFornitore, decPrzScontato, decPrzAcqScontatoIvato, sngScontoForn1, sngScontoForn2, sngScontoForn3)
                 End If
             End If
 
@@ -559,7 +559,7 @@ dteDataOperaz,
         'applico lo sconto 3
         Dim sngPrzScontato2 As Decimal = CSng(sngPrzScontato1) - CSng(sngPrzScontato1) * valsc3 / 100
 
-        Return CDec(sngPrzScontato2)
+        Return sngPrzScontato2
     End Function
 
 
