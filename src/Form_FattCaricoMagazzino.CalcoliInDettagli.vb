@@ -667,7 +667,7 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim valIDmagazzino As Integer
             valIDmagazzino = CInt(dgDettagli("colIDMagazzino", rowIndex).Value)
             intIDArticolo = CInt(dgDettagli(nCol_IDarticolo, rowIndex).Value)
-            dgDettagli("colIDMagazzino", rowIndex).Value = CInt(valIDmagazzino)
+            dgDettagli("colIDMagazzino", rowIndex).Value = valIDmagazzino
 
             ' Stock comes from SQL_RicavaGiacenzaArticolo for the row's article and the selected
             ' warehouse.
