@@ -413,7 +413,7 @@ Partial Public Class Form_FattCaricoMagazzino
                     If ModuloFunzioniVarie2.Intero(valagg) = True Then
                         DataRata = DataDocumento.AddMonths(Convert.ToInt32(valagg))
                     Else
-                        DataRata = DataDocumento.AddDays(CInt(gg))
+                        DataRata = DataDocumento.AddDays(gg)
                     End If
 
                     DataRata = DataRata.Date
