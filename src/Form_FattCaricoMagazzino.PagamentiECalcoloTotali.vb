@@ -224,10 +224,10 @@ Partial Public Class Form_FattCaricoMagazzino
             TotImporto += CurImportoSpese
         Else
             'film sconto su IVA
-            TotQtà -= (TotQtà * (CDec(CurSconto) / 100))
+            TotQtà -= (TotQtà * (CurSconto / 100))
             TotQtà += CurImportoIvatoSpese_Trasporto
             'filmsconto su importo imponibile
-            TotImporto -= (TotImporto * (CDec(CurSconto) / 100))
+            TotImporto -= (TotImporto * (CurSconto / 100))
             TotImporto += CurImportoSpese
         End If
 
