@@ -499,22 +499,22 @@ Partial Public Class Form_FattCaricoMagazzino
         End Using
 
         ' Converte le variabili 
-        Dim curAccontoContanti As String = Convert.ToString(curAccontoPrecedente).ToString.Replace(",", ".")
-        Dim curImponibile As String = Convert.ToString(curTotImponibile).ToString.Replace(",", ".")
-        Dim curTot_Imposta As String = Convert.ToString(curTotImposta).ToString.Replace(",", ".")
-        Dim curTotDocumento As String = Convert.ToString(curTotDoc).ToString.Replace(",", ".")
+        Dim curAccontoContanti As String = Convert.ToString(curAccontoPrecedente).Replace(",", ".")
+        Dim curImponibile As String = Convert.ToString(curTotImponibile).Replace(",", ".")
+        Dim curTot_Imposta As String = Convert.ToString(curTotImposta).Replace(",", ".")
+        Dim curTotDocumento As String = Convert.ToString(curTotDoc).Replace(",", ".")
 
         ' Gestione variabili curSaldato e curport_imposta
         Dim curSaldoIva As Decimal = If(VerificaLunghezzaNulla.Len2(txtSaldato.Text) = 0, Convert.ToDecimal(0), Convert.ToDecimal(txtSaldato.Text))
-        Dim curSaldato As String = Convert.ToString(curSaldoIva).ToString.Replace(",", ".")
-        Dim curDaSaldar As String = Convert.ToString(curDaSaldare).ToString.Replace(",", ".")
+        Dim curSaldato As String = Convert.ToString(curSaldoIva).Replace(",", ".")
+        Dim curDaSaldar As String = Convert.ToString(curDaSaldare).Replace(",", ".")
         ' The total with VAT equals the document total; this value goes into the header as the
         ' total with VAT and is used for the settlement update.
         Dim curImportoIvato As Decimal = Convert.ToDecimal(curTotDoc)
-        Dim curImportoIvat As String = Convert.ToString(curImportoIvato).ToString.Replace(",", ".")
-        Dim sngScontoTot As String = Convert.ToString(sngSconto).ToString.Replace(",", ".")
-        Dim dblAliq2 As String = Convert.ToString(intCodIva2).ToString.Replace(",", ".")
-        Dim curport_Imposta As String = Convert.ToString(curSpeseTrasp).ToString.Replace(",", ".")
+        Dim curImportoIvat As String = Convert.ToString(curImportoIvato).Replace(",", ".")
+        Dim sngScontoTot As String = Convert.ToString(sngSconto).Replace(",", ".")
+        Dim dblAliq2 As String = Convert.ToString(intCodIva2).Replace(",", ".")
+        Dim curport_Imposta As String = Convert.ToString(curSpeseTrasp).Replace(",", ".")
 
         Dim curTotImposteAccessorie As Decimal = 0
         Dim curAddebiti As Decimal = 0
