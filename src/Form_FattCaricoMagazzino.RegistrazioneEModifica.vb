@@ -510,7 +510,7 @@ Partial Public Class Form_FattCaricoMagazzino
         Dim curDaSaldar As String = Convert.ToString(curDaSaldare).Replace(",", ".")
         ' The total with VAT equals the document total; this value goes into the header as the
         ' total with VAT and is used for the settlement update.
-        Dim curImportoIvato As Decimal = Convert.ToDecimal(curTotDoc)
+        Dim curImportoIvato As Decimal = curTotDoc
         Dim curImportoIvat As String = Convert.ToString(curImportoIvato).Replace(",", ".")
         Dim sngScontoTot As String = Convert.ToString(sngSconto).Replace(",", ".")
         Dim dblAliq2 As String = Convert.ToString(intCodIva2).Replace(",", ".")
