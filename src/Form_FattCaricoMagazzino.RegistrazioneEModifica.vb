@@ -319,7 +319,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 ' The year sent is taken from the supplier invoice date, not the registration
                 ' date, so an invoice dated in the previous year but registered in the new one
                 ' carries the earlier year.
-                Dim intAnnoDoc As Integer = Convert.ToInt32(datDataFatturaFornitore.Year)
+                Dim intAnnoDoc As Integer = datDataFatturaFornitore.Year
                 myServiceEvraLix.SQl_InsertInTabNumerazioneDoc(Convert.ToInt32(Strings.Trim(txtNumDoc.Text)), strCodDoc2, strCodDoc3, CStr(DataDocumento), strNumFatturaCompleto, CStr(datDataFatturaFornitore), intIDFornitore, "", Nothing, intTipoDocumento, intAnnoDoc)
             End If
 
