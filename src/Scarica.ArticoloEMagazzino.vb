@@ -70,7 +70,7 @@ Partial Public Class Scarica
 
         'Se è compilato txtPrezzo a 4 dec allora calcolo 
         If VerificaLunghezzaNulla.Len2(txtPrz4Dec.Text) = 0 Then
-            txtPrezzoUIvato.Text = FormatNumber(CalcoloIVA(CDec(PrezzoU), intIDCodiceIVA), SQL_intNumDecPrz)
+            txtPrezzoUIvato.Text = FormatNumber(CalcoloIVA(PrezzoU, intIDCodiceIVA), SQL_intNumDecPrz)
         Else
             txtPrezzoUIvato.Text = FormatNumber(CalcoloIVA(CDec(txtPrz4Dec.Text), intIDCodiceIVA), SQL_intNumDecPrz)
         End If
