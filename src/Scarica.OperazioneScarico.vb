@@ -301,7 +301,7 @@ Partial Public Class Scarica
         strDocRifDaIns = ""
         strNumDocDaIns = ""
 
-        Dim strNoteDaIns As String = Trim(txtNote.Text).ToString
+        Dim strNoteDaIns As String = Trim(txtNote.Text)
 
         ' This form never marks an unload as to be invoiced.
         Dim chkDaFatturare As Boolean = False
