@@ -249,7 +249,7 @@ Partial Public Class Scarica
         ' worked out the last time the gross price box was left.
         decPrezzoUSingle = CDec(txtPrz4Dec.Text) ' il prezzo e' senza IVA
         strOperazioneDaIns = "Scarico Merce in Magazzino"
-        intAnnoDaIns = CInt(datDataOdierna.Year)
+        intAnnoDaIns = datDataOdierna.Year
 
 
         dblValoreCaricoDaIns = 0
