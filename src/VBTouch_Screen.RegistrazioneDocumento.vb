@@ -336,12 +336,12 @@ Partial Public Class VBTouch_Screen
                 ' before a new number is requested, so number and year suffix agree.
                 DataDocumento = DataNow.Date
                 Me.DataDoc.Text = DataDocumento
-                intAnnoDocumento = CInt(DataDocumento.Year)
+                intAnnoDocumento = DataDocumento.Year
                 ' The new number is requested for the current year, the series and the type passed
                 ' in, which may differ from Me.intTipoDocumento used in the check above.
                 txtNumDoc.Text = SQL_NuovoNumeroDoc(intAnnoDocumento, strNum1, intIDTipoDOc)
                 ' The suffix is rebuilt as "/" plus the year, the format NumDoc expects.
-                txtNumerazAnno.Text = Trim("/" & CInt(intAnnoDocumento))
+                txtNumerazAnno.Text = Trim("/" & intAnnoDocumento)
 
                 VerificaEsistNumDoc = False
             Else
@@ -515,7 +515,7 @@ Partial Public Class VBTouch_Screen
         Dim DataUserSql As String = DataPerDescrizione(DataUserSelezionata)
 
         ' The document year comes from the picked date, not from today.
-        intAnnoDocumento = CInt(DataSelezionata.Year)
+        intAnnoDocumento = DataSelezionata.Year
 
         'FORMATTAZIONE NUMERO CHE VIENE INSERITO NEL DATABASE
         'NN/AA/X
