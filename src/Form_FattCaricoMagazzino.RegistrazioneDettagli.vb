@@ -588,7 +588,7 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim strDataDoc = dteDataFattura.Value
 
             Dim str_DataDocumentoFatt = strDataDoc.ToShortDateString
-            AnnoDocumento = Convert.ToInt32(strDataDoc.Year)
+            AnnoDocumento = strDataDoc.Year
             NumeroDocumento = DbInteger(txtNumDoc.Text)
 
             If IDFatturaMod <> 0 Or IDFatturaMod <> 0 Then
