@@ -634,7 +634,7 @@ Partial Public Class Form_FattCaricoMagazzino
                 End If
             Else
                 cmbNr2.SelectedValue = intElementoSel
-                intAnnoDocumento = Convert.ToInt32(dteDataRegDoc.Value.Year)
+                intAnnoDocumento = dteDataRegDoc.Value.Year
                 Dim strSerie As String
                 If VerificaLunghezzaNulla.Len2(cmbNr2.Text) = 0 Then
                     strSerie = ""
