@@ -205,7 +205,7 @@ Partial Public Class Form_FattCaricoMagazzino
             dgDettagli.CurrentCell = dgDettagli.Item("Descrizione", ultRigaIndex)
         End If
 
-        ind = Convert.ToInt32(dgDettagli.CurrentRow.Index)
+        ind = dgDettagli.CurrentRow.Index
 
         ' The new line goes directly after the current row, and the later rows shift down. For
         ' example, with row 2 current the empty line becomes row 3.
