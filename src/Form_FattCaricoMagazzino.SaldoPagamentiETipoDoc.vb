@@ -496,7 +496,7 @@ Partial Public Class Form_FattCaricoMagazzino
         ' description, so it must be set before payments are added.
         strNomeDocumento = DSFiltraDescrDocumento(intTipoDocumento)
 
-        Me.Text = My.Application.Info.Title & " - " & strNomeDocumento & " - Anno:" & Convert.ToInt32(VariabiliGlobali.DataNow().Year)
+        Me.Text = My.Application.Info.Title & " - " & strNomeDocumento & " - Anno:" & VariabiliGlobali.DataNow().Year
         ' Caches the grid column indices in form fields by column name.
         nCol_NumDoc = FnumCol(dgDettagli, "NumDoc")
         nCol_categoria = FnumCol(dgDettagli, "categoria")
