@@ -401,7 +401,7 @@ Partial Public Class VBTouch_Screen
         Dim sPrzIva As String = String.Format("{0:C}", nPrzIvato)
 
         '-- Accorcio descrizioni troppo lunghe per la corretta visualizzazione del Display
-        If Convert.ToInt32(sDescr.Length) > 29 Then
+        If sDescr.Length > 29 Then
             ' Longer descriptions keep only their first 29 characters; for example, a 40-character
             ' description loses its last 11.
             sDescr = sDescr.Substring(0, 29)
