@@ -396,7 +396,7 @@ Partial Public Class VBTouch_Screen
         ' suspended receipts before deciding whether to show it.
         Dim frmScontriniSospesi As New scontrinisospesi
 
-        Dim nGiorno As Integer = Convert.ToInt32(DataNow.Day)
+        Dim nGiorno As Integer = DataNow.Day
         Dim nMese As Integer = DataNow.Month
         Dim nAnno As Integer = DataNow.Year
         Dim strData1 As String
