@@ -831,7 +831,7 @@ Partial Public Class VBTouch_Screen
         ' As a side effect this sets the class-level intAnnoDocumento from DataDoc. Text that
         ' cannot convert to a Date throws here.
         Dim dtDataDoc As Date = DataDoc.Text
-        intAnnoDocumento = Convert.ToInt32(dtDataDoc.Year)
+        intAnnoDocumento = dtDataDoc.Year
 
         Do Until nRowDett = dgDettagli.RowCount
             intIDArticolo = dgDettagli("IDarticolo", nRowDett).Value
