@@ -430,7 +430,7 @@ Partial Public Class VBTouch_Screen
             Dim dtData As DateTime = DataDoc.Value.Date
             ' The year comes from the DataDoc picker, not from the current date, so a document
             ' dated in an earlier year is numbered within that year.
-            intAnnoDocumento = Convert.ToInt32(dtData.Year)
+            intAnnoDocumento = dtData.Year
 
             Dim strser As String = ""
             If VerificaLunghezzaNulla.Len2(cmbNr2.Text) = 0 Then strser = "" Else strser = Trim(cmbNr2.Text)
