@@ -73,7 +73,7 @@ Partial Public Class VBTouch_Screen
             dteOra.Text = ora & ":" & minuti & ":" & secondi
             oraCompYEST = dteOra.Text
 
-            intAnnoDocumento = Convert.ToInt32(dataDocum.Year)
+            intAnnoDocumento = dataDocum.Year
             ' Unlike the neighbouring fields, txtIDCliente gets no blank check, so it must hold an
             ' integer. ImpostaXClienteGenerico writes "0" into it for the generic customer so that
             ' this conversion succeeds.
@@ -734,7 +734,7 @@ Partial Public Class VBTouch_Screen
                 Dim datadocLocale As Date
 
                 datadocLocale = DataDoc.Value
-                intAnnoDocumento = Convert.ToInt32(datadocLocale.Year)
+                intAnnoDocumento = datadocLocale.Year
 
                 Dim NumerazSecondaria As String
 
@@ -766,7 +766,7 @@ Partial Public Class VBTouch_Screen
 
             Dim dataLocale As Date
             dataLocale = DataDoc.Value.Date
-            intAnnoDocumento = Convert.ToInt32(dataLocale.Year)
+            intAnnoDocumento = dataLocale.Year
 
             If Registra = True Then
                 Dim numSec As String = ""
@@ -800,7 +800,7 @@ Partial Public Class VBTouch_Screen
         Dim datadocLocale As Date
 
         datadocLocale = DataDoc.Value
-        intAnnoDocumento = Convert.ToInt32(datadocLocale.Year)
+        intAnnoDocumento = datadocLocale.Year
 
         Dim NumerazSecondaria As String
 
@@ -840,7 +840,7 @@ Partial Public Class VBTouch_Screen
 
         DataDocumento = DataNow().Date
         DataDoc.Text = DataDocumento
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         Dim numSec As String
 
         cmbNr2.Text = ModSQL_NumSecondariaDoc.SQL_NumerazionePredef(intTipoDocumento)
@@ -874,7 +874,7 @@ Partial Public Class VBTouch_Screen
 
         DataDocumento = DataNow().Date
         DataDoc.Text = DataDocumento
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         Dim numSec As String
 
         cmbNr2.Text = ModSQL_NumSecondariaDoc.SQL_NumerazionePredef(intTipoDocumento)
