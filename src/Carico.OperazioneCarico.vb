@@ -32,7 +32,7 @@ Partial Public Class Carico
             Dim dteDataProd As Date? = Nothing
 
             'verfico codice articolo corretto
-            If intIDTipologiaArt = 5 Then
+            If intIDTipologiaArt = ENUM_TIPOARTICOLO.Manodopera Then
                 MessageBox.Show("Articolo / Servizio senza il supporto del magazzino " & vbCrLf & vbCrLf & "non può essere movimentato!", "Operazione di carico Magazzino", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
