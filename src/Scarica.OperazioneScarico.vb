@@ -20,7 +20,7 @@ Partial Public Class Scarica
 
         ' Controllo di avere un magazzino 
         ' effettiva esistenza dell'articolo
-        If intIDTipologiaArt = 5 Then
+        If intIDTipologiaArt = ENUM_TIPOARTICOLO.Manodopera Then
             MessageBox.Show("Articolo / Servizio senza il supporto del magazzino " & vbCrLf & vbCrLf & "non può essere movimentato!", "Operazione di scarico Magazzino", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
@@ -138,7 +138,7 @@ Partial Public Class Scarica
                                  "MAGAZZINO: " & Trim(cmbMagazzino.Text) & vbCrLf &
                                  "N° SERIALE: " & Trim(txtLottoSeriale.Text) & vbCrLf & vbCrLf &
                                  "Confermi?"
-        ElseIf intIDTipologiaArt = 5 Then 'Servizio non deve essere movimentato a magazzino
+        ElseIf intIDTipologiaArt = ENUM_TIPOARTICOLO.Manodopera Then 'Servizio non deve essere movimentato a magazzino
             strDescOperazione = "Articolo / Servizio senza il supporto del magazzino " & vbCrLf & vbCrLf & "non può essere movimentato!"
 
         Else
@@ -150,7 +150,7 @@ Partial Public Class Scarica
         End If
 
         ' richiesta di conferma operazione di scarico
-        If intIDTipologiaArt <> 5 Then
+        If intIDTipologiaArt <> ENUM_TIPOARTICOLO.Manodopera Then
             ' Answering No leaves everything untouched, because no step before this one writes
             ' anything.
             If MessageBox.Show(strDescOperazione, "Operazione di Scarico", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
