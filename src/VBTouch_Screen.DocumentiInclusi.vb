@@ -327,9 +327,9 @@ Partial Public Class VBTouch_Screen
             ' ScaricaMagazzino False, and the reverse. For types other than 1, 8, 14 and 16 the
             ' flag stays False, so those lines always get True.
             If bitScaricaMagDocIncluso Then
-                dgDettagli(nCol_ScaricaMagazzino, intnRow).Value = CBool(False)
+                dgDettagli(nCol_ScaricaMagazzino, intnRow).Value = False
             Else
-                dgDettagli(nCol_ScaricaMagazzino, intnRow).Value = CBool(True)
+                dgDettagli(nCol_ScaricaMagazzino, intnRow).Value = True
             End If
 
             ' The two formatting calls run before the lot values are written just below. They take
