@@ -555,9 +555,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
         ' No rounding is done here; the full Decimal result goes to the caller. A zero quantity
         ' gives 0.
-        Dim przunitarioScontatoXQta As Decimal = qta * valsc5scont
-
-        CalcImportXQtaESconti = przunitarioScontatoXQta
+        Return qta * valsc5scont
     End Function
 
     ''' <summary>
