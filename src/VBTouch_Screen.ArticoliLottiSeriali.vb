@@ -51,7 +51,7 @@ Partial Public Class VBTouch_Screen
                     If MessageBox.Show("Nessun Lotto disponibile per questo articolo. " & vbCrLf & "Si desidera caricare un nuovo lotto?" & vbCrLf & vbCrLf & "(Scegliere 'NO' per uscire)", "Attenzione: Lotto/seriale non disponibile:", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                         ' The load form gets the article, the supplier stored on the article and
                         ' the chosen warehouse.
-                        AperturaForm.visCarico(Me, intIDArt, 0, Convert.ToInt32(SQL_RecuperaIDFornitoreInTabArticoli(intIDArt)), intIDMagazzino)
+                        AperturaForm.visCarico(Me, intIDArt, 0, SQL_RecuperaIDFornitoreInTabArticoli(intIDArt), intIDMagazzino)
                     End If
                     Exit Sub
                 End If
@@ -88,7 +88,7 @@ Partial Public Class VBTouch_Screen
                         If risposta = DialogResult.No Then
                             ' No opens the load form instead of inserting; the user must add the
                             ' article again after loading.
-                            AperturaForm.visCarico(Me, intIDArt, 0, Convert.ToInt32(SQL_RecuperaIDFornitoreInTabArticoli(intIDArt)), intIDMagazzino)
+                            AperturaForm.visCarico(Me, intIDArt, 0, SQL_RecuperaIDFornitoreInTabArticoli(intIDArt), intIDMagazzino)
                             Exit Sub
                         End If
                     End If
