@@ -555,9 +555,7 @@ Partial Public Class Form_FattCaricoMagazzino
 
         ' No rounding is done here; the full Decimal result goes to the caller. A zero quantity
         ' gives 0.
-        Dim przunitarioScontatoXQta As Decimal = qta * valsc5scont
-
-        CalcImportXQtaESconti = przunitarioScontatoXQta
+        Return qta * valsc5scont
     End Function
 
     ''' <summary>
@@ -667,7 +665,7 @@ Partial Public Class Form_FattCaricoMagazzino
             Dim valIDmagazzino As Integer
             valIDmagazzino = CInt(dgDettagli("colIDMagazzino", rowIndex).Value)
             intIDArticolo = CInt(dgDettagli(nCol_IDarticolo, rowIndex).Value)
-            dgDettagli("colIDMagazzino", rowIndex).Value = CInt(valIDmagazzino)
+            dgDettagli("colIDMagazzino", rowIndex).Value = valIDmagazzino
 
             ' Stock comes from SQL_RicavaGiacenzaArticolo for the row's article and the selected
             ' warehouse.
