@@ -432,7 +432,7 @@ Partial Public Class Frm_Inventario
 
         ' Pages hold 100 rows. "/" yields a Double, so Ceiling rounds partial pages up: 250
         ' records give 2.5, which becomes 3 pages. Integer division would drop the last 50 rows.
-        pageRows = CInt(Math.Ceiling(totaleRecord / 100))
+        pageRows = CInt(Math.Ceiling(totaleRecord / INVENTARIO_RIGHE_PER_PAGINA))
 
         ' When a narrower filter shrinks the result, the current page is clamped. For example,
         ' page 5 with 250 records falls back to page 3.
