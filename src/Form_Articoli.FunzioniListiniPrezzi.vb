@@ -258,8 +258,7 @@ Partial Public Class Form_Articoli
     Function ContaCarattereInStringa(ByVal stringa, ByVal CarattereDaContare) As Integer
         ' Split produces one more piece than there are separators, so UBound gives the count:
         ' "1,2,3" splits into three parts, UBound 2, meaning two commas.
-        Dim conta As Integer = UBound(Split(stringa, CarattereDaContare))
-        Return conta
+        Return UBound(Split(stringa, CarattereDaContare))
     End Function
     '-------------------------Registra il prezzo in tutti i listini prezzi------------------------------------------------------------------
     Public Sub RegistraPrezziListino(ByVal intIDArt As Integer, _
