@@ -336,7 +336,7 @@ Partial Public Class Form_Articoli
 
             ' The auto-update flag is the value passed to SQL_INSERTInTabListiniPrezzi in the
             ' pubblicaWEB position.
-            Dim pubblicaWEB As Boolean = Convert.ToBoolean(pubAggAutomPrzBase)
+            Dim pubblicaWEB As Boolean = pubAggAutomPrzBase
 
             ' The VAT rate is looked up from the row's VAT code and stored with the price.
             pubPercIva = Mod_TabCodiciIva.SQL_RicavaAliqIva(intIDCodIva)
