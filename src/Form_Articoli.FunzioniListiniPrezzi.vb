@@ -344,7 +344,7 @@ Partial Public Class Form_Articoli
             'Se l'articolo è presente nel listino con indice "intIDList" allora non esegue l'inserimento
             If cl._sqlScalar_int("SELECT COUNT(*) FROM TabListiniPrezzi WHERE " & _
                                  " IDListino = '" & intIDList & "' AND " & _
-                                 "IDArticolo = '" & CInt(intIDArt) & "'", Nothing) = 0 Then
+                                 "IDArticolo = '" & intIDArt & "'", Nothing) = 0 Then
 
                 'Esecuzione comando registrazione prezzo in tutti i listini prezzi---------------------------------------------------
                 Call ModSQL_TabListiniPrezzi.SQL_INSERTInTabListiniPrezzi(intIDList, intIDArt, dcmPrzDec, _
