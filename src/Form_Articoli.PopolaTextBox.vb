@@ -376,7 +376,7 @@ Partial Public Class Form_Articoli
             Else
                 intIDCodiceIVA = dbMyDataReader.Item("IDCodiceIva")
             End If
-            cmbCodiceIVA.SelectedValue = Convert.ToInt32(intIDCodiceIVA)
+            cmbCodiceIVA.SelectedValue = intIDCodiceIVA
 
             ' The VAT rate is looked up from the resolved code id, which is 0 when the article has
             ' none.
