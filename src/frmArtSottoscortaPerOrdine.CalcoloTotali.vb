@@ -238,7 +238,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
         decImponibileScontoUno = przUnitario - (przUnitario * valSc1) / 100
         decImponibileScontoDue = decImponibileScontoUno - (decImponibileScontoUno * valsc2) / 100
         decImponibileScontoTre = decImponibileScontoDue - (decImponibileScontoDue * valsc3) / 100
-        decImponibileRiga = Convert.ToDecimal(decImponibileScontoTre)
+        decImponibileRiga = decImponibileScontoTre
         ' A zero or negative quantity passes straight through, giving a zero or negative row
         ' amount.
         decTotaleImponibile = qta * decImponibileRiga
