@@ -362,7 +362,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
         Dim ImportoTotale As Decimal
 
-        ImportoTotale = valImponibileRiga + Convert.ToDecimal(valImpostaRiga)
+        ImportoTotale = valImponibileRiga + valImpostaRiga
 
         Return ImportoTotale
     End Function
