@@ -360,11 +360,7 @@ Partial Public Class frmArtSottoscortaPerOrdine
     ''' Adds the tax to the taxable amount. For example, 200 + 44 = 244.
     ''' </summary>
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
-        Dim ImportoTotale As Decimal
-
-        ImportoTotale = valImponibileRiga + valImpostaRiga
-
-        Return ImportoTotale
+        Return valImponibileRiga + valImpostaRiga
     End Function
 
     ''' <summary>
