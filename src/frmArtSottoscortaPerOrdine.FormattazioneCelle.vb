@@ -346,14 +346,12 @@ Partial Public Class frmArtSottoscortaPerOrdine
     Public Function CalcImpostaRiga(ByVal IntIDCodIva As Integer, valImponibileRiga As Decimal) As Decimal
         'FUNZIONE CHE CALCOLA IL NUOVO IMPORTO DELLA CELLA IMPOSTA DOPO INSERIMENTO NUOVA QUANTITA'
         Dim aliq As Decimal
-        Dim ImportoImposta As Decimal
 
 
         aliq = Mod_TabCodiciIva.SQL_RicavaAliqIva(IntIDCodIva)
 
         valImponibileRiga = valImponibileRiga
-        ImportoImposta = (valImponibileRiga) * aliq / 100
-        Return ImportoImposta
+        Return (valImponibileRiga) * aliq / 100
     End Function
 
     ''' <summary>
