@@ -258,8 +258,7 @@ Partial Public Class Form_Articoli
     Function ContaCarattereInStringa(ByVal stringa, ByVal CarattereDaContare) As Integer
         ' Split produces one more piece than there are separators, so UBound gives the count:
         ' "1,2,3" splits into three parts, UBound 2, meaning two commas.
-        Dim conta As Integer = UBound(Split(stringa, CarattereDaContare))
-        Return conta
+        Return UBound(Split(stringa, CarattereDaContare))
     End Function
     '-------------------------Registra il prezzo in tutti i listini prezzi------------------------------------------------------------------
     Public Sub RegistraPrezziListino(ByVal intIDArt As Integer, _
@@ -337,7 +336,7 @@ Partial Public Class Form_Articoli
 
             ' The auto-update flag is the value passed to SQL_INSERTInTabListiniPrezzi in the
             ' pubblicaWEB position.
-            Dim pubblicaWEB As Boolean = Convert.ToBoolean(pubAggAutomPrzBase)
+            Dim pubblicaWEB As Boolean = pubAggAutomPrzBase
 
             ' The VAT rate is looked up from the row's VAT code and stored with the price.
             pubPercIva = Mod_TabCodiciIva.SQL_RicavaAliqIva(intIDCodIva)
@@ -345,7 +344,7 @@ Partial Public Class Form_Articoli
             'Se l'articolo è presente nel listino con indice "intIDList" allora non esegue l'inserimento
             If cl._sqlScalar_int("SELECT COUNT(*) FROM TabListiniPrezzi WHERE " & _
                                  " IDListino = '" & intIDList & "' AND " & _
-                                 "IDArticolo = '" & CInt(intIDArt) & "'", Nothing) = 0 Then
+                                 "IDArticolo = '" & intIDArt & "'", Nothing) = 0 Then
 
                 'Esecuzione comando registrazione prezzo in tutti i listini prezzi---------------------------------------------------
                 Call ModSQL_TabListiniPrezzi.SQL_INSERTInTabListiniPrezzi(intIDList, intIDArt, dcmPrzDec, _

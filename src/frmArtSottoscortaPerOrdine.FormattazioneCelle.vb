@@ -346,25 +346,19 @@ Partial Public Class frmArtSottoscortaPerOrdine
     Public Function CalcImpostaRiga(ByVal IntIDCodIva As Integer, valImponibileRiga As Decimal) As Decimal
         'FUNZIONE CHE CALCOLA IL NUOVO IMPORTO DELLA CELLA IMPOSTA DOPO INSERIMENTO NUOVA QUANTITA'
         Dim aliq As Decimal
-        Dim ImportoImposta As Decimal
 
 
         aliq = Mod_TabCodiciIva.SQL_RicavaAliqIva(IntIDCodIva)
 
         valImponibileRiga = valImponibileRiga
-        ImportoImposta = (valImponibileRiga) * aliq / 100
-        Return ImportoImposta
+        Return (valImponibileRiga) * aliq / 100
     End Function
 
     ''' <summary>
     ''' Adds the tax to the taxable amount. For example, 200 + 44 = 244.
     ''' </summary>
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
-        Dim ImportoTotale As Decimal
-
-        ImportoTotale = valImponibileRiga + Convert.ToDecimal(valImpostaRiga)
-
-        Return ImportoTotale
+        Return valImponibileRiga + valImpostaRiga
     End Function
 
     ''' <summary>
