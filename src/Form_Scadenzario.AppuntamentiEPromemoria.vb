@@ -387,8 +387,7 @@ Partial Public Class Form_Scadenzario
                                 "HAVING DATEDIFF(day, " & dateCondition & ", DataVersamentoAssegno) <= " & NumGiorniPreavvisoScadenze & mostraScaduti &
                                 " ORDER BY DataVersamentoAssegno"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sql_AssegniUscita, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sql_AssegniUscita, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in DS_Scad_AssegniRaggruppatoUscita:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sql_AssegniUscita)
             Return Nothing
@@ -421,8 +420,7 @@ Partial Public Class Form_Scadenzario
                                  "HAVING DATEDIFF(day, " & dateCondition & ", DataVersamentoAssegno) <= " & NumGiorniPreavvisoScadenze & mostraScaduti &
                                  " ORDER BY DataVersamentoAssegno"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sql_AssegniEntrata, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sql_AssegniEntrata, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in DS_Scad_AssegniRaggruppatoEntrata:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sql_AssegniEntrata)
             Return Nothing
@@ -457,8 +455,7 @@ Partial Public Class Form_Scadenzario
                                  "HAVING DATEDIFF(day, " & dateCondition & ", DataScadenzaRata) <= " & NumGiorniPreavvisoScadenze & visScadenzeScaduteFiltro &
                                  " ORDER BY DataScadenzaRata"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sqlTabPagamenti, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sqlTabPagamenti, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in SQL_DSTabPagamentiRaggruppatoUscita:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sqlTabPagamenti)
             Return Nothing
