@@ -765,22 +765,15 @@ Partial Public Class Form_RegNCreditoForn
     ''' </summary>
     Public Function CalcImpostaRiga(ByVal IntIDCodIva As Integer, ByVal valImponibileRiga As Decimal) As Decimal
         Dim fAliquotaIva As Decimal
-        Dim curImpostaRiga As Decimal
 
         valImponibileRiga = valImponibileRiga
         fAliquotaIva = SQL_RicavaAliqIva(IntIDCodIva)
-        curImpostaRiga = Convert.ToDecimal(valImponibileRiga * fAliquotaIva / 100)
-
-        Return curImpostaRiga
+        Return Convert.ToDecimal(valImponibileRiga * fAliquotaIva / 100)
 
     End Function
 
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
-        Dim curImportoTotaleRiga As Decimal
-
-        curImportoTotaleRiga = valImponibileRiga + valImpostaRiga
-
-        Return curImportoTotaleRiga
+        Return valImponibileRiga + valImpostaRiga
 
     End Function
 
