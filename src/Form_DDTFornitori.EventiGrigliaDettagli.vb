@@ -351,24 +351,24 @@ Partial Public Class Form_DDTFornitori
         If Not opzInsPrzIvato.Checked Then
             ' The values are rounded through FormatNumber first, so the grand total equals the sum
             ' of the two boxes as displayed. Example: 190 + 41.8 gives 231.80 with two decimals.
-            curTotaleImponibile = FormatNumber(CDec(curTotaleImponibile), SQL_intNumDecTotDoc)
-            curTotaleIVA = FormatNumber(CDec(curTotaleIVA), SQL_intNumDecTotDoc)
+            curTotaleImponibile = FormatNumber(curTotaleImponibile, SQL_intNumDecTotDoc)
+            curTotaleIVA = FormatNumber(curTotaleIVA, SQL_intNumDecTotDoc)
             Dim curTOTDOC = curTotaleImponibile + curTotaleIVA
-            txtTotImponibile.Text = FormatNumber(CDec(curTotaleImponibile), SQL_intNumDecTotDoc)
-            txtTotIVA.Text = FormatNumber(CDec(curTotaleIVA), SQL_intNumDecTotDoc)
-            txtTotIvato.Text = FormatNumber(CDec(curTOTDOC), SQL_intNumDecTotDoc)
+            txtTotImponibile.Text = FormatNumber(curTotaleImponibile, SQL_intNumDecTotDoc)
+            txtTotIVA.Text = FormatNumber(curTotaleIVA, SQL_intNumDecTotDoc)
+            txtTotIvato.Text = FormatNumber(curTOTDOC, SQL_intNumDecTotDoc)
         Else
             ' VAT-inclusive mode: the discount applies to the summed VAT-inclusive row amounts,
             ' then expense VAT and expenses are added. Example: rows 244, discount 10, expenses 10
             ' at 22 gives 244 − 24.4 + 2.2 + 10 = 231.8.
             curTotaleDoc = curTotaleDoc - (curTotaleDoc * curSconto / 100) + curSpeseIVATotDoc + curImportoSpese
-            curTotaleImponibile = FormatNumber(CDec(curTotaleImponibile), SQL_intNumDecTotDoc)
-            curTotaleIVA = FormatNumber(CDec(curTotaleIVA), SQL_intNumDecTotDoc)
-            txtTotIvato.Text = FormatNumber(CDec(curTotaleDoc), SQL_intNumDecTotDoc)
-            txtTotImponibile.Text = FormatNumber(CDec(curTotaleImponibile), SQL_intNumDecTotDoc)
+            curTotaleImponibile = FormatNumber(curTotaleImponibile, SQL_intNumDecTotDoc)
+            curTotaleIVA = FormatNumber(curTotaleIVA, SQL_intNumDecTotDoc)
+            txtTotIvato.Text = FormatNumber(curTotaleDoc, SQL_intNumDecTotDoc)
+            txtTotImponibile.Text = FormatNumber(curTotaleImponibile, SQL_intNumDecTotDoc)
             ' The VAT box shows total minus taxable, so the three boxes always add up in this
             ' mode. Any rounding difference falls on VAT.
-            txtTotIVA.Text = FormatNumber(CDec(curTotaleDoc - curTotaleImponibile), SQL_intNumDecTotDoc)
+            txtTotIVA.Text = FormatNumber(curTotaleDoc - curTotaleImponibile, SQL_intNumDecTotDoc)
         End If
 
         ' Total quantity is shown with SQL_intNumDecQta decimals.
