@@ -477,7 +477,7 @@ Partial Public Class Form_RegFatture
 
         '------------ SEZIONE TIPO DI CONTO --------------------------------
         ' Tipo di Conto
-        dgDettagli.Item(nCol_IDTipoConto, NumIndice).Value = Convert.ToInt32(intIDTipoConto)
+        dgDettagli.Item(nCol_IDTipoConto, NumIndice).Value = intIDTipoConto
         ' A zero account type shows a generic prompt. Otherwise the description is looked up in
         ' Tab_TipoConto. The ID stays in its own column, and that ID is what ScriviNeiDettagli
         ' saves.
