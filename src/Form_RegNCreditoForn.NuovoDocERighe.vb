@@ -688,7 +688,7 @@ Partial Public Class Form_RegNCreditoForn
             dgDettagli(nCol_AliquotaIVA, intNumRiga).Value = SQL_RicavaDescrIva(intIDCodIva).ToString() & "  (Apri...)"
         End If
 
-        dgDettagli(nCol_IDTipoConto, intNumRiga).Value = Convert.ToInt32(IDTipoConto)
+        dgDettagli(nCol_IDTipoConto, intNumRiga).Value = IDTipoConto
 
         If IDTipoConto = 0 Then
             dgDettagli(ncol_TipoConto, intNumRiga).Value = "Tipo di Conto  (Apri...)"
