@@ -456,7 +456,7 @@ Partial Public Class Form_RegFatture
                 ' Column 7 is read for every row, but only rows whose flag is True are added.
                 Dim sgnImpon As Single = CSng(dgDettagli.Item(7, n).Value)  ' 'Imponibile
                 If dgDettagli.Item(nCol_CalcRitAcconto, n).Value = True Then
-                    TotImporto += CSng(sgnImpon)
+                    TotImporto += sgnImpon
                 End If
             Next
 
