@@ -475,7 +475,7 @@ Partial Public Class Form_RegFatture
             Me.txtNettoAPagare.Text = FormatNumber(NettoPagare, 2)
 
             Dim ImpTotSuRitAcconto As String
-            ImpTotSuRitAcconto = Convert.ToString(FormatNumber(TotImporto, SQL_intNumDecTotDoc))
+            ImpTotSuRitAcconto = FormatNumber(TotImporto, SQL_intNumDecTotDoc)
 
             ' The label spans two lines, for example "Rit.Acconto (20%)" followed by "sul 100 %
             ' di" and the formatted base.
