@@ -419,7 +419,7 @@ Partial Public Class Form_RegNCreditoForn
             Dim decNettoPagare = FormatNumber(ImportoConRit, 2)
             txtNettoAPagare.Text = decNettoPagare
 
-            Dim decTotSuRit = Convert.ToString(FormatNumber(TotImporto, 2))
+            Dim decTotSuRit = FormatNumber(TotImporto, 2)
 
             ' The label shows the rate, the base percentage and the flagged total. Example: rate
             ' 20, base 100 and total 1500 read "Rit.Acconto (20%)", then "sul 100 % di" followed
