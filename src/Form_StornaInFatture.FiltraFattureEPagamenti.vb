@@ -111,7 +111,7 @@ Partial Public Class Form_StornaInFatture
     ''' </summary>
     Public Sub FIltraFatture()
         Dim strTippFiltro As String
-        Dim strNomeCliente As String = Convert.ToString(Trim(txtCerceXNumDoc.Text))
+        Dim strNomeCliente As String = Trim(txtCerceXNumDoc.Text)
         Dim intGiorno As Integer = Convert.ToInt32(DataNow.Day)
         Dim intMese As Integer = DataNow.Month
         Dim intAnno As Integer = DataNow.Year
