@@ -481,7 +481,7 @@ Partial Public Class ElencoDocDaIncludere
             Dim External_Query As New Text.StringBuilder
 
             Dim strFiltroData As String
-            Dim giorno As Integer = Convert.ToInt32(DataNow.Day)
+            Dim giorno As Integer = DataNow.Day
             Dim mese As Integer = DataNow.Month
             Dim anno As Integer = DataNow.Year
             ' Today's date is built as year/month/day with no zero padding. It is parsed to a
@@ -509,7 +509,7 @@ Partial Public Class ElencoDocDaIncludere
             strTipoDoc = DSFiltraDescrDocumento(intIDTipoDocElencoDaIncludere)
             ' The title always shows the current year, even when the year filter is set to another
             ' year.
-            Text = "Archivio Documenti " & strTipoDoc & " - Anno:" & Convert.ToInt32(DataNow.Year)
+            Text = "Archivio Documenti " & strTipoDoc & " - Anno:" & DataNow.Year
 
             ' The checks run in order and the last checked option wins. Up-to-today mode sends
             ' Nothing as the search kind, and so does the case where no option is checked.
