@@ -169,7 +169,7 @@ Partial Public Class Form_DDTFornitori
         strNomeDocumento = ModSQL_AggDocumenti.DSFiltraDescrDocumento(intTipoDocumento)
         ' The window title puts the program title, the document description and the current year
         ' from DataNow together.
-        Me.Text = My.Application.Info.Title & " - " & strNomeDocumento & " - Anno:" & Convert.ToInt32(DataNow.Year)
+        Me.Text = My.Application.Info.Title & " - " & strNomeDocumento & " - Anno:" & DataNow.Year
 
 
         ' Each nCol_ field caches a dgDettagli column index found by name through FnumCol. Cells
