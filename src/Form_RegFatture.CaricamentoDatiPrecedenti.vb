@@ -370,7 +370,7 @@ Partial Public Class Form_RegFatture
 
                     _dataRegistrazioneOriginale = dtData1.Value.Date
                     DataDocumento = dtData1.Value.Date
-                    intAnnoDocumento = CInt(dtData1.Value.Year)
+                    intAnnoDocumento = dtData1.Value.Year
                 End If
 
                 ' A null supplier-invoice date leaves dteDataFattura unchanged.
