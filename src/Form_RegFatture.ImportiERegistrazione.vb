@@ -349,7 +349,7 @@ Partial Public Class Form_RegFatture
         ' The year must be set here because VerificaEsistNumDoc reads intAnnoDocumento.
         ' Convert.ToInt32 below requires txtNumDoc to hold an integer.
         DataDocumento = CDate(dteDataRegDoc.Text)
-        intAnnoDocumento = CInt(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         Dim IntNumDoc As Integer = Convert.ToInt32(txtNumDoc.Text)
 
         'nel caso in modifica deve tornare il valore da modificare
@@ -406,7 +406,7 @@ Partial Public Class Form_RegFatture
         If Registra = True Then
             If _VerificaNumerazioneEsistente(NumeroDocumento, 0, intTipoDocumento, True, intAnnoDocumento) > 0 Then
                 DataDocumento = DataNow.Date
-                intAnnoDocumento = CInt(DataDocumento.Year)
+                intAnnoDocumento = DataDocumento.Year
                 ' NrDoc is set to "" here, rather than Nothing as above, before being passed to
                 ' SQL_NuovoNumeroDoc.
                 If VerificaLunghezzaNulla.Len2(cmbNr2.Text) = 0 Then
