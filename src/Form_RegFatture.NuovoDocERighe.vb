@@ -274,7 +274,7 @@ Partial Public Class Form_RegFatture
         ' The document year comes from the registration date just set to today. The numbering
         ' below therefore uses the current year.
         DataDocumento = dteDataRegDoc.Value
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         CollectionArtInDoc.Clear()
 
         If opzInsPrzIvato.Checked = True Then
@@ -373,7 +373,7 @@ Partial Public Class Form_RegFatture
         Registra = True
         btnRegistra.Text = "Registra"
         DataDocumento = dteDataRegDoc.Value
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         CollectionArtInDoc.Clear()
         dgDettagli.Rows.Clear()
 
