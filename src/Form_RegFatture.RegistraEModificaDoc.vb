@@ -97,7 +97,7 @@ Partial Public Class Form_RegFatture
         dteDataFattContabile = CDate(dteDataFattura.Value.Date)
 
         ' ' variabili inserite anche per la contabilità
-        intAnnoDocumento = Convert.ToInt32(dteDataDocumento.Year)
+        intAnnoDocumento = dteDataDocumento.Year
 
         ' The save runs only when ConfermaCambioAnnoRegistrazione returns True for the
         ' registration date. Otherwise the sub ends without writing anything.
@@ -543,7 +543,7 @@ Partial Public Class Form_RegFatture
         dteDataFattContabile = CDate(dteDataFattura.Value.Date)
 
         ' ' variabili inserite anche per la contabilità
-        intAnnoDocumento = Convert.ToInt32(dteDataDocumento.Year)
+        intAnnoDocumento = dteDataDocumento.Year
 
         ' As with a new document, everything below depends on ConfermaCambioAnnoRegistrazione
         ' accepting the registration date.
@@ -880,7 +880,7 @@ Partial Public Class Form_RegFatture
         Dim strNr2DocAcc As String
 
         ' The shared document year is updated even in edit mode, before Registra is checked.
-        intAnnoDocumento = Convert.ToInt32(dteDataRegistrazione.Year)
+        intAnnoDocumento = dteDataRegistrazione.Year
 
         ' registrazione cambiata o non (modifica)
         If Registra = True Then
