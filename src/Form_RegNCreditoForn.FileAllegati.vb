@@ -95,7 +95,7 @@ Partial Public Class Form_RegNCreditoForn
         dataDocumento = dteDataRegDoc.Value
         ' The year drives numbering: moving the date into another year gives a number from that
         ' year's sequence.
-        intAnnoDocumento = Convert.ToInt32(dataDocumento.Year)
+        intAnnoDocumento = dataDocumento.Year
         If Registra = True Then
             ' An empty series combo gives "" as the series; otherwise the text is trimmed, so " A
             ' " and "A" request the same series.
