@@ -130,7 +130,7 @@ Partial Public Class Form_RegNCreditoForn
 
         ' The registration year, not the invoice year, drives the numbering requested later from
         ' SQL_NuovoNumeroDoc.
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
 
         ' Either check can cancel the save before anything is written.
         If ConfermaCambioAnnoRegistrazione(DataDocumento) = False Then Exit Sub
@@ -497,7 +497,7 @@ Partial Public Class Form_RegNCreditoForn
         datDataFattura = dteDataFattura.Value.Date
 
 
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
 
         If ConfermaCambioAnnoRegistrazione(DataDocumento) = False Then Exit Sub
 
