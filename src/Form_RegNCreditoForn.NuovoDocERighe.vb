@@ -283,7 +283,7 @@ Partial Public Class Form_RegNCreditoForn
         ' DataDocumento and intAnnoDocumento are form-level fields. The year comes from the
         ' registration date, and VerificaEsistNumDoc uses it for its numbering lookup.
         DataDocumento = dteDataRegDoc.Text
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         ' txtNumDoc must hold a whole number; empty or non-numeric text throws here, before any
         ' check or save.
         Dim intNumDocumento As Integer = Convert.ToInt32(txtNumDoc.Text)
@@ -365,7 +365,7 @@ Partial Public Class Form_RegNCreditoForn
                 DataDocumento = VariabiliGlobali.DataNow.Date
                 ' On a clash the year is taken again from today's date, not from the registration
                 ' date picker, and the fresh number is drawn for that year.
-                intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+                intAnnoDocumento = DataDocumento.Year
 
                 If Len2(cmbNr2.Text) = 0 Then
                     strNumDoc2 = ""
@@ -513,8 +513,8 @@ Partial Public Class Form_RegNCreditoForn
         dteDataFattura.Value = VariabiliGlobali.DataNow.Date
 
         dteDataRegDoc.Value = VariabiliGlobali.DataNow.Date
-        DataDocumento = CDate(dteDataRegDoc.Value)
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        DataDocumento = dteDataRegDoc.Value
+        intAnnoDocumento = DataDocumento.Year
 
         CollectionArtInDoc.Clear()
         dgDettagli.Rows.Clear()
@@ -559,8 +559,8 @@ Partial Public Class Form_RegNCreditoForn
         dteDataFattura.Value = VariabiliGlobali.DataNow.Date
 
         dteDataRegDoc.Value = VariabiliGlobali.DataNow.Date
-        DataDocumento = CDate(dteDataRegDoc.Value)
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        DataDocumento = dteDataRegDoc.Value
+        intAnnoDocumento = DataDocumento.Year
 
         CollectionArtInDoc.Clear()
 
