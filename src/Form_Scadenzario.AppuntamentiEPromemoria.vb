@@ -16,7 +16,7 @@ Partial Public Class Form_Scadenzario
             ' Keep this call order: the document type is set and the fields are cleared before
             ' SQLVIsualizzaDocumento loads the record.
             FornFattAcquisto.TipoDoc(intIDTipoDoc)
-            FornFattAcquisto.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & Convert.ToInt32(DataNow.Year)
+            FornFattAcquisto.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & DataNow.Year
             FornFattAcquisto.PulisciCampi()
             FornFattAcquisto.SQLVIsualizzaDocumento(intIDBollaFornitori)
             FornFattAcquisto.TabControl1.SelectedIndex = 3
