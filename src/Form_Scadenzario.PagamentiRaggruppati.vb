@@ -256,7 +256,7 @@ Partial Public Class Form_Scadenzario
             ' incoming cheques and orange for outgoing cheques.
             NodInsD.ForeColor = Color.Green
 
-            Dim giornoPagamento As Integer = Convert.ToInt32(dteScadPag.Day)
+            Dim giornoPagamento As Integer = dteScadPag.Day
             Dim MesePagamento As Integer = dteScadPag.Month
             Dim AnnoPagamento As Integer = dteScadPag.Year
             Dim DataCompletaPagamento As String
@@ -313,7 +313,7 @@ Partial Public Class Form_Scadenzario
             NodInsD.NodeFont = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point, (CType(0, Byte)))
             NodInsD.ForeColor = Color.Red
 
-            Dim giornoPagamento As Integer = Convert.ToInt32(dteScadPag.Day)
+            Dim giornoPagamento As Integer = dteScadPag.Day
             Dim MesePagamento As Integer = dteScadPag.Month
             Dim AnnoPagamento As Integer = dteScadPag.Year
             Dim DataCompletaPagamento As String
@@ -374,7 +374,7 @@ Partial Public Class Form_Scadenzario
             NodInsD.NodeFont = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point, (CType(0, Byte)))
             NodInsD.ForeColor = SystemColors.Highlight
 
-            Dim giornoPagamento As Integer = Convert.ToInt32(dteScadPag.Day)
+            Dim giornoPagamento As Integer = dteScadPag.Day
             Dim MesePagamento As Integer = dteScadPag.Month
             Dim AnnoPagamento As Integer = dteScadPag.Year
             Dim DataCompletaPagamento As String
@@ -428,7 +428,7 @@ Partial Public Class Form_Scadenzario
             NodInsD.NodeFont = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point, (CType(0, Byte)))
             NodInsD.ForeColor = Color.Orange
 
-            Dim giornoPagamento As Integer = Convert.ToInt32(dteScadPag.Day)
+            Dim giornoPagamento As Integer = dteScadPag.Day
             Dim MesePagamento As Integer = dteScadPag.Month
             Dim AnnoPagamento As Integer = dteScadPag.Year
             Dim DataCompletaPagamento As String
