@@ -25,7 +25,7 @@ Partial Public Class Form_StornaInFatture
     ''' </summary>
     Public Sub FiltraDati(ByVal intID_Cliente As Integer, ByVal strCliente As String, ByVal strDescrizioneNC As String, ByVal intIDNotaC As Integer, ByVal valImporoDaStorn As Decimal, ByVal valNettoAPagareNC As Decimal, ByVal dtFattura As Date)
         ' Only the year of dtFattura is kept. The rest of the date is dropped.
-        intAnnoDocumento = Convert.ToInt32(dtFattura.Year)
+        intAnnoDocumento = dtFattura.Year
         intIDCliente = intID_Cliente
         ' The customer ID is stored in intIDCliente and also mirrored as text in txtIDCliente, so
         ' both hold the same value after this call.
