@@ -112,7 +112,7 @@ Partial Public Class Form_StornaInFatture
     Public Sub FIltraFatture()
         Dim strTippFiltro As String
         Dim strNomeCliente As String = Trim(txtCerceXNumDoc.Text)
-        Dim intGiorno As Integer = Convert.ToInt32(DataNow.Day)
+        Dim intGiorno As Integer = DataNow.Day
         Dim intMese As Integer = DataNow.Month
         Dim intAnno As Integer = DataNow.Year
         ' An empty customer box yields IDAnagrafica 0.
