@@ -555,7 +555,7 @@ Partial Public Class Form_RegFatture
         valImponibileRiga = valImponibileRiga
         ' The rate is looked up by code ID. The result is not rounded: 33.33 at 22% gives 7.3326.
         decAliq = Mod_TabCodiciIva.SQL_RicavaAliqIva(IntIDCodIva)
-        Return Convert.ToDecimal(valImponibileRiga * decAliq / 100)
+        Return valImponibileRiga * decAliq / 100
     End Function
 
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
