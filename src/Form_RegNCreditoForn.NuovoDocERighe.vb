@@ -768,7 +768,7 @@ Partial Public Class Form_RegNCreditoForn
 
         valImponibileRiga = valImponibileRiga
         fAliquotaIva = SQL_RicavaAliqIva(IntIDCodIva)
-        Return Convert.ToDecimal(valImponibileRiga * fAliquotaIva / 100)
+        Return valImponibileRiga * fAliquotaIva / 100
 
     End Function
 
