@@ -16,7 +16,7 @@ Partial Public Class Form_Scadenzario
             ' Keep this call order: the document type is set and the fields are cleared before
             ' SQLVIsualizzaDocumento loads the record.
             FornFattAcquisto.TipoDoc(intIDTipoDoc)
-            FornFattAcquisto.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & Convert.ToInt32(DataNow.Year)
+            FornFattAcquisto.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & DataNow.Year
             FornFattAcquisto.PulisciCampi()
             FornFattAcquisto.SQLVIsualizzaDocumento(intIDBollaFornitori)
             FornFattAcquisto.TabControl1.SelectedIndex = 3
@@ -387,8 +387,7 @@ Partial Public Class Form_Scadenzario
                                 "HAVING DATEDIFF(day, " & dateCondition & ", DataVersamentoAssegno) <= " & NumGiorniPreavvisoScadenze & mostraScaduti &
                                 " ORDER BY DataVersamentoAssegno"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sql_AssegniUscita, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sql_AssegniUscita, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in DS_Scad_AssegniRaggruppatoUscita:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sql_AssegniUscita)
             Return Nothing
@@ -421,8 +420,7 @@ Partial Public Class Form_Scadenzario
                                  "HAVING DATEDIFF(day, " & dateCondition & ", DataVersamentoAssegno) <= " & NumGiorniPreavvisoScadenze & mostraScaduti &
                                  " ORDER BY DataVersamentoAssegno"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sql_AssegniEntrata, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sql_AssegniEntrata, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in DS_Scad_AssegniRaggruppatoEntrata:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sql_AssegniEntrata)
             Return Nothing
@@ -457,8 +455,7 @@ Partial Public Class Form_Scadenzario
                                  "HAVING DATEDIFF(day, " & dateCondition & ", DataScadenzaRata) <= " & NumGiorniPreavvisoScadenze & visScadenzeScaduteFiltro &
                                  " ORDER BY DataScadenzaRata"
 
-            Dim Pagamenti_Ds As DataSet = cl._DataSet(sqlTabPagamenti, "TabPagamenti")
-            Return Pagamenti_Ds
+            Return cl._DataSet(sqlTabPagamenti, "TabPagamenti")
         Catch ex As Exception
             MessageBox.Show("Errore in SQL_DSTabPagamentiRaggruppatoUscita:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & "SQL:" & vbCrLf & sqlTabPagamenti)
             Return Nothing

@@ -283,7 +283,7 @@ Partial Public Class Form_RegNCreditoForn
         ' DataDocumento and intAnnoDocumento are form-level fields. The year comes from the
         ' registration date, and VerificaEsistNumDoc uses it for its numbering lookup.
         DataDocumento = dteDataRegDoc.Text
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         ' txtNumDoc must hold a whole number; empty or non-numeric text throws here, before any
         ' check or save.
         Dim intNumDocumento As Integer = Convert.ToInt32(txtNumDoc.Text)
@@ -365,7 +365,7 @@ Partial Public Class Form_RegNCreditoForn
                 DataDocumento = VariabiliGlobali.DataNow.Date
                 ' On a clash the year is taken again from today's date, not from the registration
                 ' date picker, and the fresh number is drawn for that year.
-                intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+                intAnnoDocumento = DataDocumento.Year
 
                 If Len2(cmbNr2.Text) = 0 Then
                     strNumDoc2 = ""
@@ -513,8 +513,8 @@ Partial Public Class Form_RegNCreditoForn
         dteDataFattura.Value = VariabiliGlobali.DataNow.Date
 
         dteDataRegDoc.Value = VariabiliGlobali.DataNow.Date
-        DataDocumento = CDate(dteDataRegDoc.Value)
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        DataDocumento = dteDataRegDoc.Value
+        intAnnoDocumento = DataDocumento.Year
 
         CollectionArtInDoc.Clear()
         dgDettagli.Rows.Clear()
@@ -559,8 +559,8 @@ Partial Public Class Form_RegNCreditoForn
         dteDataFattura.Value = VariabiliGlobali.DataNow.Date
 
         dteDataRegDoc.Value = VariabiliGlobali.DataNow.Date
-        DataDocumento = CDate(dteDataRegDoc.Value)
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        DataDocumento = dteDataRegDoc.Value
+        intAnnoDocumento = DataDocumento.Year
 
         CollectionArtInDoc.Clear()
 
@@ -688,7 +688,7 @@ Partial Public Class Form_RegNCreditoForn
             dgDettagli(nCol_AliquotaIVA, intNumRiga).Value = SQL_RicavaDescrIva(intIDCodIva).ToString() & "  (Apri...)"
         End If
 
-        dgDettagli(nCol_IDTipoConto, intNumRiga).Value = Convert.ToInt32(IDTipoConto)
+        dgDettagli(nCol_IDTipoConto, intNumRiga).Value = IDTipoConto
 
         If IDTipoConto = 0 Then
             dgDettagli(ncol_TipoConto, intNumRiga).Value = "Tipo di Conto  (Apri...)"
@@ -765,22 +765,15 @@ Partial Public Class Form_RegNCreditoForn
     ''' </summary>
     Public Function CalcImpostaRiga(ByVal IntIDCodIva As Integer, ByVal valImponibileRiga As Decimal) As Decimal
         Dim fAliquotaIva As Decimal
-        Dim curImpostaRiga As Decimal
 
         valImponibileRiga = valImponibileRiga
         fAliquotaIva = SQL_RicavaAliqIva(IntIDCodIva)
-        curImpostaRiga = Convert.ToDecimal(valImponibileRiga * fAliquotaIva / 100)
-
-        Return curImpostaRiga
+        Return valImponibileRiga * fAliquotaIva / 100
 
     End Function
 
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
-        Dim curImportoTotaleRiga As Decimal
-
-        curImportoTotaleRiga = valImponibileRiga + valImpostaRiga
-
-        Return curImportoTotaleRiga
+        Return valImponibileRiga + valImpostaRiga
 
     End Function
 

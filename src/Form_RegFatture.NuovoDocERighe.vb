@@ -274,7 +274,7 @@ Partial Public Class Form_RegFatture
         ' The document year comes from the registration date just set to today. The numbering
         ' below therefore uses the current year.
         DataDocumento = dteDataRegDoc.Value
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         CollectionArtInDoc.Clear()
 
         If opzInsPrzIvato.Checked = True Then
@@ -373,7 +373,7 @@ Partial Public Class Form_RegFatture
         Registra = True
         btnRegistra.Text = "Registra"
         DataDocumento = dteDataRegDoc.Value
-        intAnnoDocumento = Convert.ToInt32(DataDocumento.Year)
+        intAnnoDocumento = DataDocumento.Year
         CollectionArtInDoc.Clear()
         dgDettagli.Rows.Clear()
 
@@ -477,7 +477,7 @@ Partial Public Class Form_RegFatture
 
         '------------ SEZIONE TIPO DI CONTO --------------------------------
         ' Tipo di Conto
-        dgDettagli.Item(nCol_IDTipoConto, NumIndice).Value = Convert.ToInt32(intIDTipoConto)
+        dgDettagli.Item(nCol_IDTipoConto, NumIndice).Value = intIDTipoConto
         ' A zero account type shows a generic prompt. Otherwise the description is looked up in
         ' Tab_TipoConto. The ID stays in its own column, and that ID is what ScriviNeiDettagli
         ' saves.
@@ -555,7 +555,7 @@ Partial Public Class Form_RegFatture
         valImponibileRiga = valImponibileRiga
         ' The rate is looked up by code ID. The result is not rounded: 33.33 at 22% gives 7.3326.
         decAliq = Mod_TabCodiciIva.SQL_RicavaAliqIva(IntIDCodIva)
-        Return Convert.ToDecimal(valImponibileRiga * decAliq / 100)
+        Return valImponibileRiga * decAliq / 100
     End Function
 
     Public Function CalcImportoTotaleRiga(ByVal valImponibileRiga As Decimal, ByVal valImpostaRiga As Decimal) As Decimal
