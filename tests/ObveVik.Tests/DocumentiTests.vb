@@ -21,7 +21,7 @@ Public Class DocumentiTests
 
     Public Sub New()
         Banco.Prepara()
-        ' What the demo path of the main window sets before any job (PannelloPrincipale.16).
+        ' What the demo path of the main window sets before any job (PannelloPrincipale.ControlloLicenza).
         ObveVik.VariabiliGlobali.intIDAziendaCorrente = 1
         ObveVik.VariabiliGlobali.intIDUtenteConnesso = 1
         Pulisci()
