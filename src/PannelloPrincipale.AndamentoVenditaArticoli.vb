@@ -241,7 +241,7 @@ Partial Public Class PannelloPrincipale
             StyleCell.NullValue = ""
             ' The total column has a bold italic font so the totals stand out from the per-year
             ' figures.
-            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), CType((FontStyle.Bold Or FontStyle.Italic), FontStyle), GraphicsUnit.Point, CType(0, Byte))
+            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), FontStyle.Bold Or FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
 
             colTotVenduto.DefaultCellStyle = StyleCell.Clone()
             colTotVenduto.HeaderText = "Tot. Qtà Venduta"
@@ -267,7 +267,7 @@ Partial Public Class PannelloPrincipale
             StyleCell.Alignment = DataGridViewContentAlignment.MiddleRight
             StyleCell.Format = ModuloFunzioniVarie2.RicavaFormattazioneNumeri(ModSQL_TabParametri.SQL_intNumDecQta(), Mod_CreaFileConfig._TipoValuta())
             StyleCell.NullValue = ""
-            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), CType((FontStyle.Bold Or FontStyle.Italic), FontStyle), GraphicsUnit.Point, CType(0, Byte))
+            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), FontStyle.Bold Or FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
 
             colTotRicavo.DefaultCellStyle = StyleCell
             colTotRicavo.HeaderText = "Tot. Ricavo"
@@ -539,7 +539,7 @@ Partial Public Class PannelloPrincipale
             StyleCellTotVenduto.Alignment = DataGridViewContentAlignment.MiddleRight
             StyleCellTotVenduto.Format = "n2"
             StyleCellTotVenduto.NullValue = ""
-            StyleCellTotVenduto.Font = New Font("Segoe UI Semibold", CType(9.0!, Single), CType((FontStyle.Bold Or FontStyle.Italic), FontStyle), GraphicsUnit.Point, CType(0, Byte))
+            StyleCellTotVenduto.Font = New Font("Segoe UI Semibold", 9.0!, FontStyle.Bold Or FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
 
 
             colTotVenduto.DefaultCellStyle = StyleCellTotVenduto
@@ -565,7 +565,7 @@ Partial Public Class PannelloPrincipale
             StyleCell.Alignment = DataGridViewContentAlignment.MiddleRight
             StyleCell.Format = ModuloFunzioniVarie2.RicavaFormattazioneNumeri(ModSQL_TabParametri.SQL_intNumDecQta(), Mod_CreaFileConfig._TipoValuta())
             StyleCell.NullValue = ""
-            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), CType((FontStyle.Bold Or FontStyle.Italic), FontStyle), GraphicsUnit.Point, CType(0, Byte))
+            StyleCell.Font = New Font("Segoe UI Semibold", CType(8.25, Single), FontStyle.Bold Or FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
 
 
             colTotRicavo.DefaultCellStyle = StyleCell
