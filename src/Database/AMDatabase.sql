@@ -2861,7 +2861,7 @@ INSERT INTO [TabVeicolo_Tipo] ([CodTipo], [Descrizione]) VALUES (N'', N'Motocicl
 INSERT INTO [TabVeicolo_Tipo] ([CodTipo], [Descrizione]) VALUES (N'', N'Autocarro')
 GO
 
--- E-mail templates (FormAggiornamenti.5)
+-- E-mail templates (FormAggiornamenti.NuovoDBEModelliEmail.vb)
 INSERT INTO [TabModelliEmail] ([ModelloEmail], [Oggetto], [TestoEmail], [PathPredefinitoAllegato]) VALUES (N'Invio Fattura', N'Invio Fattura n° ……… del ……………..', N'Spett.le #DestinatarioNome#
 Le inviamo in allegato a questa mail la fattura numero …………………., emessa in data …………………... , precisando che tale modalità è valida ai fini fiscali ai sensi della Ris. Min. 28/5/97 n. 132/e.
 Cordiali saluti.

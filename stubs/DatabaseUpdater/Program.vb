@@ -1,5 +1,5 @@
 ' Stand-in for DatabaseUpdater.exe, the outside program that FormAggiornamenti runs at the end of a
-' schema upgrade (FormAggiornamenti.3.vb, EseguiUpdaterDatabase), which can't be had. It takes the
+' schema upgrade (FormAggiornamenti.EseguiUpdaterDatabase.vb, EseguiUpdaterDatabase), which can't be had. It takes the
 ' same arguments (--database=AM --versione=N --connectionString=...), connects to the database and
 ' creates the tables of the program's schema script (Database\AMDatabase.sql beside the program)
 ' that the database still lacks. Exit code 0 = done, 1 = wrong arguments, 2 = script or database
