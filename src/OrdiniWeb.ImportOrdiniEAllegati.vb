@@ -183,7 +183,7 @@ Partial Public Class OrdiniWeb
                     Dim IDMagazzino As Integer = cl._sqlScalar_int("SELECT IDMagazzinoPredef FROM TAB_PARAMETRI", Nothing)
 
                     ' ====== Definizione del Documento ======
-                    Dim TipoDocumento As Integer = 5
+                    Dim TipoDocumento As Integer = TIPO_DOCUMENTO_ORDINE_VENDITA
                     ' The values from here down are fixed defaults. No shipping, discount,
                     ' withholding, down payment or rounding is carried over from the web order.
                     Dim DestinazioneMerce As Integer = 0
@@ -554,7 +554,7 @@ Partial Public Class OrdiniWeb
         ' Comparing column indexes decides which button was hit; a click on any other column does
         ' nothing.
         If dgOrdini.Rows.Item(rig).Cells("Visualizza").ColumnIndex = col Then
-            AperturaForm.ApriDocumentoDiVendita(Me, _IDDocumento, 5, Nothing)
+            AperturaForm.ApriDocumentoDiVendita(Me, _IDDocumento, TIPO_DOCUMENTO_ORDINE_VENDITA, Nothing)
         End If
 
         If dgOrdini.Rows.Item(rig).Cells("colDownAllegati").ColumnIndex = col Then
