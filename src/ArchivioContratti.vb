@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Text
-Imports ObveVik.Module1
+Imports ObveVik.Mod_FinestreAperte
 
 Public Class ArchivioContratti
     ''' <summary>

@@ -136,7 +136,7 @@ Partial Public Class PannelloPrincipale
                     frm.Text = My.Application.Info.Title & " - Movimenti Magazzino"
                     ' When a Form_Movimenti is already open, Exit Select skips Show, so the new
                     ' instance is never displayed and the code goes on to the cursor reset.
-                    If Module1.VerificaFormAperto("Form_Movimenti") = True Then Exit Select
+                    If Mod_FinestreAperte.VerificaFormAperto("Form_Movimenti") = True Then Exit Select
 
                     frm.Show()
 

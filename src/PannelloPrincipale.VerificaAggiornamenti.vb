@@ -1,4 +1,4 @@
-Imports ObveVik.Module1
+Imports ObveVik.Mod_FinestreAperte
 Imports System.Management
 Imports System.IO
 Imports Microsoft.Win32

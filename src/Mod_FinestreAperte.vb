@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Controlli comuni sulle finestre aperte del programma.
 ''' </summary>
-Module Module1
+Module Mod_FinestreAperte
 
     ''' <summary>
     ''' True quando tra le finestre aperte dell'applicazione ce n'è una con Name uguale a
