@@ -896,10 +896,7 @@ Public Class DlgElencoServizi
            "TabServiziOfferti_Descrizione ON TabServiziOfferti.IDDescrizione = TabServiziOfferti_Descrizione.IDDescrizione" & _
            " WHERE  (TabServiziOfferti.IDServizi > 0 AND TabServiziOfferti.IDTipoConto <> 0) " & strsqlFiltro.ToString.Substring(0) & strOrdina
 
-        Dim ds As New DataSet
-
-        ds = cl._DataSet(strSQL, "TabServiziOfferti")
-        Return ds
+        Return cl._DataSet(strSQL, "TabServiziOfferti")
 
     End Function
 
