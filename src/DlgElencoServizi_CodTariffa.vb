@@ -94,9 +94,7 @@ Public Class DlgElencoServizi_CodTariffa
                     strFiltroRicerca.ToString.Substring(0) &
                     " ORDER BY CodTariffa"
 
-        Dim objDSCodTariffa As New DataSet
-        objDSCodTariffa = cl._DataSet(strSql, "TabServiziOfferti_CodTariffa")
-        Return objDSCodTariffa
+        Return cl._DataSet(strSql, "TabServiziOfferti_CodTariffa")
 
     End Function
 
