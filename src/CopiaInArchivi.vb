@@ -74,16 +74,13 @@ Public Class CopiaInArchivi
     ''' </summary>
     Public Function NomeArchivioCorrente() As String
 
-        Dim strArchivioCorrente As String
         ' Side effect: the shared intIDAziendaCorrente is overwritten with that lowest ID on every
         ' call.
         intIDAziendaCorrente = cl._sqlScalar_int("SELECT MIN(IDAzienda) AS UltimoID FROM AZIENDA", Nothing)
 
         ' The ID is concatenated as a quoted literal, and SQL Server converts it to the integer
         ' column type for the comparison.
-        strArchivioCorrente = cl.sqlScalar_str("SELECT NomeArchivio FROM AZIENDA WHERE IDAzienda ='" & intIDAziendaCorrente & "'")
-
-        Return strArchivioCorrente
+        Return cl.sqlScalar_str("SELECT NomeArchivio FROM AZIENDA WHERE IDAzienda ='" & intIDAziendaCorrente & "'")
 
     End Function
 
