@@ -619,7 +619,7 @@ Module AperturaForm
     Public Sub VISServiziOfferti()
         Dim frm As New DlgElencoServizi
 
-        frm.Text = My.Application.Info.Title & " - Servizi / Interventi - Anno:" & Convert.ToInt32(DataNow.Year)
+        frm.Text = My.Application.Info.Title & " - Servizi / Interventi - Anno:" & DataNow.Year
         frm.ShowDialog()
     End Sub
     ''' <summary>
@@ -638,7 +638,7 @@ Module AperturaForm
     Public Sub VisInserimentoManualeArticoli()
         Dim frm As New InsArticoliManuale
 
-        frm.Text = My.Application.Info.Title & " - Articoli Inserimento Manuale - Anno:" & Convert.ToInt32(DataNow.Year)
+        frm.Text = My.Application.Info.Title & " - Articoli Inserimento Manuale - Anno:" & DataNow.Year
         frm.ShowDialog()
     End Sub
     ''' <summary>
@@ -696,7 +696,7 @@ Module AperturaForm
 
         ' The title joins the application title, the mode text and the current year. The mode text
         ' starts with a dash and has no space before it.
-        MovimContabile.Text = My.Application.Info.Title & strTitolo & " Anno:" & Convert.ToInt32(DataNow.Year)
+        MovimContabile.Text = My.Application.Info.Title & strTitolo & " Anno:" & DataNow.Year
         MovimContabile.ShowDialog()
 
     End Sub
@@ -722,7 +722,7 @@ Module AperturaForm
             MovimContabile.VisualizzaMovimentocontabile(intIDPrimaNotaC, frm)
         End If
 
-        MovimContabile.Text = My.Application.Info.Title & strTitolo & " Anno:" & Convert.ToInt32(DataNow.Year)
+        MovimContabile.Text = My.Application.Info.Title & strTitolo & " Anno:" & DataNow.Year
         MovimContabile.ShowDialog()
 
     End Sub
@@ -1269,7 +1269,7 @@ Module AperturaForm
             Dim frmDoc As New Form_DDTFornitori
             frmDoc.Owner = frm
             frmDoc.TipoDoc(intIDTipoDoc)
-            frmDoc.Text = My.Application.Info.Title & " - Registraz. Doc. Reso da Cliente / D.D.T. Ricevuto - Anno:" & Convert.ToInt32(DataNow.Year)
+            frmDoc.Text = My.Application.Info.Title & " - Registraz. Doc. Reso da Cliente / D.D.T. Ricevuto - Anno:" & DataNow.Year
             frmDoc.NuovoDocumento()
             frmDoc.Show()
 
@@ -1286,7 +1286,7 @@ Module AperturaForm
         frmDoc.Owner = frm
         frmDoc.Registra = False
         frmDoc.TipoDoc(intIDTipoDoc)
-        frmDoc.Text = My.Application.Info.Title & " - Registraz. Doc. Reso da Cliente / D.D.T. Ricevuto - Anno:" & Convert.ToInt32(DataNow.Year)
+        frmDoc.Text = My.Application.Info.Title & " - Registraz. Doc. Reso da Cliente / D.D.T. Ricevuto - Anno:" & DataNow.Year
         frmDoc.PulisciCampi()
         frmDoc.SQLVIsualizzaDocumento(intIDDoc)
         frmDoc.Show()
@@ -1303,7 +1303,7 @@ Module AperturaForm
             frmDoc.Owner = frm
             frmDoc.Registra = False
             frmDoc.TipoDoc(intTipoDocumento)
-            frmDoc.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & Convert.ToInt32(DataNow.Year)
+            frmDoc.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & DataNow.Year
             frmDoc.PulisciCampi()
             frmDoc.SQLVIsualizzaDocumento(intIDBollaFornitori)
             frmDoc.Show()
@@ -1325,7 +1325,7 @@ Module AperturaForm
             Dim frmDoc As New Form_DDTFornitori
             frmDoc.Owner = frm
             frmDoc.TipoDoc(intTipoDocumento)
-            frmDoc.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & Convert.ToInt32(DataNow.Year)
+            frmDoc.Text = My.Application.Info.Title & " - Registraz. D.D.T. di acquisto da Fornitore - Anno:" & DataNow.Year
             frmDoc.NuovoDocumento()
             frmDoc.Show()
 
@@ -1476,7 +1476,7 @@ Module AperturaForm
                 frm1.ValorizzaNumCol()
                 frm1.Inizializza(intTipoDocumento)
                 frm1.NuovoDocumento()
-                frm1.Text = My.Application.Info.Title & " - Documento di Vendita al Banco - Anno:" & Convert.ToInt32(DataNow.Year)
+                frm1.Text = My.Application.Info.Title & " - Documento di Vendita al Banco - Anno:" & DataNow.Year
                 frm1.Show()
 
             ElseIf _ModalitàForm = "ModalitàDoc" Then
@@ -1527,7 +1527,7 @@ Module AperturaForm
                 frm1.Inizializza(intTipoDocumento)
                 frm1.PulisciCampi()
                 frm1.SQLVIsualizzaDocumento(intIDVenditaABanco)
-                frm1.Text = My.Application.Info.Title & " - Documento di Vendita al Banco - Anno:" & Convert.ToInt32(DataNow.Year)
+                frm1.Text = My.Application.Info.Title & " - Documento di Vendita al Banco - Anno:" & DataNow.Year
                 ' When the caller is Form_Scadenzario or SituazionePagamenti, tab index 2 is
                 ' selected and the New button hidden. The same is done for Form_Documenti below.
                 If frm.Name = "Form_Scadenzario" Or frm.Name = "SituazionePagamenti" Then
@@ -1670,7 +1670,7 @@ Module AperturaForm
             Exit Sub
         End If
         Dim frmelencoprov As New Form_ElencoProvvigioni
-        frmelencoprov.Text = My.Application.Info.Title & " - Elenco Provvigioni - Anno:" & Convert.ToInt32(DataNow.Year)
+        frmelencoprov.Text = My.Application.Info.Title & " - Elenco Provvigioni - Anno:" & DataNow.Year
         frmelencoprov.ShowDialog()
 
     End Sub
@@ -1741,7 +1741,7 @@ Module AperturaForm
             Exit Sub
         End If
         Dim frmScadIVA As New ScadenzarioIVA
-        frmScadIVA.Text = My.Application.Info.Title & " - Scadenzario IVA - Anno:" & Convert.ToInt32(DataNow.Year)
+        frmScadIVA.Text = My.Application.Info.Title & " - Scadenzario IVA - Anno:" & DataNow.Year
         frmScadIVA.ShowDialog()
 
     End Sub
