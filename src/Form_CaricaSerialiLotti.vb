@@ -784,7 +784,7 @@ Public Class Form_CaricaSerialiLotti
             If e.KeyData = Keys.Enter Then
                 If Len2(txtLottoSeriale.Text) <> 0 Then
                     Dim barcode As String = Trim(txtLottoSeriale.Text)
-                    If Convert.ToInt32(barcode.Length) > 20 Then
+                    If barcode.Length > 20 Then
                         Dim seriale As String = RIcavaSerialeDaBarcode(barcode)
                         txtLottoSeriale.Text = Trim(seriale)
                         AggiungiAlDoc()
