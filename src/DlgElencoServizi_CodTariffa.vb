@@ -463,7 +463,7 @@ Public Class DlgElencoServizi_CodTariffa
 
         ' A result of 0 from Len2 blocks saving; any other value goes on to insert or update.
         z0 = VerificaLunghezzaNulla.Len2(txtCodiceTariffa.Text)
-        zz1 = CLng(z0)
+        zz1 = z0
 
         Select Case zz1
             Case 0
