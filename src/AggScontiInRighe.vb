@@ -87,7 +87,7 @@ Public Class AggScontiInRighe
                                 intIDArticolo = CInt(.Item("IDarticolo", i).Value)
                             End With
 
-                            If IDRisorsa <> 99 Then
+                            If IDRisorsa <> eTipologiaArticolo.Note_Descrizioni_99 Then
                                 Select Case strSconto
                                     Case "Sconto 1"
                                         CType(Owner, Form_Documenti).dgDettagli.Item("Sconto1", i).Value = valSconto
@@ -124,7 +124,7 @@ Public Class AggScontiInRighe
                                 intIDArticolo = CInt(.Item("IDarticolo", i).Value)
                             End With
 
-                            If IDRisorsa <> 99 Then
+                            If IDRisorsa <> eTipologiaArticolo.Note_Descrizioni_99 Then
                                 Select Case strSconto
                                     Case "Sconto 1"
                                         CType(Owner, FormSkIntervento).dgDettagli.Item("Sconto1", i).Value = valSconto
@@ -158,7 +158,7 @@ Public Class AggScontiInRighe
                                 intIDArticolo = CInt(.Item("IDarticolo", i).Value)
                             End With
 
-                            If IDRisorsa <> 99 Then
+                            If IDRisorsa <> eTipologiaArticolo.Note_Descrizioni_99 Then
                                 Select Case strSconto
                                     Case "Sconto 1"
                                         CType(Owner, Form_FattCaricoMagazzino).dgDettagli.Item("Sconto1", i).Value = valSconto
@@ -194,7 +194,7 @@ Public Class AggScontiInRighe
                                 intIDArticolo = CInt(.Item("IDarticolo", i).Value)
                             End With
 
-                            If IDRisorsa <> 99 Then
+                            If IDRisorsa <> eTipologiaArticolo.Note_Descrizioni_99 Then
                                 Select Case strSconto
                                     Case "Sconto 1"
                                         CType(Owner, Form_DDTFornitori).dgDettagli.Item("Sconto1", i).Value = valSconto
