@@ -688,7 +688,7 @@ Public Class DlgElencoServizi
                     frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = "Selezionare Aliquota"
                 Else
                     ' Otherwise the VAT description is followed by "  (Apri...)".
-                    frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq).ToString & "  (Apri...)"
+                    frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq) & "  (Apri...)"
                 End If
 
                 ' Quantity is stored as text in this branch, while case 16 stores the number.
@@ -812,7 +812,7 @@ Public Class DlgElencoServizi
                     frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = "Selezionare Aliquota"
 
                 Else
-                    frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq).ToString & "  (Apri...)"
+                    frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq) & "  (Apri...)"
                 End If
 
                 frmSk.dgDettagli.Item(colListino, ultimaRiga).Value = intIDListino
