@@ -609,7 +609,7 @@ Public Class Form_CaricaSerialiLotti
         Dim txtQta As String = Convert.ToString(qta)
         ' Decimal.ToString follows the current culture, so a comma decimal separator is swapped
         ' for a dot before the value is embedded in SQL. Example: 2,5 becomes '2.5'.
-        txtQta = txtQta.ToString.Replace(",", ".") ' fa il replace della virgola in punto
+        txtQta = txtQta.Replace(",", ".") ' fa il replace della virgola in punto
         Dim Conn As New SqlClient.SqlConnection(strConnServer)
         Conn.Open()
         Dim query As String = "INSERT INTO [MovimentazioneArticoli] " &
