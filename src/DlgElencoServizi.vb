@@ -688,7 +688,7 @@ Public Class DlgElencoServizi
                     frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = "Selezionare Aliquota"
                 Else
                     ' Otherwise the VAT description is followed by "  (Apri...)".
-                    frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq).ToString & "  (Apri...)"
+                    frmDoc.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq) & "  (Apri...)"
                 End If
 
                 ' Quantity is stored as text in this branch, while case 16 stores the number.
@@ -812,7 +812,7 @@ Public Class DlgElencoServizi
                     frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = "Selezionare Aliquota"
 
                 Else
-                    frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq).ToString & "  (Apri...)"
+                    frmSk.dgDettagli.Item(Aliq, ultimaRiga).Value = SQL_RicavaDescrIva(intAliq) & "  (Apri...)"
                 End If
 
                 frmSk.dgDettagli.Item(colListino, ultimaRiga).Value = intIDListino
@@ -896,10 +896,7 @@ Public Class DlgElencoServizi
            "TabServiziOfferti_Descrizione ON TabServiziOfferti.IDDescrizione = TabServiziOfferti_Descrizione.IDDescrizione" & _
            " WHERE  (TabServiziOfferti.IDServizi > 0 AND TabServiziOfferti.IDTipoConto <> 0) " & strsqlFiltro.ToString.Substring(0) & strOrdina
 
-        Dim ds As New DataSet
-
-        ds = cl._DataSet(strSQL, "TabServiziOfferti")
-        Return ds
+        Return cl._DataSet(strSQL, "TabServiziOfferti")
 
     End Function
 

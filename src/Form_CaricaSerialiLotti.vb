@@ -609,7 +609,7 @@ Public Class Form_CaricaSerialiLotti
         Dim txtQta As String = Convert.ToString(qta)
         ' Decimal.ToString follows the current culture, so a comma decimal separator is swapped
         ' for a dot before the value is embedded in SQL. Example: 2,5 becomes '2.5'.
-        txtQta = txtQta.ToString.Replace(",", ".") ' fa il replace della virgola in punto
+        txtQta = txtQta.Replace(",", ".") ' fa il replace della virgola in punto
         Dim Conn As New SqlClient.SqlConnection(strConnServer)
         Conn.Open()
         Dim query As String = "INSERT INTO [MovimentazioneArticoli] " &
@@ -784,7 +784,7 @@ Public Class Form_CaricaSerialiLotti
             If e.KeyData = Keys.Enter Then
                 If Len2(txtLottoSeriale.Text) <> 0 Then
                     Dim barcode As String = Trim(txtLottoSeriale.Text)
-                    If Convert.ToInt32(barcode.Length) > 20 Then
+                    If barcode.Length > 20 Then
                         Dim seriale As String = RIcavaSerialeDaBarcode(barcode)
                         txtLottoSeriale.Text = Trim(seriale)
                         AggiungiAlDoc()
