@@ -231,16 +231,16 @@ Public Class Form_ElencoProvvigioni
         Dim SqlStr As New StringBuilder
 
         '//carico la variabile dataNow per cercare da oggi
-        Dim d As Integer = Convert.ToInt32(VariabiliGlobali.DataNow.Day)
+        Dim d As Integer = VariabiliGlobali.DataNow.Day
         Dim m As Integer = VariabiliGlobali.DataNow.Month
         Dim y As Integer = VariabiliGlobali.DataNow.Year
         '//converto la variabile string to date
         Dim NewDate As String
         ' Rebuilds DataNow from its day, month and year only, as y/m/d, so that the time of day is
         ' dropped before the value is parsed back to a date.
-        NewDate = Convert.ToString(y & "/" & m & "/" & d)
+        NewDate = y & "/" & m & "/" & d
 
-        NewDate = CDate((Convert.ToDateTime(NewDate)))
+        NewDate = Convert.ToDateTime(NewDate)
 
         If opzMeseCorrente.Checked = True Then
             strPeriodo = "MeseCorr"
