@@ -754,7 +754,7 @@ Public Class ImportaArticoli
                         strMatricolaCespito = ""
                         strFornitoreCespito = ""
 
-                        If strCodArticolo IsNot Nothing AndAlso Convert.ToInt32(strCodArticolo.Length) > 50 Then strCodArticolo = strCodArticolo.Substring(0, 50)
+                        If strCodArticolo IsNot Nothing AndAlso strCodArticolo.Length > 50 Then strCodArticolo = strCodArticolo.Substring(0, 50)
 
                         If Not isArticoloGiàPresente Then
                             IDProdotto = SQL_Registra_ARTICOLO(intIDTipoArt, Trim(strCodArticolo), "", Trim(strCodFornitore), IDCategoria,
