@@ -938,22 +938,22 @@ Public Class ImportaArticoli
             '-------------------------------
             '-- controllo i prametri che sono stati definiti e che devono essere aggiornati
             If VerificaLunghezzaNulla.Len2(strCodFornitore) Then
-                cmd.Parameters.AddWithValue("@CodiceFornitore", strCodFornitore.ToString)                                  '@CodiceFornitore Variant,
+                cmd.Parameters.AddWithValue("@CodiceFornitore", strCodFornitore)                                  '@CodiceFornitore Variant,
             End If
             If VerificaLunghezzaNulla.Len2(strBarcode) Then
-                cmd.Parameters.AddWithValue("@Barcode", strBarcode.ToString)                                              '@Barcode Variant,
+                cmd.Parameters.AddWithValue("@Barcode", strBarcode)                                              '@Barcode Variant,
             End If
             If VerificaLunghezzaNulla.Len2(strDescrizione) Then
-                cmd.Parameters.AddWithValue("@Descrizione", strDescrizione.ToString)                                      '@Descrizione Variant,
+                cmd.Parameters.AddWithValue("@Descrizione", strDescrizione)                                      '@Descrizione Variant,
             End If
             If VerificaLunghezzaNulla.Len2(strUM) Then
-                cmd.Parameters.AddWithValue("@UM", strUM.ToString)                                                       '@UM Variant,
+                cmd.Parameters.AddWithValue("@UM", strUM)                                                       '@UM Variant,
             End If
             If valEcoContributo <> 0 Then
                 cmd.Parameters.AddWithValue("@EcoContributo", valEcoContributo)                                          ''@EcoContributo Variant,
             End If
             If VerificaLunghezzaNulla.Len2(strMisure) Then
-                cmd.Parameters.AddWithValue("@Misure", strMisure.ToString)                                               ''@Misure Variant,
+                cmd.Parameters.AddWithValue("@Misure", strMisure)                                               ''@Misure Variant,
             End If
             If intIDCategoria <> 0 Then
                 cmd.Parameters.AddWithValue("@IDcategorie", intIDCategoria)
