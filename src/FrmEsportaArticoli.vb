@@ -315,8 +315,8 @@ Public Class FrmEsportaArticoli
                 Dim strNoteMultiriga As String = objDataSet.Tables(0).Rows(i).Item("NoteArticolo").ToString
                 ' Removing CR and LF without inserting a space keeps the note on one line: "riga1"
                 ' CR LF "riga2" becomes "riga1riga2".
-                strNoteMultiriga = strNoteMultiriga.ToString.Replace(Chr(13), "")
-                strNoteMultiriga = strNoteMultiriga.ToString.Replace(Chr(10), "")
+                strNoteMultiriga = strNoteMultiriga.Replace(Chr(13), "")
+                strNoteMultiriga = strNoteMultiriga.Replace(Chr(10), "")
                 ObjWS.Cells(intRiga, 20).Value = strNoteMultiriga
                 ObjWS.Cells(intRiga, 20).ColumnWidth = 40.29
 
