@@ -36,7 +36,6 @@ Module ModSQL_MOvimentazione
         Try
             Dim sb As New StringBuilder
             Dim strSQl As String
-            Dim Conteggio As Integer
 
             strSQl = " SELECT COUNT(*) FROM MovimentazioneArticoli" &
             " WHERE (IDAzienda = '" & intIDAziendaCorrente & "') " & strCondizAnd
@@ -45,8 +44,7 @@ Module ModSQL_MOvimentazione
                 conn.Open()
                 Dim reader As Integer = Convert.ToInt32(cmd.ExecuteScalar())
                 conn.Close()
-                Conteggio = reader
-                Return Conteggio
+                Return reader
 
             End Using
         Catch e As Exception
