@@ -284,7 +284,7 @@ Module ModSQL_MOvimentazione
     Public Function SQL_SommaTotResoAlFornitore(intIDArt As Integer, IntIDMagazzino As Integer) As Single
 
         Dim sb As New StringBuilder
-        Dim dblSommaScarico, dblResult As Single
+        Dim dblSommaScarico As Single
         Dim strSQLscalar As String
 
         ' aggiunge il filtro sul magazzino selezionato
@@ -301,16 +301,14 @@ Module ModSQL_MOvimentazione
 
         dblSommaScarico = cl._sqlScalar_dbl(strSQLscalar)
 
-        dblResult = dblSommaScarico
-
-        Return dblResult
+        Return dblSommaScarico
 
     End Function
 
     Public Function SQL_SommaTotResoDalCliente(intIDArt As Integer, IntIDMagazzino As Integer) As Single
 
         Dim sb As New StringBuilder
-        Dim dblSommaScarico, dblResult As Single
+        Dim dblSommaScarico As Single
         Dim strSQLscalar As String
 
         ' aggiunge il filtro sul magazzino selezionato
@@ -327,10 +325,7 @@ Module ModSQL_MOvimentazione
 
         dblSommaScarico = cl._sqlScalar_dbl(strSQLscalar)
 
-        dblResult = dblSommaScarico
-
-
-        Return dblResult
+        Return dblSommaScarico
 
     End Function
 
