@@ -36,7 +36,6 @@ Module ModSQL_MOvimentazione
         Try
             Dim sb As New StringBuilder
             Dim strSQl As String
-            Dim Conteggio As Integer
 
             strSQl = " SELECT COUNT(*) FROM MovimentazioneArticoli" &
             " WHERE (IDAzienda = '" & intIDAziendaCorrente & "') " & strCondizAnd
@@ -45,8 +44,7 @@ Module ModSQL_MOvimentazione
                 conn.Open()
                 Dim reader As Integer = Convert.ToInt32(cmd.ExecuteScalar())
                 conn.Close()
-                Conteggio = reader
-                Return Conteggio
+                Return reader
 
             End Using
         Catch e As Exception
@@ -286,7 +284,7 @@ Module ModSQL_MOvimentazione
     Public Function SQL_SommaTotResoAlFornitore(intIDArt As Integer, IntIDMagazzino As Integer) As Single
 
         Dim sb As New StringBuilder
-        Dim dblSommaScarico, dblResult As Single
+        Dim dblSommaScarico As Single
         Dim strSQLscalar As String
 
         ' aggiunge il filtro sul magazzino selezionato
@@ -303,16 +301,14 @@ Module ModSQL_MOvimentazione
 
         dblSommaScarico = cl._sqlScalar_dbl(strSQLscalar)
 
-        dblResult = dblSommaScarico
-
-        Return dblResult
+        Return dblSommaScarico
 
     End Function
 
     Public Function SQL_SommaTotResoDalCliente(intIDArt As Integer, IntIDMagazzino As Integer) As Single
 
         Dim sb As New StringBuilder
-        Dim dblSommaScarico, dblResult As Single
+        Dim dblSommaScarico As Single
         Dim strSQLscalar As String
 
         ' aggiunge il filtro sul magazzino selezionato
@@ -329,10 +325,7 @@ Module ModSQL_MOvimentazione
 
         dblSommaScarico = cl._sqlScalar_dbl(strSQLscalar)
 
-        dblResult = dblSommaScarico
-
-
-        Return dblResult
+        Return dblSommaScarico
 
     End Function
 
