@@ -207,8 +207,7 @@ Module ModSql_PrimaNota
 
         ' The result table is named TblPrimaNota, the same name FiltroScadenzarioIVA uses, so both
         ' queries produce the same table shape and name.
-        Dim ds_Primanota As DataSet = cl._DataSet(strSQL, "TblPrimaNota")
-        Return ds_Primanota
+        Return cl._DataSet(strSQL, "TblPrimaNota")
 
     End Function
 
@@ -325,9 +324,7 @@ Module ModSql_PrimaNota
                                 "IvaSospesa" &
                             " FROM  TabDocumenti" &
                         " WHERE (TipoDocumento = 2) " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 8)  " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 9)  " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 12)  " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 3)  " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 10)  " & Str_Filtro_TabDocum.ToString.Substring(0) & " OR (TipoDocumento = 13)  " & Str_Filtro_TabDocum.ToString.Substring(0)
-        Dim ds_Primanota As New DataSet
-        ds_Primanota = cl._DataSet(strSQL, "TblPrimaNota")
-        Return ds_Primanota
+        Return cl._DataSet(strSQL, "TblPrimaNota")
 
     End Function
 
