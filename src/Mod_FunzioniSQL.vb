@@ -143,7 +143,6 @@ Module Mod_FunzioniSQL
     Public Function SQL_DSElencoScontiFornitore(strIDArticolo As String, sb_condizAND As String, strNumRighe As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strSQL As String = ""
-        Dim ds As New DataSet
         Dim Descrizione As String = "CARICO"
 
         If strIDArticolo <> Nothing Then
@@ -171,8 +170,7 @@ Module Mod_FunzioniSQL
              " ORDER BY DataOperazione DESC, PrzAcqScontato"
 
         End If
-        ds = cl._DataSet(strSQL, "MovimentazioneArticoli")
-        Return ds
+        Return cl._DataSet(strSQL, "MovimentazioneArticoli")
 
     End Function
 
@@ -630,9 +628,7 @@ Module Mod_FunzioniSQL
                             "A.DataDocumento, A.NettoAPagare, A.RagSociale_Nominativo, B.IDDocumento, " & _
                             "B.IDTipoDocumento, B.IDDocIncluso, B.IDTipoDocIncluso  " & _
                             "HAVING (B.IDDocumento = '" & intIDDocGenerato & "')"
-        Dim DSDati As New DataSet
-        DSDati = cl._DataSet(strSQL, "TabDocumenti")
-        Return DSDati
+        Return cl._DataSet(strSQL, "TabDocumenti")
     End Function
 
     Public Function DSRecupera_DocGenerati(intIDDoc As Int32, intIDTipo As Int32) As DataSet
@@ -1016,8 +1012,7 @@ Module Mod_FunzioniSQL
                 If contaRec = 0 Then
                     Return Nothing
                 Else
-                    Dim prezzoArt As Decimal = SQL_RicavaPrzListino(intIDart, intIDListino)
-                    Return prezzoArt
+                    Return SQL_RicavaPrzListino(intIDart, intIDListino)
                 End If
             Catch MyEx As Exception
                 Console.WriteLine(MyEx.Message)
@@ -2982,9 +2977,7 @@ Module Mod_FunzioniSQL
         Dim strSQL As String = "SELECT IDComune, Nome AS Comune, CAP, Sigla, NomeProvincia AS Provincia, NomeRegione  AS Regione" & _
         " FROM gComuni WHERE IDComune > 0 " & sb_condWhere & " ORDER BY Nome"
 
-        Dim DSDati As New DataSet
-        DSDati = cl._DataSet(strSQL, "gComuni")
-        Return DSDati
+        Return cl._DataSet(strSQL, "gComuni")
     End Function
 
     Public Function ContaNumRecord_Comuni(strComune As String) As Int32
