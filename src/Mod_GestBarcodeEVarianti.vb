@@ -77,9 +77,7 @@ Module Mod_GestBarcodeEVarianti
             strStr2.Append(" AND (IDArticolo <> '" & intIDArticolo & "')")
         End If
         strSql = "SELECT IDArticolo, Barcode, IDColore, Colore, IDTaglia, Taglia, NPezzi FROM BARCODE_VARIANTI WHERE (Barcode = '" & Trim(Apici(strBarcode)) & "')" & strStr2.ToString.Substring(0)
-        Dim dsCopy As New DataSet
-        dsCopy = cl._DataSet(strSql, "BARCODE_VARIANTI")
-        Return dsCopy
+        Return cl._DataSet(strSql, "BARCODE_VARIANTI")
     End Function
     Public Sub InserisciVarianteColoreDopoCaricoMerce(ByVal intIDColore As Integer, ByVal intIDtaglia As Integer, ByVal intIDArticolo As Integer)
         Dim strcolore As String
