@@ -8,9 +8,7 @@ Module Mod_SQL_UTENTI
         If strOrdinaPer <> Nothing Then strWHERE.Append(" ORDER BY " & strOrdinaPer) ' Ordinamento 
         '-- WHERE AND ORDER BY.....
         strSQL_UTENTI = "SELECT * FROM UTENTI " & strWHERE.ToString.Substring(0)
-        Dim dsTabUTENTI As New DataSet
-        dsTabUTENTI = cl._DataSet(strSQL_UTENTI, "UTENTI")
-        Return dsTabUTENTI
+        Return cl._DataSet(strSQL_UTENTI, "UTENTI")
     End Function
 
     Public Function SQL_UltimoIDUTENTI() As Integer
