@@ -176,8 +176,7 @@ Module ModuloFunzioniVarie2
     ''' </summary>
     Public Function _NomeArchivioCorrente() As String
         Dim idAziendaMinore As Integer = cl._sqlScalar_int_ConnCorrente("SELECT MIN(IDAzienda) AS PrimoID FROM AZIENDA")
-        Dim NomeArchivioCorrente = cl.sqlScalar_str_stringaConnCorrente("SELECT NomeArchivio FROM AZIENDA WHERE IDAzienda ='" & idAziendaMinore & "'", DB_connessione.strConnServer())
-        Return NomeArchivioCorrente
+        Return cl.sqlScalar_str_stringaConnCorrente("SELECT NomeArchivio FROM AZIENDA WHERE IDAzienda ='" & idAziendaMinore & "'", DB_connessione.strConnServer())
     End Function
 
     ''' <summary>
@@ -318,7 +317,6 @@ Module ModuloFunzioniVarie2
         Dim StrStringaDecimali As String
         Dim contatorezeriDecimali As Integer
         Dim SpazioBianco As String
-        Dim result As String
 
         '   Compone stringa n. di decimali
         StrStringaDecimali = "0."
@@ -329,8 +327,7 @@ Module ModuloFunzioniVarie2
         SpazioBianco = " "
 
         '   Compone stringa finale con formato decimali e valuta per le funzioni FORMAT
-        result = "'" + strTipoValuta + "'" + SpazioBianco + "#," + StrStringaDecimali + ";'" + strTipoValuta + "'" + SpazioBianco + "-#," + StrStringaDecimali + ""
-        Return result
+        Return "'" + strTipoValuta + "'" + SpazioBianco + "#," + StrStringaDecimali + ";'" + strTipoValuta + "'" + SpazioBianco + "-#," + StrStringaDecimali + ""
     End Function
 
     ''' <summary>
@@ -346,8 +343,7 @@ Module ModuloFunzioniVarie2
     ''' extension gives "".
     ''' </summary>
     Public Function RicavaEstensioneFileDaPATH_NomeFile(strPath As String) As String
-        Dim estensione As String = System.IO.Path.GetExtension(strPath)
-        Return estensione
+        Return System.IO.Path.GetExtension(strPath)
     End Function
 
 
@@ -365,8 +361,7 @@ Module ModuloFunzioniVarie2
             Dim subStr As String = strBarcode.Substring(primoMenodi, strBarcode.Length - primoMenodi)
             Dim offset As Integer = subStr.IndexOf("(")
             Dim intLenToExtract As Integer = primoMenodi + offset - primoMenodi
-            Dim strSerial As String = strBarcode.Substring(primoMenodi, intLenToExtract)
-            Return strSerial
+            Return strBarcode.Substring(primoMenodi, intLenToExtract)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return Nothing
@@ -974,9 +969,7 @@ Module ModuloFunzioniVarie2
                     Console.WriteLine("RowsAffected: {0}", rowsAffected)
                     serv_ConnSql.Close()
 
-                    Dim intIDDest As Integer
-                    intIDDest = cl._sqlScalar_int("SELECT MAX(IDDestinazione) AS UltimoID FROM DestinazioneMerce WHERE IDAnagrafica ='" & intIDAnagrafica & "'", Nothing)
-                    Return intIDDest
+                    Return cl._sqlScalar_int("SELECT MAX(IDDestinazione) AS UltimoID FROM DestinazioneMerce WHERE IDAnagrafica ='" & intIDAnagrafica & "'", Nothing)
 
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
