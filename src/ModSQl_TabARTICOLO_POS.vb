@@ -460,7 +460,6 @@ Module ModSQl_TabARTICOLO_POS
     ''' first category in button order. For category buttons 2, 5 and 9 it returns 2.
     ''' </summary>
     Public Function SQL_selprimoid_BtnCateg() As Integer
-        Dim lastInsertedIDCateg As Integer
         Dim bit_CategPos As Boolean = True
 
         Dim stringaSQL As String
@@ -475,8 +474,7 @@ Module ModSQl_TabARTICOLO_POS
                 myConnection.Open()
                 ' Unlike the MAX functions, nothing is added to the result. Any exception is
                 ' written to the console, and the function then returns 0.
-                lastInsertedIDCateg = Convert.ToInt32(myCommand.ExecuteScalar())
-                Return lastInsertedIDCateg
+                Return Convert.ToInt32(myCommand.ExecuteScalar())
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
             End Try
