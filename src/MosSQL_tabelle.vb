@@ -16,10 +16,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabElencoCasse " &
                  selectCommand.ToString().Substring(0) & "ORDER BY Postazione"
 
-        Dim TabElencoCasseDataSet As New DataSet
-        TabElencoCasseDataSet = cl._DataSet(strSQL, "TabElencoCasse")
-
-        Return TabElencoCasseDataSet
+        Return cl._DataSet(strSQL, "TabElencoCasse")
     End Function
 
     Public Function SQL_DSCategoriaCliente(ByVal strIDcategoriaCliente As String) As DataSet
@@ -34,10 +31,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabCategoriaCliente " &
                  selectCommand.ToString().Substring(0) & " ORDER BY CategoriaCliente"
 
-        Dim TabCategoriaClienteDataSet As New DataSet
-        TabCategoriaClienteDataSet = cl._DataSet(strSQL, "TabCategoriaCliente")
-
-        Return TabCategoriaClienteDataSet
+        Return cl._DataSet(strSQL, "TabCategoriaCliente")
     End Function
 
     Public Function SQL_DSTabAMezzo(ByVal strIntIDAMezzo As String) As DataSet
@@ -52,10 +46,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabeAmezzo " &
                  selectCommand.ToString().Substring(0) & "ORDER BY Descrizione"
 
-        Dim TabeAMezzoDataSet As New DataSet
-        TabeAMezzoDataSet = cl._DataSet(strSQL, "TabeAmezzo")
-
-        Return TabeAMezzoDataSet
+        Return cl._DataSet(strSQL, "TabeAmezzo")
     End Function
     Public Function SQL_DSTAbePorto(ByVal strIntIDPorto As String) As DataSet
         Dim strSQL As String
@@ -69,10 +60,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TAbePorto " &
                  selectCommand.ToString().Substring(0) & "ORDER BY Descrizione"
 
-        Dim TAbePortoDataSet As New DataSet
-        TAbePortoDataSet = cl._DataSet(strSQL, "TAbePorto")
-
-        Return TAbePortoDataSet
+        Return cl._DataSet(strSQL, "TAbePorto")
     End Function
 
     Public Function SQL_DSTabVociLibere(ByVal strIntID As String, ByVal tipo As Integer) As DataSet
@@ -86,10 +74,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabVociLibere WHERE Tipo = '" & tipo & "'" &
                  selectCommand.ToString().Substring(0) & "ORDER BY Descrizione"
 
-        Dim TabVociLibereDataSet As New DataSet
-        TabVociLibereDataSet = cl._DataSet(strSQL, "TabVociLibere")
-
-        Return TabVociLibereDataSet
+        Return cl._DataSet(strSQL, "TabVociLibere")
     End Function
 
     Public Function SQL_DSTabSpeseDocumento(ByVal strIntIDSpesa As String) As DataSet
@@ -104,10 +89,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM SpeseDocumento " &
                  selectCommand.ToString().Substring(0) & "ORDER BY descrizione"
 
-        Dim TabSpeseDoc As New DataSet
-        TabSpeseDoc = cl._DataSet(strSQL, "SpeseDocumento")
-
-        Return TabSpeseDoc
+        Return cl._DataSet(strSQL, "SpeseDocumento")
     End Function
     Public Function SQL_DSTabDocumenti(ByVal strIntIDDocumento As String) As DataSet
         Dim strSQL As String
@@ -121,10 +103,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabDocumenti " &
                  selectCommand.ToString().Substring(0)
 
-        Dim TabDocumentiDataSet As New DataSet
-        TabDocumentiDataSet = cl._DataSet(strSQL, "TabDocumenti")
-
-        Return TabDocumentiDataSet
+        Return cl._DataSet(strSQL, "TabDocumenti")
     End Function
     Public Function SQL_DSTab_TipoConto(ByVal strIntIDTipoConto As String) As DataSet
         Dim strSQL As String
@@ -138,10 +117,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM Tab_TipoConto " &
                  selectCommand.ToString().Substring(0) & "ORDER BY Descrizione"
 
-        Dim Tab_TipoContoDataSet As New DataSet
-        Tab_TipoContoDataSet = cl._DataSet(strSQL, "Tab_TipoConto")
-
-        Return Tab_TipoContoDataSet
+        Return cl._DataSet(strSQL, "Tab_TipoConto")
     End Function
     Public Function SQL_DSTabNumerazSec(ByVal strIntIDNumSec As String) As DataSet
         Dim strSQL As String
@@ -155,10 +131,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabNumerazioneSec " &
                 selectCommand.ToString().Substring(0) & "ORDER BY Descrizione"
 
-        Dim TabNumerazSecDataSet As New DataSet
-        TabNumerazSecDataSet = cl._DataSet(strSQL, "TabNumerazioneSec")
-
-        Return TabNumerazSecDataSet
+        Return cl._DataSet(strSQL, "TabNumerazioneSec")
     End Function
 
 
@@ -178,16 +151,12 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM TabListiniPrezzi " &
                  selectCommand.ToString().Substring(0) & "ORDER BY IDListino"
 
-        Dim TabListiniPrezziDataSet As New DataSet
-        TabListiniPrezziDataSet = cl._DataSet(strSQL, "TabListiniPrezzi")
-
-        Return TabListiniPrezziDataSet
+        Return cl._DataSet(strSQL, "TabListiniPrezzi")
     End Function
     'anagrafiche vettori
     Public Function SQL_DSAnagraficaVettore(ByVal strIntIDvettore As String, intIDTipoCOntatto As Integer) As DataSet
         Dim strSQL As String
         Dim selectCommand As New System.Text.StringBuilder
-        Dim TabelVettoriDataSet As New DataSet
 
         If strIntIDvettore <> Nothing Then
             Dim IDAnagrafica As Integer = Convert.ToInt32(strIntIDvettore)
@@ -197,9 +166,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM ANAGRAFICA WHERE TipoContatto = '" & intIDTipoCOntatto & "'" &
                  selectCommand.ToString().Substring(0) & "ORDER BY DescrizioneNominativo"
 
-        TabelVettoriDataSet = cl._DataSet(strSQL, "ANAGRAFICA")
-
-        Return TabelVettoriDataSet
+        Return cl._DataSet(strSQL, "ANAGRAFICA")
     End Function
 
 #End Region
@@ -218,10 +185,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM Tab_SkTrasporto " &
                  selectCommand.ToString().Substring(0) & "ORDER BY IDDocumento"
 
-        Dim Tab_SkTrasportoDataSet As New DataSet
-        Tab_SkTrasportoDataSet = cl._DataSet(strSQL, "Tab_SkTrasporto")
-
-        Return Tab_SkTrasportoDataSet
+        Return cl._DataSet(strSQL, "Tab_SkTrasporto")
     End Function
 
     Public Function SQL_DSTabMagazzini(ByVal strIDMagazzino As String) As DataSet
@@ -238,10 +202,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) & _
                  " ORDER BY  IDMagazzino "
 
-        Dim TabMagazziniDataSet As New DataSet
-        TabMagazziniDataSet = cl._DataSet(strSQL, "TabMagazzini")
-
-        Return TabMagazziniDataSet
+        Return cl._DataSet(strSQL, "TabMagazzini")
     End Function
 
     Public Function DS_SpeseDoc(ByVal strID As String, ByVal strTipologia As String, ByVal strOrdinaPer As String) As DataSet
@@ -262,10 +223,7 @@ Module MosSQL_tabelle
         strSQL = "SELECT * FROM SpeseDocumento " & _
                  selectCommand.ToString().Substring(0)
 
-        Dim TabSpeseDocDataSet As New DataSet
-        TabSpeseDocDataSet = cl._DataSet(strSQL, "SpeseDocumento")
-
-        Return TabSpeseDocDataSet
+        Return cl._DataSet(strSQL, "SpeseDocumento")
     End Function
 
     'tabella numerazioni su conto
@@ -287,10 +245,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY Descrizione"
 
-        Dim TabNumerazioneDataSet As New DataSet
-        TabNumerazioneDataSet = cl._DataSet(strSQL, "TabNumerazioneSec")
-
-        Return TabNumerazioneDataSet
+        Return cl._DataSet(strSQL, "TabNumerazioneSec")
     End Function
     Public Function DS_TabNum(ByVal strID As String) As DataSet
         Dim strSQL As String
@@ -305,10 +260,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY Descrizione"
 
-        Dim TabNumerazioneDataSet As New DataSet
-        TabNumerazioneDataSet = cl._DataSet(strSQL, "TabNumerazioneSec")
-
-        Return TabNumerazioneDataSet
+        Return cl._DataSet(strSQL, "TabNumerazioneSec")
     End Function
 
     'tabella categorie
@@ -326,10 +278,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  "ORDER BY categoria"
 
-        Dim TabcategorieDataSet As New DataSet
-        TabcategorieDataSet = cl._DataSet(strSQL, "CATEGORIE")
-
-        Return TabcategorieDataSet
+        Return cl._DataSet(strSQL, "CATEGORIE")
     End Function
     Public Function DS_TabNotePieDiPagina(ByVal strID As String) As DataSet
         Dim strSQL As String
@@ -344,10 +293,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY IDNotePieDiagina"
 
-        Dim TabNotePieDiPaginaDataSet As New DataSet
-        TabNotePieDiPaginaDataSet = cl._DataSet(strSQL, "TabNotePieDiPagina")
-
-        Return TabNotePieDiPaginaDataSet
+        Return cl._DataSet(strSQL, "TabNotePieDiPagina")
     End Function
     Public Function DS_TabNoteDocumento(ByVal strID As String) As DataSet
         Dim strSQL As String
@@ -362,10 +308,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY IDNoteDoc"
 
-        Dim TabNoteDocumentoDataSet As New DataSet
-        TabNoteDocumentoDataSet = cl._DataSet(strSQL, "TabNoteDocumento")
-
-        Return TabNoteDocumentoDataSet
+        Return cl._DataSet(strSQL, "TabNoteDocumento")
     End Function
 
     'tabella tipo conto (sottoconto univoco prima nota)
@@ -389,10 +332,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY Descrizione"
 
-        Dim DSTab_TipoConto As New DataSet
-        DSTab_TipoConto = cl._DataSet(strSQL, "Tab_TipoConto")
-
-        Return DSTab_TipoConto
+        Return cl._DataSet(strSQL, "Tab_TipoConto")
     End Function
 
     'tabella server smtp 
@@ -409,10 +349,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  " ORDER BY Descrizione"
 
-        Dim TabServerSMTPDataSet As New DataSet
-        TabServerSMTPDataSet = cl._DataSet(strSQL, "TabServerSMTP")
-
-        Return TabServerSMTPDataSet
+        Return cl._DataSet(strSQL, "TabServerSMTP")
     End Function
 
     'tabella unità di misura
@@ -456,10 +393,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  "ORDER BY IDMarketing"
 
-        Dim TabMarketingDataSet As New DataSet
-        TabMarketingDataSet = cl._DataSet(strSQL, "TabMarketing")
-
-        Return TabMarketingDataSet
+        Return cl._DataSet(strSQL, "TabMarketing")
     End Function
 
     'Tabella Causali di trasporto
@@ -476,10 +410,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  "ORDER BY CausaleTrasporto"
 
-        Dim TabCausaleTrasportoDataSet As New DataSet
-        TabCausaleTrasportoDataSet = cl._DataSet(strSQL, "TabCausaleTrasporto")
-
-        Return TabCausaleTrasportoDataSet
+        Return cl._DataSet(strSQL, "TabCausaleTrasporto")
     End Function
 
     ''aspetto beni
@@ -496,10 +427,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  "ORDER BY AspettoBeni"
 
-        Dim TabAspettoBeniDataSet As New DataSet
-        TabAspettoBeniDataSet = cl._DataSet(strSQL, "TabAspettoBeni")
-
-        Return TabAspettoBeniDataSet
+        Return cl._DataSet(strSQL, "TabAspettoBeni")
     End Function
 
     'tabella destinazione merce
@@ -507,10 +435,7 @@ Module MosSQL_tabelle
         Dim selectCommand As New System.Text.StringBuilder
         Dim strSQL As String = "SELECT * FROM DestinazioneMerce " & strCondizWhere & " " & strOrdinaPer
 
-        Dim DestinazioneMerceDataSet As New DataSet
-        DestinazioneMerceDataSet = cl._DataSet(strSQL, "DestinazioneMerce")
-
-        Return DestinazioneMerceDataSet
+        Return cl._DataSet(strSQL, "DestinazioneMerce")
     End Function
 
     'tipo destinazione merce
@@ -527,10 +452,7 @@ Module MosSQL_tabelle
                  selectCommand.ToString().Substring(0) &
                  "ORDER BY TipoDestinazione"
 
-        Dim DestinazioneTipoDataSet As New DataSet
-        DestinazioneTipoDataSet = cl._DataSet(strSQL, "DestinazioneTipo")
-
-        Return DestinazioneTipoDataSet
+        Return cl._DataSet(strSQL, "DestinazioneTipo")
     End Function
 
     'tabella promemoria conti
@@ -539,10 +461,7 @@ Module MosSQL_tabelle
         If strCondizWhere <> Nothing Then selectCommand.Append(strCondizWhere)
         Dim strSQL As String = "SELECT * FROM TabPromemoriaConti " & selectCommand.ToString().Substring(0) & " " & strOrdinaPer
 
-        Dim TabPromemoriaContiDataSet As New DataSet
-        TabPromemoriaContiDataSet = cl._DataSet(strSQL, "TabPromemoriaConti")
-
-        Return TabPromemoriaContiDataSet
+        Return cl._DataSet(strSQL, "TabPromemoriaConti")
     End Function
 
     'tabella Banche
@@ -551,10 +470,7 @@ Module MosSQL_tabelle
 
         Dim strSQL As String = "SELECT * FROM TabBanche " & strCondizWhere & " " & strOrdinaPer
 
-        Dim TabBancheDataSet As New DataSet
-        TabBancheDataSet = cl._DataSet(strSQL, "TabBanche")
-
-        Return TabBancheDataSet
+        Return cl._DataSet(strSQL, "TabBanche")
     End Function
 
 #End Region
@@ -569,10 +485,7 @@ Module MosSQL_tabelle
                  strCondizAND & _
                  " ORDER BY Data"
 
-        Dim TabMemoDataSet As New DataSet
-        TabMemoDataSet = cl._DataSet(strSQL, "TabMemo")
-
-        Return TabMemoDataSet
+        Return cl._DataSet(strSQL, "TabMemo")
     End Function
 #End Region
 
@@ -582,10 +495,7 @@ Module MosSQL_tabelle
         If strCondizWhere <> Nothing Then selectCommand.Append(strCondizWhere)
         Dim strSQL As String = "SELECT * FROM TabTaglie " & selectCommand.ToString().Substring(0) & " " & strOrdinaPer
 
-        Dim TabTaglieDataSet As New DataSet
-        TabTaglieDataSet = cl._DataSet(strSQL, "TabTaglie")
-
-        Return TabTaglieDataSet
+        Return cl._DataSet(strSQL, "TabTaglie")
     End Function
 
     Public Function SQL_DSTabColori(strCondizWhere As String, strOrdinaPer As String) As DataSet
@@ -593,10 +503,7 @@ Module MosSQL_tabelle
         If strCondizWhere <> Nothing Then selectCommand.Append(strCondizWhere)
         Dim strSQL As String = "SELECT * FROM TabColori " & selectCommand.ToString().Substring(0) & " " & strOrdinaPer
 
-        Dim TabColori As New DataSet
-        TabColori = cl._DataSet(strSQL, "TabColori")
-
-        Return TabColori
+        Return cl._DataSet(strSQL, "TabColori")
     End Function
 
 #End Region
