@@ -627,9 +627,7 @@ Module ModuloFunzioniVarie2
 
         Dim intIDUtente As Integer = cl._sqlScalar_int("Select IDUtente from TabDocumenti where IDDocumento = '" & intIdDoc & "'", Nothing)
 
-        Dim StrNomeUtente = "Documento salvato da: " & cl.sqlScalar_str("Select NomeUtente from UTENTI where IDUtente = '" & intIDUtente & "'")
-
-        Return StrNomeUtente
+        Return "Documento salvato da: " & cl.sqlScalar_str("Select NomeUtente from UTENTI where IDUtente = '" & intIDUtente & "'")
 
 
     End Function
@@ -850,11 +848,7 @@ Module ModuloFunzioniVarie2
                 ' The connection is closed before the id is read back through cl._sqlScalar_int.
                 serv_cmd.Connection.Close()
 
-                Dim IDbancaTrovato As Integer
-
-                IDbancaTrovato = cl._sqlScalar_int("SELECT MAX(IDBanca) AS UltimoID FROM TabBanche WHERE IDAnagrafica='" & txtIDAnagrafica & "'", Nothing)
-
-                Return IDbancaTrovato
+                Return cl._sqlScalar_int("SELECT MAX(IDBanca) AS UltimoID FROM TabBanche WHERE IDAnagrafica='" & txtIDAnagrafica & "'", Nothing)
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
