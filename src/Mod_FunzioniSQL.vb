@@ -1390,14 +1390,11 @@ Module Mod_FunzioniSQL
     End Function
     Public Function SQL_RicavaIDDaCodArt(strCodArt As String) As Int32
         Dim StrSQL As String
-        Dim rivaID As Int32
 
         StrSQL = "SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = '" & Apici(strCodArt) & "'" & _
                  " OR CodiceArtSostituito = '" & Apici(strCodArt) & "'"
 
-        rivaID = cl._sqlScalar_int(StrSQL, Nothing)
-
-        Return rivaID
+        Return cl._sqlScalar_int(StrSQL, Nothing)
 
     End Function
     Public Function SQL_RicavaIDTipologia(intIDCliente As Int32) As Int32
@@ -2622,7 +2619,6 @@ Module Mod_FunzioniSQL
     Public Function DSArticoliSerialiLotto(strCondizAND As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strSQL As String
-        Dim DSDati As DataSet
         strSQL = "SELECT * FROM   MovimentazioneArticoli WHERE " &
                    "IDAzienda = '" & intIDAziendaCorrente & "' " & strCondizAND & _
                  " ORDER BY DataOperazione"
@@ -2633,9 +2629,8 @@ Module Mod_FunzioniSQL
         myConn.Open()
         myAdapter.Fill(myDS, "MovimentazioneArticoli")
         myConn.Close()
-        DSDati = myDS
 
-        Return DSDati
+        Return myDS
 
     End Function
 
