@@ -226,9 +226,9 @@ Module ModSql_PrimaNota
         'Se NumSec = Tutti non inserre nessun filtro
         'Se ContumSec = "Con Numer.Sec." allora inserisci Filtro NumSec IS NOT NULL (Solo nella TabellaTabDocumenti)
         ' Se ContumSec = "Senza Numer.Sec." allora inserisci Filtro NumSec IS NULL (Solo nella TabellaTabDocumenti)
-        intGiornoCorr = Convert.ToInt32(DataNow.Day())
-        intMeseCorr = Convert.ToInt32(DataNow.Month())
-        intAnnoCorr = Convert.ToInt32(DataNow.Year())
+        intGiornoCorr = DataNow.Day()
+        intMeseCorr = DataNow.Month()
+        intAnnoCorr = DataNow.Year()
 
         ' Same three-way NumSec choice as FiltroScadenzarioIVA. The condition has no leading
         ' space, so it depends on the text before it ending in a space, as "(TipoDocumento = n) "
