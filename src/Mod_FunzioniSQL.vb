@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Module Mod_FunzioniSQL
-    Dim giornoCorr As Int32 = Convert.ToInt32(DataNow.Day)
+    Dim giornoCorr As Int32 = DataNow.Day
     Dim intMeseCorr As Int32 = DataNow.Month
     Dim intAnnoCorr As Int32 = DataNow.Year
 
@@ -116,7 +116,7 @@ Module Mod_FunzioniSQL
     Public Function FormattaDataSqlAruba(_Data As Date, srcTableName As String) As String
         Dim bitModificaDB_Aruba As Boolean = _VisStatoCheckBox("chkServizioMSAzure", "PathStrConnessione")
         Dim strStringaData As String
-        Dim giornoCorr As Int32 = Convert.ToInt32(_Data.Day)
+        Dim giornoCorr As Int32 = _Data.Day
         Dim intMeseCorr As Int32 = _Data.Month
         Dim intAnnoCorr As Int32 = _Data.Year
 
@@ -735,9 +735,9 @@ Module Mod_FunzioniSQL
                                     strFiltroXMLInviato As String, strFIltroXMLCreato As String, strFIltroXMLConsegnato As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strOrdinamento As String
-        Dim giornoCorr As Int32 = Convert.ToInt32(DataNow.Day)
-        Dim intMeseCorr As Int32 = Convert.ToInt32(DataNow.Month)
-        Dim intAnnoCorr As Int32 = Convert.ToInt32(DataNow.Year)
+        Dim giornoCorr As Int32 = DataNow.Day
+        Dim intMeseCorr As Int32 = DataNow.Month
+        Dim intAnnoCorr As Int32 = DataNow.Year
 
         If strLibero1 <> Nothing Then
             sb_condizWhereAND.Append(" AND TabDocumenti.Libero1 LIKE '" & Trim(Apici(strLibero1)) & "%'")
