@@ -123,17 +123,17 @@ Module Mod_FunzioniSQL
         If bitModalitàWeb = False Then
             'modalita locale
             If bitModificaDB_Aruba = True Then
-                strStringaData = Convert.ToString(intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr)
+                strStringaData = intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr
             Else
-                strStringaData = Convert.ToString(giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr)
+                strStringaData = giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr
             End If
         Else
             ' SCELTA WEB SERVE SQL AZURE ARUBA
             If srcTableName = "TabPlanning" Or srcTableName = "TabRisorsePlanning" Or srcTableName = "TabNumerazioneDoc" Or srcTableName = "TabVeicoli_ScadenzeAuto" Then
-                strStringaData = Convert.ToString(intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr)
+                strStringaData = intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr
             Else
                 ' STANDARD SQL SERVER
-                strStringaData = Convert.ToString(giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr)
+                strStringaData = giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr
             End If
         End If
 
