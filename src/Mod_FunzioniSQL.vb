@@ -1227,8 +1227,8 @@ Module Mod_FunzioniSQL
         Using myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        przForn = przForn.ToString.Replace(",", ".")
-        przFornIva = przFornIva.ToString.Replace(",", ".")
+        przForn = przForn.Replace(",", ".")
+        przFornIva = przFornIva.Replace(",", ".")
 
         strSQL = " UPDATE ARTICOLI" &
                 "  SET [IDAnagraficaFornitore] = '" & intIDForn & "'," &
@@ -1257,11 +1257,11 @@ Module Mod_FunzioniSQL
         Dim myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        strPrzUnitAcq = strPrzUnitAcq.ToString.Replace(",", ".")
-        strPrzUnitArqIva = strPrzUnitArqIva.ToString.Replace(",", ".")
-        strSc1Acq = strSc1Acq.ToString.Replace(",", ".")
-        strSc2Acq = strSc2Acq.ToString.Replace(",", ".")
-        strSc3Acq = strSc3Acq.ToString.Replace(",", ".")
+        strPrzUnitAcq = strPrzUnitAcq.Replace(",", ".")
+        strPrzUnitArqIva = strPrzUnitArqIva.Replace(",", ".")
+        strSc1Acq = strSc1Acq.Replace(",", ".")
+        strSc2Acq = strSc2Acq.Replace(",", ".")
+        strSc3Acq = strSc3Acq.Replace(",", ".")
 
         strSQL = " UPDATE ARTICOLI" &
                 "  SET [IDAnagraficaFornitore] = '" & intIDForn & "'," &
@@ -1288,8 +1288,8 @@ Module Mod_FunzioniSQL
         Dim myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        prz = prz.ToString.Replace(",", ".")
-        przIva = przIva.ToString.Replace(",", ".")
+        prz = prz.Replace(",", ".")
+        przIva = przIva.Replace(",", ".")
 
         strSQL = " UPDATE TabListiniPrezzi" &
                 "  SET [Prezzo] = '" & prz & "',[PrezzoIvato] = '" & przIva & "'" &
