@@ -105,28 +105,28 @@ Module Modulo_AggiornaListini
                 ' Decimal values are turned into text and any comma is replaced by a dot, so that
                 ' 12,5 under a comma-decimal culture becomes the SQL literal 12.5.
                 strpercRic = Convert.ToString(percRic)
-                strpercRic = strpercRic.ToString.Replace(",", ".")
+                strpercRic = strpercRic.Replace(",", ".")
                 strdsconto1 = Convert.ToString(dsconto1)
-                strdsconto1 = strdsconto1.ToString.Replace(",", ".")
+                strdsconto1 = strdsconto1.Replace(",", ".")
                 strImportoFisso = Convert.ToString(ImportoFisso)
-                strImportoFisso = strImportoFisso.ToString.Replace(",", ".")
+                strImportoFisso = strImportoFisso.Replace(",", ".")
                 If intIDListinoPrzBase <> 0 Then
                     d_prezzoBase = cl._sqlScalar_dec("SELECT Prezzo FROM TabListiniPrezzi WHERE IDListino = '" & intIDListinoPrzBase & "' AND IDArticolo ='" & intIDArticolo & "'")
                 Else
                     d_prezzoBase = przFornitore
                 End If
                 strprzBase = Convert.ToString(d_prezzoBase)
-                strprzBase = strprzBase.ToString.Replace(",", ".")
+                strprzBase = strprzBase.Replace(",", ".")
                 strAliva = "(SELECT AliquotaIva FROM TabellaCodiciIva WHERE IDCodiceIva = '" & intCodiceIva & "')"
                 ' The expression is (base + base·markup/100 + fixed) minus that same quantity
                 ' times Sconto1/100. This is the single-discount case of CalcoloPrzScontato
                 ' written out twice.
                 nuovoPrezzo = "((" & strprzBase & " + (" & strprzBase & " * " & strpercRic & ") / 100) + " & strImportoFisso & ") - ((((" & strprzBase & " + (" & strprzBase & " * " & strpercRic & ") / 100) + " & strImportoFisso & ") * " & strdsconto1 & ") / 100)"
-                strAliva = strAliva.ToString.Replace(",", ".")
+                strAliva = strAliva.Replace(",", ".")
                 ' The gross price embeds the whole net expression twice, plus the VAT subquery.
                 nuovoPrezzoIvato = "((" & nuovoPrezzo & ") + (((" & nuovoPrezzo & ") * (" & strAliva & ")) / 100))"
-                nuovoPrezzo = nuovoPrezzo.ToString.Replace(",", ".")
-                nuovoPrezzoIvato = nuovoPrezzoIvato.ToString.Replace(",", ".")
+                nuovoPrezzo = nuovoPrezzo.Replace(",", ".")
+                nuovoPrezzoIvato = nuovoPrezzoIvato.Replace(",", ".")
                 Dim sql As String = " UPDATE TabListiniPrezzi " _
                & " SET " _
                      & "[Prezzo] = " & nuovoPrezzo _
