@@ -178,7 +178,7 @@ Module Modulo_AggiornaListini
 
         przdopoSc3 = przdopoSc2 - ((przdopoSc2 * intSconto3) / 100)
 
-        CalcoloPrzScontato = Convert.ToDecimal(przdopoSc3)
+        CalcoloPrzScontato = przdopoSc3
 
     End Function
 
