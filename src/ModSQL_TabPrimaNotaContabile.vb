@@ -223,7 +223,7 @@ Module ModSQL_TabPrimaNotaContabile
             ' strID is an Integer, so comparing it with Nothing means comparing with 0: an ID of 0
             ' adds no key filter.
             If strID <> Nothing Then
-                strIDCond = Convert.ToInt32(strID)
+                strIDCond = strID
                 conden.Append(" AND IDPrimaNotaContabile = " & strIDCond)
             End If
             If strIDDocumento <> Nothing Then
