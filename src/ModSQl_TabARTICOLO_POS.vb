@@ -162,7 +162,7 @@ Module ModSQl_TabARTICOLO_POS
             ' Despite its name this parameter is an Integer, so comparing it with Nothing means
             ' comparing with 0. Category 0 therefore adds no category filter.
             If strIntIDCategoria <> Nothing Then
-                Dim IntIDCategoria As Integer = Convert.ToInt32(strIntIDCategoria)
+                Dim IntIDCategoria As Integer = strIntIDCategoria
                 strSQLWHERE.Append(" AND IDCategoria = '" & IntIDCategoria & "'")
             End If
 
