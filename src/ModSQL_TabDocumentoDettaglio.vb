@@ -192,7 +192,7 @@ Module ModSQL_TabDocumentoDettaglio
                 sqlComm.Parameters.AddWithValue("@Carica", False)
             Else
                 sqlComm.Parameters.AddWithValue("@Carica", bitCarica)
-                If intIDTipologiaArt <> 5 And intIDTipoDoc <> 17 Then
+                If intIDTipologiaArt <> ENUM_TIPOARTICOLO.Manodopera And intIDTipoDoc <> 17 Then
                     SQL_AggiornaUltimoFornitoreInTabArticoli(intIDArticolo, ValintIDFornRif, ValstrFornRif)
                 End If
             End If
