@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Module Mod_FunzioniSQL
-    Dim giornoCorr As Int32 = Convert.ToInt32(DataNow.Day)
+    Dim giornoCorr As Int32 = DataNow.Day
     Dim intMeseCorr As Int32 = DataNow.Month
     Dim intAnnoCorr As Int32 = DataNow.Year
 
@@ -116,24 +116,24 @@ Module Mod_FunzioniSQL
     Public Function FormattaDataSqlAruba(_Data As Date, srcTableName As String) As String
         Dim bitModificaDB_Aruba As Boolean = _VisStatoCheckBox("chkServizioMSAzure", "PathStrConnessione")
         Dim strStringaData As String
-        Dim giornoCorr As Int32 = Convert.ToInt32(_Data.Day)
+        Dim giornoCorr As Int32 = _Data.Day
         Dim intMeseCorr As Int32 = _Data.Month
         Dim intAnnoCorr As Int32 = _Data.Year
 
         If bitModalitàWeb = False Then
             'modalita locale
             If bitModificaDB_Aruba = True Then
-                strStringaData = Convert.ToString(intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr)
+                strStringaData = intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr
             Else
-                strStringaData = Convert.ToString(giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr)
+                strStringaData = giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr
             End If
         Else
             ' SCELTA WEB SERVE SQL AZURE ARUBA
             If srcTableName = "TabPlanning" Or srcTableName = "TabRisorsePlanning" Or srcTableName = "TabNumerazioneDoc" Or srcTableName = "TabVeicoli_ScadenzeAuto" Then
-                strStringaData = Convert.ToString(intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr)
+                strStringaData = intAnnoCorr & "/" & intMeseCorr & "/" & giornoCorr
             Else
                 ' STANDARD SQL SERVER
-                strStringaData = Convert.ToString(giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr)
+                strStringaData = giornoCorr & "/" & intMeseCorr & "/" & intAnnoCorr
             End If
         End If
 
@@ -143,7 +143,6 @@ Module Mod_FunzioniSQL
     Public Function SQL_DSElencoScontiFornitore(strIDArticolo As String, sb_condizAND As String, strNumRighe As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strSQL As String = ""
-        Dim ds As New DataSet
         Dim Descrizione As String = "CARICO"
 
         If strIDArticolo <> Nothing Then
@@ -171,8 +170,7 @@ Module Mod_FunzioniSQL
              " ORDER BY DataOperazione DESC, PrzAcqScontato"
 
         End If
-        ds = cl._DataSet(strSQL, "MovimentazioneArticoli")
-        Return ds
+        Return cl._DataSet(strSQL, "MovimentazioneArticoli")
 
     End Function
 
@@ -630,9 +628,7 @@ Module Mod_FunzioniSQL
                             "A.DataDocumento, A.NettoAPagare, A.RagSociale_Nominativo, B.IDDocumento, " & _
                             "B.IDTipoDocumento, B.IDDocIncluso, B.IDTipoDocIncluso  " & _
                             "HAVING (B.IDDocumento = '" & intIDDocGenerato & "')"
-        Dim DSDati As New DataSet
-        DSDati = cl._DataSet(strSQL, "TabDocumenti")
-        Return DSDati
+        Return cl._DataSet(strSQL, "TabDocumenti")
     End Function
 
     Public Function DSRecupera_DocGenerati(intIDDoc As Int32, intIDTipo As Int32) As DataSet
@@ -739,9 +735,9 @@ Module Mod_FunzioniSQL
                                     strFiltroXMLInviato As String, strFIltroXMLCreato As String, strFIltroXMLConsegnato As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strOrdinamento As String
-        Dim giornoCorr As Int32 = Convert.ToInt32(DataNow.Day)
-        Dim intMeseCorr As Int32 = Convert.ToInt32(DataNow.Month)
-        Dim intAnnoCorr As Int32 = Convert.ToInt32(DataNow.Year)
+        Dim giornoCorr As Int32 = DataNow.Day
+        Dim intMeseCorr As Int32 = DataNow.Month
+        Dim intAnnoCorr As Int32 = DataNow.Year
 
         If strLibero1 <> Nothing Then
             sb_condizWhereAND.Append(" AND TabDocumenti.Libero1 LIKE '" & Trim(Apici(strLibero1)) & "%'")
@@ -1016,8 +1012,7 @@ Module Mod_FunzioniSQL
                 If contaRec = 0 Then
                     Return Nothing
                 Else
-                    Dim prezzoArt As Decimal = SQL_RicavaPrzListino(intIDart, intIDListino)
-                    Return prezzoArt
+                    Return SQL_RicavaPrzListino(intIDart, intIDListino)
                 End If
             Catch MyEx As Exception
                 Console.WriteLine(MyEx.Message)
@@ -1232,8 +1227,8 @@ Module Mod_FunzioniSQL
         Using myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        przForn = przForn.ToString.Replace(",", ".")
-        przFornIva = przFornIva.ToString.Replace(",", ".")
+        przForn = przForn.Replace(",", ".")
+        przFornIva = przFornIva.Replace(",", ".")
 
         strSQL = " UPDATE ARTICOLI" &
                 "  SET [IDAnagraficaFornitore] = '" & intIDForn & "'," &
@@ -1262,11 +1257,11 @@ Module Mod_FunzioniSQL
         Dim myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        strPrzUnitAcq = strPrzUnitAcq.ToString.Replace(",", ".")
-        strPrzUnitArqIva = strPrzUnitArqIva.ToString.Replace(",", ".")
-        strSc1Acq = strSc1Acq.ToString.Replace(",", ".")
-        strSc2Acq = strSc2Acq.ToString.Replace(",", ".")
-        strSc3Acq = strSc3Acq.ToString.Replace(",", ".")
+        strPrzUnitAcq = strPrzUnitAcq.Replace(",", ".")
+        strPrzUnitArqIva = strPrzUnitArqIva.Replace(",", ".")
+        strSc1Acq = strSc1Acq.Replace(",", ".")
+        strSc2Acq = strSc2Acq.Replace(",", ".")
+        strSc3Acq = strSc3Acq.Replace(",", ".")
 
         strSQL = " UPDATE ARTICOLI" &
                 "  SET [IDAnagraficaFornitore] = '" & intIDForn & "'," &
@@ -1293,8 +1288,8 @@ Module Mod_FunzioniSQL
         Dim myConnessione As New SqlConnection(strConnServer())
         myConnessione.Open()
 
-        prz = prz.ToString.Replace(",", ".")
-        przIva = przIva.ToString.Replace(",", ".")
+        prz = prz.Replace(",", ".")
+        przIva = przIva.Replace(",", ".")
 
         strSQL = " UPDATE TabListiniPrezzi" &
                 "  SET [Prezzo] = '" & prz & "',[PrezzoIvato] = '" & przIva & "'" &
@@ -1395,14 +1390,11 @@ Module Mod_FunzioniSQL
     End Function
     Public Function SQL_RicavaIDDaCodArt(strCodArt As String) As Int32
         Dim StrSQL As String
-        Dim rivaID As Int32
 
         StrSQL = "SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = '" & Apici(strCodArt) & "'" & _
                  " OR CodiceArtSostituito = '" & Apici(strCodArt) & "'"
 
-        rivaID = cl._sqlScalar_int(StrSQL, Nothing)
-
-        Return rivaID
+        Return cl._sqlScalar_int(StrSQL, Nothing)
 
     End Function
     Public Function SQL_RicavaIDTipologia(intIDCliente As Int32) As Int32
@@ -2627,7 +2619,6 @@ Module Mod_FunzioniSQL
     Public Function DSArticoliSerialiLotto(strCondizAND As String) As DataSet
         Dim sb_condizWhereAND As New Text.StringBuilder
         Dim strSQL As String
-        Dim DSDati As DataSet
         strSQL = "SELECT * FROM   MovimentazioneArticoli WHERE " &
                    "IDAzienda = '" & intIDAziendaCorrente & "' " & strCondizAND & _
                  " ORDER BY DataOperazione"
@@ -2638,9 +2629,8 @@ Module Mod_FunzioniSQL
         myConn.Open()
         myAdapter.Fill(myDS, "MovimentazioneArticoli")
         myConn.Close()
-        DSDati = myDS
 
-        Return DSDati
+        Return myDS
 
     End Function
 
@@ -2982,9 +2972,7 @@ Module Mod_FunzioniSQL
         Dim strSQL As String = "SELECT IDComune, Nome AS Comune, CAP, Sigla, NomeProvincia AS Provincia, NomeRegione  AS Regione" & _
         " FROM gComuni WHERE IDComune > 0 " & sb_condWhere & " ORDER BY Nome"
 
-        Dim DSDati As New DataSet
-        DSDati = cl._DataSet(strSQL, "gComuni")
-        Return DSDati
+        Return cl._DataSet(strSQL, "gComuni")
     End Function
 
     Public Function ContaNumRecord_Comuni(strComune As String) As Int32
