@@ -29,7 +29,7 @@ Public Class SelezionTipoBtnPan
 
 
             ' With intPosX 120 and intPosY 40, this gives "120,40".
-            Dim strvaloreposizione = Convert.ToString(intPosX & "," & intPosY)
+            Dim strvaloreposizione = intPosX & "," & intPosY
 
 
             _Agg_StatoCampoTestoBtn(strnomeBtn, strvaloreposizione)
