@@ -46,7 +46,7 @@ Public Class frmModMag
             Else
                 txtCodArt.Text = Trim(ds.Tables(0).Rows(R).Item("CodiceArticolo"))
             End If
-            txtDescrizione.Text = Trim(ds.Tables(0).Rows(R).Item("Descrizione")).ToString
+            txtDescrizione.Text = Trim(ds.Tables(0).Rows(R).Item("Descrizione"))
             cmbMagazzino.SelectedValue = ds.Tables(0).Rows(R).Item("IDMagazzino")
             ' A null account type is shown as ID 0 with an empty type text.
             If ds.Tables(0).Rows(R).Item("IDTipoConto") Is DBNull.Value Then
