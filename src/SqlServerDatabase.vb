@@ -3080,8 +3080,7 @@ Public Class SqlServerDatabase
             Using connection As New SqlConnection(DB_connessione.strConnServer)
                 Dim command As New SqlCommand(sqlIns, connection)
                 command.Parameters.AddWithValue("@IDRata", IDRata)
-                ' nGiorniScad is already an Integer, so Convert.ToInt32 leaves it unchanged.
-                command.Parameters.AddWithValue("@nGiorniScad", Convert.ToInt32(nGiorniScad))
+                command.Parameters.AddWithValue("@nGiorniScad", nGiorniScad)
                 command.Parameters.AddWithValue("@IDModPagamento", IDModPagamento)
                 command.Parameters.AddWithValue("@PagFineMese", PagFineMese)
 
@@ -3231,7 +3230,7 @@ Public Class SqlServerDatabase
                 command.Parameters.AddWithValue("@BIC", Trim(BIC))
                 ' Every bank is tagged with the current company, like ANAGRAFICA rows.
                 command.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorrente)
-                command.Parameters.AddWithValue("@IDAnagrafica", Convert.ToInt32(IDAnagrafica))
+                command.Parameters.AddWithValue("@IDAnagrafica", IDAnagrafica)
                 command.Parameters.AddWithValue("@IDTipoContatto", IDTipoContatto)
                 command.Parameters.AddWithValue("@DescrizioneContatto", Trim(DescrizioneContatto))
                 command.Parameters.AddWithValue("@Predefinito", Predefinito)
