@@ -189,10 +189,9 @@ Public Class SqlServerDatabase
                     Exit Function
                 End If
                 '    chiama il webservice
-                _DataSet = myServiceEvraLix._DataSet(Comando, srcTableName)
                 ' The service's DataSet is returned as delivered. No local copy is written, so a
                 ' later local query on the same table will not see these rows.
-                Return _DataSet
+                Return myServiceEvraLix._DataSet(Comando, srcTableName)
             End If
         End If
 
