@@ -1012,11 +1012,9 @@ Public Class frmInsServizi
     ''' </summary>
     Public Function SQL_DSTabServiziOfferti(IDServizio As Integer) As DataSet
         Dim sql As New System.Text.StringBuilder
-        Dim DsTabServiziOfferti As New DataSet
         Dim sqlT As String = "SELECT  TabServiziOfferti.IDServizi, TabServiziOfferti.UnitàMisura, TabServiziOfferti.Prezzo, TabServiziOfferti.AliquotaIVA, TabServiziOfferti.IDCoDIva, TabServiziOfferti.IDTipoConto, TabServiziOfferti.IDAzienda, TabServiziOfferti.ColoreAssociato, TabServiziOfferti.QtàServizio, TabServiziOfferti.IDCodTariffa, TabServiziOfferti.IDDescrizione, TabServiziOfferti_CodTariffa.CodTariffa, TabServiziOfferti_Descrizione.DescrizioneServizio FROM  TabServiziOfferti LEFT OUTER JOIN  TabServiziOfferti_CodTariffa ON TabServiziOfferti.IDCodTariffa = TabServiziOfferti_CodTariffa.IDCodTariffa LEFT OUTER JOIN TabServiziOfferti_Descrizione ON TabServiziOfferti.IDDescrizione = TabServiziOfferti_Descrizione.IDDescrizione WHERE  (TabServiziOfferti.IDServizi = '" & IDServizio & "') "
         ' The table is named TabServiziOfferti, but PopolaTextBox reads it by index 0.
-        DsTabServiziOfferti = cl._DataSet(sqlT, "TabServiziOfferti")
-        Return DsTabServiziOfferti
+        Return cl._DataSet(sqlT, "TabServiziOfferti")
     End Function
 
     ''' <summary>
