@@ -235,15 +235,13 @@ Public Class frmStoricoPrzApplicati
     Public Function CalcPrzScontato(ByVal przListinoCostruttore As Decimal, ByVal valSc1 As Single, valsc2 As Single, valsc3 As Single) As Decimal
         Dim przDopoSconto1 As Decimal
         Dim przDopoSconto2 As Decimal
-        Dim przDopoSconto3 As Decimal
 
         '***********************************************************
         '***  Applica gli Sconti, uno di seguito all'altro(cumulativi)
         '***********************************************************
         przDopoSconto1 = przListinoCostruttore - (przListinoCostruttore * Convert.ToDecimal(valSc1) / 100)
         przDopoSconto2 = przDopoSconto1 - (przDopoSconto1 * Convert.ToDecimal(valsc2) / 100)
-        przDopoSconto3 = przDopoSconto2 - (przDopoSconto2 * Convert.ToDecimal(valsc3) / 100)
-        Return przDopoSconto3
+        Return przDopoSconto2 - (przDopoSconto2 * Convert.ToDecimal(valsc3) / 100)
     End Function
 
     ''' <summary>
