@@ -5,8 +5,8 @@ Imports ClosedXML.Excel
 Imports ObveVik
 
 ''' <summary>
-''' Jobs D1-D5: customer, supplier and agent registry (ANAGRAFICA), name list with export, import
-''' from Excel; S13: picking or quickly registering a customer from a document.
+''' Customer, supplier and agent registry (ANAGRAFICA), name list with export, import from
+''' Excel; picking or quickly registering a customer from a document.
 ''' </summary>
 Public Class AnagraficaTests
 
@@ -38,7 +38,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' D1: from the main window's Clienti button a customer is registered, found again through the
+    ''' From the main window's Clienti button a customer is registered, found again through the
     ''' search list, changed and deleted.
     ''' </summary>
     <Fact>
@@ -78,7 +78,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' D1: a city picked from the list of towns (button beside Città) fills CAP and province and
+    ''' A city picked from the list of towns (button beside Città) fills CAP and province and
     ''' keeps the country, which is saved with the customer.
     ''' </summary>
     <Fact>
@@ -106,7 +106,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' D2: the Fornitori button registers a supplier; the form's search list offers suppliers
+    ''' The Fornitori button registers a supplier; the form's search list offers suppliers
     ''' only, so a customer with a similar name is not among them.
     ''' </summary>
     <Fact>
@@ -210,7 +210,7 @@ Public Class AnagraficaTests
         End Try
     End Sub
 
-    ''' <summary>D3: the Agenti button registers, changes and deletes a sales agent (contact type 3).</summary>
+    ''' <summary>The Agenti button registers, changes and deletes a sales agent (contact type 3).</summary>
     <Fact>
     Public Sub Agente_RegistraModificaElimina()
         Try
@@ -238,7 +238,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' D4: the name list filters the contacts and exports the filtered ones to an Excel file.
+    ''' The name list filters the contacts and exports the filtered ones to an Excel file.
     ''' </summary>
     <Fact>
     Public Sub ElencoNominativi_FiltraEdEsportaInExcel()
@@ -272,7 +272,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' D5: rows of an .xlsx sheet become customers; a row without a name and a row whose VAT number
+    ''' Rows of an .xlsx sheet become customers; a row without a name and a row whose VAT number
     ''' is already registered are not imported.
     ''' </summary>
     <Fact>
@@ -309,7 +309,7 @@ Public Class AnagraficaTests
     End Sub
 
     ''' <summary>
-    ''' S13: from a new DDT the customer is picked from the list, then from the typed search, and a
+    ''' From a new DDT the customer is picked from the list, then from the typed search, and a
     ''' new one is registered quickly; each time the document receives the customer.
     ''' </summary>
     <Fact>
@@ -356,7 +356,7 @@ Public Class AnagraficaTests
         End Try
     End Sub
 
-    ''' <summary>D1: a contact's attachment folder is one folder even when its name has a slash.</summary>
+    ''' <summary>A contact's attachment folder is one folder even when its name has a slash.</summary>
     <Fact>
     Public Sub Nominativo_CartellaAllegatiConLaBarraNelNome()
         Try
