@@ -50,8 +50,8 @@ Public Class AzioneSuFinestre
 End Class
 
 ''' <summary>
-''' Section 0 and jobs A1-A8 (start sequence, splash, connection, archives, login, first company,
-''' intro windows, close) and the licence/demo checks Z of the start.
+''' The start sequence, splash, connection, archives, login, first company, intro windows, close,
+''' and the licence/demo checks of the start.
 ''' </summary>
 Public Class AvvioTests
 
@@ -154,7 +154,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A2: an unreachable database is reported at start; Utilità > Origine Database tests a
+    ''' An unreachable database is reported at start; Utilità > Origine Database tests a
     ''' connection and saves the one that answers.
     ''' </summary>
     <Fact>
@@ -190,7 +190,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A3: a database older than the program is brought up to date by FormAggiornamenti, which
+    ''' A database older than the program is brought up to date by FormAggiornamenti, which
     ''' writes the program's version when done.
     ''' </summary>
     <Fact>
@@ -233,7 +233,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A4: the multi-company window opens the chosen archive and refuses one whose database does
+    ''' The multi-company window opens the chosen archive and refuses one whose database does
     ''' not answer.
     ''' </summary>
     <Fact>
@@ -264,7 +264,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A5: the login lets in a user with the right password and sets the connected user; a
+    ''' The login lets in a user with the right password and sets the connected user; a
     ''' wrong password or a suspended account stays out.
     ''' </summary>
     <Fact>
@@ -307,7 +307,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A6: with no company stored the start opens the settings in new-company mode; its save
+    ''' With no company stored the start opens the settings in new-company mode; its save
     ''' stores the company typed there.
     ''' </summary>
     <Fact>
@@ -337,7 +337,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Job A7: the "what's new" and activity-log intro windows open once; after they have been
+    ''' The "what's new" and activity-log intro windows open once; after they have been
     ''' dismissed (the intro with "don't show again") the next start opens neither.
     ''' </summary>
     <Fact>
@@ -364,7 +364,7 @@ Public Class AvvioTests
         End Try
     End Sub
 
-    ''' <summary>Job A8: "Chiudi Applicazione" asks first; No keeps the windows, Yes closes them.</summary>
+    ''' <summary>"Chiudi Applicazione" asks first; No keeps the windows, Yes closes them.</summary>
     <Fact>
     Public Sub ChiudiApplicazione_ChiedeConfermaPrimaDiChiudere()
         Dim finestra As New Form
@@ -386,7 +386,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Check Z1: without the licence file the program says so and closes.
+    ''' Without the licence file the program says so and closes.
     ''' </summary>
     <Fact>
     Public Sub Licenza_SenzaFileIlProgrammaSiChiude()
@@ -408,7 +408,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Check Z5: the trial file is refused when empty, altered, of another computer, expired, or
+    ''' The trial file is refused when empty, altered, of another computer, expired, or
     ''' when the clock has been put back; a new one gives the full trial.
     ''' </summary>
     <Fact>
@@ -453,7 +453,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Checks Z5/Z6 at start: an invalid trial file, or the 150th demo start, shows why, opens the
+    ''' At start an invalid trial file, or the 150th demo start, shows why, opens the
     ''' activation window and closes the program.
     ''' </summary>
     <Fact>
@@ -488,7 +488,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Check Z7: in the demo, articles and documents of one type stop at the demo maximum.
+    ''' In the demo, articles and documents of one type stop at the demo maximum.
     ''' </summary>
     <Fact>
     Public Sub LimiteDemo_BloccaArticoliEDocumentiAlMassimo()
@@ -514,7 +514,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Check Z2: each start without a listed code is counted; the 800th resets the counter, empties
+    ''' Each start without a listed code is counted; the 800th resets the counter, empties
     ''' the section groups of the program's config file and closes the program.
     ''' </summary>
     <Fact>
@@ -548,7 +548,7 @@ Public Class AvvioTests
     End Sub
 
     ''' <summary>
-    ''' Checks Z8/Z9 offline: with a code in the licence file and the licence service out of reach, a
+    ''' Offline, with a code in the licence file and the licence service out of reach, a
     ''' licence marked revoked in the registry is wiped from the file and closes the program; a
     ''' licence marked in error closes it too.
     ''' </summary>
