@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports ObveVik
 
 ''' <summary>
-''' Jobs I1–I10, K3–K5, K7–K14: accounting (journals, VAT, accounts, ledger) and utilities (memo,
-''' reminders, commissions, manual, DATEV, bulk updates, tax code, e-mail, planner).
+''' Accounting (journals, VAT, accounts, ledger) and utilities (memo, reminders, commissions, manual,
+''' DATEV, bulk updates, tax code, e-mail, planner).
 ''' </summary>
 Public Class ContabilitaUtilitaTests
 
@@ -19,7 +19,7 @@ Public Class ContabilitaUtilitaTests
         Return Decimal.Parse(etichetta.Text.Replace("€", "").Trim, Globalization.NumberStyles.Number, New Globalization.CultureInfo("it-IT"))
     End Function
 
-    ''' <summary>I1: a cash payment typed in a new entry shows in the journal and moves its totals.</summary>
+    ''' <summary>A cash payment typed in a new entry shows in the journal and moves its totals.</summary>
     <Fact>
     Public Sub PrimaNota_ScritturaNuovaNelGiornaleENeiSaldi()
         Try
@@ -65,7 +65,7 @@ Public Class ContabilitaUtilitaTests
         Return CInt(Banco.Scalare("SELECT MAX(IDCodiceIva) FROM TabellaCodiciIva WHERE Descrizione = '" & MARCA & " " & aliquota & "'"))
     End Function
 
-    ''' <summary>I2: invoices, credit notes and journal entries with VAT go to their register and totals.</summary>
+    ''' <summary>Invoices, credit notes and journal entries with VAT go to their register and totals.</summary>
     <Fact>
     Public Sub PrimaNotaIva_RegistriETotaliDelPeriodo()
         Dim giorno As New Date(2018, 2, 13)
@@ -99,7 +99,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' I3: the VAT calendar of a year: what is due per quarter, credit carried to the next quarters,
+    ''' The VAT calendar of a year: what is due per quarter, credit carried to the next quarters,
     ''' the legal deadline, and a deadline set by the user for a quarter.
     ''' </summary>
     <Fact>
@@ -148,7 +148,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>I4: the account chosen for an operation is the one the accounting reads for it.</summary>
+    ''' <summary>The account chosen for an operation is the one the accounting reads for it.</summary>
     <Fact>
     Public Sub ContiPredefiniti_IlContoSceltoVaAllOperazione()
         Dim idPrima As Integer = cl.idCorrispettiviVenditaPredef()
@@ -173,7 +173,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>I5: a new account typed in the chart of accounts gets its code, section and group.</summary>
+    ''' <summary>A new account typed in the chart of accounts gets its code, section and group.</summary>
     <Fact>
     Public Sub PianoDeiConti_NuovoContoConCodiceESezione()
         Try
@@ -198,7 +198,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' I6: a transfer from cash to a bank writes the two journal rows that move the two balances;
+    ''' A transfer from cash to a bank writes the two journal rows that move the two balances;
     ''' opened again it shows the transfer and deletes both rows; the two sides must differ.
     ''' </summary>
     <Fact>
@@ -239,7 +239,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' I7: the day's takings are split into taxable and VAT and written as a cash receipt on the
+    ''' The day's takings are split into taxable and VAT and written as a cash receipt on the
     ''' takings account; without a default rate the rate is asked first, and without one nothing opens.
     ''' </summary>
     <Fact>
@@ -282,7 +282,7 @@ Public Class ContabilitaUtilitaTests
         Return If(rw Is Nothing, 0D, CDec(rw.Cells("Importo").Value))
     End Function
 
-    ''' <summary>I8: cash and open customer instalments enter the assets and the net worth.</summary>
+    ''' <summary>Cash and open customer instalments enter the assets and the net worth.</summary>
     <Fact>
     Public Sub SituazionePatrimoniale_CassaECreditiNelPatrimonio()
         Try
@@ -312,7 +312,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' I9: a customer's ledger: each instalment in debit, its collection in credit, the running
+    ''' A customer's ledger: each instalment in debit, its collection in credit, the running
     ''' balance, only the open items when asked, and the print of the rows.
     ''' </summary>
     <Fact>
@@ -357,7 +357,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>I10: balance sheet and ledger book buttons only say the function is being developed.</summary>
+    ''' <summary>Balance sheet and ledger book buttons only say the function is being developed.</summary>
     <Fact>
     Public Sub BilancioELibroContabile_FunzioneInSviluppo()
         Using r As New RispostaAiMessaggi()
@@ -375,7 +375,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
 
-    ''' <summary>K3: a new memo with a past date shows as overdue until it is marked done.</summary>
+    ''' <summary>A new memo with a past date shows as overdue until it is marked done.</summary>
     <Fact>
     Public Sub Memo_NuovoPromemoriaScadutoFinoAEseguito()
         Try
@@ -405,7 +405,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>K4: an account reminder of a customer: purchased, paid and the rest to pay.</summary>
+    ''' <summary>An account reminder of a customer: purchased, paid and the rest to pay.</summary>
     <Fact>
     Public Sub PromemoriaConti_AcquistatoSaldatoEResiduo()
         Try
@@ -435,7 +435,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K5: an agent's commissions of the month, to settle and settled; settling one moves it from the
+    ''' An agent's commissions of the month, to settle and settled; settling one moves it from the
     ''' first list to the second; the list prints.
     ''' </summary>
     <Fact>
@@ -484,7 +484,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>K7: the online manual asks the user to check the connection when the service is out of reach.</summary>
+    ''' <summary>The online manual asks the user to check the connection when the service is out of reach.</summary>
     <Fact>
     Public Sub Guida_SenzaConnessioneLoDice()
         Dim indirizzo = ObveVik.My.MySettings.Default.ObveVik_it_evralix_www_Service1
@@ -523,7 +523,7 @@ Public Class ContabilitaUtilitaTests
         Return timer
     End Function
 
-    ''' <summary>K8: the invoices of the period are written to a DATEV file, one booking each, and marked exported.</summary>
+    ''' <summary>The invoices of the period are written to a DATEV file, one booking each, and marked exported.</summary>
     <Fact>
     Public Sub Datev_FileConUnaRegistrazionePerFattura()
         Dim dal As New Date(2017, 3, 1)
@@ -565,7 +565,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>K8: the window's number is the one of the archive: the numbering for sales, the supplier's for purchases.</summary>
+    ''' <summary>The window's number is the one of the archive: the numbering for sales, the supplier's for purchases.</summary>
     <Fact>
     Public Sub Datev_NumeroComeNellArchivio()
         Try
@@ -588,7 +588,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K9: the articles of a category whose description holds a text move to another category; the
+    ''' The articles of a category whose description holds a text move to another category; the
     ''' others stay.
     ''' </summary>
     <Fact>
@@ -621,7 +621,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K10: a VAT code replaced by another in articles (rate and gross purchase price) and in price
+    ''' A VAT code replaced by another in articles (rate and gross purchase price) and in price
     ''' lists, keeping the net prices.
     ''' </summary>
     <Fact>
@@ -654,7 +654,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K11: the tax code of a typed person (name with four consonants, woman, foreign birthplace too)
+    ''' The tax code of a typed person (name with four consonants, woman, foreign birthplace too)
     ''' is computed and the checker accepts it; a wrong check character is refused.
     ''' </summary>
     <Fact>
@@ -696,7 +696,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K12: an e-mail to a customer picked from the address book, with the name put in the text,
+    ''' An e-mail to a customer picked from the address book, with the name put in the text,
     ''' leaves through the chosen account and reaches the SMTP server.
     ''' </summary>
     <Fact>
@@ -741,7 +741,7 @@ Public Class ContabilitaUtilitaTests
     End Sub
 
     ''' <summary>
-    ''' K14: an appointment of a resource is written to the planner and listed for its day; one that
+    ''' An appointment of a resource is written to the planner and listed for its day; one that
     ''' overlaps it is written only if the user confirms.
     ''' </summary>
     <Fact>
@@ -841,7 +841,7 @@ Public Class ContabilitaUtilitaTests
         End Try
     End Sub
 
-    ''' <summary>K5: an agent's commission on a taxable total over a million is right to the cent.</summary>
+    ''' <summary>An agent's commission on a taxable total over a million is right to the cent.</summary>
     <Fact>
     Public Sub Provvigioni_CalcoloAlCentesimo()
         Assert.Equal(123456.79D, ModSQL_ElencoProvvigioni.CalcTotProvvigione(1234567.89D, 10))
