@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 21, the document editors' helper windows: prints and summaries of the document archive,
+''' The document editors' helper windows: prints and summaries of the document archive,
 ''' the new-document chooser, expenses, instalment update on save, the line-change dialogs, the
 ''' e-invoice extra line data and the supplier credit-note offset. Each opens from its caller as
 ''' the program opens it. Customer, supplier, article and documents are this class's own
