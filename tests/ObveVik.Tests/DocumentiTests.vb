@@ -2,11 +2,10 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Jobs F1-F8, F11, F12, M1, S1, S3, S4, S6-S8: customer documents, each opened as the main
-''' window opens it (AperturaForm, PannelloPrincipale) and filled as the user fills it. Each test
-''' gets its own customer, supplier, article (10 pieces in stock at 10,00 + 22% VAT, minimum stock 5)
-''' and payment method (two instalments, 30 and 60 days); all of them and every document made for
-''' them are removed at the end.
+''' Customer documents, each opened as the main window opens it (AperturaForm, PannelloPrincipale)
+''' and filled as the user fills it. Each test gets its own customer, supplier, article (10 pieces
+''' in stock at 10,00 + 22% VAT, minimum stock 5) and payment method (two instalments, 30 and 60
+''' days); all of them and every document made for them are removed at the end.
 ''' </summary>
 Public Class DocumentiTests
     Implements IDisposable
@@ -145,7 +144,7 @@ Public Class DocumentiTests
         Assert.Equal(0D, CDec(doc.txtPrezzo.Text))
     End Sub
 
-    ''' <summary>F2: an invoice marked issued and then not issued keeps one copy of its first instalments.</summary>
+    ''' <summary>An invoice marked issued and then not issued keeps one copy of its first instalments.</summary>
     <Fact>
     Public Sub FatturaEmessa_IPagamentiDellaPrimaRegistrazioneNonRaddoppiano()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -161,7 +160,7 @@ Public Class DocumentiTests
     End Sub
 
     ''' <summary>
-    ''' F1: the transport sheet filled from address-book records that have no phone: the carrier, the
+    ''' The transport sheet filled from address-book records that have no phone: the carrier, the
     ''' client and the goods owner get every field there is, and so does a customer whose usual
     ''' carrier has no phone.
     ''' </summary>
@@ -196,7 +195,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>F1: with the package count worked out automatically, a line whose count is cleared counts none.</summary>
+    ''' <summary>With the package count worked out automatically, a line whose count is cleared counts none.</summary>
     <Fact>
     Public Sub DDT_ColliAutomaticiConRigaSenzaColli()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -212,10 +211,9 @@ Public Class DocumentiTests
     End Sub
 
     ''' <summary>
-    ''' F2 (accompanying), F3, F4, F5, F6, F8: each type keeps its code; accompanying invoices and
-    ''' debit notes share the invoices' numbering; invoices and debit notes unload the stock and
-    ''' write instalments, a credit note loads the stock back and writes instalments, proforma,
-    ''' quote and order touch neither.
+    ''' Each type keeps its code; accompanying invoices and debit notes share the invoices'
+    ''' numbering; invoices and debit notes unload the stock and write instalments, a credit note
+    ''' loads the stock back and writes instalments, proforma, quote and order touch neither.
     ''' </summary>
     <Fact>
     Public Sub AltriDocumentiDiVendita_CodiceNumerazioneMagazzinoEScadenze()
@@ -264,7 +262,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>F11 and S4: a new e-invoice from the main window, then its FatturaPA file.</summary>
+    ''' <summary>A new e-invoice from the main window, then its FatturaPA file.</summary>
     <Fact>
     Public Sub FatturaElettronica_FileXmlConIValoriDellaFattura()
         ' The XML folder typed in the window is kept in the settings: put the user's back after.
@@ -329,7 +327,7 @@ Public Class DocumentiTests
     End Sub
 
     ''' <summary>
-    ''' S4: the e-invoice numbering picked when none is set is stored for the current company only,
+    ''' The e-invoice numbering picked when none is set is stored for the current company only,
     ''' not over another company's.
     ''' </summary>
     <Fact>
@@ -357,7 +355,7 @@ Public Class DocumentiTests
         End Try
     End Sub
 
-    ''' <summary>S4: a supplier's FatturaPA file imported as a registered supplier invoice (type 3).</summary>
+    ''' <summary>A supplier's FatturaPA file imported as a registered supplier invoice (type 3).</summary>
     <Fact>
     Public Sub ImportaXML_RegistraLaFatturaDelFornitore()
         Directory.CreateDirectory(cartella)
@@ -421,7 +419,7 @@ Public Class DocumentiTests
         Assert.Equal(61D, CDec(Banco.Scalare("SELECT SUM(ImportoRata) FROM TabPagamenti WHERE IDDocumento = " & CInt(t("IDDocumento")))))
     End Sub
 
-    ''' <summary>F12: one invoice for two DDTs of the same customer, from the main window's menu.</summary>
+    ''' <summary>One invoice for two DDTs of the same customer, from the main window's menu.</summary>
     <Fact>
     Public Sub GeneraFattura_DaDueDDTDelloStessoCliente()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -448,7 +446,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>S6: a DDT included into an invoice through "Includi documento - DDT".</summary>
+    ''' <summary>A DDT included into an invoice through "Includi documento - DDT".</summary>
     <Fact>
     Public Sub IncludiDDTInFattura_RigheERiferimento()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -475,7 +473,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>M1: document archive from the main window: list, filter, open, duplicate; no delete in the demo.</summary>
+    ''' <summary>Document archive from the main window: list, filter, open, duplicate; no delete in the demo.</summary>
     <Fact>
     Public Sub ArchivioDocumenti_ElencaFiltraApreDuplicaENonEliminaInDemo()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -526,7 +524,7 @@ Public Class DocumentiTests
     End Sub
 
     ''' <summary>
-    ''' M1: an invoice reopened from the archive and saved again (its empty delivery date is
+    ''' An invoice reopened from the archive and saved again (its empty delivery date is
     ''' stored as SQL Server stores '', 1900-01-01) is listed under every period of the archive.
     ''' </summary>
     <Fact>
@@ -568,7 +566,7 @@ Public Class DocumentiTests
         End Try
     End Sub
 
-    ''' <summary>S1: the print preview hands the report the document's header, lines and totals.</summary>
+    ''' <summary>The print preview hands the report the document's header, lines and totals.</summary>
     <Fact>
     Public Sub AnteprimaStampa_MostraIDatiDelDocumento()
         Banco.Esegui("UPDATE ANAGRAFICA SET Codice = 'CDOC1' WHERE IDAnagrafica = " & idCli)
@@ -593,7 +591,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>S3: "Crea PDF e invia e-mail": the PDF file is written and the mail carries it.</summary>
+    ''' <summary>"Crea PDF e invia e-mail": the PDF file is written and the mail carries it.</summary>
     <Fact>
     Public Sub PdfEMail_ScriveIlPdfELoInviaAlCliente()
         Banco.Esegui("INSERT INTO TabServerEmail (DescrizioneAccount, ServerSMTP, PortaSMTP, EnableSSL, Credenziali, ConfermaDiLettura, EmailMIttente, NomeMittente, Predefinito) VALUES ('TEST DOC', '127.0.0.1', '2525', 0, 0, 0, 'test.doc@localhost', 'Test documenti', 0)")
@@ -636,7 +634,7 @@ Public Class DocumentiTests
         End Try
     End Sub
 
-    ''' <summary>S7: under-stock lines of an invoice become an order to the article's supplier.</summary>
+    ''' <summary>Under-stock lines of an invoice become an order to the article's supplier.</summary>
     <Fact>
     Public Sub OrdineSottoscorta_OrdinaAlFornitoreLeRigheSottoscorta()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -657,7 +655,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>S7: a customer order confirmed with no line ticked registers no order.</summary>
+    ''' <summary>A customer order confirmed with no line ticked registers no order.</summary>
     <Fact>
     Public Sub OrdineSottoscorta_SenzaRigheSpuntateNessunOrdineCliente()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -678,7 +676,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>S8: the picking list of a document lists its lines in the report.</summary>
+    ''' <summary>The picking list of a document lists its lines in the report.</summary>
     <Fact>
     Public Sub ListaPrelievo_ElencaLeRigheDelDocumento()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
@@ -853,7 +851,7 @@ Public Class DocumentiTests
         Next
     End Function
 
-    ''' <summary>F8, S3: the credit note's PDF gets every instalment with its cents, from the fifth on in par_Scadenze2.</summary>
+    ''' <summary>The credit note's PDF gets every instalment with its cents, from the fifth on in par_Scadenze2.</summary>
     <Fact>
     Public Sub NotaDiCredito_StampaTutteLeRate()
         Using r As New RispostaAiMessaggi(DialogResult.Yes)
