@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
-''' E-invoice windows of the document editor (issue 21), each opened from its caller as the user
+''' E-invoice windows of the document editor, each opened from its caller as the user
 ''' opens it, on invoices typed like DocumentiTests types them. Each test gets its own customers,
 ''' articles (22% and N3.5 VAT) and payment method; all of them and every document made for them
 ''' are removed at the end, and the company data and settings the tests change are put back.
@@ -356,7 +356,7 @@ Public Class FatturaPATests
         Return ObveVik.VariabiliGlobali.cl._DataTable(sql).Rows(0)
     End Function
 
-    ''' <summary>M8: with the connection check on and no connection, no FatturaPro service or customer counts as found.</summary>
+    ''' <summary>With the connection check on and no connection, no FatturaPro service or customer counts as found.</summary>
     <Fact>
     Public Sub FatturaPro_SenzaConnessioneNessunServizio()
         Dim indirizzo = ObveVik.My.MySettings.Default.ObveVik_it_evralix_www_Service1
