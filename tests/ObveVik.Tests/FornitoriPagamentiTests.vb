@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Jobs G1-G7 (supplier documents), H1-H5 (due dates, balances, cheques, Ri.Ba., due-dates
-''' desk), S5 (instalments and payments on a document), S9 (scan without a scanner), S10 (attachments).
+''' Supplier documents; due dates, balances, cheques, Ri.Ba., due-dates desk; instalments and
+''' payments on a document; scan without a scanner; attachments.
 ''' </summary>
 Public Class FornitoriPagamentiTests
     Implements IDisposable
@@ -38,7 +38,7 @@ Public Class FornitoriPagamentiTests
         Pulisci()
     End Sub
 
-    ' ------------------------------------------------------------------ G1 supplier DDT
+    ' ------------------------------------------------------------------ supplier DDT
 
     <Fact>
     Public Sub DDTFornitore_CaricaMagazzinoEAggiornaPrezzoCostoMedioListino_NonAccettaLaStessaBolla()
@@ -117,7 +117,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
-    ' ------------------------------------------------------------------ G2 invoice with stock load
+    ' ------------------------------------------------------------------ invoice with stock load
 
     <Fact>
     Public Sub FatturaCaricoMagazzino_CaricaERateInUscitaSommanoAlTotale()
@@ -233,7 +233,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
-    ' ------------------------------------------------------------------ G3, G7 order and return
+    ' ------------------------------------------------------------------ order and return
 
     <Fact>
     Public Sub OrdineAlFornitore_RegistratoSenzaMuovereIlMagazzino()
@@ -256,7 +256,7 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(7D, Giacenza(idArt))
     End Sub
 
-    ' ------------------------------------------------------------------ G4, S5 registered invoice
+    ' ------------------------------------------------------------------ registered invoice
 
     <Fact>
     Public Sub FatturaFornitore_AccontoERateSommanoAlTotale()
@@ -326,7 +326,7 @@ Public Class FornitoriPagamentiTests
         Next
     End Sub
 
-    ' ------------------------------------------------------------------ G5 imported e-invoice
+    ' ------------------------------------------------------------------ imported e-invoice
 
     <Fact>
     Public Sub ImportaXML_FatturaRegistrataNellaNumerazioneDelleFattureFornitore()
@@ -368,7 +368,7 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(CInt(t.Rows(0)("NumeroDocumento")) + 1, ObveVik.Mod_FunzioniSQL.SQL_NuovoNumeroDoc(CInt(t.Rows(0)("AnnoDocumento")), Nothing, 3))
     End Sub
 
-    ' ------------------------------------------------------------------ G6 credit note and offset
+    ' ------------------------------------------------------------------ credit note and offset
 
     <Fact>
     Public Sub NotaCreditoFornitore_StornataNellaFattura()
@@ -441,7 +441,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
-    ' ------------------------------------------------------------------ H1, S5 due dates
+    ' ------------------------------------------------------------------ due dates
 
     <Fact>
     Public Sub ScadenzePagamenti_RateDellaFatturaDaIncassare_EsconoQuandoPagate()
@@ -484,7 +484,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
-    ' ------------------------------------------------------------------ H2 document balances
+    ' ------------------------------------------------------------------ document balances
 
     <Fact>
     Public Sub RiepilogoSaldo_TotaleSaldatoEDaSaldareDelDocumento()
@@ -504,7 +504,7 @@ Public Class FornitoriPagamentiTests
         Assert.Equal({244D, 122D, 122D}, {CDec(riga("TotaleIvato")), CDec(riga("TotSaldato")), CDec(riga("TotResiduo"))})
     End Sub
 
-    ' ------------------------------------------------------------------ H3 cheques
+    ' ------------------------------------------------------------------ cheques
 
     <Fact>
     Public Sub SituazioneAssegni_AssegnoIncassatoLasciaGliAssegniDaIncassare()
@@ -558,7 +558,7 @@ Public Class FornitoriPagamentiTests
         Assert.True(attivo)
     End Sub
 
-    ' ------------------------------------------------------------------ H4 Ri.Ba. file
+    ' ------------------------------------------------------------------ Ri.Ba. file
 
     <Fact>
     Public Sub EmissioneRiba_FileCBIConRecordDi120Caratteri_SenzaCodiceSIANonScrive()
@@ -611,7 +611,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Function
 
-    ' ------------------------------------------------------------------ H5 due-dates desk
+    ' ------------------------------------------------------------------ due-dates desk
 
     <Fact>
     Public Sub Scadenzario_MostraLaRataCheScadeOggi()
@@ -642,7 +642,7 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
-    ' ------------------------------------------------------------------ S9, S10 on the supplier DDT
+    ' ------------------------------------------------------------------ scan and attachments on the supplier DDT
 
     <Fact>
     Public Sub Scansione_SenzaScannerLoDiceENonAllega()
