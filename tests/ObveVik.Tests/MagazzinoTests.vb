@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports ObveVik
 
 ''' <summary>
-''' Jobs E1–E16, S11, S12, S15, S16: articles, stock movements, loads and unloads, transfers,
-''' inventory, under-stock, statistics, import, labels, lots and serials, copies to other archives.
+''' Articles, stock movements, loads and unloads, transfers, inventory, under-stock, statistics,
+''' import, labels, lots and serials, copies to other archives.
 ''' </summary>
 Public Class MagazzinoTests
 
@@ -81,7 +81,7 @@ Public Class MagazzinoTests
         Return CDec(Banco.Scalare("SELECT ISNULL(SUM(Caricato - Scaricato), 0) FROM MovimentazioneArticoli WHERE IDArticolo = " & idArt & If(idMag <> 0, " AND IDMagazzino = " & idMag, "")))
     End Function
 
-    ''' <summary>E4/E5: a load and an unload typed in their windows move the stock and the average cost.</summary>
+    ''' <summary>A load and an unload typed in their windows move the stock and the average cost.</summary>
     <Fact>
     Public Sub CaricoScarico_GiacenzaECostoMedio()
         Pulisci()
@@ -139,7 +139,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E5: unloading a lot article before a lot is picked asks for one and opens the lot list.</summary>
+    ''' <summary>Unloading a lot article before a lot is picked asks for one and opens the lot list.</summary>
     <Fact>
     Public Sub Scarico_ArticoloALottiSenzaLottoScelto()
         Pulisci()
@@ -163,7 +163,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E1 and S15: a new article typed in the article master is saved with its minimum stock, a
+    ''' A new article typed in the article master is saved with its minimum stock, a
     ''' price in every enabled price list and a generated EAN-13 barcode whose check digit is right.
     ''' </summary>
     <Fact>
@@ -194,7 +194,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E1: in a new article, the markup typed in a price list row gives that row's net and
+    ''' In a new article, the markup typed in a price list row gives that row's net and
     ''' VAT-inclusive prices from the purchase price, and the article is saved with them. A row
     ''' based on another list (Genera...) takes that list's price, on a typed markup and when the
     ''' purchase price changes.
@@ -249,7 +249,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E2: the article list filters as the description and the code are typed, and exports what it shows to Excel.</summary>
+    ''' <summary>The article list filters as the description and the code are typed, and exports what it shows to Excel.</summary>
     <Fact>
     Public Sub ElencoArticoli_FiltraMentreSiScriveEdEsporta()
         Pulisci()
@@ -310,7 +310,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E3: the movements list finds the movements of an article by its code.</summary>
+    ''' <summary>The movements list finds the movements of an article by its code.</summary>
     <Fact>
     Public Sub Movimenti_ElencoPerArticolo()
         Pulisci()
@@ -361,7 +361,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E8: a transfer document moves stock from one warehouse to the other.</summary>
+    ''' <summary>A transfer document moves stock from one warehouse to the other.</summary>
     <Fact>
     Public Sub Spostamento_TraMagazzini()
         Pulisci()
@@ -393,7 +393,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E10: under-stock lists an article below its minimum, and one at its minimum only on request.</summary>
+    ''' <summary>Under-stock lists an article below its minimum, and one at its minimum only on request.</summary>
     <Fact>
     Public Sub Sottoscorta_ElencaArticoliSottoLaScortaMinima()
         Pulisci()
@@ -459,7 +459,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E6/E7: a non-fiscal load document (type 15) and a non-fiscal unload document (type 21)
+    ''' A non-fiscal load document (type 15) and a non-fiscal unload document (type 21)
     ''' move the stock of their lines.
     ''' </summary>
     <Fact>
@@ -497,7 +497,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E9: the inventory shows the stock of one warehouse valued at the weighted average cost of
+    ''' The inventory shows the stock of one warehouse valued at the weighted average cost of
     ''' the loads, its print receives the same rows, and a stock adjustment from it sets the stock.
     ''' </summary>
     <Fact>
@@ -552,7 +552,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E11: sales statistics per article net the customers' returns and value the cost at the average cost.</summary>
+    ''' <summary>Sales statistics per article net the customers' returns and value the cost at the average cost.</summary>
     <Fact>
     Public Sub Statistiche_VenditeResiEMargine()
         Pulisci()
@@ -579,7 +579,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E11: an article loaded by a supplier document at 6,50 and sold by a DDT is costed at the price of its load.</summary>
+    ''' <summary>An article loaded by a supplier document at 6,50 and sold by a DDT is costed at the price of its load.</summary>
     <Fact>
     Public Sub Statistiche_CostoDalCaricoDelFornitore()
         Pulisci()
@@ -651,7 +651,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E12: articles read from an .xlsx sheet, with their columns chosen in the window, are
+    ''' Articles read from an .xlsx sheet, with their columns chosen in the window, are
     ''' inserted with price and VAT code; importing the sheet again updates them.
     ''' </summary>
     <Fact>
@@ -692,7 +692,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E12: a sheet of three articles with a quantity column chosen as stock imports every row with its stock, and a price row in each enabled price list only.</summary>
+    ''' <summary>A sheet of three articles with a quantity column chosen as stock imports every row with its stock, and a price row in each enabled price list only.</summary>
     <Fact>
     Public Sub ImportaArticoli_ConGiacenza()
         Pulisci()
@@ -735,7 +735,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E13 and S12: the label sheet print from the menu lays out the copies of an article found by its barcode on A4 sheets; an article searched by description is picked in the article list.</summary>
+    ''' <summary>The label sheet print from the menu lays out the copies of an article found by its barcode on A4 sheets; an article searched by description is picked in the article list.</summary>
     <Fact>
     Public Sub Etichette_FogliDiEtichettePerArticolo()
         Pulisci()
@@ -771,7 +771,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' S15: the barcode window of an article without a code generates an EAN-13 code with the
+    ''' The barcode window of an article without a code generates an EAN-13 code with the
     ''' right check digit, saves it, and its label preview carries a readable barcode of it.
     ''' </summary>
     <Fact>
@@ -796,7 +796,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E14: the price-list print hands the report the articles with their price in the chosen list, net or with VAT.</summary>
+    ''' <summary>The price-list print hands the report the articles with their price in the chosen list, net or with VAT.</summary>
     <Fact>
     Public Sub StampaListino_PrezziDelListinoScelto()
         Pulisci()
@@ -818,7 +818,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E15: the lot and expiry status lists the lots of an article and filters the expired ones and those expiring soon; its print opens.</summary>
+    ''' <summary>The lot and expiry status lists the lots of an article and filters the expired ones and those expiring soon; its print opens.</summary>
     <Fact>
     Public Sub SituazioneLotti_ScadutiEInScadenza()
         Pulisci()
@@ -850,7 +850,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E16: traceability shows the component lots that went into a product lot, and from a
+    ''' Traceability shows the component lots that went into a product lot, and from a
     ''' component lot the product lot that contains it.
     ''' </summary>
     <Fact>
@@ -896,7 +896,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' S11: a lot article on a load document line asks for its lot and expiry, and the registered
+    ''' A lot article on a load document line asks for its lot and expiry, and the registered
     ''' document loads the stock into that lot.
     ''' </summary>
     <Fact>
@@ -943,7 +943,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' S12: on a purchase invoice with stock load an article is picked in the article picker, and a
+    ''' On a purchase invoice with stock load an article is picked in the article picker, and a
     ''' code that does not exist yet is registered as a new article on the fly and inserted.
     ''' </summary>
     <Fact>
@@ -998,7 +998,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>S16: an article is copied, with its price lists, into another company archive on the same server.</summary>
+    ''' <summary>An article is copied, with its price lists, into another company archive on the same server.</summary>
     <Fact>
     Public Sub CopiaInArchivi_ArticoloInAltroArchivio()
         Pulisci()
@@ -1044,7 +1044,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E2 and S15: the articles ticked in the article list get their minimum stock and brand
+    ''' The articles ticked in the article list get their minimum stock and brand
     ''' updated in bulk, then a barcode generated in bulk (one that already has a code keeps it).
     ''' </summary>
     <Fact>
@@ -1085,7 +1085,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E1: in the article master a list price is generated from the supplier price with a markup
+    ''' In the article master a list price is generated from the supplier price with a markup
     ''' and saved with the article; the supplier-discount history shows the discount columns chosen.
     ''' </summary>
     <Fact>
@@ -1130,7 +1130,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E1: the movements of an article shown in its master go to the movements print with the sold and bought totals.</summary>
+    ''' <summary>The movements of an article shown in its master go to the movements print with the sold and bought totals.</summary>
     <Fact>
     Public Sub SchedaArticolo_StampaMovimenti()
         Pulisci()
@@ -1163,7 +1163,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E1: an assembled article prints its bill of materials for the quantity to produce (required,
+    ''' An assembled article prints its bill of materials for the quantity to produce (required,
     ''' available and to order per component), and a lot component it unloaded gets its lot picked.
     ''' </summary>
     <Fact>
@@ -1211,7 +1211,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E12: the Excel article import reads a VAT code column through the codes associated in its
+    ''' The Excel article import reads a VAT code column through the codes associated in its
     ''' VAT window and an article-type column through the texts set in its type window.
     ''' </summary>
     <Fact>
@@ -1267,7 +1267,7 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>E1: a colour variant whose barcode another article already uses gets the next barcode, a valid EAN-13, on its own article.</summary>
+    ''' <summary>A colour variant whose barcode another article already uses gets the next barcode, a valid EAN-13, on its own article.</summary>
     <Fact>
     Public Sub Varianti_BarcodeGiaUsatoRestaSullArticolo()
         Pulisci()
@@ -1283,7 +1283,7 @@ Public Class MagazzinoTests
     End Sub
 
     ''' <summary>
-    ''' E15: in the lot movement editor, a movement without expiry shows no date after one that has
+    ''' In the lot movement editor, a movement without expiry shows no date after one that has
     ''' it, and confirming it without a date keeps the window open and the movement unchanged.
     ''' </summary>
     <Fact>
