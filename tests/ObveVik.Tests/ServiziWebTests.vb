@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Web-service jobs L2-L4, the calls to the licence server (whose stand-in refuses everything) and
-''' the background timers of §0b that talk to the web services.
+''' The web-service functions, the calls to the licence server (whose stand-in refuses everything)
+''' and the background timers that talk to the web services.
 ''' </summary>
 Public Class ServiziWebTests
 
@@ -41,7 +41,7 @@ Public Class ServiziWebTests
         Return condizione()
     End Function
 
-    ''' <summary>L2: without UpdatePShop.exe beside the program the upload button shows the notice.</summary>
+    ''' <summary>Without UpdatePShop.exe beside the program the upload button shows the notice.</summary>
     <Fact>
     Public Sub InvioPrestaShop_SenzaModuloEsterno_MostraAvviso()
         Assert.False(IO.File.Exists(IO.Path.Combine(ObveVik.My.Application.Info.DirectoryPath, "UpdatePShop.exe")))
@@ -89,7 +89,7 @@ Public Class ServiziWebTests
     End Sub
 
     ''' <summary>
-    ''' K13: "Cerca aggiornamenti" reads the version in the licence server's software catalogue: at the
+    ''' "Cerca aggiornamenti" reads the version in the licence server's software catalogue: at the
     ''' build's version no update is needed; with a newer one there it goes on to the update routine.
     ''' </summary>
     <Fact>
@@ -113,7 +113,7 @@ Public Class ServiziWebTests
     End Sub
 
     ''' <summary>
-    ''' L3: an order placed in the web-order store becomes a sales order (type 5) with its line and
+    ''' An order placed in the web-order store becomes a sales order (type 5) with its line and
     ''' shows in the window's list, and the web order is marked imported; importing again makes no
     ''' copy, and an order for an unknown customer stays pending with its reason. The licence server
     ''' never enables the service, so the window opens on its login page, the login is refused and
@@ -189,7 +189,7 @@ Public Class ServiziWebTests
     End Function
 
     ''' <summary>
-    ''' L4: with web mode on, as the program sets it once the licence grants the service, the sync
+    ''' With web mode on, as the program sets it once the licence grants the service, the sync
     ''' window sends this site's unsent document with its line to the central store (marked as made
     ''' by this till, so the other sites receive it), receives with its line the document another
     ''' site left there, then closes and frees the central lock. The licence server never grants
@@ -285,7 +285,7 @@ Public Class ServiziWebTests
     End Sub
 
     ''' <summary>
-    ''' §0b TimerUltimaSincr and the central lock: in web mode the main window shows which till
+    ''' TimerUltimaSincr and the central lock: in web mode the main window shows which till
     ''' synced last and whether it is still running; while another site holds the lock the sync
     ''' window does not open and the user is told which till holds it.
     ''' </summary>
