@@ -3,9 +3,8 @@ Imports System.IO
 Imports System.Windows.Forms
 
 ''' <summary>
-''' System jobs of the side menu and utilities: backup and restore (M2), licence activation (M3),
-''' purchase request (M4), edition change (M5), renewal request (M7), settings (K1), activity log
-''' (K2), users (K6), branch-sync credentials (L1).
+''' System jobs of the side menu and utilities: backup and restore, licence activation, purchase
+''' request, edition change, renewal request, settings, activity log, users, branch-sync credentials.
 ''' </summary>
 Public Class SistemaTests
 
@@ -14,7 +13,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M2: the backup window saves the chosen archive to a .bak file in the chosen folder (which
+    ''' The backup window saves the chosen archive to a .bak file in the chosen folder (which
     ''' becomes the default one) and restores a backup file into an archive.
     ''' </summary>
     <Fact>
@@ -57,7 +56,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Jobs M3/Z3: an unlock code that is not one of this machine's codes is refused and not stored;
+    ''' An unlock code that is not one of this machine's codes is refused and not stored;
     ''' a wrong code already in the licence file is refused at start (demo path, activation window).
     ''' </summary>
     <Fact>
@@ -91,7 +90,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M4: the purchase request of the demo sends its data and this machine's code by e-mail to
+    ''' The purchase request of the demo sends its data and this machine's code by e-mail to
     ''' the support address (through the program's mail account).
     ''' </summary>
     <Fact>
@@ -126,7 +125,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M5: changing the demo edition to Smart hides what Smart lacks (multi-company included, so
+    ''' Changing the demo edition to Smart hides what Smart lacks (multi-company included, so
     ''' no archive is asked for); Enterprise turns the modules on and asks for the archive.
     ''' </summary>
     <Fact>
@@ -166,7 +165,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M7: the renewal request reaches the licence service, which refuses it; the user is told.
+    ''' The renewal request reaches the licence service, which refuses it; the user is told.
     ''' </summary>
     <Fact>
     Public Sub RichiestaRinnovo_RifiutataDalServizioLicenze()
@@ -183,7 +182,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M6: without the remote-support program beside ObveVik, Teleassistenza offers to download
+    ''' Without the remote-support program beside ObveVik, Teleassistenza offers to download
     ''' it; declining starts nothing.
     ''' </summary>
     <Fact>
@@ -201,7 +200,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job M8: the FatturaPro link asks the licence service whether this licence has the service;
+    ''' The FatturaPro link asks the licence service whether this licence has the service;
     ''' the licence service knows no such customer, so the portal is not opened.
     ''' </summary>
     <Fact>
@@ -219,7 +218,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job K1: the settings window saves the company data typed in it with its other tabs; its
+    ''' The settings window saves the company data typed in it with its other tabs; its
     ''' sub-windows open.
     ''' </summary>
     <Fact>
@@ -262,7 +261,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job K2: the activity log lists today's entries and filters them by user.
+    ''' The activity log lists today's entries and filters them by user.
     ''' </summary>
     <Fact>
     Public Sub RegistroAttività_MostraIlGiornoEFiltraPerUtente()
@@ -293,7 +292,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' Job K6: a new user with its privileges is saved, a second user with the same name is refused,
+    ''' A new user with its privileges is saved, a second user with the same name is refused,
     ''' and the user can be deleted; a user's note is stored, and a privilege code shorter than the
     ''' function's number refuses it.
     ''' </summary>
@@ -344,7 +343,7 @@ Public Class SistemaTests
         End Try
     End Sub
 
-    ''' <summary>Job L1: the branch-sync credentials typed in the window are saved and read back.</summary>
+    ''' <summary>The branch-sync credentials typed in the window are saved and read back.</summary>
     <Fact>
     Public Sub CredenzialiSincronizzazione_SalvateERilette()
         Dim campi = {"dbname", "dbhost", "user", "pass", "URLServiceWeb"}
