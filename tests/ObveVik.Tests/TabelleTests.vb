@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports ObveVik
 
 ''' <summary>
-''' Jobs J1-J14: the lookup tables of the main window's Tabelle bar; S17: the same tables edited
-''' and chosen from inside a document.
+''' The lookup tables of the main window's Tabelle bar; the same tables edited and chosen from
+''' inside a document.
 ''' </summary>
 Public Class TabelleTests
 
@@ -12,8 +12,7 @@ Public Class TabelleTests
     End Sub
 
     ''' <summary>
-    ''' J1-J14: each button of the Tabelle bar opens its table, where a row is added, changed and
-    ''' deleted.
+    ''' Each button of the Tabelle bar opens its table, where a row is added, changed and deleted.
     ''' </summary>
     <Fact>
     Public Sub Tabelle_OgniTabellaAggiungeModificaEliminaUnaRiga()
@@ -61,7 +60,7 @@ Public Class TabelleTests
         Assert.True(errori.Count = 0, String.Join(vbLf, errori))
     End Sub
 
-    ''' <summary>J6: only one VAT code is the default one, the last marked as such.</summary>
+    ''' <summary>Only one VAT code is the default one, the last marked as such.</summary>
     <Fact>
     Public Sub CodiceIva_UnSoloPredefinito()
         Dim predefinito = Banco.Scalare("SELECT IDCodiceIva FROM TabellaCodiciIva WHERE predefinita = 1")
@@ -134,9 +133,9 @@ Public Class TabelleTests
     End Sub
 
     ''' <summary>
-    ''' J4 and S17: from an invoice the payment-method table is opened, a method with two
-    ''' end-of-month instalments plus 10 days is written and chosen; the invoice splits its amount
-    ''' on the dates the method gives.
+    ''' From an invoice the payment-method table is opened, a method with two end-of-month
+    ''' instalments plus 10 days is written and chosen; the invoice splits its amount on the dates
+    ''' the method gives.
     ''' </summary>
     <Fact>
     Public Sub ModalitaPagamento_RateDelDocumento()
@@ -179,7 +178,7 @@ Public Class TabelleTests
     End Sub
 
     ''' <summary>
-    ''' S17: from a DDT a new port condition and a new carrier, from a supplier invoice a new VAT
+    ''' From a DDT a new port condition and a new carrier, from a supplier invoice a new VAT
     ''' code are written in their tables and chosen; the documents receive them.
     ''' </summary>
     <Fact>
