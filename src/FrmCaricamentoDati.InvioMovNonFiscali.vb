@@ -495,9 +495,9 @@ Partial Public Class FrmCaricamentoDati
 
     ''' <summary>
     ''' Reports whether a document of the given type and year already exists with the given number.
-    ''' The document type chooses which number column identifies it: Numerazione for most types, the
-    ''' supplier invoice number plus customer for 3, 10 and 13, and the delivery-note number plus
-    ''' customer for 11. The result is True when the COUNT is above zero.
+    ''' The document type chooses which number columns identify it: Numerazione for most types, with
+    ''' the supplier invoice number plus customer for 3, 10 and 13, and with the delivery-note number
+    ''' plus customer for 11. The result is True when the COUNT is above zero.
     ''' </summary>
     Public Function SQL_VerEsistenzaNumDocInLocale(intIDNumDoc As Integer, intIDTipoDoc As Integer, intAnnoDoc As Integer,
                                                    strNumerazione As String, strNumFattFornitore As String, strNumDDT As String, intIDAnagrafica As String) As Boolean
@@ -506,8 +506,8 @@ Partial Public Class FrmCaricamentoDati
 
         Dim strtestosqlNumDoc As New StringBuilder
         Dim strSQL As String
-        ' Example: type 11 adds the NumDDT and IDAnagrafica conditions; type 1 adds only
-        ' Numerazione.
+        ' Example: type 11 adds the NumDDT, Numerazione and IDAnagrafica conditions; type 1 adds
+        ' only Numerazione.
         Select Case intIDTipoDoc
             Case 1, 2, 4, 5, 6, 7, 8, 9, 12, 14, 15, 16, 17, 20, 21
                 strtestosqlNumDoc.Append("AND (Numerazione = @Numerazione) ")
@@ -517,12 +517,12 @@ Partial Public Class FrmCaricamentoDati
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)
             Case 3, 10, 13
-                strtestosqlNumDoc.Append("AND (NumFattFornitore = @NumFattFornitore) ")
+                strtestosqlNumDoc.Append("AND (NumFattFornitore = @NumFattFornitore) AND (Numerazione = @Numerazione) ")
                 strSQL = "SELECT COUNT(NumeroDocumento) AS ContaNumDoc FROM  TabDocumenti " _
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (IDAnagrafica = @IDAnagrafica) AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)
             Case 11
-                strtestosqlNumDoc.Append("AND (NumDDT = @NumDDT) ")
+                strtestosqlNumDoc.Append("AND (NumDDT = @NumDDT) AND (Numerazione = @Numerazione) ")
                 strSQL = "SELECT COUNT(NumeroDocumento) AS ContaNumDoc FROM  TabDocumenti " _
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (IDAnagrafica = @IDAnagrafica) AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)
@@ -570,12 +570,12 @@ Partial Public Class FrmCaricamentoDati
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)
             Case 3, 10, 13
-                strtestosqlNumDoc.Append("AND (NumFattFornitore = @NumFattFornitore) ")
+                strtestosqlNumDoc.Append("AND (NumFattFornitore = @NumFattFornitore) AND (Numerazione = @Numerazione) ")
                 strSQL_selectDocLoc = "SELECT IDDocumento FROM TabDocumenti " _
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (IDAnagrafica = @IDAnagrafica) AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)
             Case 11
-                strtestosqlNumDoc.Append("AND (NumDDT = @NumDDT) ")
+                strtestosqlNumDoc.Append("AND (NumDDT = @NumDDT) AND (Numerazione = @Numerazione) ")
                 strSQL_selectDocLoc = "SELECT IDDocumento FROM TabDocumenti " _
                             & "WHERE (IDDocumento > '0') AND (TipoDocumento = '" & intIDTipoDoc & "') AND (IDAnagrafica = @IDAnagrafica) AND (AnnoDocumento = '" & intAnnoDoc & "') " _
                             & strtestosqlNumDoc.ToString.Substring(0)

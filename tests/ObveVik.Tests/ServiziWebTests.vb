@@ -257,6 +257,19 @@ Public Class ServiziWebTests
             Assert.Equal(0, Banco.Conta("ARTICOLI", "CodiceArticolo = 'ART-DEL18'"))
             Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'")))
 
+            ' Two invoices of one supplier may carry the same supplier number in a year (other
+            ' dates): the change another site made to its own one reaches that invoice and leaves
+            ' the site's invoice as it was.
+            Banco.Esegui("INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, StatoInvioSuWeb) VALUES (3" & ValoriDoc(1821).Substring(1) & ", 'F18', '2024-01-10', 1)")
+            Archivio("WSSincr", "INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, IDCassa, EffettuatoDa, OpDaEseguire, LastSincr) VALUES (3" & ValoriDoc(1822).Substring(1) & ", 'F18', '2024-05-10', 'SEDE2', 'SEDE2', 'MOD', '')")
+            Using r As New RispostaAiMessaggi()
+                f = New ObveVik.FrmCaricamentoDati()
+                f.Show()
+                Assert.True(Attendi(Function() f.IsDisposed OrElse f.btnCompletato.Visible, 60), String.Join(" | ", Etichette(f)))
+            End Using
+            Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1821/2024' AND DataFattFornitore = '2024-01-10'"))
+            Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1822/2024' AND DataFattFornitore = '2024-05-10'"))
+
             ' A price list another site left without its mark-up stops the price-list stage: the
             ' error is told instead of a sync that closes as done, and the window can still be closed.
             Archivio("WSSincr", "INSERT INTO TabListiniPrezzi (IDListino, CodiceArticolo, Prezzo, percRicarico, sconto1, sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIva, EffettuatoDa, LastSincr) VALUES (1, 'ART-SEDI18', 10, NULL, 0, 0, 0, 0, 12.2, 1, 0, 0, 1, 0, 22, 'SEDE2', '')")
