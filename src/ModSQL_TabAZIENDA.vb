@@ -55,9 +55,14 @@ Module ModSQL_TabAZIENDA
     '
     ' *  SQL_VerifIcaMultiaziendaPerAziendaCorrente		*************************************************************
     Public Function SQL_VerifIcaMultiaziendaPerAziendaCorrente() As Boolean
-        ' The query text has no WHERE clause, so it does not filter by company, and the value
-        ' comes from whatever TAB_PARAMETRI returns to cl.sqlScalar_bit.
-        SQL_VerifIcaMultiaziendaPerAziendaCorrente = cl.sqlScalar_bit("SELECT AttivaMultiAzienda FROM TAB_PARAMETRI")
+        ' The flag is read from the TAB_PARAMETRI row of intIDAziendaCorrente; no row or a NULL
+        ' flag gives False.
+        Using cn As New SqlConnection(strConnServer()), cmd As New SqlCommand("SELECT AttivaMultiAzienda FROM TAB_PARAMETRI WHERE IDAzienda = @IDAzienda", cn)
+            cmd.Parameters.AddWithValue("@IDAzienda", intIDAziendaCorrente)
+            cn.Open()
+            Dim valore As Object = cmd.ExecuteScalar()
+            Return valore IsNot Nothing AndAlso valore IsNot DBNull.Value AndAlso CBool(valore)
+        End Using
     End Function
 
 

@@ -256,6 +256,16 @@ Public Class AvvioTests
             Assert.Equal("AMDatabase", ObveVik.DB_connessione.strNomeDBCorrente)
             Assert.Equal(idDemo, ObveVik.VariabiliGlobali.intIDAziendaCorrente)
             Assert.Equal(0, ObveVik.VariabiliGlobali.chiudiProgramma)
+
+            ' The multi-company flag is read from the current company's own settings row.
+            Banco.Esegui("INSERT INTO TAB_PARAMETRI (IDAzienda, AttivaMultiAzienda) VALUES (99, 1)")
+            Try
+                ObveVik.VariabiliGlobali.intIDAziendaCorrente = 99
+                Assert.True(ObveVik.ModSQL_TabAZIENDA.SQL_VerifIcaMultiaziendaPerAziendaCorrente())
+            Finally
+                ObveVik.VariabiliGlobali.intIDAziendaCorrente = idDemo
+                Banco.Esegui("DELETE FROM TAB_PARAMETRI WHERE IDAzienda = 99")
+            End Try
         Finally
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             Banco.Esegui("DELETE FROM AZIENDA WHERE Denominazione = 'TEST AVVIO ARCHIVIO'")
