@@ -157,6 +157,8 @@ Public Class DlgStatoLavori
             ' Puts back the ID of the updated row. Nuovo, called next by InserisciModificaRiga,
             ' clears it again.
             txtID.Text = intIDStatoLavori
+
+            VisTutto()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
