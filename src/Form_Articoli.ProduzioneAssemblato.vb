@@ -686,6 +686,11 @@ Partial Public Class Form_Articoli
         intIDTipoConto = Convert.ToInt32(txtIDcontoAcq.Text)
         strTipoConto = SQL_RicavaTipologiaConto(intIDTipoConto)
 
+        ' The load carries the finished product's own VAT code and rate, not those of the last
+        ' component unloaded above.
+        IDCodIVA_ART_Prod = Convert.ToInt32(cmbCodiceIVA.SelectedValue)
+        AliqIVA_ART_Prod = SQL_RicavaAliqIva(IDCodIVA_ART_Prod)
+
         ' The load price is whatever txtTotImportoNC shows, converted back from its formatted
         ' text. It includes cost lines and is per piece, because the grid quantities are per
         ' piece: components worth 50.00 give 50.00 whatever the quantity.

@@ -1210,6 +1210,32 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
+    ''' <summary>A production loads the assembled article with its own VAT code, not its component's.</summary>
+    <Fact>
+    Public Sub ArticoloAssemblato_ProduzioneCaricaConLaSuaIva()
+        Pulisci()
+        Try
+            Dim idAss = NuovoArticolo("TMAGPRIVA")
+            Dim idComp = NuovoArticolo("TMAGPRIVACOMP", prezzoForn:=3D)
+            Dim idIva10 = CInt(Banco.Scalare("SELECT MIN(IDCodiceIva) FROM TabellaCodiciIva WHERE AliquotaIva = 10"))
+            Banco.Esegui("INSERT INTO ARTICOLI_PROD (IDArticolo, IDArtProd, CodArticoloProd, DescrizioneProd, Quantità, PrezzoFornitore, IDCodiceIva, IDMovArticoli, IDTipoConto, IDTipologia) VALUES (" & idAss & ", " & idComp & ", 'TMAGPRIVACOMP', '" & MARCA & " TMAGPRIVACOMP', 1, 3, " & idIva10 & ", 0, 0, 1)")
+            Movimento(idComp, 1, 10, 0)
+            Using r As New RispostaAiMessaggi(DialogResult.Yes)
+                ConFinestra(Of Form_Articoli)(Sub() AperturaForm.ApriArticoloInAnagarafica(New Form, idAss),
+                    Sub(f)
+                        MostraScheda(f.txtQtaDaProdurre)
+                        f.txtQtaDaProdurre.Text = "2"
+                        f.btnQtaDaProdurre.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal({1, 1}, {Banco.Conta("MovimentazioneArticoli", "IDArticolo = " & idComp & " AND TipoMovimento = 'SCARICO' AND CodProduzione > 0 AND IDAliqIva = " & idIva10),
+                                  Banco.Conta("MovimentazioneArticoli", "IDArticolo = " & idAss & " AND TipoMovimento = 'CARICO' AND IDAliqIva = 1 AND AliqIva = 22")})
+        Finally
+            Banco.Esegui("DELETE FROM ARTICOLI_PROD WHERE CodArticoloProd LIKE 'TMAG%'")
+            Pulisci()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The Excel article import reads a VAT code column through the codes associated in its
     ''' VAT window and an article-type column through the texts set in its type window.
