@@ -30,9 +30,10 @@ Partial Public Class Form_RegNCreditoForn
                     ' Setting the row's back colour to white clears any highlight the row had
                     ' before the user acts on it.
                     dgDettagli.Rows(intNumRiga).DefaultCellStyle.BackColor = Color.White
-                    ' A row whose VAT code is 0 has no rate yet, so this double-click does not
-                    ' open the rate dialog for it.
-                    If intIDCodiceIva = 0 Then
+                    ' A row whose VAT code is 0 and whose cell shows no prompt (the heading row of
+                    ' an included document) gets no rate dialog. A row showing the prompt to
+                    ' choose a rate opens it, so it can get one.
+                    If intIDCodiceIva = 0 AndAlso Len2(dgDettagli.Item(nCol_AliquotaIVA, intNumRiga).Value) = 0 Then
                         Exit Sub
                     End If
 

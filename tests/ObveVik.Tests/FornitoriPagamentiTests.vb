@@ -427,6 +427,21 @@ Public Class FornitoriPagamentiTests
             doc.cmbIVA.SelectedValue = idIva
             doc.txtImporto.Text = "50"
             doc.btnAggiungiAlDoc.PerformClick()
+            ' a line added without a VAT code gets one from its rate cell
+            ' (a bound list clears on the second -1, as in Windows Forms)
+            doc.cmbIVA.SelectedIndex = -1
+            doc.cmbIVA.SelectedIndex = -1
+            doc.txtDescrizione.Text = "Trasporto"
+            doc.txtImporto.Text = "10"
+            doc.btnAggiungiAlDoc.PerformClick()
+            Dim senzaIva = doc.dgDettagli.Rows(doc.dgDettagli.RowCount - 1)
+            Using q As New QuandoSiApre(Of ObveVik.frmModAliquote)(Sub(f)
+                                                                      f.dgElenco.CurrentCell = f.dgElenco.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDCodiceIva").Value) = idIva).Cells("Descrizione")
+                                                                      f.btnScegli.PerformClick()
+                                                                  End Sub)
+                DoppioClic(senzaIva.Cells("AliquotaIVA"))
+            End Using
+            Assert.Equal({2, idIva}, {doc.dgDettagli.RowCount, CInt(senzaIva.Cells("IDCodIva").Value)})
             doc.TabSchede.SelectedTab = doc.TabScadenze
             Application.DoEvents()
             Dim righe = doc.dgRatePagamenti.RowCount
