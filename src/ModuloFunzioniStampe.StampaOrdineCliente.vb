@@ -62,7 +62,7 @@ Partial Module ModuloFunzioniStampe
         ' Ora inserisco i dati per le scadenze di pagamento
         Dim DSScadenzeRate As DataSet = ModSQL_TabPagamenti.SQL_DSTabPagamenti("AND IDDocumento = '" & intIDDocOrdine & "'", "DataScadenzaRata")
         Dim strDataScadRata As String
-        Dim strImportoRata As Single
+        Dim strImportoRata As Decimal
         Dim strScadenzaRata As String
         Dim strImportiRata As String
         Dim intCount As Integer = 1
@@ -180,6 +180,7 @@ Partial Module ModuloFunzioniStampe
         Parametri.Add(New ReportParameter("par_SommaImposta", strSomma_Imposta))
         Parametri.Add(New ReportParameter("par_iva", strSomma_Iva))
         Parametri.Add(New ReportParameter("par_DescrizioneIVA", strDescrizioneIVA))
+        Parametri.Add(New ReportParameter("par_Scadenze", strImportiRata & strImportoTotaleRata))
         Parametri.Add(New ReportParameter("par_PrzIvati", CStr(bitStampaPrzIvati)))
 
         Dim dtsDatiDocum As DataSet = DSTabDocumenti(intIDDocOrdine)

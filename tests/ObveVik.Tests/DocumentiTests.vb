@@ -869,6 +869,25 @@ Public Class DocumentiTests
         Assert.Contains("123.456,78", scadenze2)
     End Sub
 
+    ''' <summary>The customer order's print gets every instalment with its cents, the fifth too.</summary>
+    <Fact>
+    Public Sub OrdineCliente_StampaTutteLeRate()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(5, Nothing, "2")
+            Registra(doc)
+            doc.Close()
+        End Using
+        Dim id = DocumentiDelCliente(5).Single()
+        For mese = 1 To 5
+            Banco.Esegui("INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, DataScadenzaRata, ImportoRata) VALUES (1, " & id & ", 5, '2030-0" & mese & "-28', 1234567.89)")
+        Next
+        Dim par As IEnumerable(Of Microsoft.Reporting.WinForms.ReportParameter) = ObveVik.ModuloFunzioniStampe.Parametri_StampaOrdineCliente(id, False, False, False, "Modello1")
+        Dim scadenze = par.Single(Function(p) p.Name = "par_Scadenze").Values(0)
+        Assert.Contains("Scad. 1: ", scadenze)
+        Assert.Contains("Scad. 5: ", scadenze)
+        Assert.Contains("1.234.567,89", scadenze)
+    End Sub
+
 End Class
 
 ''' <summary>
