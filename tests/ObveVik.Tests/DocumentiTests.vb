@@ -888,6 +888,26 @@ Public Class DocumentiTests
         Assert.Contains("1.234.567,89", scadenze)
     End Sub
 
+    ''' <summary>The account type chosen for an under-stock line shows its description and keeps its ID.</summary>
+    <Fact>
+    Public Sub OrdineSottoscorta_TipoContoSceltoNellaRiga()
+        Dim valori As Object() = Nothing
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "8")
+            doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+            Using q As New QuandoSiApre(Of ObveVik.frmArtSottoscortaPerOrdine)(
+                Sub(f)
+                    f.ModificaTipoContoInDg(7, "Merci c/vendite", 0)
+                    valori = {f.dgDettagli.Item("colTipoConto", 0).Value, f.dgDettagli.Item("IDTipoConto", 0).Value}
+                    f.Close()
+                End Sub)
+                doc.btnGeneraOrdineSottoscorta.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("Merci c/vendite  (Apri...)", CStr(valori(0)))
+        Assert.Equal(7, CInt(valori(1)))
+    End Sub
+
 End Class
 
 ''' <summary>
