@@ -61,21 +61,25 @@ Partial Public Class frmConfigPrint
     ''' <summary>
     ''' Adds valore to the nine horizontal positions of the detail columns and the right vertical
     ''' line, reading each from its text box and writing it back, so the spacing between them is
-    ''' kept. Each box must hold text CType can read as Single under the current culture. There is
-    ''' no lower bound: a column at 3 shifted by -5 becomes -2.
+    ''' kept. As on saving, an empty box counts as 0 and an unreadable one is refused with a
+    ''' message. There is no lower bound: a column at 3 shifted by -5 becomes -2.
     ''' </summary>
     Public Sub AggSottraiPosX(valore As Single)
-        ' All nine values are parsed before any is changed, so an empty or unreadable box makes
-        ' CType throw while the form is still unchanged.
-        Dim colcodart As Single = CType(txtColCodArt.Text, Single)
-        Dim coldescrizione As Single = CType(txtDescrizione.Text, Single)
-        Dim colqta As Single = CType(txtQTa.Text, Single)
-        Dim colprezzo As Single = CType(txtPrezzo.Text, Single)
-        Dim colimporto As Single = CType(txtImporto.Text, Single)
-        Dim colum As Single = CType(txtUM.Text, Single)
-        Dim colsconto As Single = CType(txtSconto.Text, Single)
-        Dim colCodIva As Single = CType(txtCOdIva.Text, Single)
-        Dim xlineaverticaleDx As Single = CType(txtXLineaVerticaleDx.Text, Single)
+        ' All nine values are checked and parsed before any is changed, so a refused box leaves
+        ' the form unchanged.
+        If Not CampiNumericiValidi(txtColCodArt, txtDescrizione, txtQTa, txtPrezzo, txtImporto, txtUM, txtSconto, txtCOdIva, txtXLineaVerticaleDx) Then
+            MessageBox.Show("Inserire un valore numerico valido", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        Dim colcodart As Single = DbDecimal(txtColCodArt.Text)
+        Dim coldescrizione As Single = DbDecimal(txtDescrizione.Text)
+        Dim colqta As Single = DbDecimal(txtQTa.Text)
+        Dim colprezzo As Single = DbDecimal(txtPrezzo.Text)
+        Dim colimporto As Single = DbDecimal(txtImporto.Text)
+        Dim colum As Single = DbDecimal(txtUM.Text)
+        Dim colsconto As Single = DbDecimal(txtSconto.Text)
+        Dim colCodIva As Single = DbDecimal(txtCOdIva.Text)
+        Dim xlineaverticaleDx As Single = DbDecimal(txtXLineaVerticaleDx.Text)
         ' Worked example: with txtColCodArt at 10, txtPrezzo at 120 and an amount of 5 from
         ' btnAddX, they become 15 and 125; the gap of 110 between them stays the same.
         colcodart += valore

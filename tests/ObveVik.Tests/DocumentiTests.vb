@@ -908,6 +908,31 @@ Public Class DocumentiTests
         Assert.Equal(7, CInt(valori(1)))
     End Sub
 
+    ''' <summary>
+    ''' The print layout's column shift: an empty column position counts as 0, an unreadable one is
+    ''' refused with a message and nothing moves.
+    ''' </summary>
+    <Fact>
+    Public Sub ImpostazioniStampa_SpostaColonneConPosizioneVuotaONonValida()
+        Using r As New RispostaAiMessaggi(), f As New ObveVik.frmConfigPrint()
+            f.Show()
+            Dim pagina = f.btnAddX.Parent
+            While pagina IsNot Nothing
+                If TypeOf pagina Is TabPage Then CType(pagina.Parent, TabControl).SelectedTab = CType(pagina, TabPage)
+                pagina = pagina.Parent
+            End While
+            f.txtColCodArt.Text = "10"
+            f.txtDescrizione.Text = ""
+            f.txtAggSottraiXPos.Text = "5"
+            f.btnAddX.PerformClick()
+            Assert.Equal({"15", "5"}, {f.txtColCodArt.Text, f.txtDescrizione.Text})
+            f.txtQTa.Text = ","
+            f.btnMenoX.PerformClick()
+            Assert.Equal("15", f.txtColCodArt.Text)
+            Assert.Contains("Inserire un valore numerico valido", r.Messaggi)
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
