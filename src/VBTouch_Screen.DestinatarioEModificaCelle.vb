@@ -269,7 +269,8 @@ Partial Public Class VBTouch_Screen
 
     ''' <summary>
     ''' AperturaForm.visStati shows the country list. A non-zero intElementoSel counts as a choice,
-    ''' and the field is then filled from ISO code IT. Zero restores the text that was there before.
+    ''' and the field is then filled with that country's description. Zero restores the text that
+    ''' was there before.
     ''' </summary>
     Private Sub btnNazioneD_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNazioneD.Click
         Try
@@ -283,7 +284,12 @@ Partial Public Class VBTouch_Screen
                 cmbNazione_D.Text = strNazion
                 Exit Sub
             Else
-                cmbNazione_D.Text = SQL_RicavaStatoDaCodISO("IT")
+                Using connection As New System.Data.SqlClient.SqlConnection(strConnServer)
+                    Dim command As New SqlClient.SqlCommand("SELECT Descrizione FROM Tab_CodiciISOStati WHERE IDStato = @IDStato", connection)
+                    command.Parameters.AddWithValue("@IDStato", intElementoSel)
+                    connection.Open()
+                    cmbNazione_D.Text = Trim(Convert.ToString(command.ExecuteScalar()))
+                End Using
             End If
 
         Catch ex As Exception
