@@ -29,7 +29,7 @@ Public Class GestionePrenotazioniMat_OLD
             IDDOC, NumeroDoc, AnnoDoc, REPLACE(STR(anncomp, 4),' ','0') + ' del ' + dbo.FormatoData(datadoc) AS dataDOC 
                                      , dbo.FormatoValuta4Dec(totdareinc,2) FROM DocumentiTestate " & qLocalString_F10 &
                        " ORDER BY IDDOC desc , NumeroDoc DESC,  REPLACE(STR(anncomp, 4),' ','0') DESC"
-
+        Me.DG_Anagrafica1.DataSource = cl._DataSet(qLocalString, "DocumentiTestate").Tables(0)
 
     End Sub
 
