@@ -869,6 +869,70 @@ Public Class DocumentiTests
         Assert.Contains("123.456,78", scadenze2)
     End Sub
 
+    ''' <summary>The customer order's print gets every instalment with its cents, the fifth too.</summary>
+    <Fact>
+    Public Sub OrdineCliente_StampaTutteLeRate()
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(5, Nothing, "2")
+            Registra(doc)
+            doc.Close()
+        End Using
+        Dim id = DocumentiDelCliente(5).Single()
+        For mese = 1 To 5
+            Banco.Esegui("INSERT INTO TabPagamenti (IDAzienda, IDDocumento, TipoDocumento, DataScadenzaRata, ImportoRata) VALUES (1, " & id & ", 5, '2030-0" & mese & "-28', 1234567.89)")
+        Next
+        Dim par As IEnumerable(Of Microsoft.Reporting.WinForms.ReportParameter) = ObveVik.ModuloFunzioniStampe.Parametri_StampaOrdineCliente(id, False, False, False, "Modello1")
+        Dim scadenze = par.Single(Function(p) p.Name = "par_Scadenze").Values(0)
+        Assert.Contains("Scad. 1: ", scadenze)
+        Assert.Contains("Scad. 5: ", scadenze)
+        Assert.Contains("1.234.567,89", scadenze)
+    End Sub
+
+    ''' <summary>The account type chosen for an under-stock line shows its description and keeps its ID.</summary>
+    <Fact>
+    Public Sub OrdineSottoscorta_TipoContoSceltoNellaRiga()
+        Dim valori As Object() = Nothing
+        Using r As New RispostaAiMessaggi(DialogResult.Yes)
+            Dim doc = Compila(2, "FIMM", "8")
+            doc.TabControl1.SelectedTab = doc.TabDettagliDocumento
+            Using q As New QuandoSiApre(Of ObveVik.frmArtSottoscortaPerOrdine)(
+                Sub(f)
+                    f.ModificaTipoContoInDg(7, "Merci c/vendite", 0)
+                    valori = {f.dgDettagli.Item("colTipoConto", 0).Value, f.dgDettagli.Item("IDTipoConto", 0).Value}
+                    f.Close()
+                End Sub)
+                doc.btnGeneraOrdineSottoscorta.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("Merci c/vendite  (Apri...)", CStr(valori(0)))
+        Assert.Equal(7, CInt(valori(1)))
+    End Sub
+
+    ''' <summary>
+    ''' The print layout's column shift: an empty column position counts as 0, an unreadable one is
+    ''' refused with a message and nothing moves.
+    ''' </summary>
+    <Fact>
+    Public Sub ImpostazioniStampa_SpostaColonneConPosizioneVuotaONonValida()
+        Using r As New RispostaAiMessaggi(), f As New ObveVik.frmConfigPrint()
+            f.Show()
+            Dim pagina = f.btnAddX.Parent
+            While pagina IsNot Nothing
+                If TypeOf pagina Is TabPage Then CType(pagina.Parent, TabControl).SelectedTab = CType(pagina, TabPage)
+                pagina = pagina.Parent
+            End While
+            f.txtColCodArt.Text = "10"
+            f.txtDescrizione.Text = ""
+            f.txtAggSottraiXPos.Text = "5"
+            f.btnAddX.PerformClick()
+            Assert.Equal({"15", "5"}, {f.txtColCodArt.Text, f.txtDescrizione.Text})
+            f.txtQTa.Text = ","
+            f.btnMenoX.PerformClick()
+            Assert.Equal("15", f.txtColCodArt.Text)
+            Assert.Contains("Inserire un valore numerico valido", r.Messaggi)
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
