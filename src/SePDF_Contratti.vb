@@ -55,7 +55,7 @@ Public Class SePDF_Contratti
     End Sub
 
 
-    Private Sub btnModificaPathPDF_Click(sender As Object, e As EventArgs)
+    Private Sub btnModificaPathPDF_Click(sender As Object, e As EventArgs) Handles btnModificaPathPDF.Click
 
         Dim FolderBrowserDialog1 As New FolderBrowserDialog
 
