@@ -1318,7 +1318,7 @@ Public Class ImportaArticoli
                 ' verifico che il file esiste
                 If Not System.IO.File.Exists(PercorsoFile) Then
                     ' File non trovato lo scarico
-                    Dim URL As String = "http://www.downloads.example/App/"
+                    Dim URL As String = "https://www.downloads.example/App/"
 
                     Dim frmDown As New frmDownloadAgg
                     frmDown.Owner = Me

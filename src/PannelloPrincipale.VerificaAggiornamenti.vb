@@ -224,7 +224,7 @@ Partial Public Class PannelloPrincipale
                     Exit Sub
                 End If
 
-                Dim URL As String = "http://www.assistenza-software.example/assistenza/"
+                Dim URL As String = "https://www.assistenza-software.example/assistenza/"
                 Dim ScaricaAggiornamento As New frmDownloadAgg
                 ScaricaAggiornamento.Owner = Me
                 ScaricaAggiornamento.lblInfoDownload.Text = "Download Teleassistenza EvraLix"
