@@ -70,11 +70,13 @@ Public Class frmDownloadAgg
     Private Sub W_DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles W.DownloadFileCompleted
         If e.Cancelled Then
             MessageBox.Show("Il download è stato cancellato!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            File.Delete(percorso)
             lblStatus.Text = vbNullString
             Close()
 
         ElseIf e.Error IsNot Nothing Then
             MessageBox.Show("Si è verificato un errore: " & e.Error.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            File.Delete(percorso)
         Else
             MessageBox.Show("Download completato con successo!", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -200,6 +200,31 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
+    ''' Accepting the download when the server cannot be reached leaves no empty program behind,
+    ''' which a later click would start instead of offering the download again.
+    ''' </summary>
+    <Fact>
+    Public Sub Teleassistenza_DownloadFallitoNonLasciaIlProgramma()
+        Dim scaricato = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ObveVik.frmDownloadAgg).Assembly.Location), "teleassistenza", "teleassistenzafg.exe")
+        If IO.File.Exists(scaricato) Then IO.File.Delete(scaricato)
+        Try
+            Using r As New RispostaAiMessaggi(DialogResult.OK),
+                  a As New AzioneSuFinestre("frmDownloadAgg", Sub(f)
+                                                                  Gesti.Attendi(Function() CType(f, ObveVik.frmDownloadAgg).btnDownload.Enabled)
+                                                                  f.Close()
+                                                              End Sub)
+                AvvioTests.Premi("btnTeleassistenza_Click")
+                Assert.StartsWith("Si è verificato un errore", r.Messaggi(1))
+                Assert.StartsWith("Il file nel percorso", r.Messaggi.Last())
+            End Using
+            Assert.False(IO.File.Exists(scaricato))
+        Finally
+            If IO.File.Exists(scaricato) Then IO.File.Delete(scaricato)
+            AvvioTests.ChiudiPannello()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The FatturaPro link asks the licence service whether this licence has the service;
     ''' the licence service knows no such customer, so the portal is not opened.
     ''' </summary>
