@@ -338,83 +338,83 @@ Partial Public Class FormAggiornamenti
             ' TabModalitaPagamento's are TabePagamenti$..., so each must match what that database
             ' really holds.
             sqlstr = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_AGENTE' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ARTICOLI_AGENTE DROP PK_ARTICOLI_AGENTE ALTER TABLE ARTICOLI_AGENTE DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ARTICOLI_AGENTE DROP PK_ARTICOLI_AGENTE ALTER TABLE ARTICOLI_AGENTE DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_CLIENTE' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ARTICOLI_CLIENTE DROP PK_ARTICOLI_CLIENTE ALTER TABLE ARTICOLI_CLIENTE DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ARTICOLI_CLIENTE DROP PK_ARTICOLI_CLIENTE ALTER TABLE ARTICOLI_CLIENTE DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_POS_VB' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ARTICOLI_POS_VB DROP PK_ARTICOLI_POS_VB ALTER TABLE ARTICOLI_POS_VB DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ARTICOLI_POS_VB DROP PK_ARTICOLI_POS_VB ALTER TABLE ARTICOLI_POS_VB DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_PROD' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ARTICOLI_PROD DROP PK_ARTICOLI_PROD ALTER TABLE ARTICOLI_PROD DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ARTICOLI_PROD DROP PK_ARTICOLI_PROD ALTER TABLE ARTICOLI_PROD DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_REPARTI' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ARTICOLI_REPARTI DROP PK_ARTICOLI_REPARTI ALTER TABLE ARTICOLI_REPARTI DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ARTICOLI_REPARTI DROP PK_ARTICOLI_REPARTI ALTER TABLE ARTICOLI_REPARTI DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'CATEGORIE' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE CATEGORIE DROP CATEGORIE$PrimaryKey ALTER TABLE CATEGORIE DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE CATEGORIE DROP CATEGORIE$PrimaryKey ALTER TABLE CATEGORIE DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneMerce' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE DestinazioneMerce DROP PK_DestinazioneMerce ALTER TABLE DestinazioneMerce DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE DestinazioneMerce DROP PK_DestinazioneMerce ALTER TABLE DestinazioneMerce DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneTipo' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE DestinazioneTipo DROP PK_DestinazioneTipo_1 ALTER TABLE DestinazioneTipo DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE DestinazioneTipo DROP PK_DestinazioneTipo_1 ALTER TABLE DestinazioneTipo DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ElencoProvvigioni' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE ElencoProvvigioni DROP PK_ElencoProvvigioni ALTER TABLE ElencoProvvigioni DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE ElencoProvvigioni DROP PK_ElencoProvvigioni ALTER TABLE ElencoProvvigioni DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'GestioneFido' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE GestioneFido DROP PK_GestioneFido ALTER TABLE GestioneFido DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE GestioneFido DROP PK_GestioneFido ALTER TABLE GestioneFido DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseCalcolate' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE SpeseCalcolate DROP PK_SpeseCalcolate ALTER TABLE SpeseCalcolate DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE SpeseCalcolate DROP PK_SpeseCalcolate ALTER TABLE SpeseCalcolate DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseDocumento' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE SpeseDocumento DROP PK_SpeseDocumento ALTER TABLE SpeseDocumento DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE SpeseDocumento DROP PK_SpeseDocumento ALTER TABLE SpeseDocumento DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_NaturaGiuridica' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE Tab_NaturaGiuridica DROP PK_Tab_NaturaGiuridica ALTER TABLE Tab_NaturaGiuridica DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE Tab_NaturaGiuridica DROP PK_Tab_NaturaGiuridica ALTER TABLE Tab_NaturaGiuridica DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_TipoConto' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE Tab_TipoConto DROP PK_Tab_TipoConto ALTER TABLE Tab_TipoConto DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE Tab_TipoConto DROP PK_Tab_TipoConto ALTER TABLE Tab_TipoConto DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabAspettoBeni' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TabAspettoBeni$IDAspettoBeni ON TabAspettoBeni; ALTER TABLE TabAspettoBeni DROP TabAspettoBeni$PrimaryKey; ALTER TABLE TabAspettoBeni DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TabAspettoBeni$IDAspettoBeni ON TabAspettoBeni; ALTER TABLE TabAspettoBeni DROP TabAspettoBeni$PrimaryKey; ALTER TABLE TabAspettoBeni DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabBanche' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabBanche DROP PK_TabBanche; ALTER TABLE TabBanche DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabBanche DROP PK_TabBanche; ALTER TABLE TabBanche DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabCausaleTrasporto' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TabCausaleTrasporto$IDCausale ON TabCausaleTrasporto; ALTER TABLE TabCausaleTrasporto DROP TabCausaleTrasporto$PrimaryKey; ALTER TABLE TabCausaleTrasporto DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TabCausaleTrasporto$IDCausale ON TabCausaleTrasporto; ALTER TABLE TabCausaleTrasporto DROP TabCausaleTrasporto$PrimaryKey; ALTER TABLE TabCausaleTrasporto DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabeAmezzo' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TabeAmezzo$IDAmezzo ON TabeAmezzo; ALTER TABLE TabeAmezzo DROP TabeAmezzo$PrimaryKey; ALTER TABLE TabeAmezzo DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TabeAmezzo$IDAmezzo ON TabeAmezzo; ALTER TABLE TabeAmezzo DROP TabeAmezzo$PrimaryKey; ALTER TABLE TabeAmezzo DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaCodiciIva' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TabellaCodiciIva$CodiceIva ON TabellaCodiciIva; ALTER TABLE TabellaCodiciIva DROP TabellaCodiciIva$IDCodiceIva; ALTER TABLE TabellaCodiciIva DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TabellaCodiciIva$CodiceIva ON TabellaCodiciIva; ALTER TABLE TabellaCodiciIva DROP TabellaCodiciIva$IDCodiceIva; ALTER TABLE TabellaCodiciIva DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaRegistri' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabellaRegistri DROP PK_TabellaRegistri ALTER TABLE TabellaRegistri DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabellaRegistri DROP PK_TabellaRegistri ALTER TABLE TabellaRegistri DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaUnitaMisura' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabellaUnitaMisura DROP TabellaUnitaMisura$IDUnitaMisura ALTER TABLE TabellaUnitaMisura DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabellaUnitaMisura DROP TabellaUnitaMisura$IDUnitaMisura ALTER TABLE TabellaUnitaMisura DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TAbePorto' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TAbePorto$IDPorto ON TAbePorto; ALTER TABLE TAbePorto DROP TAbePorto$PrimaryKey; ALTER TABLE TAbePorto DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TAbePorto$IDPorto ON TAbePorto; ALTER TABLE TAbePorto DROP TAbePorto$PrimaryKey; ALTER TABLE TAbePorto DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabImpostaScadenzaIVA' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabImpostaScadenzaIVA DROP PK_TabImpostaScadenzaIVA ALTER TABLE TabImpostaScadenzaIVA DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabImpostaScadenzaIVA DROP PK_TabImpostaScadenzaIVA ALTER TABLE TabImpostaScadenzaIVA DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMagazzini' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabMagazzini DROP PK_TabMagazzini ALTER TABLE TabMagazzini DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabMagazzini DROP PK_TabMagazzini ALTER TABLE TabMagazzini DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMemo' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabMemo DROP PK_TabMemo ALTER TABLE TabMemo DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabMemo DROP PK_TabMemo ALTER TABLE TabMemo DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabModalitaPagamento' AND COLUMN_NAME = 'IDOld') " &
-            "DROP INDEX TabePagamenti$IDPagamenti ON TabModalitaPagamento; ALTER TABLE TabModalitaPagamento DROP TabePagamenti$PrimaryKey; ALTER TABLE TabModalitaPagamento DROP COLUMN IDOld " &
+            "BEGIN DROP INDEX TabePagamenti$IDPagamenti ON TabModalitaPagamento; ALTER TABLE TabModalitaPagamento DROP TabePagamenti$PrimaryKey; ALTER TABLE TabModalitaPagamento DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNoteDocumento' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabNoteDocumento DROP PK_TabNoteDocumento; ALTER TABLE TabNoteDocumento DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabNoteDocumento DROP PK_TabNoteDocumento; ALTER TABLE TabNoteDocumento DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNotePieDiPagina' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabNotePieDiPagina DROP PK_TabNotePieDiPagina; ALTER TABLE TabNotePieDiPagina DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabNotePieDiPagina DROP PK_TabNotePieDiPagina; ALTER TABLE TabNotePieDiPagina DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNumerazioneSec' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabNumerazioneSec DROP PK_TabNumerazioneSec; ALTER TABLE TabNumerazioneSec DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabNumerazioneSec DROP PK_TabNumerazioneSec; ALTER TABLE TabNumerazioneSec DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPagamenti' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabPagamenti DROP PK_TabPagamenti; ALTER TABLE TabPagamenti DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabPagamenti DROP PK_TabPagamenti; ALTER TABLE TabPagamenti DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNota' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabPrimaNota DROP PK_TabPrimaNota; ALTER TABLE TabPrimaNota DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabPrimaNota DROP PK_TabPrimaNota; ALTER TABLE TabPrimaNota DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNotaContabile' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabPrimaNotaContabile DROP PK_TabPrimaNotaContabile; ALTER TABLE TabPrimaNotaContabile DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabPrimaNotaContabile DROP PK_TabPrimaNotaContabile; ALTER TABLE TabPrimaNotaContabile DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPromemoriaConti' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabPromemoriaConti DROP PK_TabPromemoriaConti; ALTER TABLE TabPromemoriaConti DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabPromemoriaConti DROP PK_TabPromemoriaConti; ALTER TABLE TabPromemoriaConti DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabRegFatturaPagamenti_Dettaglio' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabRegFatturaPagamenti_Dettaglio DROP PK_TabRegFatturaPagamenti_Dettaglio; ALTER TABLE TabRegFatturaPagamenti_Dettaglio DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabRegFatturaPagamenti_Dettaglio DROP PK_TabRegFatturaPagamenti_Dettaglio; ALTER TABLE TabRegFatturaPagamenti_Dettaglio DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServerSMTP' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabServerSMTP DROP PK_TabServerSMTP; ALTER TABLE TabServerSMTP DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabServerSMTP DROP PK_TabServerSMTP; ALTER TABLE TabServerSMTP DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServiziOfferti' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabServiziOfferti DROP PK_TabServiziOfferti; ALTER TABLE TabServiziOfferti DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabServiziOfferti DROP PK_TabServiziOfferti; ALTER TABLE TabServiziOfferti DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneArticolo' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabUbicazioneArticolo DROP PK_TabUbicazioneArticolo; ALTER TABLE TabUbicazioneArticolo DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabUbicazioneArticolo DROP PK_TabUbicazioneArticolo; ALTER TABLE TabUbicazioneArticolo DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneVoci' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE TabUbicazioneVoci DROP PK_TabUbicazioneVoci; ALTER TABLE TabUbicazioneVoci DROP COLUMN IDOld " &
+            "BEGIN ALTER TABLE TabUbicazioneVoci DROP PK_TabUbicazioneVoci; ALTER TABLE TabUbicazioneVoci DROP COLUMN IDOld END " &
             "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'IDOld') " &
-            "ALTER TABLE UTENTI DROP PK_UTENTI; ALTER TABLE UTENTI DROP COLUMN IDOld "
+            "BEGIN ALTER TABLE UTENTI DROP PK_UTENTI; ALTER TABLE UTENTI DROP COLUMN IDOld END "
 
             Dim cmd As New SqlClient.SqlCommand(sqlstr, cn)
 
