@@ -219,9 +219,8 @@ Partial Public Class FormAggiornamenti
         Dim strsql As String
 
         ' Drops each listed UTENTI column that is still present, each under its own guard, then
-        ' makes sure Note, Code and Code2 exist. Note is dropped earlier in the same batch, so the
-        ' final guard always finds it missing and re-adds it as an empty nvarchar(MAX) column.
-        ' Existing Note contents are therefore discarded on every run.
+        ' makes sure Note, Code and Code2 exist. Note is kept with its contents; it is added as
+        ' an empty nvarchar(MAX) column only where it is missing.
         strsql = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'CodiceFiscale') ALTER TABLE UTENTI DROP COLUMN CodiceFiscale" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Cognome') ALTER TABLE UTENTI DROP COLUMN Cognome" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Nome') ALTER TABLE UTENTI DROP COLUMN Nome" &
@@ -234,8 +233,6 @@ Partial Public Class FormAggiornamenti
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Cellulare') ALTER TABLE UTENTI DROP COLUMN Cellulare" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'email') ALTER TABLE UTENTI DROP COLUMN email" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Mansione') ALTER TABLE UTENTI DROP COLUMN Mansione" &
-                " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Note') ALTER TABLE UTENTI DROP COLUMN Note" &
-                " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'Note') ALTER TABLE UTENTI DROP COLUMN Note" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'gestClienti') ALTER TABLE UTENTI DROP COLUMN gestClienti" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'gestFornitori') ALTER TABLE UTENTI DROP COLUMN gestFornitori" &
                 " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'gestArticoli') ALTER TABLE UTENTI DROP COLUMN gestArticoli" &
