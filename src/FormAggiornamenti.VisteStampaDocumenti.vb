@@ -209,10 +209,10 @@ Partial Public Class FormAggiornamenti
         '---------------------------------------------------------------------------------------------------------------------------
         cn.Open()
 
-        ' The SELECT reads Bolle_Dettagli with the same grouping as Vista_SommaAliqIva_DDT, so
-        ' both views return the same rows.
+        ' The SELECT reads the invoice lines, FattImmAcc_Dettaglio, with the same grouping as
+        ' Vista_SommaAliqIva_DDT.
         str = "CREATE VIEW Vista_SommaAliqIva_Fattura AS SELECT TOP (100) PERCENT IDDocumento, AliquotaIVA, SUM(ImpostaRiga) AS ImpostaRiga, SUM(TotaleRiga) AS TotaleRiga," &
-            " IDCodiceIva FROM Bolle_Dettagli GROUP BY IDDocumento, IDCodiceIva, AliquotaIVA ORDER BY AliquotaIVA DESC"
+            " IDCodiceIva FROM FattImmAcc_Dettaglio GROUP BY IDDocumento, IDCodiceIva, AliquotaIVA ORDER BY AliquotaIVA DESC"
 
         Dim cmd2 As New SqlClient.SqlCommand(str, cn)
         Dim dr2 As SqlClient.SqlDataReader = cmd2.ExecuteReader()
