@@ -189,8 +189,8 @@ Partial Public Class FormAggiornamenti
     End Sub
     ''' <summary>
     ''' Carries every AZIENDA2 row into AZIENDA with its IDAzienda unchanged, so CreaTabAZIENDA must
-    ''' have run first. Tables are named in the two-part [BelbeRel].[...] form, and there is no
-    ''' USE prefix.
+    ''' have run first. Tables are named in the three-part [BelbeRel].[dbo].[...] form, and there is
+    ''' no USE prefix.
     ''' </summary>
     Public Sub CopiaDatiDaTabAZIENDA2_In_TabAZIENDA()
         Dim cn As New SqlConnection(DB_connessione.strConnServer)
@@ -199,7 +199,7 @@ Partial Public Class FormAggiornamenti
         ' The same forty columns appear in the same order on both sides, BLOBData included, so the
         ' image data moves with its row. A duplicate IDAzienda breaks the primary key and stops
         ' the whole single-statement insert.
-        Dim strSQL As String = " INSERT INTO [BelbeRel].[AZIENDA] ([IDAzienda],[Denominazione],[Telefono1],[Telefono2],[Fax],[Email],[SitoWeb],[Indirizzo],[Città],[Provincia],[Cap],[IndirizzoSO],[CittàSO],[ProvinciaSO],[CapSO],[Telefono1SO] " &
+        Dim strSQL As String = " INSERT INTO [BelbeRel].[dbo].[AZIENDA] ([IDAzienda],[Denominazione],[Telefono1],[Telefono2],[Fax],[Email],[SitoWeb],[Indirizzo],[Città],[Provincia],[Cap],[IndirizzoSO],[CittàSO],[ProvinciaSO],[CapSO],[Telefono1SO] " &
                   " ,[Telefono2SO],[FaxSO],[Indirizzo_Sede2],[Città_Sede2],[Provincia_Sede2],[Cap_Sede2],[Telefono_Sede2],[Fax_Sede2],[BLOBData] " &
                   ",[PartitaIVA],[CodiceFiscale],[NumCCIAA],[Settore],[Amministratore],[IDBancaPredef],[NomeBanca],[CodIBAN],[CodCIN],[CodABI] " &
                   ",[CodCAB],[NumeroCC],[CodBIC],[Homebanking],[PathFileLogo]) " &
@@ -207,7 +207,7 @@ Partial Public Class FormAggiornamenti
                   ",[Telefono2SO],[FaxSO],[Indirizzo_Sede2],[Città_Sede2],[Provincia_Sede2],[Cap_Sede2],[Telefono_Sede2],[Fax_Sede2],[BLOBData] " &
                   ",[PartitaIVA],[CodiceFiscale],[NumCCIAA],[Settore],[Amministratore],[IDBancaPredef],[NomeBanca],[CodIBAN],[CodCIN],[CodABI] " &
                   ",[CodCAB],[NumeroCC],[CodBIC],[Homebanking],[PathFileLogo] " &
-                  "FROM [BelbeRel].[AZIENDA2] "
+                  "FROM [BelbeRel].[dbo].[AZIENDA2] "
 
         Dim cmd As SqlCommand = New SqlCommand(strSQL, cn)
         ' Executes the insert; nothing is read back.
@@ -226,7 +226,7 @@ Partial Public Class FormAggiornamenti
         ' The USE prefix sets the session's database before the INSERT. Every value is copied as
         ' stored, including PasswordWeb, Fido and the totals TotaleFatturato, TotalePagato and
         ' TotaleDaPagare, so nothing is recomputed. The column lists pair by position.
-        Dim strSQL As String = "USE [BelbeRel] INSERT INTO [BelbeRel].[ANAGRAFICA] ([IDAnagrafica],[Codice],[TipoContatto],[IDTipologia],[IDAzienda],[IDNaturaGiuridica],[DescrizioneNominativo] " &
+        Dim strSQL As String = "USE [BelbeRel] INSERT INTO [BelbeRel].[dbo].[ANAGRAFICA] ([IDAnagrafica],[Codice],[TipoContatto],[IDTipologia],[IDAzienda],[IDNaturaGiuridica],[DescrizioneNominativo] " &
                            ",[RiferimentoPersona],[RagSociale],[Cognome],[Nome],[DataDiNascita],[ComuneNascita],[IDStatoCivile],[Piva] " &
                            ",[CodiceFiscale],[Indirizzo],[Cap],[Città],[Provincia],[Telefono],[Telefono2],[Cellulare],[Fax],[Email] " &
                            ",[SitoWeb],[Listino],[IDCodiceIVA],[SelezionataIVA],[DescrizioneIVA],[IDBanca],[Banca],[ABI],[CAB],[CCNum] " &
@@ -240,7 +240,7 @@ Partial Public Class FormAggiornamenti
                            ",[CIN],[IBAN],[IDModPagamento],[Note],[IDAgenteAssociato],[Provvigione],[Affidabilita],[CreditoIniziale] " &
                            ",[TotaleFatturato],[TotalePagato],[TotaleDaPagare],[Fido],[Nazione],[Sconto],[PasswordWeb],[Sconto1] " &
                            ",[Sconto2],[Sconto3],[IDDestinazionePred],[IDSpedizionaAMezzo],[IDPorto],[IDVettore] " &
-                           "FROM [BelbeRel].[ANAGRAFICA2] "
+                           "FROM [BelbeRel].[dbo].[ANAGRAFICA2] "
 
         ' The USE and the INSERT run together as one batch through this command.
         Dim cmd As SqlCommand = New SqlCommand(strSQL, cn)

@@ -22,7 +22,7 @@ Partial Public Class FormAggiornamenti
         ' tokens: for example, ") " is followed by "SELECT ". USE switches the session to BelbeRel
         ' whatever database the connection string opens.
         sqlstr = "USE [BelbeRel] " &
-        "INSERT INTO [BelbeRel].[Tab_SkTrasporto] " &
+        "INSERT INTO [BelbeRel].[dbo].[Tab_SkTrasporto] " &
         "([IDSkTrasporto]" &
         ",[IDDocumento]" &
         ",[StampaSk]" &
@@ -106,7 +106,7 @@ Partial Public Class FormAggiornamenti
         ",[ComuneLuogoScarico]" &
         ",[CapLuogoScarico]" &
         ",[PrLuogoScarico] " &
-        " FROM [BelbeRel].[Tab_SkTrasporto2] "
+        " FROM [BelbeRel].[dbo].[Tab_SkTrasporto2] "
 
         Dim cmd As New SqlClient.SqlCommand(sqlstr, cn)
 
@@ -169,7 +169,7 @@ Partial Public Class FormAggiornamenti
         ' non-ASCII letter, which reaches the server intact because the command text is sent as
         ' Unicode.
         sqlstr = "USE [BelbeRel] " &
-        "INSERT INTO [BelbeRel].[ARTICOLI] " &
+        "INSERT INTO [BelbeRel].[dbo].[ARTICOLI] " &
         "([IDArticolo]" &
         ",[IDAzienda]" &
         ",[CodiceArticolo]" &
@@ -243,7 +243,7 @@ Partial Public Class FormAggiornamenti
         ",[IDTipologiaArticolo]" &
         ",[UltimoFornitore]" &
         ",[AliquotaIva] " &
-        "FROM [BelbeRel].[ARTICOLI2] "
+        "FROM [BelbeRel].[dbo].[ARTICOLI2] "
 
         Dim cmd As New SqlClient.SqlCommand(sqlstr, cn)
 
