@@ -22,51 +22,52 @@ Partial Public Class FormAggiornamenti
         ' If the server cannot be reached, opening raises SqlException here, before any table is
         ' touched.
         cn.Open()
-        ' Only ARTICOLI_AGENTE is updated without a guard. Every other statement first looks up
-        ' the table and IDOld column pair in INFORMATION_SCHEMA.COLUMNS, so at run time a table
-        ' whose IDOld is not listed is skipped, not updated. The target column differs per table
-        ' (ID, IDcategorie, CodiceRegistro, IDNotePieDiagina and so on), so a new table needs its
-        ' own key column named here. The trailing "; " on each piece keeps the statements apart
-        ' once they are concatenated.
-        Str = "UPDATE ARTICOLI_AGENTE SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_CLIENTE' AND COLUMN_NAME = 'IDOld') UPDATE ARTICOLI_CLIENTE SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_POS_VB' AND COLUMN_NAME = 'IDOld') UPDATE ARTICOLI_POS_VB SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_PROD' AND COLUMN_NAME = 'IDOld') UPDATE ARTICOLI_PROD SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_REPARTI' AND COLUMN_NAME = 'IDOld') UPDATE ARTICOLI_REPARTI SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'CATEGORIE' AND COLUMN_NAME = 'IDOld') UPDATE CATEGORIE SET [IDcategorie] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneMerce' AND COLUMN_NAME = 'IDOld') UPDATE DestinazioneMerce SET [IDDestinazione] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneTipo' AND COLUMN_NAME = 'IDOld') UPDATE DestinazioneTipo SET [IDTipoDestinazione] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ElencoProvvigioni' AND COLUMN_NAME = 'IDOld') UPDATE ElencoProvvigioni SET [IDElencoProvv] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'GestioneFido' AND COLUMN_NAME = 'IDOld') UPDATE GestioneFido SET [IDGestFido] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseCalcolate' AND COLUMN_NAME = 'IDOld') UPDATE SpeseCalcolate SET [IDSpesaC] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseDocumento' AND COLUMN_NAME = 'IDOld') UPDATE SpeseDocumento SET [IDSpesaDoc] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_NaturaGiuridica' AND COLUMN_NAME = 'IDOld') UPDATE Tab_NaturaGiuridica SET [IDNaturaGiuridica] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_TipoConto' AND COLUMN_NAME = 'IDOld') UPDATE Tab_TipoConto SET [IDTipoConto] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabAspettoBeni' AND COLUMN_NAME = 'IDOld') UPDATE TabAspettoBeni SET [IDAspettoBeni] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabBanche' AND COLUMN_NAME = 'IDOld') UPDATE TabBanche SET [IDBanca] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabCausaleTrasporto' AND COLUMN_NAME = 'IDOld') UPDATE TabCausaleTrasporto SET [IDCausale] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabeAmezzo' AND COLUMN_NAME = 'IDOld') UPDATE TabeAmezzo SET [IDAmezzo] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaCodiciIva' AND COLUMN_NAME = 'IDOld') UPDATE TabellaCodiciIva SET [IDCodiceIva] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaRegistri' AND COLUMN_NAME = 'IDOld') UPDATE TabellaRegistri SET [CodiceRegistro] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaUnitaMisura' AND COLUMN_NAME = 'IDOld') UPDATE TabellaUnitaMisura SET [IDUnitaMisura] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TAbePorto' AND COLUMN_NAME = 'IDOld') UPDATE TAbePorto SET [IDPorto] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabImpostaScadenzaIVA' AND COLUMN_NAME = 'IDOld') UPDATE TabImpostaScadenzaIVA SET [IDDataScadTrim] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMagazzini' AND COLUMN_NAME = 'IDOld') UPDATE TabMagazzini SET [IDMagazzino] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMemo' AND COLUMN_NAME = 'IDOld') UPDATE TabMemo SET [IDMemo] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabModalitaPagamento' AND COLUMN_NAME = 'IDOld') UPDATE TabModalitaPagamento SET [IDModPagamento] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNoteDocumento' AND COLUMN_NAME = 'IDOld') UPDATE TabNoteDocumento SET [IDNoteDoc] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNotePieDiPagina' AND COLUMN_NAME = 'IDOld') UPDATE TabNotePieDiPagina SET [IDNotePieDiagina] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNumerazioneSec' AND COLUMN_NAME = 'IDOld') UPDATE TabNumerazioneSec SET [IDNumSec] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPagamenti' AND COLUMN_NAME = 'IDOld') UPDATE TabPagamenti SET [IDPagamento] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNota' AND COLUMN_NAME = 'IDOld') UPDATE TabPrimaNota SET [IDPrimaNota] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNotaContabile' AND COLUMN_NAME = 'IDOld') UPDATE TabPrimaNotaContabile SET [IDPrimaNotaContabile] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPromemoriaConti' AND COLUMN_NAME = 'IDOld') UPDATE TabPromemoriaConti SET [IDConto] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabRegFatturaPagamenti_Dettaglio' AND COLUMN_NAME = 'IDOld') UPDATE TabRegFatturaPagamenti_Dettaglio SET [IDRiga] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServerSMTP' AND COLUMN_NAME = 'IDOld') UPDATE TabServerSMTP SET [IDServer] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServiziOfferti' AND COLUMN_NAME = 'IDOld') UPDATE TabServiziOfferti SET [IDServizi] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneArticolo' AND COLUMN_NAME = 'IDOld') UPDATE TabUbicazioneArticolo SET [ID] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneVoci' AND COLUMN_NAME = 'IDOld') UPDATE TabUbicazioneVoci SET [IDUbicazione] = [IDOld]; " &
-        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'IDOld') UPDATE UTENTI SET [IDUtente] = [IDOld]; "
+        ' Every statement first looks up the table and IDOld column pair in
+        ' INFORMATION_SCHEMA.COLUMNS, so at run time a table whose IDOld is not listed is skipped,
+        ' not updated. Each UPDATE goes through EXEC, so it is compiled only when its guard lets
+        ' it run and a missing IDOld does not stop the whole batch. The target column differs
+        ' per table (ID, IDcategorie, CodiceRegistro, IDNotePieDiagina and so on), so a new table
+        ' needs its own key column named here. The trailing "; " on each piece keeps the
+        ' statements apart once they are concatenated.
+        Str = "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_AGENTE' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ARTICOLI_AGENTE SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_CLIENTE' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ARTICOLI_CLIENTE SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_POS_VB' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ARTICOLI_POS_VB SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_PROD' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ARTICOLI_PROD SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ARTICOLI_REPARTI' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ARTICOLI_REPARTI SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'CATEGORIE' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE CATEGORIE SET [IDcategorie] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneMerce' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE DestinazioneMerce SET [IDDestinazione] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'DestinazioneTipo' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE DestinazioneTipo SET [IDTipoDestinazione] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ElencoProvvigioni' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE ElencoProvvigioni SET [IDElencoProvv] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'GestioneFido' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE GestioneFido SET [IDGestFido] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseCalcolate' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE SpeseCalcolate SET [IDSpesaC] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'SpeseDocumento' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE SpeseDocumento SET [IDSpesaDoc] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_NaturaGiuridica' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE Tab_NaturaGiuridica SET [IDNaturaGiuridica] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Tab_TipoConto' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE Tab_TipoConto SET [IDTipoConto] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabAspettoBeni' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabAspettoBeni SET [IDAspettoBeni] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabBanche' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabBanche SET [IDBanca] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabCausaleTrasporto' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabCausaleTrasporto SET [IDCausale] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabeAmezzo' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabeAmezzo SET [IDAmezzo] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaCodiciIva' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabellaCodiciIva SET [IDCodiceIva] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaRegistri' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabellaRegistri SET [CodiceRegistro] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabellaUnitaMisura' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabellaUnitaMisura SET [IDUnitaMisura] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TAbePorto' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TAbePorto SET [IDPorto] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabImpostaScadenzaIVA' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabImpostaScadenzaIVA SET [IDDataScadTrim] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMagazzini' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabMagazzini SET [IDMagazzino] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabMemo' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabMemo SET [IDMemo] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabModalitaPagamento' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabModalitaPagamento SET [IDModPagamento] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNoteDocumento' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabNoteDocumento SET [IDNoteDoc] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNotePieDiPagina' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabNotePieDiPagina SET [IDNotePieDiagina] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabNumerazioneSec' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabNumerazioneSec SET [IDNumSec] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPagamenti' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabPagamenti SET [IDPagamento] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNota' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabPrimaNota SET [IDPrimaNota] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPrimaNotaContabile' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabPrimaNotaContabile SET [IDPrimaNotaContabile] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabPromemoriaConti' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabPromemoriaConti SET [IDConto] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabRegFatturaPagamenti_Dettaglio' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabRegFatturaPagamenti_Dettaglio SET [IDRiga] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServerSMTP' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabServerSMTP SET [IDServer] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabServiziOfferti' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabServiziOfferti SET [IDServizi] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneArticolo' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabUbicazioneArticolo SET [ID] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabUbicazioneVoci' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE TabUbicazioneVoci SET [IDUbicazione] = [IDOld]'); " &
+        "IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'UTENTI' AND COLUMN_NAME = 'IDOld') EXEC('UPDATE UTENTI SET [IDUtente] = [IDOld]'); "
 
         ' Needs no parameters, because every table and column name is fixed text.
         Dim cmd As New SqlCommand(Str, cn)

@@ -93,6 +93,10 @@ Public Class Sessione
                 If a.Ddl Then tipiColonne = Nothing
             Case "USE"
                 Usa(a.Nome, out)
+            Case "BATCH"
+                For Each s In tr.Analizza(a.Valore)
+                    If Not Esegui(s, out) Then Exit For
+                Next
             Case "CREATEDB"
                 If Esiste(a.Nome) Then Throw New ErroreTsql(1801, "Database '" & a.Nome & "' already exists. Choose a different database name.")
                 CreaDatabase(a.Nome)

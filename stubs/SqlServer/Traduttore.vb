@@ -56,7 +56,7 @@ End Class
 
 ''' <summary>What Sessione does for one statement.</summary>
 Public Class Azione
-    Public Genere As String = "SQL"  ' SQL USE CREATEDB DROPDB BEGIN COMMIT ROLLBACK SAVE SET NULLA RETURN
+    Public Genere As String = "SQL"  ' SQL USE CREATEDB DROPDB BEGIN COMMIT ROLLBACK SAVE SET NULLA RETURN BATCH
     Public Sql As New List(Of String)
     Public Nome As String
     Public Valore As String
@@ -550,6 +550,8 @@ Public Class Traduttore
     End Sub
 
     Private Sub Esegui(l As List(Of Nodo), a As Azione)
+        ' EXEC('text'): the text runs as a batch of its own
+        If l.Count = 2 AndAlso l(1).Tipo = TT.Gruppo Then a.Genere = "BATCH" : a.Valore = ValoreTesto(l(1).Figli) : Return
         Dim i = 1
         If i < l.Count AndAlso l(i).Tipo = TT.Variabile AndAlso i + 1 < l.Count AndAlso l(i + 1).S("=") Then i += 2
         Dim nome = ""

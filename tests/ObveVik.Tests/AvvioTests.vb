@@ -225,25 +225,28 @@ Public Class AvvioTests
             End Using
             Assert.Equal(1, Banco.Conta("TabPrimaNotaContabile", "Entrate = 100 AND Uscite = 40"))
 
-            ' A user's note survives the users-table upgrade; the IDOld cleanup skips a table
-            ' that has no IDOld and drops it where present; the invoice per-rate view sums the
-            ' invoice lines.
+            ' A user's note survives the users-table upgrade; the IDOld copy and cleanup skip a
+            ' table that has no IDOld and work where it is present; the invoice per-rate view sums
+            ' the invoice lines.
             Banco.Esegui("CREATE TABLE UTENTI (IDUtente int IDENTITY(1,1) NOT NULL PRIMARY KEY, Nominativo nvarchar(200) NULL, Code nvarchar(500) NULL, Code2 nvarchar(500) NULL, Note nvarchar(max) NULL)")
             Banco.Esegui("INSERT INTO UTENTI (Nominativo, Code, Note) VALUES ('Mario', '1111', 'Turno del mattino')")
             Banco.Esegui("CREATE TABLE ARTICOLI_AGENTE (ID int NOT NULL PRIMARY KEY)")
             Banco.Esegui("CREATE TABLE TabMemo (IDMemo int NOT NULL CONSTRAINT PK_TabMemo PRIMARY KEY, IDOld int NULL)")
+            Banco.Esegui("INSERT INTO TabMemo (IDMemo, IDOld) VALUES (1, 7)")
             For Each t In {"Bolle_Dettagli", "FattImmAcc_Dettaglio"}
                 Banco.Esegui("CREATE TABLE " & t & " (IDDocumento int NULL, AliquotaIVA decimal(18, 2) NULL, ImpostaRiga money NULL, TotaleRiga money NULL, IDCodiceIva int NULL)")
             Next
             Banco.Esegui("INSERT INTO FattImmAcc_Dettaglio VALUES (5, 22, 22, 100, 1), (5, 22, 11, 50, 1)")
             Using r As New RispostaAiMessaggi(DialogResult.OK), f As New ObveVik.FormAggiornamenti
                 f.AggiornaTabUtenti()
+                f.CopiaValoreIDOld_InNuovoID()
                 f.EliminaColonnaIDold()
                 f.Agg_Vista_SommaAliqIva_Fattura()
                 Assert.Empty(r.Messaggi)
             End Using
             Assert.Equal(1, Banco.Conta("UTENTI", "Note = 'Turno del mattino'"))
             Assert.Equal(0, Banco.Conta("INFORMATION_SCHEMA.COLUMNS", "TABLE_NAME = 'TabMemo' AND COLUMN_NAME = 'IDOld'"))
+            Assert.Equal(1, Banco.Conta("TabMemo", "IDMemo = 7"))
             Assert.Equal(1, Banco.Conta("Vista_SommaAliqIva_Fattura", "IDDocumento = 5 AND ImpostaRiga = 33 AND TotaleRiga = 150"))
         Finally
             ObveVik.DB_connessione.strNomeDBCorrente = archivioPrima
