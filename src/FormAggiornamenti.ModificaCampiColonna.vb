@@ -493,8 +493,9 @@ Partial Public Class FormAggiornamenti
 
 
     ''' <summary>
-    ''' Adds Ricarico (decimal) and Sconto (real) to TabListiniDescrizione, then sets the NULLs of
-    ''' each to zero. Ricarico is filled before Sconto, and a failure in the first skips the second.
+    ''' Adds Ricarico (decimal, two places) and Sconto (real) to TabListiniDescrizione, then sets
+    ''' the NULLs of each to zero. Ricarico is filled before Sconto, and a failure in the first
+    ''' skips the second.
     ''' </summary>
     Public Sub AddColonne_Ricarico_Sconto_INTabListiniDescrizione()
         Try
@@ -504,7 +505,7 @@ Partial Public Class FormAggiornamenti
 
             CN.Open() 'Apertura connessione al database
 
-            SQL = "IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabListiniDescrizione' AND COLUMN_NAME = 'Ricarico') ALTER TABLE TabListiniDescrizione ADD Ricarico decimal" +
+            SQL = "IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabListiniDescrizione' AND COLUMN_NAME = 'Ricarico') ALTER TABLE TabListiniDescrizione ADD Ricarico decimal(18, 2)" +
                 " IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'TabListiniDescrizione' AND COLUMN_NAME = 'Sconto') ALTER TABLE TabListiniDescrizione ADD Sconto real "
             Comm = New SqlCommand(SQL, CN)
             Comm.ExecuteReader() 'Eseguo la query

@@ -226,13 +226,15 @@ Public Class AvvioTests
             Assert.Equal(1, Banco.Conta("TabPrimaNotaContabile", "Entrate = 100 AND Uscite = 40"))
 
             ' A user's note survives the users-table upgrade; the IDOld copy and cleanup skip a
-            ' table that has no IDOld and work where it is present; the invoice per-rate view sums
-            ' the invoice lines.
+            ' table that has no IDOld and work where it is present; a price list markup keeps its
+            ' decimals; the invoice per-rate view sums the invoice lines.
             Banco.Esegui("CREATE TABLE UTENTI (IDUtente int IDENTITY(1,1) NOT NULL PRIMARY KEY, Nominativo nvarchar(200) NULL, Code nvarchar(500) NULL, Code2 nvarchar(500) NULL, Note nvarchar(max) NULL)")
             Banco.Esegui("INSERT INTO UTENTI (Nominativo, Code, Note) VALUES ('Mario', '1111', 'Turno del mattino')")
             Banco.Esegui("CREATE TABLE ARTICOLI_AGENTE (ID int NOT NULL PRIMARY KEY)")
             Banco.Esegui("CREATE TABLE TabMemo (IDMemo int NOT NULL CONSTRAINT PK_TabMemo PRIMARY KEY, IDOld int NULL)")
             Banco.Esegui("INSERT INTO TabMemo (IDMemo, IDOld) VALUES (1, 7)")
+            Banco.Esegui("CREATE TABLE TabListiniDescrizione (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, IDListino int NULL)")
+            Banco.Esegui("INSERT INTO TabListiniDescrizione (IDListino) VALUES (1)")
             For Each t In {"Bolle_Dettagli", "FattImmAcc_Dettaglio"}
                 Banco.Esegui("CREATE TABLE " & t & " (IDDocumento int NULL, AliquotaIVA decimal(18, 2) NULL, ImpostaRiga money NULL, TotaleRiga money NULL, IDCodiceIva int NULL)")
             Next
@@ -241,12 +243,15 @@ Public Class AvvioTests
                 f.AggiornaTabUtenti()
                 f.CopiaValoreIDOld_InNuovoID()
                 f.EliminaColonnaIDold()
+                f.AddColonne_Ricarico_Sconto_INTabListiniDescrizione()
                 f.Agg_Vista_SommaAliqIva_Fattura()
                 Assert.Empty(r.Messaggi)
             End Using
             Assert.Equal(1, Banco.Conta("UTENTI", "Note = 'Turno del mattino'"))
             Assert.Equal(0, Banco.Conta("INFORMATION_SCHEMA.COLUMNS", "TABLE_NAME = 'TabMemo' AND COLUMN_NAME = 'IDOld'"))
             Assert.Equal(1, Banco.Conta("TabMemo", "IDMemo = 7"))
+            Banco.Esegui("UPDATE TabListiniDescrizione SET Ricarico = 12.5")
+            Assert.Equal(1, Banco.Conta("TabListiniDescrizione", "Ricarico = 12.5"))
             Assert.Equal(1, Banco.Conta("Vista_SommaAliqIva_Fattura", "IDDocumento = 5 AND ImpostaRiga = 33 AND TotaleRiga = 150"))
         Finally
             ObveVik.DB_connessione.strNomeDBCorrente = archivioPrima
