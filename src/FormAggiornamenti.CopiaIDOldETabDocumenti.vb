@@ -165,10 +165,11 @@ Partial Public Class FormAggiornamenti
         Dim cn As New SqlConnection(DB_connessione.strConnServer)
 
         cn.Open()
-        ' IDAzienda is the clustered primary key under the explicit name PK_AZIENDA_ and has no
-        ' IDENTITY, so rows must bring their own value. BLOBData is an image column, and
-        ' TEXTIMAGE_ON places that large-value column in the PRIMARY filegroup. The address blocks
-        ' (plain, SO and Sede2) each carry their own phone and fax fields.
+        ' IDAzienda is the clustered primary key, unnamed so that it cannot clash with the key
+        ' that a renamed AZIENDA2 still holds, and has no IDENTITY, so rows must bring their own
+        ' value. BLOBData is an image column, and TEXTIMAGE_ON places that large-value column in
+        ' the PRIMARY filegroup. The address blocks (plain, SO and Sede2) each carry their own
+        ' phone and fax fields.
         Dim strSQL As String = "USE [BelbeRel] CREATE TABLE [AZIENDA]( [IDAzienda] [int] NOT NULL, " &
         "[Denominazione] [nvarchar](255) NULL, [Telefono1] [nvarchar](50) NULL, [Telefono2] [nvarchar](50) NULL, [Fax] [nvarchar](50) NULL, [Email] [nvarchar](50) NULL, " &
         "[SitoWeb] [nvarchar](50) NULL, [Indirizzo] [nvarchar](200) NULL, [Città] [nvarchar](50) NULL, [Provincia] [nvarchar](50) NULL, [Cap] [nvarchar](50) NULL, " &
@@ -178,7 +179,7 @@ Partial Public Class FormAggiornamenti
         "[NumCCIAA] [nvarchar](50) NULL, [Settore] [nvarchar](50) NULL, [Amministratore] [nvarchar](200) NULL, [IDBancaPredef] [int] NULL, " &
         "[NomeBanca] [nvarchar](200) NULL, [CodIBAN] [nvarchar](50) NULL, [CodCIN] [nvarchar](10) NULL, [CodABI] [nvarchar](10) NULL, " &
         "[CodCAB] [nvarchar](10) NULL, [NumeroCC] [nvarchar](50) NULL, [CodBIC] [nvarchar](50) NULL, [Homebanking] [nvarchar](50) NULL, [PathFileLogo] [nvarchar](200) NULL," &
-        " CONSTRAINT [PK_AZIENDA_] PRIMARY KEY CLUSTERED  ( [IDAzienda] ASC )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY] ) " &
+        " PRIMARY KEY CLUSTERED  ( [IDAzienda] ASC )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY] ) " &
          "ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]"
 
         ' Sends the USE and the CREATE TABLE together as one batch.
@@ -303,7 +304,7 @@ Partial Public Class FormAggiornamenti
             " [ComuneLuogoScarico] [nvarchar](300) NULL, " &
             " [CapLuogoScarico] [nvarchar](10) NULL, " &
             " [PrLuogoScarico] [nvarchar](10) NULL, " &
-            "  CONSTRAINT [PK_Tab_SkTrasporto_] PRIMARY KEY CLUSTERED " &
+            "  PRIMARY KEY CLUSTERED " &
             "  ( " &
             "	[IDSkTrasporto] ASC " &
             "  )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY] " &
