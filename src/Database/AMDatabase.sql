@@ -1239,7 +1239,7 @@ CREATE TABLE [TabListiniDescrizione] (
     [AggAutomDaPrzBase] bit NULL,
     [PrzBaseSelezionato] bit NULL,
     [IDPrzBaseSelezioto] int NULL,
-    [Ricarico] decimal(18,0) NULL,
+    [Ricarico] decimal(18,2) NULL,
     [Sconto] real NULL,
     [AssociaAliquota] bit NULL,
     [IDCodIvaAssociata] int NULL,
