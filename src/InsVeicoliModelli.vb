@@ -130,7 +130,7 @@ Public Class InsVeicoliModelli
     End Sub
     ''' <summary>
     ''' Binds the combo to the whole brand table: Marca is the text shown and IDMarca is what
-    ''' SelectedValue returns. Both save methods read SelectedValue to fill the IDmarca column.
+    ''' SelectedValue returns. Both save methods take IDmarca from the item matching the typed text.
     ''' </summary>
     Public Sub PopolaCmbMarcaAuto()
         ' Carica dati marca auto
@@ -166,12 +166,12 @@ Public Class InsVeicoliModelli
 
         ' Cerca la marca del veicolo
         Dim IDMarca As Integer
-        ' An empty brand box stores IDMarca 0. Otherwise the ID comes from the selected combo
-        ' item, not from a lookup of the typed text.
+        ' An empty brand box, or a brand not in the list, stores IDMarca 0. Otherwise the ID is
+        ' that of the list item matching the typed text, whatever item was selected before.
         If Len2((cmbMarca.Text)) = 0 Then
             IDMarca = 0
-        Else
-            IDMarca = cmbMarca.SelectedValue
+        ElseIf cmbMarca.FindStringExact(Trim(cmbMarca.Text)) >= 0 Then
+            IDMarca = cmbMarca.Items(cmbMarca.FindStringExact(Trim(cmbMarca.Text)))("IDMarca")
         End If
 
         ' Only when bitModalitàWeb is False does the dialog open its own connection using
@@ -258,7 +258,8 @@ Public Class InsVeicoliModelli
         Dim IDMarca As Integer
         If Len2((cmbMarca.Text)) = 0 Then
             IDMarca = 0
-        Else : IDMarca = cmbMarca.SelectedValue
+        ElseIf cmbMarca.FindStringExact(Trim(cmbMarca.Text)) >= 0 Then
+            IDMarca = cmbMarca.Items(cmbMarca.FindStringExact(Trim(cmbMarca.Text)))("IDMarca")
         End If
 
 
