@@ -380,10 +380,11 @@ Public Class InsVeicoliModelli
     End Sub
 
     ''' <summary>
-    ''' Clears every field, including the hidden ID box. Registra and _IntIDModello are left
-    ''' unchanged, so a later Save still follows the mode the dialog was opened in.
+    ''' Clears every field, including the hidden ID box, and switches to insert mode, so a later
+    ''' Save adds a new model even in a dialog opened to edit one.
     ''' </summary>
     Private Sub btnNuovo_Click(sender As Object, e As EventArgs) Handles btnNuovo.Click
+        Registra = True
         Me.cmbMarca.Text = Nothing
         Me.txtIDModello.Text = Nothing
         Me.txtModelloAuto.Text = Nothing
