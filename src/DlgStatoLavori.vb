@@ -178,13 +178,16 @@ Public Class DlgStatoLavori
             numRiga = dgGrid.CurrentRow.Index
             If bitModalitàWeb = False Then
                 Using sqlConnection1 As New SqlClient.SqlConnection(DB_connessione.strConnServer)
-
+                Try
                 sqlConnection1.Open()
 
                 Dim cmd As New SqlClient.SqlCommand(mySQL, sqlConnection1)
                 cmd.ExecuteNonQuery()
 
                 sqlConnection1.Close()
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
                 End Using
 
             Else
