@@ -160,13 +160,13 @@ Partial Public Class FormSkIntervento
         Dim scontoRiga2 As Decimal
         Dim scontoRiga3 As Decimal
 
-        ' The margin re-reads the net price and the discount cells directly instead of using sc1
-        ' to sc3. Discount cells that were blank already hold 0 from the checks above. The margin
-        ' starts from the net price column even in VAT-inclusive mode.
+        ' The margin re-reads the net price cell and takes the discounts as sc1 to sc3, so a lone
+        ' "," or "-" still left in a discount cell counts as 0 here too. The margin starts from
+        ' the net price column even in VAT-inclusive mode.
         prezzoLordo = dgDettagli.Item(nCol_PrzIvaEscl, numRiga).Value
-        scontoRiga1 = dgDettagli.Item(nCol_Sconto1, numRiga).Value
-        scontoRiga2 = dgDettagli.Item(nCol_Sconto2, numRiga).Value
-        scontoRiga3 = dgDettagli.Item(nCol_Sconto3, numRiga).Value
+        scontoRiga1 = sc1
+        scontoRiga2 = sc2
+        scontoRiga3 = sc3
 
         ' A DBNull account type counts as 0. An account type of 0 skips the margin entirely,
         ' leaving TotImponibileRicavo with whatever value it already held.
