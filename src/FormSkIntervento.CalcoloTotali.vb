@@ -461,7 +461,7 @@ Partial Public Class FormSkIntervento
                     If IsDBNull(dgDettagli.Item("Quantità", i).Value) Then
                         Quantità = 0
                     Else
-                        Quantità = dgDettagli.Item("Quantità", i).Value
+                        Quantità = DbDecimal(dgDettagli.Item("Quantità", i).Value)
                     End If
 
                     TotCosto = TotCosto + (prezzoAcquisto * Quantità)
@@ -488,7 +488,7 @@ Partial Public Class FormSkIntervento
                 TotIva = TotIva + Iva
                 Dim intTipologiaArt As Integer = dgDettagli.Item("IDTipologiaArt", i).Value
                 If intTipologiaArt <> 5 And intTipologiaArt <> 99 Then
-                    qtaTotale = qtaTotale + CSng(dgDettagli.Item("Quantità", i).Value)
+                    qtaTotale = qtaTotale + DbDecimal(dgDettagli.Item("Quantità", i).Value)
                 Else
                     qtaTotale = qtaTotale + 0
                 End If
