@@ -496,9 +496,7 @@ Partial Public Class FormSkIntervento
                             dataScadLotto, 0, 0, Nothing, Nothing, intIDFornRif, strNomeFornRif, dtProdLotto)
                         ElseIf verificaIncremQtaNeiDoc() = True Then
 
-                            ' CInt rounds the Single quantity, so 2.5 becomes 2 and 3.5 becomes 4
-                            ' on this path, while the new-line calls keep the Single value.
-                            VerificaArticoloSerialeLottoInDatagrid(intIDArt, CInt(SingleQtaDaEvadere), intIDMagazzino,
+                            VerificaArticoloSerialeLottoInDatagrid(intIDArt, SingleQtaDaEvadere, intIDMagazzino,
                                                                             strSerialeLotto, dataScadLotto, intIDTipologiaArt,
                                                                             intTipoDocumento, intIDFornRif, strNomeFornRif, dtProdLotto)
                         Else
@@ -520,7 +518,7 @@ Partial Public Class FormSkIntervento
                             dataScadLotto, 0, 0, Nothing, Nothing, intIDFornRif, strNomeFornRif, dtProdLotto)
                         ElseIf verificaIncremQtaNeiDoc() = True Then
 
-                            VerificaArticoloSerialeLottoInDatagrid(intIDArt, CInt(SingleQtaDaEvadere), intIDMagazzino,
+                            VerificaArticoloSerialeLottoInDatagrid(intIDArt, SingleQtaDaEvadere, intIDMagazzino,
                                                                             strSerialeLotto, dataScadLotto, intIDTipologiaArt,
                                                                             intTipoDocumento, intIDFornRif, strNomeFornRif, dtProdLotto)
                         Else
@@ -627,7 +625,7 @@ Partial Public Class FormSkIntervento
     ''' quantity to that line on Yes or stops on No. Any other type rewrites the quantity unchanged.
     ''' Without a match, a new line is added.
     ''' </summary>
-    Public Sub VerificaArticoloSerialeLottoInDatagrid(ByVal intIDArt As Integer, ByVal qtaDaInserire As Integer,
+    Public Sub VerificaArticoloSerialeLottoInDatagrid(ByVal intIDArt As Integer, ByVal qtaDaInserire As Single,
                                                       ByVal intIDMag As Integer, ByVal strNumSerialeLotto As String,
                                                       ByVal dataScadLottoObj As Object,
                                                       ByVal intIDTipologiaArt As Integer, ByVal intIDTipo_Doc As Integer,
