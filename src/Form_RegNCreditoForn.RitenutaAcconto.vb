@@ -56,9 +56,10 @@ Partial Public Class Form_RegNCreditoForn
                 If dgDettagli.Rows(intNumRiga).Cells("colTipoConto").Selected = True Then
                     intTipoConto = dgDettagli.Rows(intNumRiga).Cells(nCol_IDTipoConto).Value
                     dgDettagli.Rows(intNumRiga).DefaultCellStyle.BackColor = Color.White
-                    ' As in the VAT case, the account-type picker opens only when the row already
-                    ' holds a non-zero account-type ID.
-                    If intTipoConto <> 0 Then
+                    ' As in the VAT case, a row with no account type and no prompt in the cell (the
+                    ' heading row of an included document) gets no picker; a row showing the prompt
+                    ' opens it, so it can get one.
+                    If intTipoConto <> 0 OrElse Len2(dgDettagli.Item(ncol_TipoConto, intNumRiga).Value) <> 0 Then
 
                         Dim dlgCods = New DlgTipoConto
                         dlgCods.Owner = Me

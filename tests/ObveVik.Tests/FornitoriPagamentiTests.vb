@@ -442,6 +442,14 @@ Public Class FornitoriPagamentiTests
                 DoppioClic(senzaIva.Cells("AliquotaIVA"))
             End Using
             Assert.Equal({2, idIva}, {doc.dgDettagli.RowCount, CInt(senzaIva.Cells("IDCodIva").Value)})
+            ' and its account type from the account-type cell, though it had none yet
+            Using q As New QuandoSiApre(Of ObveVik.DlgTipoConto)(Sub(f)
+                                                                    f.dgGrid.CurrentCell = f.dgGrid.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDTipoConto").Value) = 2).Cells("Descrizione")
+                                                                    f.btnScegli.PerformClick()
+                                                                End Sub)
+                DoppioClic(senzaIva.Cells("colTipoConto"))
+            End Using
+            Assert.Equal(2, CInt(senzaIva.Cells("IDTipoConto").Value))
             doc.TabSchede.SelectedTab = doc.TabScadenze
             Application.DoEvents()
             Dim righe = doc.dgRatePagamenti.RowCount
