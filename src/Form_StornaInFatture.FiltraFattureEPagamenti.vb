@@ -289,7 +289,7 @@ Partial Public Class Form_StornaInFatture
     Public Sub FiltraPagamenti(intTipoDoc As Integer, intIDDoc As Integer)
         ' The instalments are matched on both document ID and document type, because invoices and
         ' credit notes share TabPagamenti.
-        Dim dsPagamenti As DataSet = SQL_DSTabPagamenti("WHERE IDDocumento = '" & intIDDoc & "' AND TipoDocumento = '" & intTipoDoc & "'", "IDPagamento")
+        Dim dsPagamenti As DataSet = SQL_DSTabPagamenti("AND IDDocumento = '" & intIDDoc & "' AND TipoDocumento = '" & intTipoDoc & "'", "IDPagamento")
         dgRatePagamenti.AutoGenerateColumns = False
         dgRatePagamenti.DataSource = dsPagamenti
         dgRatePagamenti.DataMember = "TabPagamenti"
@@ -392,7 +392,7 @@ Partial Public Class Form_StornaInFatture
         Dim decImportoResiduo As Decimal
         Dim decTotalImportoSaldato As Decimal
         Dim decTotalImportoRaziduo As Decimal
-        Dim strLetturaRate = "WHERE IDDocumento = '" & intIDNotaAcc & "' AND TipoDocumento = 12 "
+        Dim strLetturaRate = "AND IDDocumento = '" & intIDNotaAcc & "' AND TipoDocumento = 12 "
         Dim ds As DataSet = SQL_DSTabPagamenti(strLetturaRate, Nothing)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
             decImportoSaldato = ds.Tables(0).Rows(i)("ImportoSaldato")
