@@ -474,7 +474,9 @@ Partial Public Class Form_StornaInFatture
             strMovimentoEntrataUscita = "Uscita"
         End If
         Dim strNumDoc As String = Trim(txtNumDoc.Text)
-        Dim intRifRiparazione As Integer = 0
+        ' The payment is written on the window's customer (and its contact type), as its
+        ' cash-journal line below.
+        Dim intRifRiparazione As Integer = intIDCliente
         Dim intIDTipoRifDOc As Integer = 0
         intIDTipoRifDOc = SQL_RicavaTipoContatto(intRifRiparazione)
         ' The last payment ID is read before and after the insert. A difference shows that a row
