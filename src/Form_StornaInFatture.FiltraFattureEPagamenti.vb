@@ -456,9 +456,9 @@ Partial Public Class Form_StornaInFatture
         Dim strBancaRif As String = Trim(txtBancaRif.Text)
         Dim strAccreditoSuNS_Banca As String
         If cmbAccreditoIn.Text = "Banca" Then
-            ' For Banca, txtIDBancaNs must hold an integer, because this conversion is not guarded
-            ' like the one at the top of the method.
-            intIDBanca = Convert.ToInt32(txtIDBancaNs.Text)
+            ' For Banca, an empty txtIDBancaNs (the company has no default bank) gives bank ID 0,
+            ' as at the top of the method.
+            intIDBanca = If(Len2(txtIDBancaNs.Text) = 0, 0, Convert.ToInt32(txtIDBancaNs.Text))
             strAccreditoSuNS_Banca = Trim(txtdescrBancaNs.Text)
         ElseIf cmbAccreditoIn.Text = "Cassa" Then
             intIDBanca = 0

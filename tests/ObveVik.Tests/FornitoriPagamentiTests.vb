@@ -464,6 +464,36 @@ Public Class FornitoriPagamentiTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A payment into the bank is written on the customer's invoice, and on the customer, also when
+    ''' the company has no default bank; the window reads the instalments without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub StornaInFatture_PagamentoInBancaSenzaBancaPredefinita()
+        Dim idCli = NuovoCliente()
+        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, RagSociale_Nominativo, NumeroDocumento, Numerazione, DataDocumento, AnnoDocumento, TotaleIvato, NettoAPagare, DescrizioneDoc) VALUES (1, 2, " & idCli & ", '" & CLIENTE & "', 902, '902', " & Giorno(0) & ", " & Date.Today.Year & ", 100, 100, 'Fattura prova pagamento')")
+        Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idCli))
+        Dim errore As Exception = Nothing
+        Using r As New RispostaAiMessaggi(DialogResult.Yes),
+              q As New QuandoSiApre(Of ObveVik.Form_StornaInFatture)(Sub(f)
+                                                                        Try
+                                                                            f.dgDoc.CurrentCell = f.dgDoc.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDDocumento").Value) = idFatt).Cells("Numerazione")
+                                                                            f.opzPagamento.Checked = True
+                                                                            f.cmbAccreditoIn.Text = "Banca"
+                                                                            f.txtImportoOperazione.Text = "30"
+                                                                            f.btnEseguiOperazione.PerformClick()
+                                                                        Catch ex As Exception
+                                                                            errore = ex
+                                                                        End Try
+                                                                        f.Close()
+                                                                    End Sub)
+            ObveVik.AperturaForm.ApriFormStornaInFattura(New Form, idCli, CLIENTE, "Nota prova", 0, 30, 30, Date.Today)
+            Assert.Empty(r.Messaggi)
+        End Using
+        Assert.Null(errore)
+        Assert.Equal(1, Banco.Conta("TabPagamenti", "IDDocumento = " & idFatt & " AND Saldato = 1 AND ImportoSaldato = 30 AND AccreditoIn = 'Banca' AND IDAnagrafica = " & idCli))
+    End Sub
+
     ' ------------------------------------------------------------------ due dates
 
     <Fact>
@@ -895,6 +925,7 @@ Public Class FornitoriPagamentiTests
             "DELETE FROM TabPrimaNotaContabile WHERE IDAnagrafica IN " & NOMI,
             "DELETE FROM TabElencoFatturePA WHERE IDDocumento IN (SELECT IDDocumento FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI & ")",
             "DELETE FROM TabPagamenti WHERE IDAnagrafica IN " & NOMI,
+            "DELETE FROM TabPagamenti WHERE IDDocumento IN (SELECT IDDocumento FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI & ")",
             "DELETE FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI,
             "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = '" & CODART & "'",
             "DELETE FROM ARTICOLI WHERE CodiceArticolo = '" & CODART & "'",
