@@ -225,6 +225,11 @@ Public Class ServiziWebTests
             Dim numeriche = "IDcategorie IDCodiceIva IDAnagraficaFornitore PrezzoFornitore PrezzoFornitoreIvato Sc1Forn Sc2Forn Sc3Forn PrzAcqScontato PrzAcqScontatoIvato EcoContributo Assemblato Peso Provvigione Sc1Art Sc2Art Sc3Art IDContoAcquisti IDContoVendita IDTipologiaArticolo AliquotaIva IDTaglia".Split(" "c)
             Archivio("WSSincr", "INSERT INTO ARTICOLI (CodiceArticolo, EffettuatoDa, OpDaEseguire, LastSincr, " & String.Join(", ", numeriche) & ") VALUES ('ART-DEL18', 'SEDE2', 'DEL', ''" & String.Concat(numeriche.Select(Function(c) ", 0")) & ")")
 
+            ' a movement of another site with no expiry, supplier invoice or production date
+            Dim colonneMov = "IDAzienda IDcategorie IDArticolo IDAnagrafica TipoContatto Caricato Scaricato QtaInArrivo PrezzoUnitario PrzUnitarioIvato ImportoTotale ImportoTotIvato EcoContributo Sconto1 Sconto2 Sconto3 PrzAcqScontato PrzAcqScontatoIvato IDRegistro AnnoDocumento percRicarico IDListino IDTipoDoc IDDettDoc IDMagazzino IDArtAssemblato IDUtente IDAliqIva AliqIva IDTipoConto IDTipologiaArticolo IDTaglia IDColore IdFornitoreRiferimento Reso".Split(" "c)
+            Archivio("WSSincr", "INSERT INTO MovimentazioneArticoli (CodiceArticolo, categoria, DataOperazione, TipoMovimento, Causale, EffettuatoDa, LastSincr, " & String.Join(", ", colonneMov) & ") VALUES ('ART-SEDI18', '', '2024-03-01', 'CARICO', 'Carico Merce in Magazzino', 'SEDE2', ''" & String.Concat(colonneMov.Select(Function(c) ", 0")) & ")")
+            Dim idMovWeb = CInt(Archivio("WSSincr", "SELECT MAX(IDMovArticoli) FROM MovimentazioneArticoli WHERE CodiceArticolo = 'ART-SEDI18'"))
+
             Dim servizioSedi As Object = ObveVik.VariabiliGlobali.myServiceEvraLix
             servizioSedi._LoginSQL("WSSincr", "127.0.0.1", "sa", "ObveVik")
             ObveVik.VariabiliGlobali.bitModalitàWeb = True
@@ -256,6 +261,7 @@ Public Class ServiziWebTests
             Assert.Equal(1, Banco.Conta("TabDocumenti", "Numerazione = '1812/2024'"))
             Assert.Equal(0, Banco.Conta("ARTICOLI", "CodiceArticolo = 'ART-DEL18'"))
             Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'")))
+            Assert.Equal(1, Banco.Conta("MovimentazioneArticoli", "IDMovArtTabWeb = " & idMovWeb & " AND Scadenza IS NULL AND DataFattFornitore IS NULL AND DataProduzioneLotto IS NULL"))
 
             ' Two invoices of one supplier may carry the same supplier number in a year (other
             ' dates): the change another site made to its own one reaches that invoice and leaves
@@ -287,6 +293,7 @@ Public Class ServiziWebTests
             ObveVik.VariabiliGlobali.bitModalitàWeb = False
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM MovimentazioneArticoli WHERE CodiceArticolo = 'ART-SEDI18'",
                            "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-SEDI18'",
                            "DELETE FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'",
                            "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
