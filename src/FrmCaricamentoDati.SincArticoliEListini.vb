@@ -213,7 +213,8 @@ Partial Public Class FrmCaricamentoDati
             IDArticoloLocale_Ricezione_Listini = cl._sqlScalar_int("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo ='" & Apici(CodArticolo_Ricezione_Listini) & "'")
 
 
-            cl._sql_comando("DELETE FROM TabListiniPrezzi WHERE IDArticolo ='" & IDArticoloLocale_Ricezione_Listini & "'")
+            ' Price rows changed here and not sent yet stay: the send stage below takes them out.
+            cl._sql_comando("DELETE FROM TabListiniPrezzi WHERE IDArticolo ='" & IDArticoloLocale_Ricezione_Listini & "' AND (StatoInvioSuWeb = 'True' OR StatoInvioSuWeb IS NULL)")
 
 
         Next
@@ -266,7 +267,14 @@ Partial Public Class FrmCaricamentoDati
             AliquotaIVa = CDec(tabRicezioneDatilistini_Insert.Tables(0).Rows(i).Item("AliquotaIva"))
             Dim TipoOperazione As Boolean = True
             IDArticolo = cl._sqlScalar_int("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo ='" & Apici(CodiceArticolo) & "'")
-            ModSQL_TabListiniPrezzi.SQL_INSERTInTabListiniPrezzi(IDListino, IDArticolo, Prezzo, percRicarico, Sconto1, Sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIVa, TipoOperazione)
+            ' A list this site changed and has not sent yet keeps its own price, not the one received.
+            Using cnNonInviato As New SqlConnection(strConnServer)
+                Dim cmdNonInviato As New SqlCommand("SELECT COUNT(ID) FROM TabListiniPrezzi WHERE IDArticolo = @IDArticolo AND IDListino = @IDListino AND StatoInvioSuWeb = 'False'", cnNonInviato)
+                cmdNonInviato.Parameters.AddWithValue("@IDArticolo", IDArticolo)
+                cmdNonInviato.Parameters.AddWithValue("@IDListino", IDListino)
+                cnNonInviato.Open()
+                If CInt(cmdNonInviato.ExecuteScalar()) = 0 Then ModSQL_TabListiniPrezzi.SQL_INSERTInTabListiniPrezzi(IDListino, IDArticolo, Prezzo, percRicarico, Sconto1, Sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIVa, TipoOperazione)
+            End Using
 
 
             '#VERIFICO SE IL RECORD è STATO INSERITO SUL NEGOZIO DI ARRIVO #

@@ -268,6 +268,15 @@ Public Class ServiziWebTests
             ' the site's invoice as it was.
             Banco.Esegui("INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, StatoInvioSuWeb) VALUES (3" & ValoriDoc(1821).Substring(1) & ", 'F18', '2024-01-10', 1)")
             Archivio("WSSincr", "INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, IDCassa, EffettuatoDa, OpDaEseguire, LastSincr) VALUES (3" & ValoriDoc(1822).Substring(1) & ", 'F18', '2024-05-10', 'SEDE2', 'SEDE2', 'MOD', '')")
+            ' Another site changed the prices of an article whose list 1 price the site changed and has not
+            ' sent yet: the site keeps and sends its own price, and takes the other site's list 2 price.
+            Const LISTINO As String = "INSERT INTO TabListiniPrezzi (IDListino, CodiceArticolo, Prezzo, percRicarico, sconto1, sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIva, "
+            Banco.Esegui("INSERT INTO ARTICOLI (CodiceArticolo, Descrizione) VALUES ('ART-LIS18', 'Articolo listini')")
+            Dim idArtLis = CInt(Banco.Scalare("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = 'ART-LIS18'"))
+            Banco.Esegui(LISTINO & "IDArticolo, StatoInvioSuWeb, TipoOperazione) VALUES (1, 'ART-LIS18', 15, 0, 0, 0, 0, 0, 18.3, 1, 0, 0, 1, 0, 22, " & idArtLis & ", 0, 'MOD')")
+            For Each l In {1, 2}
+                Archivio("WSSincr", LISTINO & "EffettuatoDa, LastSincr) VALUES (" & l & ", 'ART-LIS18', " & (9 + l) & ", 0, 0, 0, 0, 0, 12.2, 1, 0, 0, 1, 0, 22, 'SEDE2', '')")
+            Next
             Using r As New RispostaAiMessaggi()
                 f = New ObveVik.FrmCaricamentoDati()
                 f.Show()
@@ -275,6 +284,9 @@ Public Class ServiziWebTests
             End Using
             Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1821/2024' AND DataFattFornitore = '2024-01-10'"))
             Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1822/2024' AND DataFattFornitore = '2024-05-10'"))
+            Assert.Equal({1, 1}, {Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 1"), Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 1 AND Prezzo = 15")})
+            Assert.Equal(1, Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 2 AND Prezzo = 11"))
+            Assert.Equal(1, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-LIS18' AND IDListino = 1 AND Prezzo = 15 AND EffettuatoDa = '" & cassa & "'")))
 
             ' A price list another site left without its mark-up stops the price-list stage: the
             ' error is told instead of a sync that closes as done, and the window can still be closed.
@@ -294,7 +306,7 @@ Public Class ServiziWebTests
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
                            "DELETE FROM MovimentazioneArticoli WHERE CodiceArticolo = 'ART-SEDI18'",
-                           "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo IN ('ART-SEDI18', 'ART-LIS18')",
                            "DELETE FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'",
                            "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
                 Archivio("WSSincr", s)
