@@ -188,14 +188,13 @@ Partial Public Class Form_DDTFornitori
         e.KeyChar = Chr(intKeyAscii)
     End Sub
     Private Sub btnSelSconto_Click(sender As Object, e As EventArgs) Handles btnSelSconto.Click
-        ' CInt rounds to the nearest integer, with halves going to the even neighbour, so 12,5 is
-        ' passed as 12 and 13,5 as 14.
-        Dim decSc As Integer
+        ' The discount is kept as Decimal, so a fraction such as 12,5 reaches the rows as typed.
+        Dim decSc As Decimal
 
         If VerificaLunghezzaNulla.Len2(txtInsScInRighe.Text) = 0 Then
             decSc = 0
         Else
-            decSc = CInt(DbDecimal(txtInsScInRighe.Text))
+            decSc = DbDecimal(txtInsScInRighe.Text)
         End If
         Dim StrSconto As String
 

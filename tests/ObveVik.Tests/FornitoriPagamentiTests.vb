@@ -106,6 +106,13 @@ Public Class FornitoriPagamentiTests
                 doc.btnRegistra.PerformClick()
             End Using
             Application.DoEvents()
+            ' a discount with decimals goes to every row as typed
+            doc.TabControl2.SelectedTab = doc.TabPage2
+            Application.DoEvents()
+            doc.cmbSelSconto.Text = "Sconto 1"
+            doc.txtInsScInRighe.Text = "12,5"
+            doc.btnSelSconto.PerformClick()
+            Assert.Equal(12.5D, CDec(doc.dgDettagli.Rows(0).Cells("Sconto1").Value))
             r.Messaggi.Clear()
             doc.btnEtichette.PerformClick()
             doc.MnuStampPerEtichette.PerformClick()
