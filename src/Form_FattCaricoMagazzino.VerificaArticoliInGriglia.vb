@@ -536,35 +536,35 @@ Partial Public Class Form_FattCaricoMagazzino
     ''' <summary>
     ''' Adds the invoiced quantity to the delivered quantity of the included document's lines for
     ''' one article and recomputes what is left to deliver. Example: Quantità 10, QtaConsegnata 3,
-    ''' invoiced 4 gives QtaConsegnata 7 and QtaDaConsegnare 3.
+    ''' invoiced 4 gives QtaConsegnata 7 and QtaDaConsegnare 3. With several lines for the article,
+    ''' each in turn takes what it still has to receive and the last one takes the rest.
     ''' </summary>
     Sub AggiornaDettagliQtaInDocInclusi(ByVal intIDDocIncluso As Integer, ByVal inIDArt As Integer, ByVal valQtaInFattura As Single)
         Dim sngQtaConsegnata, sngQuantità As Single
         Dim strWhere As String = " WHERE IDDocumento = '" & intIDDocIncluso & "' AND IDArticolo = '" & inIDArt & "'"
-        Dim dsDettaglio As DataSet = SQL_DSTabDocumentoDettaglio(strWhere, Nothing)
+        Dim dsDettaglio As DataSet = SQL_DSTabDocumentoDettaglio(strWhere, "IDRiga")
         Dim sngNuovaQtaConsegnata, sngQtaDaConsegnare As Single
         Dim sSQL As String
-        ' When several lines match, the loop keeps only the last line's values. With no lines,
-        ' both stay 0 and the update below changes nothing.
+        ' Each line is written with its own values. With no lines, nothing changes.
         For i As Integer = 0 To dsDettaglio.Tables(0).Rows.Count - 1
             sngQtaConsegnata = dsDettaglio.Tables(0).Rows(i)("QtaConsegnata")
             sngQuantità = dsDettaglio.Tables(0).Rows(i)("Quantità")
+            sngNuovaQtaConsegnata = sngQtaConsegnata + If(i = dsDettaglio.Tables(0).Rows.Count - 1, valQtaInFattura, Math.Min(valQtaInFattura, Math.Max(sngQuantità - sngQtaConsegnata, 0)))
+            valQtaInFattura -= sngNuovaQtaConsegnata - sngQtaConsegnata
+            ' Nothing limits the result, so over-delivery goes negative: 10 ordered and 12
+            ' delivered gives -2.
+            sngQtaDaConsegnare = sngQuantità - sngNuovaQtaConsegnata
+            sSQL = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata ,[QtaDaConsegnare] = @QtaDaConsegnare WHERE IDRiga = @IDRiga"
+            Using conn As New SqlConnection(DB_connessione.strConnServer())
+                Dim cmd As New SqlCommand(sSQL, conn)
+                cmd.Parameters.AddWithValue("@QtaConsegnata", sngNuovaQtaConsegnata)
+                cmd.Parameters.AddWithValue("@QtaDaConsegnare", sngQtaDaConsegnare)
+                cmd.Parameters.AddWithValue("@IDRiga", dsDettaglio.Tables(0).Rows(i)("IDRiga"))
+                conn.Open()
+                cmd.ExecuteNonQuery()
+                conn.Close()
+            End Using
         Next
-        sngNuovaQtaConsegnata = sngQtaConsegnata + valQtaInFattura
-        ' Nothing limits the result, so over-delivery goes negative: 10 ordered and 12 delivered
-        ' gives -2.
-        sngQtaDaConsegnare = sngQuantità - sngNuovaQtaConsegnata
-        ' The UPDATE reuses the same WHERE clause, so every line of that article in the document
-        ' gets the same two values.
-        sSQL = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata ,[QtaDaConsegnare] = @QtaDaConsegnare " & strWhere
-        Using conn As New SqlConnection(DB_connessione.strConnServer())
-            Dim cmd As New SqlCommand(sSQL, conn)
-            cmd.Parameters.AddWithValue("@QtaConsegnata", sngNuovaQtaConsegnata)
-            cmd.Parameters.AddWithValue("@QtaDaConsegnare", sngQtaDaConsegnare)
-            conn.Open()
-            cmd.ExecuteNonQuery()
-            conn.Close()
-        End Using
     End Sub
 
     ''' <summary>

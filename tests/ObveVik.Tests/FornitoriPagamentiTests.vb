@@ -203,6 +203,27 @@ Public Class FornitoriPagamentiTests
         Assert.Equal(76.25D, rate.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x("ImportoRata"))))
     End Sub
 
+    ''' <summary>An invoiced quantity fills the lines of the included order for that article one after the other.</summary>
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_OrdineConDueRigheDelloStessoArticolo()
+        Dim idForn = NuovoFornitore(30)
+        Dim idArt = NuovoArticolo()
+        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, DataDocumento, AnnoDocumento, DescrizioneDoc) VALUES (1, 4, " & idForn & ", " & Giorno(0) & ", " & Date.Today.Year & ", 'Ordine prova righe')")
+        Dim idOrd = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
+        For Each qta In {5, 10}
+            Banco.Esegui("INSERT INTO TabDocumenti_Dettaglio (IDDocumento, IDTipoDocumento, IDArticolo, CodiceArticolo, Quantità, QtaConsegnata, QtaDaConsegnare) VALUES (" & idOrd & ", 4, " & idArt & ", '" & CODART & "', " & qta & ", 0, " & qta & ")")
+        Next
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.AggiornaDettagliQtaInDocInclusi(idOrd, idArt, 8)
+            doc.Close()
+        End Using
+        Dim righe = Tabella("SELECT QtaConsegnata, QtaDaConsegnare FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & idOrd & " ORDER BY IDRiga")
+        Assert.Equal({"5/0", "3/7"}, righe.Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0)).ToString("0.##") & "/" & CDec(x(1)).ToString("0.##")).ToArray())
+    End Sub
+
     <Fact>
     Public Sub FatturaCaricoMagazzino_FornitoreSenzaTipologiaEDocumentoSenzaNote()
         Dim idForn = NuovoFornitore(30)
