@@ -289,7 +289,7 @@ Partial Public Class Form_StornaInFatture
     Public Sub FiltraPagamenti(intTipoDoc As Integer, intIDDoc As Integer)
         ' The instalments are matched on both document ID and document type, because invoices and
         ' credit notes share TabPagamenti.
-        Dim dsPagamenti As DataSet = SQL_DSTabPagamenti("WHERE IDDocumento = '" & intIDDoc & "' AND TipoDocumento = '" & intTipoDoc & "'", "IDPagamento")
+        Dim dsPagamenti As DataSet = SQL_DSTabPagamenti("AND IDDocumento = '" & intIDDoc & "' AND TipoDocumento = '" & intTipoDoc & "'", "IDPagamento")
         dgRatePagamenti.AutoGenerateColumns = False
         dgRatePagamenti.DataSource = dsPagamenti
         dgRatePagamenti.DataMember = "TabPagamenti"
@@ -392,7 +392,7 @@ Partial Public Class Form_StornaInFatture
         Dim decImportoResiduo As Decimal
         Dim decTotalImportoSaldato As Decimal
         Dim decTotalImportoRaziduo As Decimal
-        Dim strLetturaRate = "WHERE IDDocumento = '" & intIDNotaAcc & "' AND TipoDocumento = 12 "
+        Dim strLetturaRate = "AND IDDocumento = '" & intIDNotaAcc & "' AND TipoDocumento = 12 "
         Dim ds As DataSet = SQL_DSTabPagamenti(strLetturaRate, Nothing)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
             decImportoSaldato = ds.Tables(0).Rows(i)("ImportoSaldato")
@@ -456,9 +456,9 @@ Partial Public Class Form_StornaInFatture
         Dim strBancaRif As String = Trim(txtBancaRif.Text)
         Dim strAccreditoSuNS_Banca As String
         If cmbAccreditoIn.Text = "Banca" Then
-            ' For Banca, txtIDBancaNs must hold an integer, because this conversion is not guarded
-            ' like the one at the top of the method.
-            intIDBanca = Convert.ToInt32(txtIDBancaNs.Text)
+            ' For Banca, an empty txtIDBancaNs (the company has no default bank) gives bank ID 0,
+            ' as at the top of the method.
+            intIDBanca = If(Len2(txtIDBancaNs.Text) = 0, 0, Convert.ToInt32(txtIDBancaNs.Text))
             strAccreditoSuNS_Banca = Trim(txtdescrBancaNs.Text)
         ElseIf cmbAccreditoIn.Text = "Cassa" Then
             intIDBanca = 0
@@ -474,7 +474,9 @@ Partial Public Class Form_StornaInFatture
             strMovimentoEntrataUscita = "Uscita"
         End If
         Dim strNumDoc As String = Trim(txtNumDoc.Text)
-        Dim intRifRiparazione As Integer = 0
+        ' The payment is written on the window's customer (and its contact type), as its
+        ' cash-journal line below.
+        Dim intRifRiparazione As Integer = intIDCliente
         Dim intIDTipoRifDOc As Integer = 0
         intIDTipoRifDOc = SQL_RicavaTipoContatto(intRifRiparazione)
         ' The last payment ID is read before and after the insert. A difference shows that a row

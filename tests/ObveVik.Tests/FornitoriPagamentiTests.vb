@@ -106,6 +106,13 @@ Public Class FornitoriPagamentiTests
                 doc.btnRegistra.PerformClick()
             End Using
             Application.DoEvents()
+            ' a discount with decimals goes to every row as typed
+            doc.TabControl2.SelectedTab = doc.TabPage2
+            Application.DoEvents()
+            doc.cmbSelSconto.Text = "Sconto 1"
+            doc.txtInsScInRighe.Text = "12,5"
+            doc.btnSelSconto.PerformClick()
+            Assert.Equal(12.5D, CDec(doc.dgDettagli.Rows(0).Cells("Sconto1").Value))
             r.Messaggi.Clear()
             doc.btnEtichette.PerformClick()
             doc.MnuStampPerEtichette.PerformClick()
@@ -194,6 +201,27 @@ Public Class FornitoriPagamentiTests
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Acconto"))).ToArray())
         Assert.Equal(20D, CDec(rate.Rows(0)("ImportoRata")))
         Assert.Equal(76.25D, rate.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x("ImportoRata"))))
+    End Sub
+
+    ''' <summary>An invoiced quantity fills the lines of the included order for that article one after the other.</summary>
+    <Fact>
+    Public Sub FatturaCaricoMagazzino_OrdineConDueRigheDelloStessoArticolo()
+        Dim idForn = NuovoFornitore(30)
+        Dim idArt = NuovoArticolo()
+        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, DataDocumento, AnnoDocumento, DescrizioneDoc) VALUES (1, 4, " & idForn & ", " & Giorno(0) & ", " & Date.Today.Year & ", 'Ordine prova righe')")
+        Dim idOrd = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idForn))
+        For Each qta In {5, 10}
+            Banco.Esegui("INSERT INTO TabDocumenti_Dettaglio (IDDocumento, IDTipoDocumento, IDArticolo, CodiceArticolo, Quantità, QtaConsegnata, QtaDaConsegnare) VALUES (" & idOrd & ", 4, " & idArt & ", '" & CODART & "', " & qta & ", 0, " & qta & ")")
+        Next
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovoRegFattCarico(New Form, 10)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_FattCaricoMagazzino)().Last()
+            Application.DoEvents()
+            doc.AggiornaDettagliQtaInDocInclusi(idOrd, idArt, 8)
+            doc.Close()
+        End Using
+        Dim righe = Tabella("SELECT QtaConsegnata, QtaDaConsegnare FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & idOrd & " ORDER BY IDRiga")
+        Assert.Equal({"5/0", "3/7"}, righe.Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0)).ToString("0.##") & "/" & CDec(x(1)).ToString("0.##")).ToArray())
     End Sub
 
     <Fact>
@@ -442,6 +470,14 @@ Public Class FornitoriPagamentiTests
                 DoppioClic(senzaIva.Cells("AliquotaIVA"))
             End Using
             Assert.Equal({2, idIva}, {doc.dgDettagli.RowCount, CInt(senzaIva.Cells("IDCodIva").Value)})
+            ' and its account type from the account-type cell, though it had none yet
+            Using q As New QuandoSiApre(Of ObveVik.DlgTipoConto)(Sub(f)
+                                                                    f.dgGrid.CurrentCell = f.dgGrid.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDTipoConto").Value) = 2).Cells("Descrizione")
+                                                                    f.btnScegli.PerformClick()
+                                                                End Sub)
+                DoppioClic(senzaIva.Cells("colTipoConto"))
+            End Using
+            Assert.Equal(2, CInt(senzaIva.Cells("IDTipoConto").Value))
             doc.TabSchede.SelectedTab = doc.TabScadenze
             Application.DoEvents()
             Dim righe = doc.dgRatePagamenti.RowCount
@@ -454,6 +490,36 @@ Public Class FornitoriPagamentiTests
             Assert.Equal(righe + 1, doc.dgRatePagamenti.RowCount)
             doc.Close()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' A payment into the bank is written on the customer's invoice, and on the customer, also when
+    ''' the company has no default bank; the window reads the instalments without an error.
+    ''' </summary>
+    <Fact>
+    Public Sub StornaInFatture_PagamentoInBancaSenzaBancaPredefinita()
+        Dim idCli = NuovoCliente()
+        Banco.Esegui("INSERT INTO TabDocumenti (IDAzienda, TipoDocumento, IDAnagrafica, RagSociale_Nominativo, NumeroDocumento, Numerazione, DataDocumento, AnnoDocumento, TotaleIvato, NettoAPagare, DescrizioneDoc) VALUES (1, 2, " & idCli & ", '" & CLIENTE & "', 902, '902', " & Giorno(0) & ", " & Date.Today.Year & ", 100, 100, 'Fattura prova pagamento')")
+        Dim idFatt = CInt(Banco.Scalare("SELECT MAX(IDDocumento) FROM TabDocumenti WHERE IDAnagrafica = " & idCli))
+        Dim errore As Exception = Nothing
+        Using r As New RispostaAiMessaggi(DialogResult.Yes),
+              q As New QuandoSiApre(Of ObveVik.Form_StornaInFatture)(Sub(f)
+                                                                        Try
+                                                                            f.dgDoc.CurrentCell = f.dgDoc.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDDocumento").Value) = idFatt).Cells("Numerazione")
+                                                                            f.opzPagamento.Checked = True
+                                                                            f.cmbAccreditoIn.Text = "Banca"
+                                                                            f.txtImportoOperazione.Text = "30"
+                                                                            f.btnEseguiOperazione.PerformClick()
+                                                                        Catch ex As Exception
+                                                                            errore = ex
+                                                                        End Try
+                                                                        f.Close()
+                                                                    End Sub)
+            ObveVik.AperturaForm.ApriFormStornaInFattura(New Form, idCli, CLIENTE, "Nota prova", 0, 30, 30, Date.Today)
+            Assert.Empty(r.Messaggi)
+        End Using
+        Assert.Null(errore)
+        Assert.Equal(1, Banco.Conta("TabPagamenti", "IDDocumento = " & idFatt & " AND Saldato = 1 AND ImportoSaldato = 30 AND AccreditoIn = 'Banca' AND IDAnagrafica = " & idCli))
     End Sub
 
     ' ------------------------------------------------------------------ due dates
@@ -887,6 +953,7 @@ Public Class FornitoriPagamentiTests
             "DELETE FROM TabPrimaNotaContabile WHERE IDAnagrafica IN " & NOMI,
             "DELETE FROM TabElencoFatturePA WHERE IDDocumento IN (SELECT IDDocumento FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI & ")",
             "DELETE FROM TabPagamenti WHERE IDAnagrafica IN " & NOMI,
+            "DELETE FROM TabPagamenti WHERE IDDocumento IN (SELECT IDDocumento FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI & ")",
             "DELETE FROM TabDocumenti WHERE IDAnagrafica IN " & NOMI,
             "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = '" & CODART & "'",
             "DELETE FROM ARTICOLI WHERE CodiceArticolo = '" & CODART & "'",

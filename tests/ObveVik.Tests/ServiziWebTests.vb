@@ -225,6 +225,11 @@ Public Class ServiziWebTests
             Dim numeriche = "IDcategorie IDCodiceIva IDAnagraficaFornitore PrezzoFornitore PrezzoFornitoreIvato Sc1Forn Sc2Forn Sc3Forn PrzAcqScontato PrzAcqScontatoIvato EcoContributo Assemblato Peso Provvigione Sc1Art Sc2Art Sc3Art IDContoAcquisti IDContoVendita IDTipologiaArticolo AliquotaIva IDTaglia".Split(" "c)
             Archivio("WSSincr", "INSERT INTO ARTICOLI (CodiceArticolo, EffettuatoDa, OpDaEseguire, LastSincr, " & String.Join(", ", numeriche) & ") VALUES ('ART-DEL18', 'SEDE2', 'DEL', ''" & String.Concat(numeriche.Select(Function(c) ", 0")) & ")")
 
+            ' a movement of another site with no expiry, supplier invoice or production date
+            Dim colonneMov = "IDAzienda IDcategorie IDArticolo IDAnagrafica TipoContatto Caricato Scaricato QtaInArrivo PrezzoUnitario PrzUnitarioIvato ImportoTotale ImportoTotIvato EcoContributo Sconto1 Sconto2 Sconto3 PrzAcqScontato PrzAcqScontatoIvato IDRegistro AnnoDocumento percRicarico IDListino IDTipoDoc IDDettDoc IDMagazzino IDArtAssemblato IDUtente IDAliqIva AliqIva IDTipoConto IDTipologiaArticolo IDTaglia IDColore IdFornitoreRiferimento Reso".Split(" "c)
+            Archivio("WSSincr", "INSERT INTO MovimentazioneArticoli (CodiceArticolo, categoria, DataOperazione, TipoMovimento, Causale, EffettuatoDa, LastSincr, " & String.Join(", ", colonneMov) & ") VALUES ('ART-SEDI18', '', '2024-03-01', 'CARICO', 'Carico Merce in Magazzino', 'SEDE2', ''" & String.Concat(colonneMov.Select(Function(c) ", 0")) & ")")
+            Dim idMovWeb = CInt(Archivio("WSSincr", "SELECT MAX(IDMovArticoli) FROM MovimentazioneArticoli WHERE CodiceArticolo = 'ART-SEDI18'"))
+
             Dim servizioSedi As Object = ObveVik.VariabiliGlobali.myServiceEvraLix
             servizioSedi._LoginSQL("WSSincr", "127.0.0.1", "sa", "ObveVik")
             ObveVik.VariabiliGlobali.bitModalitàWeb = True
@@ -256,12 +261,22 @@ Public Class ServiziWebTests
             Assert.Equal(1, Banco.Conta("TabDocumenti", "Numerazione = '1812/2024'"))
             Assert.Equal(0, Banco.Conta("ARTICOLI", "CodiceArticolo = 'ART-DEL18'"))
             Assert.Equal(0, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'")))
+            Assert.Equal(1, Banco.Conta("MovimentazioneArticoli", "IDMovArtTabWeb = " & idMovWeb & " AND Scadenza IS NULL AND DataFattFornitore IS NULL AND DataProduzioneLotto IS NULL"))
 
             ' Two invoices of one supplier may carry the same supplier number in a year (other
             ' dates): the change another site made to its own one reaches that invoice and leaves
             ' the site's invoice as it was.
             Banco.Esegui("INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, StatoInvioSuWeb) VALUES (3" & ValoriDoc(1821).Substring(1) & ", 'F18', '2024-01-10', 1)")
             Archivio("WSSincr", "INSERT INTO TabDocumenti (" & COLONNE_DOC & ", NumFattFornitore, DataFattFornitore, IDCassa, EffettuatoDa, OpDaEseguire, LastSincr) VALUES (3" & ValoriDoc(1822).Substring(1) & ", 'F18', '2024-05-10', 'SEDE2', 'SEDE2', 'MOD', '')")
+            ' Another site changed the prices of an article whose list 1 price the site changed and has not
+            ' sent yet: the site keeps and sends its own price, and takes the other site's list 2 price.
+            Const LISTINO As String = "INSERT INTO TabListiniPrezzi (IDListino, CodiceArticolo, Prezzo, percRicarico, sconto1, sconto2, sconto3, AggAutomDaPrzBase, PrezzoIvato, IDCodiceIva, ImportoFisso, IDPrzBase, Manuale, PrzBaseSelezionato, AliquotaIva, "
+            Banco.Esegui("INSERT INTO ARTICOLI (CodiceArticolo, Descrizione) VALUES ('ART-LIS18', 'Articolo listini')")
+            Dim idArtLis = CInt(Banco.Scalare("SELECT IDArticolo FROM ARTICOLI WHERE CodiceArticolo = 'ART-LIS18'"))
+            Banco.Esegui(LISTINO & "IDArticolo, StatoInvioSuWeb, TipoOperazione) VALUES (1, 'ART-LIS18', 15, 0, 0, 0, 0, 0, 18.3, 1, 0, 0, 1, 0, 22, " & idArtLis & ", 0, 'MOD')")
+            For Each l In {1, 2}
+                Archivio("WSSincr", LISTINO & "EffettuatoDa, LastSincr) VALUES (" & l & ", 'ART-LIS18', " & (9 + l) & ", 0, 0, 0, 0, 0, 12.2, 1, 0, 0, 1, 0, 22, 'SEDE2', '')")
+            Next
             Using r As New RispostaAiMessaggi()
                 f = New ObveVik.FrmCaricamentoDati()
                 f.Show()
@@ -269,6 +284,9 @@ Public Class ServiziWebTests
             End Using
             Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1821/2024' AND DataFattFornitore = '2024-01-10'"))
             Assert.Equal(1, Banco.Conta("TabDocumenti", "TipoDocumento = 3 AND Numerazione = '1822/2024' AND DataFattFornitore = '2024-05-10'"))
+            Assert.Equal({1, 1}, {Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 1"), Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 1 AND Prezzo = 15")})
+            Assert.Equal(1, Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArtLis & " AND IDListino = 2 AND Prezzo = 11"))
+            Assert.Equal(1, CInt(Archivio("WSSincr", "SELECT COUNT(*) FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-LIS18' AND IDListino = 1 AND Prezzo = 15 AND EffettuatoDa = '" & cassa & "'")))
 
             ' A price list another site left without its mark-up stops the price-list stage: the
             ' error is told instead of a sync that closes as done, and the window can still be closed.
@@ -287,7 +305,8 @@ Public Class ServiziWebTests
             ObveVik.VariabiliGlobali.bitModalitàWeb = False
             ObveVik.DB_connessione.strNomeDBCorrente = ""
             For Each s In {"DELETE FROM TabDocumenti_Dettaglio WHERE CodiceArticolo = 'ART-SEDI18'",
-                           "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM MovimentazioneArticoli WHERE CodiceArticolo = 'ART-SEDI18'",
+                           "DELETE FROM TabListiniPrezzi WHERE CodiceArticolo IN ('ART-SEDI18', 'ART-LIS18')",
                            "DELETE FROM ARTICOLI WHERE CodiceArticolo = 'ART-DEL18'",
                            "DELETE FROM TabDocumenti WHERE RagSociale_Nominativo = 'Cliente Sedi 18'"}
                 Archivio("WSSincr", s)
