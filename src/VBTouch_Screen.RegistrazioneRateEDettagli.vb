@@ -304,8 +304,9 @@ Partial Public Class VBTouch_Screen
 
             Dim nPosRiga As Integer
 
-            ' DBNull row ID and position both become 0 before being passed to the detail insert.
-            If Not IsDBNull(dgDettagli.Item("IDRiga", nRiga).Value) Then intIDRiga = CInt(dgDettagli.Item("IDRiga", nRiga).Value) Else intIDRiga = 0
+            ' DBNull row ID and position both become 0 before being passed to the detail insert. A
+            ' new document's rows, also those copied from a saved one, always get new IDs.
+            If Not Registra AndAlso Not IsDBNull(dgDettagli.Item("IDRiga", nRiga).Value) Then intIDRiga = CInt(dgDettagli.Item("IDRiga", nRiga).Value) Else intIDRiga = 0
             If Not IsDBNull(dgDettagli.Item("Col_nPos", nRiga).Value) Then nPosRiga = CInt(dgDettagli.Item("Col_nPos", nRiga).Value) Else nPosRiga = 0
 
             If Len2(CStr(dgDettagli.Item(nCol_CodArticolo, nRiga).Value)) = 0 Then strCodArticolo = "" Else strCodArticolo = CStr(dgDettagli.Item(nCol_CodArticolo, nRiga).Value)
