@@ -433,6 +433,7 @@ Partial Public Class VBTouch_Screen
                         ' la stampa allora stampo e registro il doc
 
                         RegistraNuovoDoc(intTipoDocumento, 0)
+                        intIDFatt = Convert.ToInt32(txtIDFattura.Text)
 
                         ' Reached only when the below-zero-stock parameter is on and the user
                         ' accepts saving anyway. The order is save, print, reset. If the user
@@ -451,6 +452,7 @@ Partial Public Class VBTouch_Screen
                     'quindi posso stampare tranquillamente
 
                     RegistraNuovoDoc(intTipoDocumento, 0)
+                    intIDFatt = Convert.ToInt32(txtIDFattura.Text)
 
                     ' With the stock-warning parameter off, the document is saved, printed and
                     ' reset without any stock check.
