@@ -482,11 +482,11 @@ Partial Public Class VBTouch_Screen
                         qtaInCella = sdrCaratteriSconti(Col_InsQtà)
                     End If
 
-                    ' A per-article quantity replaces the summed quantity instead of adding to it.
-                    ' For example, 3 in the row plus 1 with a cell value of 1 leaves 1.
+                    ' A per-article quantity is added in place of the quantity passed in, as the
+                    ' insert path does. For example, 3 in the row with a cell value of 2 gives 5.
                     If qtaInCella <> Nothing Then
                         'NEL CASO CHE SIa PRESENTE IL CARATTERE IN ARTICOLO
-                        QtaDoc = qtaInCella
+                        QtaDoc = QtaDoc - qtaDaInserire + qtaInCella
                     End If
 
                     ' The prices and discounts follow the same rule: a null or 0 value keeps the
