@@ -339,10 +339,28 @@ Module Mod_FunzioniSQL
                 " ARTICOLI.UltimoFornitore,  ARTICOLI.IDAnagraficaFornitore " &
                 strRaggruppaPerData &
                 "HAVING (SUM( MovimentazioneArticoli.Caricato -  MovimentazioneArticoli.Scaricato) > 0) " & strScadenza
+            Else
+                strSQL = "SELECT  ARTICOLI.IDArticolo,  ARTICOLI.CodiceArticolo,  ARTICOLI.Descrizione,  ARTICOLI.IDcategorie,  ARTICOLI.UM, " &
+                " ARTICOLI.UltimoFornitore,  ARTICOLI.IDAnagraficaFornitore,  MovimentazioneArticoli.categoria,  MovimentazioneArticoli.SerialeLotto, " &
+                "SUM( MovimentazioneArticoli.Caricato -  MovimentazioneArticoli.Scaricato) AS Giacenza, " &
+                "MIN( MovimentazioneArticoli.Scadenza) AS Scadenza, " &
+                "MIN( MovimentazioneArticoli.IDMovArticoli) AS IDMovArticoli, " &
+                " MovimentazioneArticoli.IdFornitoreRiferimento,  MovimentazioneArticoli.NomeFornitoreRiferimento " &
+                "FROM  MovimentazioneArticoli " &
+                "INNER JOIN  ARTICOLI ON  MovimentazioneArticoli.IDArticolo =  ARTICOLI.IDArticolo " &
+                "WHERE  ( MovimentazioneArticoli.SerialeLotto IS NOT NULL) AND  ARTICOLI.IDTipologiaArticolo = @IDTipologiaArticolo " &
+                sb_condizWhereAND.ToString.Substring(0) &
+                " GROUP BY  ARTICOLI.CodiceArticolo,  ARTICOLI.Descrizione,  ARTICOLI.IDcategorie,  ARTICOLI.UM, " &
+                " MovimentazioneArticoli.SerialeLotto,  MovimentazioneArticoli.categoria,  ARTICOLI.IDArticolo, " &
+                " ARTICOLI.UltimoFornitore,  ARTICOLI.IDAnagraficaFornitore, " &
+                " MovimentazioneArticoli.IdFornitoreRiferimento,  MovimentazioneArticoli.NomeFornitoreRiferimento " &
+                strRaggruppaPerData &
+                "HAVING (SUM( MovimentazioneArticoli.Caricato -  MovimentazioneArticoli.Scaricato) > 0) " & strScadenza
             End If
 
             Dim myConn As New SqlConnection(strConnServer)
             Dim myAdapter As New SqlDataAdapter(strSQL, myConn)
+            If bitVisCarichiFornitori Then myAdapter.SelectCommand.Parameters.AddWithValue("@IDTipologiaArticolo", intIDTipologiaArt)
             Dim myDS As New DataSet
 
             myConn.Open()

@@ -818,7 +818,11 @@ Public Class MagazzinoTests
         End Try
     End Sub
 
-    ''' <summary>The lot and expiry status lists the lots of an article and filters the expired ones and those expiring soon; its print opens.</summary>
+    ''' <summary>
+    ''' The lot and expiry status lists the lots of an article and filters the expired ones and
+    ''' those expiring soon; its print opens. The lots grouped with the suppliers' loads are the
+    ''' same three.
+    ''' </summary>
     <Fact>
     Public Sub SituazioneLotti_ScadutiEInScadenza()
         Pulisci()
@@ -844,6 +848,7 @@ Public Class MagazzinoTests
                     ConFinestra(Of StampaLottiSeriali)(Sub() f.btnStampa.PerformClick(), Sub(s) Assert.True(s.Visible))
                     f.Close()
                 End Sub)
+            Assert.Equal(3, Mod_FunzioniSQL.DSLOttiSerialiRaggr(idArt, "", False, "", "", Nothing, 2, 0, True, 1).Tables(0).Rows.Count)
         Finally
             Pulisci()
         End Try
