@@ -215,10 +215,10 @@ Partial Public Class FormSkIntervento
 
             While myReader.Read()
 
-                ' Each stored default replaces the working value only when it is non-null and
-                ' nonzero. For example, a stored quantity default of 10 replaces the summed 5 with
-                ' 10, while a stored 0 or NULL keeps 5. The same rule applies to the net price,
-                ' the VAT-inclusive price and the three discounts.
+                ' Each stored default is used only when it is non-null and nonzero. A stored
+                ' quantity default is added in place of the quantity passed in, so a row of 3 with
+                ' a default of 10 gives 13, while a stored 0 or NULL keeps the summed quantity. The
+                ' net price, the VAT-inclusive price and the three discounts are replaced.
                 If blnInsValoriInCella = True Then
                     Dim decTmp As Decimal
 
@@ -228,7 +228,7 @@ Partial Public Class FormSkIntervento
                         decTmp = myReader.Item(Col_InsQtà)
                     End If
                     If decTmp <> 0 Then
-                        decQtaInd = decTmp
+                        decQtaInd = decQtaInd - qtaDaInserire + decTmp
                     End If
 
                     If myReader.Item(Col_InsPrzImp) Is DBNull.Value Then
