@@ -349,11 +349,12 @@ Partial Public Class Form_Documenti
             dgDettagli.Item(ncol_QtaDaConsegnare, numRiga).Value = sngQtaDaConsegnare
         End If
 
-        ' The margin step re-reads the net price and the discounts straight from the cells.
+        ' The margin step re-reads the net price from its cell and takes the discounts already
+        ' read, so a lone "," or "-" still left in a discount cell counts as 0 here too.
         Dim prezzoNetto As Decimal = dgDettagli.Item(nCol_PrzIvaEscl, numRiga).Value
-        Dim sconto1 As Decimal = dgDettagli.Item(nCol_Sconto1, numRiga).Value
-        Dim sconto2 As Decimal = dgDettagli.Item(nCol_Sconto2, numRiga).Value
-        Dim sconto3 As Decimal = dgDettagli.Item(nCol_Sconto3, numRiga).Value
+        Dim sconto1 As Decimal = dblSconto1
+        Dim sconto2 As Decimal = dblSconto2
+        Dim sconto3 As Decimal = dblSconto3
 
         'potrebbe essere anche qualcos'altro
         Dim IntTipoConto As Integer

@@ -127,7 +127,7 @@ Public Class DocumentiTests
         End Using
     End Sub
 
-    ''' <summary>A price of 1000 or more left twice, and prices of "-," left once.</summary>
+    ''' <summary>A price of 1000 or more left twice, prices of "-," left once, a discount of ",".</summary>
     <Fact>
     Public Sub FatturaImmediata_PrezziDellaRigaRiletti()
         Dim doc = NuovoDocumento(2, "FIMM")
@@ -142,6 +142,11 @@ Public Class DocumentiTests
         doc.txtPrezzo.Text = "-,"
         Lascia(doc.txtPrezzo)
         Assert.Equal(0D, CDec(doc.txtPrezzo.Text))
+        ' A lone comma still in a line's discount cell counts as 0 when the line is recalculated.
+        AggiungiRiga(doc, CODART, "2")
+        doc.dgDettagli("Sconto1", 0).Value = ","
+        doc.CalcoliInDettagli(0)
+        Assert.Equal(2 * CDec(doc.dgDettagli("PrzIvaEscl", 0).Value), CDec(doc.dgDettagli("Importo", 0).Value))
     End Sub
 
     ''' <summary>An invoice marked issued and then not issued keeps one copy of its first instalments.</summary>
