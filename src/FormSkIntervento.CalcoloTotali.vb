@@ -136,38 +136,40 @@ Partial Public Class FormSkIntervento
 
     ''' <summary>
     ''' Adds the invoiced quantity to what was already delivered on an included document's line for
-    ''' one article, and stores the quantity still to deliver.
+    ''' one article, and stores the quantity still to deliver. With several lines for the article,
+    ''' each in turn takes what it still has to receive and the last one takes the rest.
     ''' </summary>
     Public Sub AggiornaDettagliQtaInDocInclusi(intIDDocIncluso As Integer, inIDArt As Integer, valQtaInFattura As Single)
-        ' The same filter serves both the read and the UPDATE, so every line of that document with
-        ' that article is written with the same values.
+        ' The filter reads the lines of that document with that article; each is then written by
+        ' its own IDRiga.
         Dim strFiltro As String = " WHERE IDDocumento = '" & intIDDocIncluso & "' AND IDArticolo = '" & inIDArt & "'"
         Dim QtaConsegnata As Single
         Dim QtaDaConsegnare As Single
-        Dim myTable As DataSet = SQL_DSTabDocumentoDettaglio(strFiltro, Nothing)
-        ' Each pass overwrites the two values, so the last matching row is the one used. With no
-        ' rows, both stay 0.
+        Dim myTable As DataSet = SQL_DSTabDocumentoDettaglio(strFiltro, "nPos, IDRiga")
+        ' Each line is written with its own values. With no rows, nothing changes.
         For i As Integer = 0 To myTable.Tables(0).Rows.Count - 1
             QtaConsegnata = CSng(myTable.Tables(0).Rows(i)("QtaConsegnata"))
             QtaDaConsegnare = CSng(myTable.Tables(0).Rows(i)("Quantità"))
+            Dim NuovoQtaConsegnata As Single = QtaConsegnata + If(i = myTable.Tables(0).Rows.Count - 1, valQtaInFattura, Math.Min(valQtaInFattura, Math.Max(QtaDaConsegnare - QtaConsegnata, 0)))
+            valQtaInFattura -= NuovoQtaConsegnata - QtaConsegnata
+            ' Remaining is the ordered quantity minus the new delivered total. For example, ordered
+            ' 10, delivered 3, invoiced 4 gives delivered 7 and still to deliver 3.
+            Dim nuovaQtaDaConsegnare As Single = QtaDaConsegnare - NuovoQtaConsegnata
+            Dim strSQL As String = "UPDATE TabDocumenti_Dettaglio" &
+                                " SET [QtaConsegnata] = @QtaConsegnata " &
+                                ",[QtaDaConsegnare] = @QtaDaConsegnare WHERE IDRiga = @IDRiga"
+            ' The Using block releases the connection even if ExecuteNonQuery throws. The quantities
+            ' go in as parameters.
+            Using myConn As New SqlClient.SqlConnection(strConnServer)
+                Dim myCommand As New SqlClient.SqlCommand(strSQL, myConn)
+                myCommand.Parameters.AddWithValue("@QtaConsegnata", NuovoQtaConsegnata)
+                myCommand.Parameters.AddWithValue("@QtaDaConsegnare", nuovaQtaDaConsegnare)
+                myCommand.Parameters.AddWithValue("@IDRiga", myTable.Tables(0).Rows(i)("IDRiga"))
+                myConn.Open()
+                myCommand.ExecuteNonQuery()
+                myConn.Close()
+            End Using
         Next
-        Dim NuovoQtaConsegnata As Single = QtaConsegnata + valQtaInFattura
-        ' Remaining is the ordered quantity minus the new delivered total. For example, ordered
-        ' 10, delivered 3, invoiced 4 gives delivered 7 and still to deliver 3.
-        Dim nuovaQtaDaConsegnare As Single = QtaDaConsegnare - NuovoQtaConsegnata
-        Dim strSQL As String = "UPDATE TabDocumenti_Dettaglio" &
-                            " SET [QtaConsegnata] = @QtaConsegnata " &
-                            ",[QtaDaConsegnare] = @QtaDaConsegnare " & strFiltro
-        ' The Using block releases the connection even if ExecuteNonQuery throws. The quantities
-        ' go in as parameters.
-        Using myConn As New SqlClient.SqlConnection(strConnServer)
-            Dim myCommand As New SqlClient.SqlCommand(strSQL, myConn)
-            myCommand.Parameters.AddWithValue("@QtaConsegnata", NuovoQtaConsegnata)
-            myCommand.Parameters.AddWithValue("@QtaDaConsegnare", nuovaQtaDaConsegnare)
-            myConn.Open()
-            myCommand.ExecuteNonQuery()
-            myConn.Close()
-        End Using
 
     End Sub
     Private Sub FormSkIntervento_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

@@ -435,9 +435,10 @@ Partial Public Class Form_DDTFornitori
     End Function
 
     ''' <summary>
-    ''' Adds a delivered quantity to the included document's lines for one article. Delivered and
-    ''' ordered are read from the last matching row; with no rows both start at 0. Example: 10
-    ''' ordered, 4 delivered, 3 on this note gives QtaConsegnata 7 and QtaDaConsegnare 3.
+    ''' Adds a delivered quantity to the included document's lines for one article. With several
+    ''' lines for the article, each in turn takes what it still has to receive and the last one
+    ''' takes the rest; with no rows nothing changes. Example: 10 ordered, 4 delivered, 3 on this
+    ''' note gives QtaConsegnata 7 and QtaDaConsegnare 3.
     ''' Over-delivery gives a negative remainder: 10 ordered and 12 delivered gives -2.
     ''' </summary>
     Public Sub AggiornaDettagliQtaInDocInclusi(ByVal intIDDocIncluso As Integer, ByVal inIDArt As Integer, ByVal valQtaInFattura As Single)
@@ -445,29 +446,30 @@ Partial Public Class Form_DDTFornitori
         Dim valQta As Single
         Dim strPathSQL As String = " WHERE IDDocumento = '" & intIDDocIncluso & "'" &
                                             " AND IDArticolo = '" & inIDArt & "'"
-        Dim mydataset As DataSet = ModSQL_TabDocumentoDettaglio.SQL_DSTabDocumentoDettaglio(strPathSQL, Nothing)
+        Dim mydataset As DataSet = ModSQL_TabDocumentoDettaglio.SQL_DSTabDocumentoDettaglio(strPathSQL, "nPos, IDRiga")
         For prg As Integer = 0 To (mydataset.Tables(0).Rows.Count - 1)
             valQtaConsegnata = mydataset.Tables(0).Rows(prg).Item("QtaConsegnata")
             valQta = mydataset.Tables(0).Rows(prg).Item("Quantità")
+
+            Dim newValQtaConsegnata As Single = valQtaConsegnata + If(prg = mydataset.Tables(0).Rows.Count - 1, valQtaInFattura, Math.Min(valQtaInFattura, Math.Max(valQta - valQtaConsegnata, 0)))
+            valQtaInFattura -= newValQtaConsegnata - valQtaConsegnata
+            Dim newValQtaDaConsegnare As Single = valQta - newValQtaConsegnata
+            Dim strsqlAggValori As String
+            ' Each line is updated by its own IDRiga with its own two values.
+            strsqlAggValori = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata " &
+                             ",[QtaDaConsegnare] = @QtaDaConsegnare WHERE IDRiga = @IDRiga"
+            ' Using disposes the connection even when ExecuteNonQuery throws.
+            Using cnnAggValori As New SqlConnection(strConnServer())
+                Dim DbAggCommand As New SqlCommand(strsqlAggValori, cnnAggValori)
+                DbAggCommand.Parameters.AddWithValue("@QtaConsegnata", newValQtaConsegnata)
+                DbAggCommand.Parameters.AddWithValue("@QtaDaConsegnare", newValQtaDaConsegnare)
+                DbAggCommand.Parameters.AddWithValue("@IDRiga", mydataset.Tables(0).Rows(prg).Item("IDRiga"))
+                cnnAggValori.Open()
+                DbAggCommand.ExecuteNonQuery()
+                cnnAggValori.Close()
+
+            End Using
         Next
-
-        Dim newValQtaConsegnata As Single = valQtaConsegnata + valQtaInFattura
-        Dim newValQtaDaConsegnare As Single = valQta - newValQtaConsegnata
-        Dim strsqlAggValori As String
-        ' The UPDATE reuses the same WHERE text, so every matching line of that document and
-        ' article gets the same two values.
-        strsqlAggValori = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata " &
-                         ",[QtaDaConsegnare] = @QtaDaConsegnare " & strPathSQL
-        ' Using disposes the connection even when ExecuteNonQuery throws.
-        Using cnnAggValori As New SqlConnection(strConnServer())
-            Dim DbAggCommand As New SqlCommand(strsqlAggValori, cnnAggValori)
-            DbAggCommand.Parameters.AddWithValue("@QtaConsegnata", newValQtaConsegnata)
-            DbAggCommand.Parameters.AddWithValue("@QtaDaConsegnare", newValQtaDaConsegnare)
-            cnnAggValori.Open()
-            DbAggCommand.ExecuteNonQuery()
-            cnnAggValori.Close()
-
-        End Using
     End Sub
 
     ''' <summary>

@@ -683,44 +683,43 @@ Partial Public Class VBTouch_Screen
 
     ''' <summary>
     ''' The method adds the newly billed quantity to the delivered quantity of the source line and
-    ''' recomputes what remains. If several lines of the source document share the article, the loop
-    ''' keeps the values of the last one, and the UPDATE writes the same results to all of them.
+    ''' recomputes what remains. If several lines of the source document share the article, each in
+    ''' turn takes what it still has to receive and the last one takes the rest; each line is
+    ''' updated by its own IDRiga.
     ''' </summary>
     Sub AggiornaDettagliQtaInDocInclusi(intIDDocIncluso As Integer, inIDArt As Integer, valQtaInFattura As Single)
 
         Dim singQtaConsegnata As Single
         Dim singQta As Single
         Dim strSelect As String = " WHERE IDDocumento = '" & intIDDocIncluso & "' AND IDArticolo = '" & inIDArt & "'"
-        Dim ds As DataSet = SQL_DSTabDocumentoDettaglio(strSelect, Nothing)
+        Dim ds As DataSet = SQL_DSTabDocumentoDettaglio(strSelect, "nPos, IDRiga")
 
         For nRow = 0 To ds.Tables(0).Rows.Count - 1
             singQtaConsegnata = ds.Tables(0).Rows(nRow)("QtaConsegnata")
             singQta = ds.Tables(0).Rows(nRow)("Quantità")
 
+            Dim nuovaQtaConsegnata As Single
+            Dim nuovaQtaDaConsegnare As Single
+
+            ' Worked example: Quantità 10, QtaConsegnata 4 and valQtaInFattura 6 give QtaConsegnata 10
+            ' and QtaDaConsegnare 0. With no matching line nothing is updated.
+            nuovaQtaConsegnata = singQtaConsegnata + If(nRow = ds.Tables(0).Rows.Count - 1, valQtaInFattura, Math.Min(valQtaInFattura, Math.Max(singQta - singQtaConsegnata, 0)))
+            valQtaInFattura -= nuovaQtaConsegnata - singQtaConsegnata
+            nuovaQtaDaConsegnare = singQta - nuovaQtaConsegnata
+
+            Dim SqlAggDocD As String = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata ,[QtaDaConsegnare] = @QtaDaConsegnare " & " WHERE IDRiga = @IDRiga"
+
+            ' The Using block disposes of the connection even if ExecuteNonQuery throws.
+            Using SqlConnection1 As New SqlConnection(DB_connessione.strConnServer)
+                Dim command As New SqlCommand(SqlAggDocD, SqlConnection1)
+                command.Parameters.AddWithValue("@QtaConsegnata", nuovaQtaConsegnata)
+                command.Parameters.AddWithValue("@QtaDaConsegnare", nuovaQtaDaConsegnare)
+                command.Parameters.AddWithValue("@IDRiga", ds.Tables(0).Rows(nRow)("IDRiga"))
+                SqlConnection1.Open()
+                command.ExecuteNonQuery()
+                SqlConnection1.Close()
+            End Using
         Next
-
-        Dim nuovaQtaConsegnata As Single
-        Dim nuovaQtaDaConsegnare As Single
-
-        ' Worked example: Quantità 10, QtaConsegnata 4 and valQtaInFattura 6 give QtaConsegnata 10
-        ' and QtaDaConsegnare 0. With no matching line both reads stay 0, and the UPDATE matches
-        ' no row.
-        nuovaQtaConsegnata = singQtaConsegnata + valQtaInFattura
-        nuovaQtaDaConsegnare = singQta - nuovaQtaConsegnata
-
-        Dim SqlAggDocD As String = "UPDATE TabDocumenti_Dettaglio SET [QtaConsegnata] = @QtaConsegnata ,[QtaDaConsegnare] = @QtaDaConsegnare " & " WHERE IDDocumento = @IDDocumento AND IDArticolo = @IDArticolo"
-
-        ' The Using block disposes of the connection even if ExecuteNonQuery throws.
-        Using SqlConnection1 As New SqlConnection(DB_connessione.strConnServer)
-            Dim command As New SqlCommand(SqlAggDocD, SqlConnection1)
-            command.Parameters.AddWithValue("@QtaConsegnata", nuovaQtaConsegnata)
-            command.Parameters.AddWithValue("@QtaDaConsegnare", nuovaQtaDaConsegnare)
-            command.Parameters.AddWithValue("@IDDocumento", intIDDocIncluso)
-            command.Parameters.AddWithValue("@IDArticolo", inIDArt)
-            SqlConnection1.Open()
-            command.ExecuteNonQuery()
-            SqlConnection1.Close()
-        End Using
 
     End Sub
 

@@ -220,8 +220,17 @@ Public Class FornitoriPagamentiTests
             doc.AggiornaDettagliQtaInDocInclusi(idOrd, idArt, 8)
             doc.Close()
         End Using
-        Dim righe = Tabella("SELECT QtaConsegnata, QtaDaConsegnare FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & idOrd & " ORDER BY IDRiga")
-        Assert.Equal({"5/0", "3/7"}, righe.Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0)).ToString("0.##") & "/" & CDec(x(1)).ToString("0.##")).ToArray())
+        Dim righe = Function() Tabella("SELECT QtaConsegnata, QtaDaConsegnare FROM TabDocumenti_Dettaglio WHERE IDDocumento = " & idOrd & " ORDER BY IDRiga").Rows.Cast(Of DataRow).Select(Function(x) CDec(x(0)).ToString("0.##") & "/" & CDec(x(1)).ToString("0.##")).ToArray()
+        Assert.Equal({"5/0", "3/7"}, righe())
+        ' a supplier delivery note of 4 more goes to the line that still has room, as well
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovoDDTDaFornitore(New Form)
+            Dim ddt = Application.OpenForms.OfType(Of ObveVik.Form_DDTFornitori)().Last()
+            Application.DoEvents()
+            ddt.AggiornaDettagliQtaInDocInclusi(idOrd, idArt, 4)
+            ddt.Close()
+        End Using
+        Assert.Equal({"5/0", "7/3"}, righe())
     End Sub
 
     <Fact>
