@@ -748,10 +748,10 @@ Partial Public Class Form_RegFatture
                 If dgDettagli.Rows(RigaCorr).Cells("colTipoConto").Selected = True Then
                     Dim IDTipoConto As Integer = dgDettagli.Rows(RigaCorr).Cells(nCol_IDTipoConto).Value
                     dgDettagli.Rows(RigaCorr).DefaultCellStyle.BackColor = Color.White
-                    ' As with VAT, the account-type dialog opens only for a line that already has
-                    ' an account-type ID. It is preset to the "Costo" type and shows its choose
-                    ' button.
-                    If IDTipoConto <> 0 Then
+                    ' The account-type dialog opens for a line that has an account-type ID or shows
+                    ' the prompt to choose one, so it can get one. It is preset to the "Costo" type
+                    ' and shows its choose button.
+                    If IDTipoConto <> 0 OrElse Len2(dgDettagli.Item(ncol_TipoConto, RigaCorr).Value) <> 0 Then
                         'visualizza dlg
                         Dim FrmDlgTipoConto As New DlgTipoConto
                         FrmDlgTipoConto.Owner = Me

@@ -311,6 +311,14 @@ Public Class FornitoriPagamentiTests
             doc.cmbIVA.SelectedValue = idIva
             doc.txtImporto.Text = "100"
             doc.btnAggiungiAlDoc.PerformClick()
+            ' the line, added with no account type, gets one from its account-type cell
+            Using q As New QuandoSiApre(Of ObveVik.DlgTipoConto)(Sub(f)
+                                                                    f.dgGrid.CurrentCell = f.dgGrid.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDTipoConto").Value) = 2).Cells("Descrizione")
+                                                                    f.btnScegli.PerformClick()
+                                                                End Sub)
+                DoppioClic(doc.dgDettagli.Rows(0).Cells("colTipoConto"))
+            End Using
+            Assert.Equal(2, CInt(doc.dgDettagli.Rows(0).Cells("IDTipoConto").Value))
             doc.TabControl1.SelectedTab = doc.TabScadenze
             Application.DoEvents()
             Using q As New QuandoSiApre(Of ObveVik.Form_Pagamento)(Sub(f)
