@@ -536,11 +536,12 @@ Partial Public Class frmArtSottoscortaPerOrdine
                     dgDettagli.Rows(intRigaCorrente).DefaultCellStyle.BackColor = System.Drawing.Color.White
 
 
-                    ' A row with no account type gets no dialog. Otherwise DlgTipoConto is
+                    ' A row with no account type and no prompt in the cell (a heading row) gets no
+                    ' dialog; a row showing the prompt opens it, so it can get one. DlgTipoConto is
                     ' configured through its properties rather than Inizializza, with the choose
                     ' button shown, this form and the row set as caller, and the category preset
                     ' to "Ricavo".
-                    If intIDTipoConto = 0 Then
+                    If intIDTipoConto = 0 AndAlso Len2(dgDettagli.Item("colTipoConto", intRigaCorrente).Value) = 0 Then
                         Exit Sub
                     Else
                         Dim myForm As New DlgTipoConto
