@@ -542,7 +542,7 @@ Partial Public Class Form_FattCaricoMagazzino
     Sub AggiornaDettagliQtaInDocInclusi(ByVal intIDDocIncluso As Integer, ByVal inIDArt As Integer, ByVal valQtaInFattura As Single)
         Dim sngQtaConsegnata, sngQuantità As Single
         Dim strWhere As String = " WHERE IDDocumento = '" & intIDDocIncluso & "' AND IDArticolo = '" & inIDArt & "'"
-        Dim dsDettaglio As DataSet = SQL_DSTabDocumentoDettaglio(strWhere, "IDRiga")
+        Dim dsDettaglio As DataSet = SQL_DSTabDocumentoDettaglio(strWhere, "nPos, IDRiga")
         Dim sngNuovaQtaConsegnata, sngQtaDaConsegnare As Single
         Dim sSQL As String
         ' Each line is written with its own values. With no lines, nothing changes.
