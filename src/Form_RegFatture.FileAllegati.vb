@@ -731,8 +731,9 @@ Partial Public Class Form_RegFatture
                 If dgDettagli.Rows(RigaCorr).Cells("AliquotaIVA").Selected = True Then
                     IDcodIva = dgDettagli.Item(nCol_IDCodIva, RigaCorr).Value
                     dgDettagli.Rows(RigaCorr).DefaultCellStyle.BackColor = Color.White
-                    ' A line without a VAT code ID is left alone, since there is no rate to edit.
-                    If IDcodIva <> 0 Then
+                    ' A line without a VAT code ID and with no prompt in the cell is left alone; a
+                    ' line showing the prompt to choose a rate opens the dialog, so it can get one.
+                    If IDcodIva <> 0 OrElse Len2(dgDettagli.Item(nCol_AliquotaIVA, RigaCorr).Value) <> 0 Then
                         Dim frm5 As frmModAliquote = New frmModAliquote
                         frm5.Owner = Me
                         frm5.Inizializza(Me, IDcodIva, RigaCorr)

@@ -343,6 +343,27 @@ Public Class FornitoriPagamentiTests
         Assert.Equal({True, False, False}, rate.Rows.Cast(Of DataRow).Select(Function(x) CBool(x("Saldato"))).ToArray())
         ' the supplier's bank chosen on the deposit is stored with it
         Assert.Equal(idBanca, CInt(Banco.Scalare("SELECT IDBancaNominativo FROM TabPagamenti WHERE Saldato = 1 AND IDDocumento = " & idDoc)))
+        ' a line added without a VAT code gets one from its rate cell
+        Using r As New RispostaAiMessaggi(DialogResult.No)
+            ObveVik.AperturaForm.NuovaFatturaFornitore(New Form)
+            Dim doc = Application.OpenForms.OfType(Of ObveVik.Form_RegFatture)().Last()
+            Application.DoEvents()
+            doc.FiltraDatiFornitore(idForn)
+            doc.txtNumFatt.Text = "RF-35"
+            doc.txtDescrizione.Text = "Trasporto"
+            doc.cmbIVA.SelectedIndex = -1
+            doc.cmbIVA.SelectedIndex = -1
+            doc.txtImporto.Text = "10"
+            doc.btnAggiungiAlDoc.PerformClick()
+            Using q As New QuandoSiApre(Of ObveVik.frmModAliquote)(Sub(f)
+                                                                      f.dgElenco.CurrentCell = f.dgElenco.Rows.Cast(Of DataGridViewRow).First(Function(x) CInt(x.Cells("IDCodiceIva").Value) = idIva).Cells("Descrizione")
+                                                                      f.btnScegli.PerformClick()
+                                                                  End Sub)
+                DoppioClic(doc.dgDettagli.Rows(0).Cells("AliquotaIVA"))
+            End Using
+            Assert.Equal(idIva, CInt(doc.dgDettagli.Rows(0).Cells("IDCodIva").Value))
+            doc.Close()
+        End Using
     End Sub
 
     ''' <summary>
