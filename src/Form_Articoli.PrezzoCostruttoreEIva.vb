@@ -252,9 +252,9 @@ Partial Public Class Form_Articoli
                 sngAliqCodIVA = SQL_RicavaAliqIva(intIDCodiceIVA)
             End If
 
-            ' Implicit conversion of the text to Single; an empty or non-numeric list price throws
-            ' here, so nothing below runs and the VAT fields keep their old values.
-            sngPrezzoNetto = txtPrzListinoCostr.Text
+            ' The list price is read with the current culture; an empty or non-numeric list price
+            ' counts as 0, like the discounted price below.
+            Single.TryParse(txtPrzListinoCostr.Text, sngPrezzoNetto)
             txtPrzListinoCostruttoreIvato.Text = FormatNumber(CalcoloIVA(sngPrezzoNetto, intIDCodiceIVA), ModSQL_TabParametri.SQL_intNumDecPrz)
 
             Dim decNuovoPrezzoScontato As Decimal
@@ -307,7 +307,7 @@ Partial Public Class Form_Articoli
 
                 sngAliqCodIVA = SQL_RicavaAliqIva(intIDCodiceIVA)
             End If
-            sngPrezzoNetto = txtPrzListinoCostr.Text
+            Single.TryParse(txtPrzListinoCostr.Text, sngPrezzoNetto)
 
             txtPrzListinoCostruttoreIvato.Text = FormatNumber(CalcoloIVA(sngPrezzoNetto, intIDCodiceIVA), ModSQL_TabParametri.SQL_intNumDecPrz)
 

@@ -169,6 +169,7 @@ Public Class MagazzinoTests
     <Fact>
     Public Sub Articolo_NuovoConListiniEBarcode()
         Pulisci()
+        Dim idIva10 = CInt(Banco.Scalare("SELECT MIN(IDCodiceIva) FROM TabellaCodiciIva WHERE AliquotaIva = 10"))
         Try
             Using r As New RispostaAiMessaggi(DialogResult.Yes)
                 ConBarcodeEAN13(Sub() ConFinestra(Of Form_Articoli)(Sub() AperturaForm.NuovoArticoloInAnagrafica(New Form),
@@ -176,6 +177,9 @@ Public Class MagazzinoTests
                         f.txtCodArticolo.Text = "TMAGNUOVO"
                         f.txtDescrizione.Text = MARCA & " articolo nuovo"
                         f.txtQtàMinima.Text = "3"
+                        ' Another VAT code with the list price emptied still reaches the price lists.
+                        f.txtPrzListinoCostr.Text = ""
+                        f.cmbCodiceIVA.SelectedValue = idIva10
                         f.dgListiniPrezzi.Item("dgList_Prz4Dec", 0).Value = 20D
                         f.dgListiniPrezzi.Item("dgList_PrezzoIvato", 0).Value = 24.4D
                         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lnkGeneraBarcode, {New LinkLabelLinkClickedEventArgs(Nothing)})
@@ -187,6 +191,7 @@ Public Class MagazzinoTests
             Assert.Equal(3.0F, CSng(Banco.Scalare("SELECT QtàMinima FROM ARTICOLI WHERE IDArticolo = " & idArt)))
             Assert.Equal(Banco.Conta("TabListiniDescrizione", "abilitato = 1"), Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArt))
             Assert.Equal(20D, CDec(Banco.Scalare("SELECT TOP 1 Prezzo FROM TabListiniPrezzi WHERE IDArticolo = " & idArt & " ORDER BY IDListino")))
+            Assert.Equal(0, Banco.Conta("TabListiniPrezzi", "IDArticolo = " & idArt & " AND IDCodiceIva <> " & idIva10))
             VerificaEAN13(CStr(Banco.Scalare("SELECT Barcode FROM ARTICOLI WHERE IDArticolo = " & idArt)))
         Finally
             Pulisci()
