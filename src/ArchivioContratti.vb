@@ -62,6 +62,7 @@ Public Class ArchivioContratti
         Dim strModello As String
         Dim strTarga As String
         Dim strTelaio As String
+        Dim strLibretto As String
         Dim intAnnoDoc As Integer
 
         ' The year is read even when the "Per Anno" option is off, because it is only used by the
@@ -140,12 +141,18 @@ Public Class ArchivioContratti
             strTelaio = Nothing
         End If
 
+        If Len2(txtNumLIbrettoCircolazione.Text) Then
+            strLibretto = Trim(txtNumLIbrettoCircolazione.Text)
+        Else
+            strLibretto = Nothing
+        End If
+
         ' DataInizio and DataFine are not declared in this method. They carry the values last
         ' assigned by SelezionaRicercaDate, so a "PerDate" search uses the dates the user last
         ' picked.
         DSElencoContratti = DSArchivioDocumentiContratti(strPeriodo, strNominativoVenditore, strNominativoAcquirente, strNumContratto,
                                                          strDataFormatISO, DataInizio, DataFine, strMarca, strModello, strTarga, strTelaio,
-                                                         intAnnoDoc)
+                                                         strLibretto, intAnnoDoc)
 
         ' With AutoGenerateColumns off, only the designer's columns appear. Each one is matched to
         ' a field of TabContrattiCompravendita through its DataPropertyName, so a renamed field
@@ -165,7 +172,7 @@ Public Class ArchivioContratti
     ''' The method opens its own connection, fills a table named TabContrattiCompravendita, and
     ''' returns the new DataSet.
     ''' </summary>
-    Function DSArchivioDocumentiContratti(StrPeriodo As String, strNominativoVenditore As String, strNominativoAcquirente As String, strNumContratto As String, strData As String, DataInizio As Date, DataFine As Date, strMarca As String, strModello As String, strTarga As String, strTelaio As String, intAnnoDoc As Integer) As DataSet
+    Function DSArchivioDocumentiContratti(StrPeriodo As String, strNominativoVenditore As String, strNominativoAcquirente As String, strNumContratto As String, strData As String, DataInizio As Date, DataFine As Date, strMarca As String, strModello As String, strTarga As String, strTelaio As String, strLibretto As String, intAnnoDoc As Integer) As DataSet
         Dim sb As New StringBuilder
         Dim parametri As New List(Of SqlParameter)
         Dim strsql As String
@@ -196,6 +203,11 @@ Public Class ArchivioContratti
         If Not strTelaio = Nothing Then
             sb.Append(" AND NumTelaio LIKE @Telaio + '%'")
             parametri.Add(New SqlParameter("@Telaio", Trim(strTelaio)))
+        End If
+
+        If Not strLibretto = Nothing Then
+            sb.Append(" AND NumLIbrettoCircolazione LIKE @Libretto + '%'")
+            parametri.Add(New SqlParameter("@Libretto", Trim(strLibretto)))
         End If
 
         ' The period conditions use the current date at the time of the call. For example, on 5
