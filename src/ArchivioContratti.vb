@@ -147,11 +147,10 @@ Public Class ArchivioContratti
             strLibretto = Nothing
         End If
 
-        ' DataInizio and DataFine are not declared in this method. They carry the values last
-        ' assigned by SelezionaRicercaDate, so a "PerDate" search uses the dates the user last
-        ' picked.
+        ' A "PerDate" search uses the dates shown in this window's two pickers, not the shared
+        ' DataInizio and DataFine, which other windows also set.
         DSElencoContratti = DSArchivioDocumentiContratti(strPeriodo, strNominativoVenditore, strNominativoAcquirente, strNumContratto,
-                                                         strDataFormatISO, DataInizio, DataFine, strMarca, strModello, strTarga, strTelaio,
+                                                         strDataFormatISO, dteDataInizio.Value.Date, dteDataFine.Value.Date, strMarca, strModello, strTarga, strTelaio,
                                                          strLibretto, intAnnoDoc)
 
         ' With AutoGenerateColumns off, only the designer's columns appear. Each one is matched to
@@ -399,9 +398,9 @@ Public Class ArchivioContratti
     End Sub
 
     ''' <summary>
-    ''' Stores the picker values in DataInizio and DataFine, which FiltraContratti passes on to the
-    ''' query. A Date compared with Nothing is its default value, so the refresh is skipped only if
-    ''' both dates equal that default.
+    ''' Stores the picker values in DataInizio and DataFine and refreshes the grid, whose "PerDate"
+    ''' query reads the same pickers. A Date compared with Nothing is its default value, so the
+    ''' refresh is skipped only if both dates equal that default.
     ''' </summary>
     Sub SelezionaRicercaDate()
         DataInizio = CDate(dteDataInizio.Text)
