@@ -195,7 +195,7 @@ Public Class frmPrint
     Dim bitVisEticTotMerce As Boolean = _visOggettoInStampa("VisEticTotMerce")
     ''' <summary>
     ''' The totals boxes are drawn on every page, not only the last one, with values read from the
-    ''' document row in TabDocumenti.
+    ''' document row in TabDocumenti; the goods total is summed from the line items.
     ''' </summary>
     Dim XRectTotMerce As Single = _XPosColStampa("xRectTotMerce")
     Dim YRectTotMerce As Single = _XPosColStampa("YRectTotMerce")
@@ -1051,8 +1051,11 @@ Public Class frmPrint
             Dim rectEtihetta As New Rectangle(XRectTotMerce, YRectTotMerce, WidthTotMerce, HeightTotMerce)
             stringFormat.Alignment = StringAlignment.Near
             ' Totals are formatted with two decimals and the currency through
-            ' RicavaFormattazioneNumeri, whatever decimals the line items use.
-            Dim strTotMerce As String = Format(cl._sqlScalar_dec("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = '" & intIDDoc & "'"), RicavaFormattazioneNumeri(2, _TipoValuta))
+            ' RicavaFormattazioneNumeri, whatever decimals the line items use. The goods total is
+            ' the sum of the line amounts printed in the Importo column (0 for a document with no
+            ' lines).
+            Dim objTotMerce As Object = dsDettgaliDOc.Tables("TabDocumenti_Dettaglio").Compute("SUM(TotaleImponibile)", "")
+            Dim strTotMerce As String = Format(If(IsDBNull(objTotMerce), 0D, CDec(objTotMerce)), RicavaFormattazioneNumeri(2, _TipoValuta))
             e.Graphics.DrawString(strTotMerce, drawFontTopDati, Brushes.Black, rectEtihetta, stringFormat)
             If bitVisBordoTotMerce = True Then
                 e.Graphics.DrawRectangle(Pens.Black, rectEtihetta)

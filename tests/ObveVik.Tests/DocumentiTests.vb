@@ -593,6 +593,23 @@ Public Class DocumentiTests
             Assert.Contains(CLIENTE, testo)
             Assert.Contains("36,6", testo)
             Assert.Contains("Cod. Cliente:CDOC1", testo)
+            ' On the pre-printed sheet the goods total box shows the lines' 30,00, not the VAT-inclusive 36,60.
+            Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300)
+            Using q As New QuandoSiApre(Of ObveVik.frmPrint)(
+                Sub(f)
+                    Using g = Drawing.Graphics.FromImage(pagina)
+                        f.GetType().GetMethod("PrintDocument1_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, New Drawing.Printing.PrintPageEventArgs(g, Nothing, Nothing, Nothing)})
+                    End Using
+                    f.Close()
+                End Sub)
+                doc.StampaSuFoglioPrestampato()
+            End Using
+            Dim mm = Function(n As String) CInt(CSng(ObveVik.Mod_CreaFileConfigStampe._XPosColStampa(n) / 0.254))
+            Dim box As New Drawing.Rectangle(mm("xRectTotMerce"), mm("YRectTotMerce"), mm("WidthTotMerce"), mm("HeightTotMerce"))
+            Using g = Drawing.Graphics.FromImage(atteso), font As New Drawing.Font(ObveVik.Mod_CreaFileConfigStampe._NomeFontCaratterePrint("All"), ObveVik.Mod_CreaFileConfigStampe._DimFontPrint("All"))
+                g.DrawString(Format(30D, ObveVik.ModuloFunzioniVarie2.RicavaFormattazioneNumeri(2, ObveVik.Mod_CreaFileConfig._TipoValuta())), font, Drawing.Brushes.Black, box, New Drawing.StringFormat())
+            End Using
+            Assert.True(Enumerable.Range(box.X + 1, box.Width - 1).All(Function(x) Enumerable.Range(box.Y + 1, box.Height - 1).All(Function(y) pagina.GetPixel(x, y) = atteso.GetPixel(x, y))))
         End Using
     End Sub
 
