@@ -49,6 +49,7 @@ Partial Class frmPrint
         '
         'PrintDialog1
         '
+        Me.PrintDialog1.Document = Me.PrintDocument1
         Me.PrintDialog1.UseEXDialog = True
         '
         'PrintPreviewDialog1

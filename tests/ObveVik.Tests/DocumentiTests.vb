@@ -594,9 +594,12 @@ Public Class DocumentiTests
             Assert.Contains("36,6", testo)
             Assert.Contains("Cod. Cliente:CDOC1", testo)
             ' On the pre-printed sheet the goods total box shows the lines' 30,00, not the VAT-inclusive 36,60.
-            Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300)
+            ' What is chosen in its print dialog (two copies) is what the document prints.
+            Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300), copie As Integer
             Using q As New QuandoSiApre(Of ObveVik.frmPrint)(
                 Sub(f)
+                    f.PrintDialog1.PrinterSettings.Copies = 2
+                    copie = f.PrintDocument1.PrinterSettings.Copies
                     Using g = Drawing.Graphics.FromImage(pagina)
                         f.GetType().GetMethod("PrintDocument1_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, New Drawing.Printing.PrintPageEventArgs(g, Nothing, Nothing, Nothing)})
                     End Using
@@ -610,6 +613,7 @@ Public Class DocumentiTests
                 g.DrawString(Format(30D, ObveVik.ModuloFunzioniVarie2.RicavaFormattazioneNumeri(2, ObveVik.Mod_CreaFileConfig._TipoValuta())), font, Drawing.Brushes.Black, box, New Drawing.StringFormat())
             End Using
             Assert.True(Enumerable.Range(box.X + 1, box.Width - 1).All(Function(x) Enumerable.Range(box.Y + 1, box.Height - 1).All(Function(y) pagina.GetPixel(x, y) = atteso.GetPixel(x, y))))
+            Assert.Equal(2, copie)
         End Using
     End Sub
 
