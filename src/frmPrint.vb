@@ -195,7 +195,8 @@ Public Class frmPrint
     Dim bitVisEticTotMerce As Boolean = _visOggettoInStampa("VisEticTotMerce")
     ''' <summary>
     ''' The totals boxes are drawn on every page, not only the last one, with values read from the
-    ''' document row in TabDocumenti; the goods total is summed from the line items.
+    ''' document row in TabDocumenti; the goods total is summed from the line items, and the
+    ''' discount and net goods boxes apply the document discount percentage to it.
     ''' </summary>
     Dim XRectTotMerce As Single = _XPosColStampa("xRectTotMerce")
     Dim YRectTotMerce As Single = _XPosColStampa("YRectTotMerce")
@@ -1047,15 +1048,16 @@ Public Class frmPrint
         Pagina += 1
 
         'TOTALE MERCE
+        ' The goods total is the sum of the line amounts printed in the Importo column (0 for a
+        ' document with no lines); the discount and net goods boxes start from it.
+        Dim objTotMerce As Object = dsDettgaliDOc.Tables("TabDocumenti_Dettaglio").Compute("SUM(TotaleImponibile)", "")
+        Dim decTotMerce As Decimal = If(IsDBNull(objTotMerce), 0D, CDec(objTotMerce))
         If bitVisEticTotMerce = True Then
             Dim rectEtihetta As New Rectangle(XRectTotMerce, YRectTotMerce, WidthTotMerce, HeightTotMerce)
             stringFormat.Alignment = StringAlignment.Near
             ' Totals are formatted with two decimals and the currency through
-            ' RicavaFormattazioneNumeri, whatever decimals the line items use. The goods total is
-            ' the sum of the line amounts printed in the Importo column (0 for a document with no
-            ' lines).
-            Dim objTotMerce As Object = dsDettgaliDOc.Tables("TabDocumenti_Dettaglio").Compute("SUM(TotaleImponibile)", "")
-            Dim strTotMerce As String = Format(If(IsDBNull(objTotMerce), 0D, CDec(objTotMerce)), RicavaFormattazioneNumeri(2, _TipoValuta))
+            ' RicavaFormattazioneNumeri, whatever decimals the line items use.
+            Dim strTotMerce As String = Format(decTotMerce, RicavaFormattazioneNumeri(2, _TipoValuta))
             e.Graphics.DrawString(strTotMerce, drawFontTopDati, Brushes.Black, rectEtihetta, stringFormat)
             If bitVisBordoTotMerce = True Then
                 e.Graphics.DrawRectangle(Pens.Black, rectEtihetta)
@@ -1066,7 +1068,7 @@ Public Class frmPrint
         If bitVisEticTotSconto = True Then
             Dim rectEtihetta As New Rectangle(XRectTotSconto, YRectTotSconto, WidthTotSconto, HeightTotSconto)
             stringFormat.Alignment = StringAlignment.Near
-            Dim strTotSconto As String = Format(cl._sqlScalar_dec("SELECT Sconto FROM TabDocumenti WHERE IDDocumento = '" & intIDDoc & "'"), RicavaFormattazioneNumeri(2, _TipoValuta))
+            Dim strTotSconto As String = Format(decTotMerce * cl._sqlScalar_dec("SELECT Sconto FROM TabDocumenti WHERE IDDocumento = '" & intIDDoc & "'") / 100, RicavaFormattazioneNumeri(2, _TipoValuta))
             e.Graphics.DrawString(strTotSconto, drawFontTopDati, Brushes.Black, rectEtihetta, stringFormat)
             If bitVisBordoTotSconto = True Then
                 e.Graphics.DrawRectangle(Pens.Black, rectEtihetta)
@@ -1077,7 +1079,7 @@ Public Class frmPrint
         If bitVisEticNettoMerce = True Then
             Dim rectEtihetta As New Rectangle(XRectNettoMerce, YRectNettoMerce, WidthNettoMerce, HeightNettoMerce)
             stringFormat.Alignment = StringAlignment.Near
-            Dim strNettoMerce As String = Format(cl._sqlScalar_dec("SELECT TotaleIvato FROM TabDocumenti WHERE IDDocumento = '" & intIDDoc & "'"), RicavaFormattazioneNumeri(2, _TipoValuta))
+            Dim strNettoMerce As String = Format(decTotMerce - decTotMerce * cl._sqlScalar_dec("SELECT Sconto FROM TabDocumenti WHERE IDDocumento = '" & intIDDoc & "'") / 100, RicavaFormattazioneNumeri(2, _TipoValuta))
             e.Graphics.DrawString(strNettoMerce, drawFontTopDati, Brushes.Black, rectEtihetta, stringFormat)
             If bitVisBordoNettoMerce = True Then
                 e.Graphics.DrawRectangle(Pens.Black, rectEtihetta)

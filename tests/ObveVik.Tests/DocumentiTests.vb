@@ -593,7 +593,9 @@ Public Class DocumentiTests
             Assert.Contains(CLIENTE, testo)
             Assert.Contains("36,6", testo)
             Assert.Contains("Cod. Cliente:CDOC1", testo)
-            ' On the pre-printed sheet the goods total box shows the lines' 30,00, not the VAT-inclusive 36,60.
+            ' On the pre-printed sheet the goods total box shows the lines' 30,00, not the VAT-inclusive 36,60;
+            ' a 10% document discount shows as 3,00 and leaves 27,00 of net goods.
+            Banco.Esegui("UPDATE TabDocumenti SET Sconto = 10 WHERE IDDocumento = " & DocumentiDelCliente(2).Single())
             ' What is chosen in its print dialog (two copies) is what the document prints.
             Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300), copie As Integer
             Using q As New QuandoSiApre(Of ObveVik.frmPrint)(
@@ -608,11 +610,16 @@ Public Class DocumentiTests
                 doc.StampaSuFoglioPrestampato()
             End Using
             Dim mm = Function(n As String) CInt(CSng(ObveVik.Mod_CreaFileConfigStampe._XPosColStampa(n) / 0.254))
-            Dim box As New Drawing.Rectangle(mm("xRectTotMerce"), mm("YRectTotMerce"), mm("WidthTotMerce"), mm("HeightTotMerce"))
-            Using g = Drawing.Graphics.FromImage(atteso), font As New Drawing.Font(ObveVik.Mod_CreaFileConfigStampe._NomeFontCaratterePrint("All"), ObveVik.Mod_CreaFileConfigStampe._DimFontPrint("All"))
-                g.DrawString(Format(30D, ObveVik.ModuloFunzioniVarie2.RicavaFormattazioneNumeri(2, ObveVik.Mod_CreaFileConfig._TipoValuta())), font, Drawing.Brushes.Black, box, New Drawing.StringFormat())
-            End Using
-            Assert.True(Enumerable.Range(box.X + 1, box.Width - 1).All(Function(x) Enumerable.Range(box.Y + 1, box.Height - 1).All(Function(y) pagina.GetPixel(x, y) = atteso.GetPixel(x, y))))
+            Dim mostra = Function(n As String, valore As Decimal)
+                             Dim box As New Drawing.Rectangle(mm("xRect" & n), mm("YRect" & n), mm("Width" & n), mm("Height" & n))
+                             Using g = Drawing.Graphics.FromImage(atteso), font As New Drawing.Font(ObveVik.Mod_CreaFileConfigStampe._NomeFontCaratterePrint("All"), ObveVik.Mod_CreaFileConfigStampe._DimFontPrint("All"))
+                                 g.DrawString(Format(valore, ObveVik.ModuloFunzioniVarie2.RicavaFormattazioneNumeri(2, ObveVik.Mod_CreaFileConfig._TipoValuta())), font, Drawing.Brushes.Black, box, New Drawing.StringFormat())
+                             End Using
+                             Return Enumerable.Range(box.X + 1, box.Width - 1).All(Function(x) Enumerable.Range(box.Y + 1, box.Height - 1).All(Function(y) pagina.GetPixel(x, y) = atteso.GetPixel(x, y)))
+                         End Function
+            Assert.True(mostra("TotMerce", 30D))
+            Assert.True(mostra("TotSconto", 3D))
+            Assert.True(mostra("NettoMerce", 27D))
             Assert.Equal(2, copie)
         End Using
     End Sub
