@@ -49,7 +49,6 @@ Partial Class frmPrint
         '
         'PrintDialog1
         '
-        Me.PrintDialog1.Document = Me.PrintDocument1
         Me.PrintDialog1.UseEXDialog = True
         '
         'PrintPreviewDialog1

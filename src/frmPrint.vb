@@ -558,6 +558,7 @@ Public Class frmPrint
             'compresa nel settore di stampa prescelto, una finestra di dialogo visualizzerà
             'un messaggio di errore con la richiesta all'utente di espandere o specificare
             'nuovamente un nuovo settore di stampa.
+            PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             PrintDocument1.Print()
         End If
     End Sub
@@ -568,6 +569,7 @@ Public Class frmPrint
     ''' </summary>
     Private Sub Anteprima_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Anteprima.Click
         If PrintDialog1.ShowDialog = DialogResult.OK Then
+            PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
             PrintPreviewDialog1.Document = PrintDocument1
             PrintPreviewDialog1.ShowDialog()
         End If

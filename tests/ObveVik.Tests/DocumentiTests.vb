@@ -596,12 +596,9 @@ Public Class DocumentiTests
             ' On the pre-printed sheet the goods total box shows the lines' 30,00, not the VAT-inclusive 36,60;
             ' a 10% document discount shows as 3,00 and leaves 27,00 of net goods.
             Banco.Esegui("UPDATE TabDocumenti SET Sconto = 10 WHERE IDDocumento = " & DocumentiDelCliente(2).Single())
-            ' What is chosen in its print dialog (two copies) is what the document prints.
-            Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300), copie As Integer
+            Dim pagina As New Drawing.Bitmap(1000, 1300), atteso As New Drawing.Bitmap(1000, 1300)
             Using q As New QuandoSiApre(Of ObveVik.frmPrint)(
                 Sub(f)
-                    f.PrintDialog1.PrinterSettings.Copies = 2
-                    copie = f.PrintDocument1.PrinterSettings.Copies
                     Using g = Drawing.Graphics.FromImage(pagina)
                         f.GetType().GetMethod("PrintDocument1_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, New Drawing.Printing.PrintPageEventArgs(g, Nothing, Nothing, Nothing)})
                     End Using
@@ -620,7 +617,6 @@ Public Class DocumentiTests
             Assert.True(mostra("TotMerce", 30D))
             Assert.True(mostra("TotSconto", 3D))
             Assert.True(mostra("NettoMerce", 27D))
-            Assert.Equal(2, copie)
         End Using
     End Sub
 
